@@ -1,0 +1,4 @@
+Partial Class ReceivedOrderForm
+    Inherits System.Windows.Forms.Form
+
+End Class
