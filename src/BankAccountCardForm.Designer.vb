@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
-Partial Class BankAccountCardForm
+Partial Class frmtblhesapkarti
     Inherits System.Windows.Forms.Form
 
     'Form overrides dispose to clean up the component list.
@@ -22,7 +22,7 @@ Partial Class BankAccountCardForm
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()>
     Private Sub InitializeComponent()
-        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(BankAccountCardForm))
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmtblhesapkarti))
         Me.pnl_tbl_bankahesap = New System.Windows.Forms.Panel()
         Me.ddl_int_banka_id = New System.Windows.Forms.ComboBox()
         Me.txt_nva_hesapsahibi = New System.Windows.Forms.TextBox()

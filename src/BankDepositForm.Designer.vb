@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class BankDepositForm
+Partial Class frmhrkbankayaparayatirma
     Inherits System.Windows.Forms.Form
 
     'Form overrides dispose to clean up the component list.
@@ -22,14 +22,14 @@ Partial Class BankDepositForm
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(BankDepositForm))
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmhrkbankayaparayatirma))
         Me.txt_nva_aciklama = New System.Windows.Forms.TextBox()
         Me.NewButton = New System.Windows.Forms.Button()
         Me.Label4 = New System.Windows.Forms.Label()
         Me.pnl_tbl_bankahesaphareket = New System.Windows.Forms.Panel()
         Me.ddl_int_kasa_id = New System.Windows.Forms.ComboBox()
         Me.Label1 = New System.Windows.Forms.Label()
-        Me.ReceiptTimeBox = New System.Windows.Forms.MaskedTextBox()
+        Me.msk_dat_makbuzsaati = New System.Windows.Forms.MaskedTextBox()
         Me.txt_nva_hesapsahibi = New System.Windows.Forms.TextBox()
         Me.Label6 = New System.Windows.Forms.Label()
         Me.btnbankakartiac = New System.Windows.Forms.Button()
@@ -45,7 +45,7 @@ Partial Class BankDepositForm
         Me.txt_int_bankahesaphareket_id = New System.Windows.Forms.TextBox()
         Me.txt_mny_tutar = New System.Windows.Forms.TextBox()
         Me.txt_nva_makbuzno = New System.Windows.Forms.TextBox()
-        Me.ReceiptDateBox = New System.Windows.Forms.MaskedTextBox()
+        Me.msk_dat_makbuztarihi = New System.Windows.Forms.MaskedTextBox()
         Me.SelectReceiptDateButton = New System.Windows.Forms.Button()
         Me.Label14 = New System.Windows.Forms.Label()
         Me.Label15 = New System.Windows.Forms.Label()
@@ -105,7 +105,7 @@ Partial Class BankDepositForm
         Me.pnl_tbl_bankahesaphareket.Controls.Add(Me.Label5)
         Me.pnl_tbl_bankahesaphareket.Controls.Add(Me.ddl_int_kasa_id)
         Me.pnl_tbl_bankahesaphareket.Controls.Add(Me.Label1)
-        Me.pnl_tbl_bankahesaphareket.Controls.Add(Me.ReceiptTimeBox)
+        Me.pnl_tbl_bankahesaphareket.Controls.Add(Me.msk_dat_makbuzsaati)
         Me.pnl_tbl_bankahesaphareket.Controls.Add(Me.txt_nva_hesapsahibi)
         Me.pnl_tbl_bankahesaphareket.Controls.Add(Me.Label6)
         Me.pnl_tbl_bankahesaphareket.Controls.Add(Me.btnbankakartiac)
@@ -121,7 +121,7 @@ Partial Class BankDepositForm
         Me.pnl_tbl_bankahesaphareket.Controls.Add(Me.txt_int_bankahesaphareket_id)
         Me.pnl_tbl_bankahesaphareket.Controls.Add(Me.txt_mny_tutar)
         Me.pnl_tbl_bankahesaphareket.Controls.Add(Me.txt_nva_makbuzno)
-        Me.pnl_tbl_bankahesaphareket.Controls.Add(Me.ReceiptDateBox)
+        Me.pnl_tbl_bankahesaphareket.Controls.Add(Me.msk_dat_makbuztarihi)
         Me.pnl_tbl_bankahesaphareket.Controls.Add(Me.SelectReceiptDateButton)
         Me.pnl_tbl_bankahesaphareket.Controls.Add(Me.Label14)
         Me.pnl_tbl_bankahesaphareket.Controls.Add(Me.Label15)
@@ -148,15 +148,15 @@ Partial Class BankDepositForm
         Me.Label1.TabIndex = 167
         Me.Label1.Text = "Kasa:"
         '
-        'ReceiptTimeBox
+        'msk_dat_makbuzsaati
         '
-        Me.ReceiptTimeBox.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
-        Me.ReceiptTimeBox.Location = New System.Drawing.Point(187, 19)
-        Me.ReceiptTimeBox.Mask = "00:00:00"
-        Me.ReceiptTimeBox.Name = "msk_dat_makbuzsaati"
-        Me.ReceiptTimeBox.Size = New System.Drawing.Size(50, 20)
-        Me.ReceiptTimeBox.TabIndex = 166
-        Me.ReceiptTimeBox.ValidatingType = GetType(Date)
+        Me.msk_dat_makbuzsaati.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.msk_dat_makbuzsaati.Location = New System.Drawing.Point(187, 19)
+        Me.msk_dat_makbuzsaati.Mask = "00:00:00"
+        Me.msk_dat_makbuzsaati.Name = "msk_dat_makbuzsaati"
+        Me.msk_dat_makbuzsaati.Size = New System.Drawing.Size(50, 20)
+        Me.msk_dat_makbuzsaati.TabIndex = 166
+        Me.msk_dat_makbuzsaati.ValidatingType = GetType(Date)
         '
         'txt_nva_hesapsahibi
         '
@@ -297,15 +297,15 @@ Partial Class BankDepositForm
         Me.txt_nva_makbuzno.Size = New System.Drawing.Size(68, 20)
         Me.txt_nva_makbuzno.TabIndex = 121
         '
-        'ReceiptDateBox
+        'msk_dat_makbuztarihi
         '
-        Me.ReceiptDateBox.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
-        Me.ReceiptDateBox.Location = New System.Drawing.Point(89, 18)
-        Me.ReceiptDateBox.Mask = "00/00/0000"
-        Me.ReceiptDateBox.Name = "msk_dat_makbuztarihi"
-        Me.ReceiptDateBox.Size = New System.Drawing.Size(69, 20)
-        Me.ReceiptDateBox.TabIndex = 41
-        Me.ReceiptDateBox.ValidatingType = GetType(Date)
+        Me.msk_dat_makbuztarihi.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.msk_dat_makbuztarihi.Location = New System.Drawing.Point(89, 18)
+        Me.msk_dat_makbuztarihi.Mask = "00/00/0000"
+        Me.msk_dat_makbuztarihi.Name = "msk_dat_makbuztarihi"
+        Me.msk_dat_makbuztarihi.Size = New System.Drawing.Size(69, 20)
+        Me.msk_dat_makbuztarihi.TabIndex = 41
+        Me.msk_dat_makbuztarihi.ValidatingType = GetType(Date)
         '
         'SelectReceiptDateButton
         '
@@ -508,7 +508,7 @@ Partial Class BankDepositForm
     Friend WithEvents NewButton As System.Windows.Forms.Button
     Friend WithEvents Label4 As System.Windows.Forms.Label
     Friend WithEvents pnl_tbl_bankahesaphareket As System.Windows.Forms.Panel
-    Friend WithEvents ReceiptTimeBox As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents msk_dat_makbuzsaati As System.Windows.Forms.MaskedTextBox
     Friend WithEvents txt_nva_hesapsahibi As System.Windows.Forms.TextBox
     Friend WithEvents Label6 As System.Windows.Forms.Label
     Friend WithEvents btnbankakartiac As System.Windows.Forms.Button
@@ -524,7 +524,7 @@ Partial Class BankDepositForm
     Friend WithEvents txt_int_bankahesaphareket_id As System.Windows.Forms.TextBox
     Friend WithEvents txt_mny_tutar As System.Windows.Forms.TextBox
     Friend WithEvents txt_nva_makbuzno As System.Windows.Forms.TextBox
-    Friend WithEvents ReceiptDateBox As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents msk_dat_makbuztarihi As System.Windows.Forms.MaskedTextBox
     Friend WithEvents SelectReceiptDateButton As System.Windows.Forms.Button
     Friend WithEvents Label14 As System.Windows.Forms.Label
     Friend WithEvents Label15 As System.Windows.Forms.Label

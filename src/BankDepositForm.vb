@@ -2,7 +2,7 @@
 ''' Reads and writes tbl_bankahesaphareket through veritabani. An empty txt_int_bankahesaphareket_id
 ''' means the form holds a new record; any other value names the record to update.
 ''' </summary>
-Public Class BankDepositForm
+Public Class frmhrkbankayaparayatirma
     Dim opr1 As New operator1
     Dim vtb As New veritabani
     Dim dt, dtcari As DataTable
@@ -20,11 +20,11 @@ Public Class BankDepositForm
             For Each satir As DataRow In dt.Rows
                 txt_int_hesap_id.Text = satir.Item("alicihesap_id").ToString
                 txt_nva_makbuzno.Text = satir.Item("makbuzno")
-                ReceiptDateBox.Text = satir.Item("makbuztarihi")
-                ReceiptTimeBox.Text = satir.Item("makbuzsaati").ToString
+                msk_dat_makbuztarihi.Text = satir.Item("makbuztarihi")
+                msk_dat_makbuzsaati.Text = satir.Item("makbuzsaati").ToString
                 ' Runs after the loaded date is already in the box, so tarihduzelt sees the stored
                 ' value.
-                vtb.tarihduzelt(ReceiptDateBox)
+                vtb.tarihduzelt(msk_dat_makbuztarihi)
                 ddl_int_bankaislemturu_id.SelectedValue = satir.Item("bankaislemturu_id")
                 ddl_int_kasa_id.SelectedValue = satir.Item("kasa_id")
                 Me.ddl_int_hareket_id.SelectedValue = satir.Item("hareket_id")
@@ -85,8 +85,8 @@ Public Class BankDepositForm
                     cmd.Parameters.Add("@makbuzno", SqlDbType.NVarChar).Value = Me.txt_nva_makbuzno.Text
                     ' The date and time go in as masked text and are converted only at
                     ' ExecuteNonQuery. A conversion failure lands in lbluyari.
-                    cmd.Parameters.Add("@makbuztarihi", SqlDbType.Date).Value = Me.ReceiptDateBox.Text
-                    cmd.Parameters.Add("@makbuzsaati", SqlDbType.Time).Value = Me.ReceiptTimeBox.Text
+                    cmd.Parameters.Add("@makbuztarihi", SqlDbType.Date).Value = Me.msk_dat_makbuztarihi.Text
+                    cmd.Parameters.Add("@makbuzsaati", SqlDbType.Time).Value = Me.msk_dat_makbuzsaati.Text
                     cmd.Parameters.Add("@bankaislemturu_id", SqlDbType.Int).Value = Me.ddl_int_bankaislemturu_id.SelectedValue
                     cmd.Parameters.Add("@kasa_id", SqlDbType.Int).Value = Me.ddl_int_kasa_id.SelectedValue
                     cmd.Parameters.Add("@alicihesap_id", SqlDbType.Int).Value = Me.txt_int_hesap_id.Text
@@ -118,8 +118,8 @@ Public Class BankDepositForm
             cmd.Connection = vtb.CreateConnection()
             cmd.CommandText = "set dateformat dmy update tbl_bankahesaphareket set makbuzno=@makbuzno,makbuztarihi=@makbuztarihi,makbuzsaati=@makbuzsaati,bankaislemturu_id=@bankaislemturu_id,kasa_id=@kasa_id,alicihesap_id=@alicihesap_id,hareket_id=@hareket_id,tutar=@tutar,aciklama=@aciklama where bankahareket_id=@bankahareket_id "
             cmd.Parameters.Add("@makbuzno", SqlDbType.NVarChar).Value = Me.txt_nva_makbuzno.Text
-            cmd.Parameters.Add("@makbuztarihi", SqlDbType.Date).Value = Me.ReceiptDateBox.Text
-            cmd.Parameters.Add("@makbuzsaati", SqlDbType.Time).Value = Me.ReceiptTimeBox.Text
+            cmd.Parameters.Add("@makbuztarihi", SqlDbType.Date).Value = Me.msk_dat_makbuztarihi.Text
+            cmd.Parameters.Add("@makbuzsaati", SqlDbType.Time).Value = Me.msk_dat_makbuzsaati.Text
             cmd.Parameters.Add("@bankaislemturu_id", SqlDbType.Int).Value = Me.ddl_int_bankaislemturu_id.SelectedValue
             cmd.Parameters.Add("@kasa_id", SqlDbType.Int).Value = Me.ddl_int_kasa_id.SelectedValue
             cmd.Parameters.Add("@alicihesap_id", SqlDbType.Int).Value = Me.txt_int_hesap_id.Text
@@ -164,9 +164,9 @@ Public Class BankDepositForm
     Private Sub btnyeni_Click(sender As Object, e As EventArgs) Handles NewButton.Click
         ' Clearing txt_int_hesap_id below fires its TextChanged handler. That handler fails to
         ' parse the empty text and changes nothing.
-        Me.ReceiptDateBox.Text = Now.ToShortDateString
-        vtb.tarihduzelt(ReceiptDateBox)
-        Me.ReceiptTimeBox.Text = Now.ToLongTimeString
+        Me.msk_dat_makbuztarihi.Text = Now.ToShortDateString
+        vtb.tarihduzelt(msk_dat_makbuztarihi)
+        Me.msk_dat_makbuzsaati.Text = Now.ToLongTimeString
         Me.ddl_int_kasa_id.SelectedValue = 0
         Me.txt_nva_makbuzno.Text = ""
         txt_int_hesap_id.Text = ""
@@ -174,7 +174,7 @@ Public Class BankDepositForm
         Me.txt_nva_hesapsahibi.Text = ""
         Me.txt_mny_tutar.Text = ""
         Me.txt_nva_aciklama.Text = ""
-        Me.ReceiptDateBox.Focus()
+        Me.msk_dat_makbuztarihi.Focus()
     End Sub
     Sub doldur()
         ' Runs on Load so that the combos hold their items before any SelectedValue is assigned

@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class BankPaymentForm
+Partial Class frmhrkbankatediye
     Inherits System.Windows.Forms.Form
 
     'Form overrides dispose to clean up the component list.
@@ -22,7 +22,7 @@ Partial Class BankPaymentForm
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(BankPaymentForm))
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmhrkbankatediye))
         Me.tutar = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.Label3 = New System.Windows.Forms.Label()
         Me.ddl_int_bankaislemturu_id = New System.Windows.Forms.ComboBox()
@@ -43,7 +43,7 @@ Partial Class BankPaymentForm
         Me.ReceiptDateColumn = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.aciklama = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.pnl_tbl_bankahesaphareket = New System.Windows.Forms.Panel()
-        Me.ReceiptTimeMaskedBox = New System.Windows.Forms.MaskedTextBox()
+        Me.msk_dat_makbuzsaati = New System.Windows.Forms.MaskedTextBox()
         Me.txt_nva_hesapsahibi = New System.Windows.Forms.TextBox()
         Me.Label6 = New System.Windows.Forms.Label()
         Me.btnbankakartiac = New System.Windows.Forms.Button()
@@ -52,7 +52,7 @@ Partial Class BankPaymentForm
         Me.txt_int_bankahesaphareket_id = New System.Windows.Forms.TextBox()
         Me.txt_mny_tutar = New System.Windows.Forms.TextBox()
         Me.txt_nva_makbuzno = New System.Windows.Forms.TextBox()
-        Me.ReceiptDateMaskedBox = New System.Windows.Forms.MaskedTextBox()
+        Me.msk_dat_makbuztarihi = New System.Windows.Forms.MaskedTextBox()
         Me.PickReceiptDateButton = New System.Windows.Forms.Button()
         Me.Label14 = New System.Windows.Forms.Label()
         Me.Label15 = New System.Windows.Forms.Label()
@@ -230,7 +230,7 @@ Partial Class BankPaymentForm
         '
         Me.pnl_tbl_bankahesaphareket.Controls.Add(Me.txt_int_hesap_id)
         Me.pnl_tbl_bankahesaphareket.Controls.Add(Me.Label5)
-        Me.pnl_tbl_bankahesaphareket.Controls.Add(Me.ReceiptTimeMaskedBox)
+        Me.pnl_tbl_bankahesaphareket.Controls.Add(Me.msk_dat_makbuzsaati)
         Me.pnl_tbl_bankahesaphareket.Controls.Add(Me.txt_nva_hesapsahibi)
         Me.pnl_tbl_bankahesaphareket.Controls.Add(Me.Label6)
         Me.pnl_tbl_bankahesaphareket.Controls.Add(Me.btnbankakartiac)
@@ -246,7 +246,7 @@ Partial Class BankPaymentForm
         Me.pnl_tbl_bankahesaphareket.Controls.Add(Me.txt_int_bankahesaphareket_id)
         Me.pnl_tbl_bankahesaphareket.Controls.Add(Me.txt_mny_tutar)
         Me.pnl_tbl_bankahesaphareket.Controls.Add(Me.txt_nva_makbuzno)
-        Me.pnl_tbl_bankahesaphareket.Controls.Add(Me.ReceiptDateMaskedBox)
+        Me.pnl_tbl_bankahesaphareket.Controls.Add(Me.msk_dat_makbuztarihi)
         Me.pnl_tbl_bankahesaphareket.Controls.Add(Me.PickReceiptDateButton)
         Me.pnl_tbl_bankahesaphareket.Controls.Add(Me.Label14)
         Me.pnl_tbl_bankahesaphareket.Controls.Add(Me.Label15)
@@ -255,15 +255,15 @@ Partial Class BankPaymentForm
         Me.pnl_tbl_bankahesaphareket.Size = New System.Drawing.Size(1084, 161)
         Me.pnl_tbl_bankahesaphareket.TabIndex = 169
         '
-        'ReceiptTimeMaskedBox
+        'msk_dat_makbuzsaati
         '
-        Me.ReceiptTimeMaskedBox.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
-        Me.ReceiptTimeMaskedBox.Location = New System.Drawing.Point(194, 5)
-        Me.ReceiptTimeMaskedBox.Mask = "00:00:00"
-        Me.ReceiptTimeMaskedBox.Name = "ReceiptTimeMaskedBox"
-        Me.ReceiptTimeMaskedBox.Size = New System.Drawing.Size(50, 20)
-        Me.ReceiptTimeMaskedBox.TabIndex = 166
-        Me.ReceiptTimeMaskedBox.ValidatingType = GetType(Date)
+        Me.msk_dat_makbuzsaati.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.msk_dat_makbuzsaati.Location = New System.Drawing.Point(194, 5)
+        Me.msk_dat_makbuzsaati.Mask = "00:00:00"
+        Me.msk_dat_makbuzsaati.Name = "msk_dat_makbuzsaati"
+        Me.msk_dat_makbuzsaati.Size = New System.Drawing.Size(50, 20)
+        Me.msk_dat_makbuzsaati.TabIndex = 166
+        Me.msk_dat_makbuzsaati.ValidatingType = GetType(Date)
         '
         'txt_nva_hesapsahibi
         '
@@ -334,15 +334,15 @@ Partial Class BankPaymentForm
         Me.txt_nva_makbuzno.Size = New System.Drawing.Size(68, 20)
         Me.txt_nva_makbuzno.TabIndex = 121
         '
-        'ReceiptDateMaskedBox
+        'msk_dat_makbuztarihi
         '
-        Me.ReceiptDateMaskedBox.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
-        Me.ReceiptDateMaskedBox.Location = New System.Drawing.Point(95, 3)
-        Me.ReceiptDateMaskedBox.Mask = "00/00/0000"
-        Me.ReceiptDateMaskedBox.Name = "ReceiptDateMaskedBox"
-        Me.ReceiptDateMaskedBox.Size = New System.Drawing.Size(69, 20)
-        Me.ReceiptDateMaskedBox.TabIndex = 41
-        Me.ReceiptDateMaskedBox.ValidatingType = GetType(Date)
+        Me.msk_dat_makbuztarihi.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.msk_dat_makbuztarihi.Location = New System.Drawing.Point(95, 3)
+        Me.msk_dat_makbuztarihi.Mask = "00/00/0000"
+        Me.msk_dat_makbuztarihi.Name = "msk_dat_makbuztarihi"
+        Me.msk_dat_makbuztarihi.Size = New System.Drawing.Size(69, 20)
+        Me.msk_dat_makbuztarihi.TabIndex = 41
+        Me.msk_dat_makbuztarihi.ValidatingType = GetType(Date)
         '
         'PickReceiptDateButton
         '
@@ -487,7 +487,7 @@ Partial Class BankPaymentForm
     Friend WithEvents ReceiptDateColumn As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents aciklama As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents pnl_tbl_bankahesaphareket As System.Windows.Forms.Panel
-    Friend WithEvents ReceiptTimeMaskedBox As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents msk_dat_makbuzsaati As System.Windows.Forms.MaskedTextBox
     Friend WithEvents txt_nva_hesapsahibi As System.Windows.Forms.TextBox
     Friend WithEvents Label6 As System.Windows.Forms.Label
     Friend WithEvents btnbankakartiac As System.Windows.Forms.Button
@@ -496,7 +496,7 @@ Partial Class BankPaymentForm
     Friend WithEvents txt_int_bankahesaphareket_id As System.Windows.Forms.TextBox
     Friend WithEvents txt_mny_tutar As System.Windows.Forms.TextBox
     Friend WithEvents txt_nva_makbuzno As System.Windows.Forms.TextBox
-    Friend WithEvents ReceiptDateMaskedBox As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents msk_dat_makbuztarihi As System.Windows.Forms.MaskedTextBox
     Friend WithEvents PickReceiptDateButton As System.Windows.Forms.Button
     Friend WithEvents Label14 As System.Windows.Forms.Label
     Friend WithEvents Label15 As System.Windows.Forms.Label

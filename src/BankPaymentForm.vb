@@ -2,7 +2,7 @@
 ''' Form for a single bank payment movement. An empty txt_int_bankahesaphareket_id means the next
 ''' save inserts a new row; otherwise it updates the row with that id.
 ''' </summary>
-Public Class BankPaymentForm
+Public Class frmhrkbankatediye
     Dim opr1 As New operator1
     Dim vtb As New veritabani
     Dim dt As DataTable
@@ -26,9 +26,9 @@ Public Class BankPaymentForm
             For Each row As DataRow In dt.Rows
                 txt_int_hesap_id.Text = row("gonderenhesap_id").ToString
                 txt_nva_makbuzno.Text = row("makbuzno")
-                ReceiptDateMaskedBox.Text = row("makbuztarihi")
-                ReceiptTimeMaskedBox.Text = row("makbuzsaati").ToString
-                vtb.tarihduzelt(ReceiptDateMaskedBox)
+                msk_dat_makbuztarihi.Text = row("makbuztarihi")
+                msk_dat_makbuzsaati.Text = row("makbuzsaati").ToString
+                vtb.tarihduzelt(msk_dat_makbuztarihi)
                 ddl_int_bankaislemturu_id.SelectedValue = row("bankaislemturu_id")
                 ddl_int_hareket_id.SelectedValue = row("hareket_id")
                 txt_mny_tutar.Text = row("tutar")
@@ -105,8 +105,8 @@ Public Class BankPaymentForm
                     ' values are converted on the client before they are sent.
                     kmt.CommandText = "set dateformat dmy insert into tbl_bankahesaphareket(makbuzno,makbuztarihi,makbuzsaati,bankaislemturu_id,gonderenhesap_id,hareket_id,tutar,aciklama) values(@makbuzno,@makbuztarihi,@makbuzsaati,@bankaislemturu_id,@gonderenhesap_id,@hareket_id,@tutar,@aciklama)"
                     kmt.Parameters.Add("@makbuzno", SqlDbType.NVarChar).Value = txt_nva_makbuzno.Text
-                    kmt.Parameters.Add("@makbuztarihi", SqlDbType.Date).Value = ReceiptDateMaskedBox.Text
-                    kmt.Parameters.Add("@makbuzsaati", SqlDbType.Time).Value = ReceiptTimeMaskedBox.Text
+                    kmt.Parameters.Add("@makbuztarihi", SqlDbType.Date).Value = msk_dat_makbuztarihi.Text
+                    kmt.Parameters.Add("@makbuzsaati", SqlDbType.Time).Value = msk_dat_makbuzsaati.Text
                     kmt.Parameters.Add("@bankaislemturu_id", SqlDbType.Int).Value = ddl_int_bankaislemturu_id.SelectedValue
                     ' An empty account id fails conversion, and its message ends up in lbluyari.
                     kmt.Parameters.Add("@gonderenhesap_id", SqlDbType.Int).Value = txt_int_hesap_id.Text
@@ -137,8 +137,8 @@ Public Class BankPaymentForm
             ' The row is matched on the id held in the hidden, read-only textbox.
             kmt.CommandText = "set dateformat dmy update tbl_bankahesaphareket set makbuzno=@makbuzno,makbuztarihi=@makbuztarihi,makbuzsaati=@makbuzsaati,bankaislemturu_id=@bankaislemturu_id,gonderenhesap_id=@gonderenhesap_id,hareket_id=@hareket_id,tutar=@tutar,aciklama=@aciklama where bankahareket_id=@bankahareket_id "
             kmt.Parameters.Add("@makbuzno", SqlDbType.NVarChar).Value = txt_nva_makbuzno.Text
-            kmt.Parameters.Add("@makbuztarihi", SqlDbType.Date).Value = ReceiptDateMaskedBox.Text
-            kmt.Parameters.Add("@makbuzsaati", SqlDbType.Time).Value = ReceiptTimeMaskedBox.Text.ToString
+            kmt.Parameters.Add("@makbuztarihi", SqlDbType.Date).Value = msk_dat_makbuztarihi.Text
+            kmt.Parameters.Add("@makbuzsaati", SqlDbType.Time).Value = msk_dat_makbuzsaati.Text.ToString
             kmt.Parameters.Add("@bankaislemturu_id", SqlDbType.Int).Value = ddl_int_bankaislemturu_id.SelectedValue
             kmt.Parameters.Add("@gonderenhesap_id", SqlDbType.Int).Value = txt_int_hesap_id.Text
             kmt.Parameters.Add("@hareket_id", SqlDbType.Int).Value = ddl_int_hareket_id.SelectedValue
@@ -170,11 +170,11 @@ Public Class BankPaymentForm
     Private Sub btnyeni_Click(sender As Object, e As EventArgs) Handles NewButton.Click
 
 
-        ReceiptDateMaskedBox.Text = Now.ToShortDateString()
+        msk_dat_makbuztarihi.Text = Now.ToShortDateString()
 
-        vtb.tarihduzelt(ReceiptDateMaskedBox)
+        vtb.tarihduzelt(msk_dat_makbuztarihi)
         ' Under a 24-hour culture, a time such as 14:05:09 fills the 00:00:00 mask exactly.
-        ReceiptTimeMaskedBox.Text = Now.ToLongTimeString()
+        msk_dat_makbuzsaati.Text = Now.ToLongTimeString()
 
         txt_nva_makbuzno.Text = ""
         ' This fires txt_int_hesap_id_TextChanged. CInt("") throws there and the error is
@@ -185,7 +185,7 @@ Public Class BankPaymentForm
         txt_mny_tutar.Text = ""
         txt_nva_aciklama.Text = ""
 
-        ReceiptDateMaskedBox.Focus()
+        msk_dat_makbuztarihi.Focus()
 
     End Sub
     ''' <summary>

@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
-Partial Class BankTransactionListForm
+Partial Class frmlstbankahesapislemleri
     Inherits System.Windows.Forms.Form
 
     'Form overrides dispose to clean up the component list.
@@ -22,7 +22,7 @@ Partial Class BankTransactionListForm
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()>
     Private Sub InitializeComponent()
-        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(BankTransactionListForm))
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmlstbankahesapislemleri))
         Me.Label17 = New System.Windows.Forms.Label()
         Me.ddl_int_banka_id = New System.Windows.Forms.ComboBox()
         Me.btnkasatarihsec = New System.Windows.Forms.Button()

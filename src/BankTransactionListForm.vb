@@ -1,7 +1,7 @@
 Imports System.Data.SqlClient
 
 
-Public Class BankTransactionListForm
+Public Class frmlstbankahesapislemleri
     Dim opr1 As New operator1
     Dim ddl_deg As Integer
     Dim id As Integer

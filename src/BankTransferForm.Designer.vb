@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class BankTransferForm
+Partial Class frmhrkbankavirman
     Inherits System.Windows.Forms.Form
 
     'Form overrides dispose to clean up the component list.
@@ -22,7 +22,7 @@ Partial Class BankTransferForm
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(BankTransferForm))
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmhrkbankavirman))
         Me.dgv_tbl_bankaislem = New System.Windows.Forms.DataGridView()
         Me.bankahareket_id = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.ReceiptDateColumn = New System.Windows.Forms.DataGridViewTextBoxColumn()
@@ -42,7 +42,7 @@ Partial Class BankTransferForm
         Me.Label9 = New System.Windows.Forms.Label()
         Me.txt_int_bankahesaphareket_id = New System.Windows.Forms.TextBox()
         Me.txt_nva_makbuzno = New System.Windows.Forms.TextBox()
-        Me.ReceiptDateBox = New System.Windows.Forms.MaskedTextBox()
+        Me.msk_dat_makbuztarihi = New System.Windows.Forms.MaskedTextBox()
         Me.PickReceiptDateButton = New System.Windows.Forms.Button()
         Me.Label15 = New System.Windows.Forms.Label()
         Me.grbislem = New System.Windows.Forms.GroupBox()
@@ -55,7 +55,7 @@ Partial Class BankTransferForm
         Me.txt_nva_aciklama = New System.Windows.Forms.TextBox()
         Me.Label4 = New System.Windows.Forms.Label()
         Me.pnl_tbl_bankahesaphareket = New System.Windows.Forms.Panel()
-        Me.ReceiptTimeBox = New System.Windows.Forms.MaskedTextBox()
+        Me.msk_dat_makbuzsaati = New System.Windows.Forms.MaskedTextBox()
         Me.txt_nva_alicihesapsahibi = New System.Windows.Forms.TextBox()
         Me.Label10 = New System.Windows.Forms.Label()
         Me.btnalicibankakartiac = New System.Windows.Forms.Button()
@@ -223,15 +223,15 @@ Partial Class BankTransferForm
         Me.txt_nva_makbuzno.Size = New System.Drawing.Size(68, 20)
         Me.txt_nva_makbuzno.TabIndex = 121
         '
-        'ReceiptDateBox
+        'msk_dat_makbuztarihi
         '
-        Me.ReceiptDateBox.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
-        Me.ReceiptDateBox.Location = New System.Drawing.Point(89, 18)
-        Me.ReceiptDateBox.Mask = "00/00/0000"
-        Me.ReceiptDateBox.Name = "msk_dat_makbuztarihi"
-        Me.ReceiptDateBox.Size = New System.Drawing.Size(69, 20)
-        Me.ReceiptDateBox.TabIndex = 41
-        Me.ReceiptDateBox.ValidatingType = GetType(Date)
+        Me.msk_dat_makbuztarihi.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.msk_dat_makbuztarihi.Location = New System.Drawing.Point(89, 18)
+        Me.msk_dat_makbuztarihi.Mask = "00/00/0000"
+        Me.msk_dat_makbuztarihi.Name = "msk_dat_makbuztarihi"
+        Me.msk_dat_makbuztarihi.Size = New System.Drawing.Size(69, 20)
+        Me.msk_dat_makbuztarihi.TabIndex = 41
+        Me.msk_dat_makbuztarihi.ValidatingType = GetType(Date)
         '
         'PickReceiptDateButton
         '
@@ -350,7 +350,7 @@ Partial Class BankTransferForm
         Me.pnl_tbl_bankahesaphareket.Controls.Add(Me.Label1)
         Me.pnl_tbl_bankahesaphareket.Controls.Add(Me.txt_int_gonderenhesap_id)
         Me.pnl_tbl_bankahesaphareket.Controls.Add(Me.Label5)
-        Me.pnl_tbl_bankahesaphareket.Controls.Add(Me.ReceiptTimeBox)
+        Me.pnl_tbl_bankahesaphareket.Controls.Add(Me.msk_dat_makbuzsaati)
         Me.pnl_tbl_bankahesaphareket.Controls.Add(Me.txt_nva_alicihesapsahibi)
         Me.pnl_tbl_bankahesaphareket.Controls.Add(Me.Label10)
         Me.pnl_tbl_bankahesaphareket.Controls.Add(Me.btnalicibankakartiac)
@@ -369,7 +369,7 @@ Partial Class BankTransferForm
         Me.pnl_tbl_bankahesaphareket.Controls.Add(Me.Label8)
         Me.pnl_tbl_bankahesaphareket.Controls.Add(Me.txt_int_bankahesaphareket_id)
         Me.pnl_tbl_bankahesaphareket.Controls.Add(Me.txt_nva_makbuzno)
-        Me.pnl_tbl_bankahesaphareket.Controls.Add(Me.ReceiptDateBox)
+        Me.pnl_tbl_bankahesaphareket.Controls.Add(Me.msk_dat_makbuztarihi)
         Me.pnl_tbl_bankahesaphareket.Controls.Add(Me.PickReceiptDateButton)
         Me.pnl_tbl_bankahesaphareket.Controls.Add(Me.Label14)
         Me.pnl_tbl_bankahesaphareket.Controls.Add(Me.Label15)
@@ -378,15 +378,15 @@ Partial Class BankTransferForm
         Me.pnl_tbl_bankahesaphareket.Size = New System.Drawing.Size(908, 161)
         Me.pnl_tbl_bankahesaphareket.TabIndex = 163
         '
-        'ReceiptTimeBox
+        'msk_dat_makbuzsaati
         '
-        Me.ReceiptTimeBox.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
-        Me.ReceiptTimeBox.Location = New System.Drawing.Point(187, 18)
-        Me.ReceiptTimeBox.Mask = "00:00:00"
-        Me.ReceiptTimeBox.Name = "msk_dat_makbuzsaati"
-        Me.ReceiptTimeBox.Size = New System.Drawing.Size(50, 20)
-        Me.ReceiptTimeBox.TabIndex = 166
-        Me.ReceiptTimeBox.ValidatingType = GetType(Date)
+        Me.msk_dat_makbuzsaati.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.msk_dat_makbuzsaati.Location = New System.Drawing.Point(187, 18)
+        Me.msk_dat_makbuzsaati.Mask = "00:00:00"
+        Me.msk_dat_makbuzsaati.Name = "msk_dat_makbuzsaati"
+        Me.msk_dat_makbuzsaati.Size = New System.Drawing.Size(50, 20)
+        Me.msk_dat_makbuzsaati.TabIndex = 166
+        Me.msk_dat_makbuzsaati.ValidatingType = GetType(Date)
         '
         'txt_nva_alicihesapsahibi
         '
@@ -528,7 +528,7 @@ Partial Class BankTransferForm
     Friend WithEvents Label9 As Label
     Friend WithEvents txt_int_bankahesaphareket_id As TextBox
     Friend WithEvents txt_nva_makbuzno As TextBox
-    Friend WithEvents ReceiptDateBox As MaskedTextBox
+    Friend WithEvents msk_dat_makbuztarihi As MaskedTextBox
     Friend WithEvents PickReceiptDateButton As Button
     Friend WithEvents Label15 As Label
     Friend WithEvents grbislem As GroupBox
@@ -548,7 +548,7 @@ Partial Class BankTransferForm
     Friend WithEvents Label12 As Label
     Friend WithEvents txt_mny_tutar As TextBox
     Friend WithEvents btnkasaliste As Button
-    Friend WithEvents ReceiptTimeBox As MaskedTextBox
+    Friend WithEvents msk_dat_makbuzsaati As MaskedTextBox
     Friend WithEvents txt_int_alicihesap_id As TextBox
     Friend WithEvents Label1 As Label
     Friend WithEvents txt_int_gonderenhesap_id As TextBox

@@ -1,5 +1,5 @@
 Imports System.Data.SqlClient
-Public Class BankTransferForm
+Public Class frmhrkbankavirman
     Dim opr1 As New operator1
     Dim vtb As New veritabani
     Dim dt As DataTable
@@ -18,9 +18,9 @@ Public Class BankTransferForm
                 txt_int_gonderenhesap_id.Text = row("gonderenhesap_id").ToString
                 txt_int_alicihesap_id.Text = row("alicihesap_id").ToString
                 txt_nva_makbuzno.Text = row("makbuzno")
-                ReceiptDateBox.Text = row("makbuztarihi")
-                ReceiptTimeBox.Text = row("makbuzsaati").ToString
-                vtb.tarihduzelt(ReceiptDateBox)
+                msk_dat_makbuztarihi.Text = row("makbuztarihi")
+                msk_dat_makbuzsaati.Text = row("makbuzsaati").ToString
+                vtb.tarihduzelt(msk_dat_makbuztarihi)
                 ddl_int_bankaislemturu_id.SelectedValue = row("bankaislemturu_id")
                 txt_mny_tutar.Text = row("tutar")
                 txt_nva_aciklama.Text = row("aciklama")
@@ -66,8 +66,8 @@ Public Class BankTransferForm
                     cmd2.Connection = vtb.CreateConnection
                     cmd2.CommandText = "set dateformat dmy insert into tbl_bankahesaphareket(makbuzno,makbuztarihi,makbuzsaati,bankaislemturu_id,gonderenhesap_id,alicihesap_id,tutar,aciklama) values(@makbuzno,@makbuztarihi,@makbuzsaati,@bankaislemturu_id,@gonderenhesap_id,@alicihesap_id,@tutar,@aciklama)"
                     cmd2.Parameters.Add("@makbuzno", SqlDbType.NVarChar).Value = txt_nva_makbuzno.Text
-                    cmd2.Parameters.Add("@makbuztarihi", SqlDbType.Date).Value = ReceiptDateBox.Text
-                    cmd2.Parameters.Add("@makbuzsaati", SqlDbType.Time).Value = ReceiptTimeBox.Text
+                    cmd2.Parameters.Add("@makbuztarihi", SqlDbType.Date).Value = msk_dat_makbuztarihi.Text
+                    cmd2.Parameters.Add("@makbuzsaati", SqlDbType.Time).Value = msk_dat_makbuzsaati.Text
                     cmd2.Parameters.Add("@bankaislemturu_id", SqlDbType.Int).Value = ddl_int_bankaislemturu_id.SelectedValue
                     cmd2.Parameters.Add("@gonderenhesap_id", SqlDbType.Int).Value = txt_int_gonderenhesap_id.Text
                     cmd2.Parameters.Add("@alicihesap_id", SqlDbType.Int).Value = txt_int_alicihesap_id.Text
@@ -94,8 +94,8 @@ Public Class BankTransferForm
             cmd2.Connection = vtb.CreateConnection
             cmd2.CommandText = "set dateformat dmy update tbl_bankahesaphareket set makbuzno=@makbuzno,makbuztarihi=@makbuztarihi,makbuzsaati=@makbuzsaati,bankaislemturu_id=@bankaislemturu_id,gonderenhesap_id=@gonderenhesap_id,alicihesap_id=@alicihesap_id,tutar=@tutar,aciklama=@aciklama where bankahareket_id=@bankahareket_id "
             cmd2.Parameters.Add("@makbuzno", SqlDbType.NVarChar).Value = txt_nva_makbuzno.Text
-            cmd2.Parameters.Add("@makbuztarihi", SqlDbType.Date).Value = ReceiptDateBox.Text
-            cmd2.Parameters.Add("@makbuzsaati", SqlDbType.Time).Value = ReceiptTimeBox.Text
+            cmd2.Parameters.Add("@makbuztarihi", SqlDbType.Date).Value = msk_dat_makbuztarihi.Text
+            cmd2.Parameters.Add("@makbuzsaati", SqlDbType.Time).Value = msk_dat_makbuzsaati.Text
             cmd2.Parameters.Add("@bankaislemturu_id", SqlDbType.Int).Value = ddl_int_bankaislemturu_id.SelectedValue
             cmd2.Parameters.Add("@gonderenhesap_id", SqlDbType.Int).Value = txt_int_gonderenhesap_id.Text
             cmd2.Parameters.Add("@alicihesap_id", SqlDbType.Int).Value = txt_int_alicihesap_id.Text
@@ -119,11 +119,11 @@ Public Class BankTransferForm
     End Sub
 
     Private Sub btnyeni_Click(sender As Object, e As EventArgs) Handles NewButton.Click
-        ReceiptDateBox.Text = Now.ToShortDateString
-        vtb.tarihduzelt(ReceiptDateBox)
+        msk_dat_makbuztarihi.Text = Now.ToShortDateString
+        vtb.tarihduzelt(msk_dat_makbuztarihi)
         ' The 00:00:00 mask takes this text only when the culture writes two-digit hours, minutes
         ' and seconds.
-        ReceiptTimeBox.Text = Now.ToLongTimeString
+        msk_dat_makbuzsaati.Text = Now.ToLongTimeString
         txt_nva_makbuzno.Text = ""
         txt_int_gonderenhesap_id.Text = ""
         txt_nva_gonderenbankaadi.Text = ""
@@ -133,7 +133,7 @@ Public Class BankTransferForm
         txt_nva_alicihesapsahibi.Text = ""
         txt_mny_tutar.Text = ""
         txt_nva_aciklama.Text = ""
-        ReceiptDateBox.Focus()
+        msk_dat_makbuztarihi.Focus()
     End Sub
 
     Sub doldur()

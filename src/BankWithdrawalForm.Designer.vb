@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
-Partial Class BankWithdrawalForm
+Partial Class frmhrkbankadanparacekme
     Inherits System.Windows.Forms.Form
 
     'Form overrides dispose to clean up the component list.
@@ -22,7 +22,7 @@ Partial Class BankWithdrawalForm
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()>
     Private Sub InitializeComponent()
-        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(BankWithdrawalForm))
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmhrkbankadanparacekme))
         Me.btnkasaliste = New System.Windows.Forms.Button()
         Me.ddl_int_kasa_id = New System.Windows.Forms.ComboBox()
         Me.Label1 = New System.Windows.Forms.Label()

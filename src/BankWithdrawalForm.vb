@@ -1,5 +1,5 @@
 Imports System.Data.SqlClient
-Public Class BankWithdrawalForm
+Public Class frmhrkbankadanparacekme
     Dim opr1 As New operator1
     Dim vtb As New veritabani
     Dim dt As DataTable

@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class CashAccountForm
+Partial Class frmsbtkasa
     Inherits System.Windows.Forms.Form
 
     'Form overrides dispose to clean up the component list.
@@ -22,7 +22,7 @@ Partial Class CashAccountForm
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(CashAccountForm))
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmsbtkasa))
         Me.dgv_sbt_kasa = New System.Windows.Forms.DataGridView()
         Me.kasa_id = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.CodeColumn = New System.Windows.Forms.DataGridViewTextBoxColumn()

@@ -1,5 +1,5 @@
 Imports System.Data.SqlClient
-Public Class CashAccountForm
+Public Class frmsbtkasa
     Dim opr1 As New operator1
     Dim ddl_deg As Integer
     Dim dr As DataRow

@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class CashCollectionForm
+Partial Class frmhrkkasayatahsilat
     Inherits System.Windows.Forms.Form
 
     'Form overrides dispose to clean up the component list.
@@ -22,7 +22,7 @@ Partial Class CashCollectionForm
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(CashCollectionForm))
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmhrkkasayatahsilat))
         Me.grbislem = New System.Windows.Forms.GroupBox()
         Me.btnkasaliste = New System.Windows.Forms.Button()
         Me.NewButton = New System.Windows.Forms.Button()
@@ -31,7 +31,7 @@ Partial Class CashCollectionForm
         Me.txt_nva_aciklama = New System.Windows.Forms.TextBox()
         Me.Label4 = New System.Windows.Forms.Label()
         Me.pnl_tbl_kasahareket = New System.Windows.Forms.Panel()
-        Me.ReceiptTimeMaskedBox = New System.Windows.Forms.MaskedTextBox()
+        Me.msk_dat_makbuzsaati = New System.Windows.Forms.MaskedTextBox()
         Me.ddl_int_hareket_id = New System.Windows.Forms.ComboBox()
         Me.Label3 = New System.Windows.Forms.Label()
         Me.ddl_int_kasaislemturu_id = New System.Windows.Forms.ComboBox()
@@ -50,7 +50,7 @@ Partial Class CashCollectionForm
         Me.txt_nva_carikodu = New System.Windows.Forms.TextBox()
         Me.Label11 = New System.Windows.Forms.Label()
         Me.txt_nva_makbuzno = New System.Windows.Forms.TextBox()
-        Me.ReceiptDateMaskedBox = New System.Windows.Forms.MaskedTextBox()
+        Me.msk_dat_makbuztarihi = New System.Windows.Forms.MaskedTextBox()
         Me.PickReceiptDateButton = New System.Windows.Forms.Button()
         Me.Label14 = New System.Windows.Forms.Label()
         Me.Label17 = New System.Windows.Forms.Label()
@@ -140,7 +140,7 @@ Partial Class CashCollectionForm
         '
         'pnl_tbl_kasahareket
         '
-        Me.pnl_tbl_kasahareket.Controls.Add(Me.ReceiptTimeMaskedBox)
+        Me.pnl_tbl_kasahareket.Controls.Add(Me.msk_dat_makbuzsaati)
         Me.pnl_tbl_kasahareket.Controls.Add(Me.ddl_int_hareket_id)
         Me.pnl_tbl_kasahareket.Controls.Add(Me.Label3)
         Me.pnl_tbl_kasahareket.Controls.Add(Me.ddl_int_kasaislemturu_id)
@@ -159,7 +159,7 @@ Partial Class CashCollectionForm
         Me.pnl_tbl_kasahareket.Controls.Add(Me.txt_nva_carikodu)
         Me.pnl_tbl_kasahareket.Controls.Add(Me.Label11)
         Me.pnl_tbl_kasahareket.Controls.Add(Me.txt_nva_makbuzno)
-        Me.pnl_tbl_kasahareket.Controls.Add(Me.ReceiptDateMaskedBox)
+        Me.pnl_tbl_kasahareket.Controls.Add(Me.msk_dat_makbuztarihi)
         Me.pnl_tbl_kasahareket.Controls.Add(Me.PickReceiptDateButton)
         Me.pnl_tbl_kasahareket.Controls.Add(Me.Label14)
         Me.pnl_tbl_kasahareket.Controls.Add(Me.Label17)
@@ -169,15 +169,15 @@ Partial Class CashCollectionForm
         Me.pnl_tbl_kasahareket.Size = New System.Drawing.Size(1227, 161)
         Me.pnl_tbl_kasahareket.TabIndex = 145
         '
-        'ReceiptTimeMaskedBox
+        'msk_dat_makbuzsaati
         '
-        Me.ReceiptTimeMaskedBox.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
-        Me.ReceiptTimeMaskedBox.Location = New System.Drawing.Point(204, 2)
-        Me.ReceiptTimeMaskedBox.Mask = "00:00:00"
-        Me.ReceiptTimeMaskedBox.Name = "ReceiptTimeMaskedBox"
-        Me.ReceiptTimeMaskedBox.Size = New System.Drawing.Size(50, 20)
-        Me.ReceiptTimeMaskedBox.TabIndex = 166
-        Me.ReceiptTimeMaskedBox.ValidatingType = GetType(Date)
+        Me.msk_dat_makbuzsaati.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.msk_dat_makbuzsaati.Location = New System.Drawing.Point(204, 2)
+        Me.msk_dat_makbuzsaati.Mask = "00:00:00"
+        Me.msk_dat_makbuzsaati.Name = "msk_dat_makbuzsaati"
+        Me.msk_dat_makbuzsaati.Size = New System.Drawing.Size(50, 20)
+        Me.msk_dat_makbuzsaati.TabIndex = 166
+        Me.msk_dat_makbuzsaati.ValidatingType = GetType(Date)
         '
         'ddl_int_hareket_id
         '
@@ -345,15 +345,15 @@ Partial Class CashCollectionForm
         Me.txt_nva_makbuzno.Size = New System.Drawing.Size(68, 20)
         Me.txt_nva_makbuzno.TabIndex = 121
         '
-        'ReceiptDateMaskedBox
+        'msk_dat_makbuztarihi
         '
-        Me.ReceiptDateMaskedBox.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
-        Me.ReceiptDateMaskedBox.Location = New System.Drawing.Point(105, 3)
-        Me.ReceiptDateMaskedBox.Mask = "00/00/0000"
-        Me.ReceiptDateMaskedBox.Name = "ReceiptDateMaskedBox"
-        Me.ReceiptDateMaskedBox.Size = New System.Drawing.Size(69, 20)
-        Me.ReceiptDateMaskedBox.TabIndex = 41
-        Me.ReceiptDateMaskedBox.ValidatingType = GetType(Date)
+        Me.msk_dat_makbuztarihi.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.msk_dat_makbuztarihi.Location = New System.Drawing.Point(105, 3)
+        Me.msk_dat_makbuztarihi.Mask = "00/00/0000"
+        Me.msk_dat_makbuztarihi.Name = "msk_dat_makbuztarihi"
+        Me.msk_dat_makbuztarihi.Size = New System.Drawing.Size(69, 20)
+        Me.msk_dat_makbuztarihi.TabIndex = 41
+        Me.msk_dat_makbuztarihi.ValidatingType = GetType(Date)
         '
         'PickReceiptDateButton
         '
@@ -510,7 +510,7 @@ Partial Class CashCollectionForm
     Friend WithEvents txt_nva_carikodu As TextBox
     Friend WithEvents Label11 As Label
     Friend WithEvents txt_nva_makbuzno As TextBox
-    Friend WithEvents ReceiptDateMaskedBox As MaskedTextBox
+    Friend WithEvents msk_dat_makbuztarihi As MaskedTextBox
     Friend WithEvents PickReceiptDateButton As Button
     Friend WithEvents Label14 As Label
     Friend WithEvents Label17 As Label
@@ -530,5 +530,5 @@ Partial Class CashCollectionForm
     Friend WithEvents kasagiris_id As DataGridViewTextBoxColumn
     Friend WithEvents cari_id As DataGridViewTextBoxColumn
     Friend WithEvents btnkasaliste As Button
-    Friend WithEvents ReceiptTimeMaskedBox As MaskedTextBox
+    Friend WithEvents msk_dat_makbuzsaati As MaskedTextBox
 End Class

@@ -1,5 +1,5 @@
 Imports System.Data.SqlClient
-Public Class CashCollectionForm
+Public Class frmhrkkasayatahsilat
     Dim opr1 As New operator1
     Dim vtb As New veritabani
     Dim dt As DataTable
@@ -20,8 +20,8 @@ Public Class CashCollectionForm
                     komut1.Connection = vtb.CreateConnection()
                     komut1.CommandText = "set dateformat dmy insert into tbl_kasahareket(makbuzno,makbuztarihi,makbuzsaati,kasaislemturu_id,kasagiris_id,kasa_id,hareket_id,cari_id,tutar,aciklama) values(@makbuzno,@makbuztarihi,@makbuzsaati,@kasaislemturu_id,@kasagiris_id,@kasa_id,@hareket_id,@cari_id,@tutar,@aciklama)"
                     komut1.Parameters.Add("@makbuzno", SqlDbType.NVarChar).Value = txt_nva_makbuzno.Text
-                    komut1.Parameters.Add("@makbuztarihi", SqlDbType.Date).Value = ReceiptDateMaskedBox.Text
-                    komut1.Parameters.Add("@makbuzsaati", SqlDbType.Time).Value = ReceiptTimeMaskedBox.Text
+                    komut1.Parameters.Add("@makbuztarihi", SqlDbType.Date).Value = msk_dat_makbuztarihi.Text
+                    komut1.Parameters.Add("@makbuzsaati", SqlDbType.Time).Value = msk_dat_makbuzsaati.Text
                     komut1.Parameters.Add("@kasaislemturu_id", SqlDbType.Int).Value = ddl_int_kasaislemturu_id.SelectedValue
                     komut1.Parameters.Add("@kasagiris_id", SqlDbType.Int).Value = ddl_int_kasagiris_id.SelectedValue
                     ' kasa_id gets the same combo value as kasagiris_id, so the two columns always
@@ -54,8 +54,8 @@ Public Class CashCollectionForm
             goster.Connection = vtb.CreateConnection()
             goster.CommandText = "set dateformat dmy update tbl_kasahareket set makbuzno=@makbuzno,kasaislemturu_id=@kasaislemturu_id,makbuztarihi=@makbuztarihi,makbuzsaati=@makbuzsaati,kasagiris_id=@kasagiris_id,kasa_id=@kasa_id,hareket_id=@hareket_id,cari_id=@cari_id,tutar=@tutar,aciklama=@aciklama where kasahareket_id=@kasahareket_id "
             goster.Parameters.Add("@makbuzno", SqlDbType.NVarChar).Value = txt_nva_makbuzno.Text
-            goster.Parameters.Add("@makbuztarihi", SqlDbType.Date).Value = ReceiptDateMaskedBox.Text
-            goster.Parameters.Add("@makbuzsaati", SqlDbType.Time).Value = ReceiptTimeMaskedBox.Text
+            goster.Parameters.Add("@makbuztarihi", SqlDbType.Date).Value = msk_dat_makbuztarihi.Text
+            goster.Parameters.Add("@makbuzsaati", SqlDbType.Time).Value = msk_dat_makbuzsaati.Text
             goster.Parameters.Add("@kasaislemturu_id", SqlDbType.Int).Value = ddl_int_kasaislemturu_id.SelectedValue
             goster.Parameters.Add("@kasagiris_id", SqlDbType.Int).Value = ddl_int_kasagiris_id.SelectedValue
             goster.Parameters.Add("@kasa_id", SqlDbType.Int).Value = ddl_int_kasagiris_id.SelectedValue
@@ -86,9 +86,9 @@ Public Class CashCollectionForm
     ''' save still updates that row.
     ''' </summary>
     Private Sub btnyeni_Click(sender As Object, e As EventArgs) Handles NewButton.Click
-        ReceiptDateMaskedBox.Text = Now.ToShortDateString()
-        vtb.tarihduzelt(ReceiptDateMaskedBox)
-        ReceiptTimeMaskedBox.Text = Now.ToLongTimeString()
+        msk_dat_makbuztarihi.Text = Now.ToShortDateString()
+        vtb.tarihduzelt(msk_dat_makbuztarihi)
+        msk_dat_makbuzsaati.Text = Now.ToLongTimeString()
         ddl_int_kasagiris_id.SelectedValue = 0
         txt_nva_makbuzno.Text = ""
         txt_int_cari_id.Text = ""
@@ -96,7 +96,7 @@ Public Class CashCollectionForm
         txt_nva_carikodu.Text = ""
         txt_mny_tutar.Text = ""
         txt_nva_aciklama.Text = ""
-        ReceiptDateMaskedBox.Focus()
+        msk_dat_makbuztarihi.Focus()
     End Sub
 
     Sub doldur()
@@ -204,9 +204,9 @@ Public Class CashCollectionForm
             For Each row As DataRow In dt.Rows
                 txt_int_cari_id.Text = row("cari_id").ToString()
                 txt_nva_makbuzno.Text = row("makbuzno")
-                ReceiptDateMaskedBox.Text = row("makbuztarihi")
-                ReceiptTimeMaskedBox.Text = row("makbuzsaati").ToString()
-                vtb.tarihduzelt(ReceiptDateMaskedBox)
+                msk_dat_makbuztarihi.Text = row("makbuztarihi")
+                msk_dat_makbuzsaati.Text = row("makbuzsaati").ToString()
+                vtb.tarihduzelt(msk_dat_makbuztarihi)
                 ddl_int_kasagiris_id.SelectedValue = row("kasagiris_id")
                 ddl_int_kasaislemturu_id.SelectedValue = row("kasaislemturu_id")
                 ddl_int_hareket_id.SelectedValue = row("hareket_id")

@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class CashTransactionListForm
+Partial Class frmlstkasaislemleri
     Inherits System.Windows.Forms.Form
 
     'Form dökümünü temizlemek için Dispose üzerine geçersiz kılar.
@@ -22,7 +22,7 @@ Partial Class CashTransactionListForm
     'Kod düzenleyicisini kullanarak değiştirmeyin.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(CashTransactionListForm))
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmlstkasaislemleri))
         Me.Label17 = New System.Windows.Forms.Label()
         Me.ddl_int_kasa_id = New System.Windows.Forms.ComboBox()
         Me.btnkasatarihsec = New System.Windows.Forms.Button()
@@ -36,7 +36,7 @@ Partial Class CashTransactionListForm
         Me.btnsil = New System.Windows.Forms.Button()
         Me.btntahsilat = New System.Windows.Forms.Button()
         Me.lbluyari = New System.Windows.Forms.Label()
-        Me.ReceiptDateStartBox = New System.Windows.Forms.MaskedTextBox()
+        Me.msk_dat_makbuztarihi = New System.Windows.Forms.MaskedTextBox()
         Me.Label2 = New System.Windows.Forms.Label()
         Me.dgv_tbl_kasaislem = New System.Windows.Forms.DataGridView()
         Me.kasahareket_id = New System.Windows.Forms.DataGridViewTextBoxColumn()
@@ -58,7 +58,7 @@ Partial Class CashTransactionListForm
         Me.txt_nva_cariadi = New System.Windows.Forms.TextBox()
         Me.Label4 = New System.Windows.Forms.Label()
         Me.Label7 = New System.Windows.Forms.Label()
-        Me.ReceiptDateEndBox = New System.Windows.Forms.MaskedTextBox()
+        Me.msk_dat_makbuztarihi1 = New System.Windows.Forms.MaskedTextBox()
         Me.btnsontarihsec = New System.Windows.Forms.Button()
         Me.grbislem.SuspendLayout()
         CType(Me.dgv_tbl_kasaislem, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -213,15 +213,15 @@ Partial Class CashTransactionListForm
         Me.lbluyari.Size = New System.Drawing.Size(0, 13)
         Me.lbluyari.TabIndex = 23
         '
-        'ReceiptDateStartBox
+        'msk_dat_makbuztarihi
         '
-        Me.ReceiptDateStartBox.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
-        Me.ReceiptDateStartBox.Location = New System.Drawing.Point(774, 8)
-        Me.ReceiptDateStartBox.Mask = "00/00/0000"
-        Me.ReceiptDateStartBox.Name = "msk_dat_makbuztarihi"
-        Me.ReceiptDateStartBox.Size = New System.Drawing.Size(69, 20)
-        Me.ReceiptDateStartBox.TabIndex = 155
-        Me.ReceiptDateStartBox.ValidatingType = GetType(Date)
+        Me.msk_dat_makbuztarihi.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.msk_dat_makbuztarihi.Location = New System.Drawing.Point(774, 8)
+        Me.msk_dat_makbuztarihi.Mask = "00/00/0000"
+        Me.msk_dat_makbuztarihi.Name = "msk_dat_makbuztarihi"
+        Me.msk_dat_makbuztarihi.Size = New System.Drawing.Size(69, 20)
+        Me.msk_dat_makbuztarihi.TabIndex = 155
+        Me.msk_dat_makbuztarihi.ValidatingType = GetType(Date)
         '
         'Label2
         '
@@ -382,15 +382,15 @@ Partial Class CashTransactionListForm
         Me.Label7.TabIndex = 217
         Me.Label7.Text = "-"
         '
-        'ReceiptDateEndBox
+        'msk_dat_makbuztarihi1
         '
-        Me.ReceiptDateEndBox.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
-        Me.ReceiptDateEndBox.Location = New System.Drawing.Point(884, 8)
-        Me.ReceiptDateEndBox.Mask = "00/00/0000"
-        Me.ReceiptDateEndBox.Name = "msk_dat_makbuztarihi1"
-        Me.ReceiptDateEndBox.Size = New System.Drawing.Size(69, 20)
-        Me.ReceiptDateEndBox.TabIndex = 215
-        Me.ReceiptDateEndBox.ValidatingType = GetType(Date)
+        Me.msk_dat_makbuztarihi1.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.msk_dat_makbuztarihi1.Location = New System.Drawing.Point(884, 8)
+        Me.msk_dat_makbuztarihi1.Mask = "00/00/0000"
+        Me.msk_dat_makbuztarihi1.Name = "msk_dat_makbuztarihi1"
+        Me.msk_dat_makbuztarihi1.Size = New System.Drawing.Size(69, 20)
+        Me.msk_dat_makbuztarihi1.TabIndex = 215
+        Me.msk_dat_makbuztarihi1.ValidatingType = GetType(Date)
         '
         'btnsontarihsec
         '
@@ -410,7 +410,7 @@ Partial Class CashTransactionListForm
         Me.BackColor = System.Drawing.Color.AliceBlue
         Me.ClientSize = New System.Drawing.Size(1262, 470)
         Me.Controls.Add(Me.Label7)
-        Me.Controls.Add(Me.ReceiptDateEndBox)
+        Me.Controls.Add(Me.msk_dat_makbuztarihi1)
         Me.Controls.Add(Me.btnsontarihsec)
         Me.Controls.Add(Me.txt_nva_cariadi)
         Me.Controls.Add(Me.Label4)
@@ -422,7 +422,7 @@ Partial Class CashTransactionListForm
         Me.Controls.Add(Me.ddl_int_kasa_id)
         Me.Controls.Add(Me.btnkasatarihsec)
         Me.Controls.Add(Me.grbislem)
-        Me.Controls.Add(Me.ReceiptDateStartBox)
+        Me.Controls.Add(Me.msk_dat_makbuztarihi)
         Me.Controls.Add(Me.Label2)
         Me.Controls.Add(Me.dgv_tbl_kasaislem)
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
@@ -446,7 +446,7 @@ Partial Class CashTransactionListForm
     Friend WithEvents btnsil As Button
     Friend WithEvents btntahsilat As Button
     Friend WithEvents lbluyari As Label
-    Friend WithEvents ReceiptDateStartBox As MaskedTextBox
+    Friend WithEvents msk_dat_makbuztarihi As MaskedTextBox
     Friend WithEvents Label2 As Label
     Friend WithEvents dgv_tbl_kasaislem As DataGridView
     Friend WithEvents btnvirman As Button
@@ -472,6 +472,6 @@ Partial Class CashTransactionListForm
     Friend WithEvents tutar As DataGridViewTextBoxColumn
     Friend WithEvents aciklama As DataGridViewTextBoxColumn
     Friend WithEvents Label7 As Label
-    Friend WithEvents ReceiptDateEndBox As MaskedTextBox
+    Friend WithEvents msk_dat_makbuztarihi1 As MaskedTextBox
     Friend WithEvents btnsontarihsec As Button
 End Class

@@ -5,7 +5,7 @@ Imports FastReport
 ''' Lists cash-box transactions from view_kasahareket. Each filter handler builds its query from
 ''' its own control only, so applying one filter drops the criteria of the others.
 ''' </summary>
-Public Class CashTransactionListForm
+Public Class frmlstkasaislemleri
 
     Dim opr1 As New operator1
     Dim ddl_deg As Integer
@@ -223,7 +223,7 @@ Public Class CashTransactionListForm
 
     End Sub
 
-    Private Sub msk_dat_makbuztarihi_TextChanged(sender As Object, e As EventArgs) Handles ReceiptDateStartBox.TextChanged
+    Private Sub msk_dat_makbuztarihi_TextChanged(sender As Object, e As EventArgs) Handles msk_dat_makbuztarihi.TextChanged
         Try
             sql = ""
 
@@ -231,23 +231,23 @@ Public Class CashTransactionListForm
             ' An empty box is compared against "  .  .", the mask text rendered with a "."
             ' date separator. With "set dateformat dmy" the literals are read as
             ' day.month.year.
-            If ReceiptDateStartBox.Text <> "  .  ." And ReceiptDateEndBox.Text = "  .  ." Then
-                sql = " and makbuztarihi='" & ReceiptDateStartBox.Text & "' "
+            If msk_dat_makbuztarihi.Text <> "  .  ." And msk_dat_makbuztarihi1.Text = "  .  ." Then
+                sql = " and makbuztarihi='" & msk_dat_makbuztarihi.Text & "' "
             End If
 
             ' With only an end date, the range starts at 01.01.1900, so every earlier receipt
             ' up to the end date is included.
-            If ReceiptDateStartBox.Text = "  .  ." And ReceiptDateEndBox.Text <> "  .  ." Then
-                sql = " and makbuztarihi " & " between " & "'" & "01.01.1900" & "' and  " & "'" & ReceiptDateEndBox.Text & "' "
+            If msk_dat_makbuztarihi.Text = "  .  ." And msk_dat_makbuztarihi1.Text <> "  .  ." Then
+                sql = " and makbuztarihi " & " between " & "'" & "01.01.1900" & "' and  " & "'" & msk_dat_makbuztarihi1.Text & "' "
             End If
 
-            If ReceiptDateStartBox.Text = "  .  ." And ReceiptDateEndBox.Text = "  .  ." Then
+            If msk_dat_makbuztarihi.Text = "  .  ." And msk_dat_makbuztarihi1.Text = "  .  ." Then
                 sql = " and 1=1 "
             End If
 
             ' With both dates set, both bounds are inclusive.
-            If ReceiptDateStartBox.Text <> "  .  ." And ReceiptDateEndBox.Text <> "  .  ." Then
-                sql = " and makbuztarihi" & ">=" & "'" & ReceiptDateStartBox.Text & "'" & " and makbuztarihi" & "<=" & "'" & ReceiptDateEndBox.Text & "'"
+            If msk_dat_makbuztarihi.Text <> "  .  ." And msk_dat_makbuztarihi1.Text <> "  .  ." Then
+                sql = " and makbuztarihi" & ">=" & "'" & msk_dat_makbuztarihi.Text & "'" & " and makbuztarihi" & "<=" & "'" & msk_dat_makbuztarihi1.Text & "'"
             End If
             sql = "set dateformat dmy select kasahareket_id,makbuztarihi,makbuzsaati,makbuzno,kasaislemturu,kasaislemturu_id,kasaadi,kasa_id,cari_id,cariadi,tutar,aciklama  from view_kasahareket where 1=1  " & sql & " order by makbuztarihi desc,makbuzsaati desc"
             dt = vtb.oku_tabloya(sql)
@@ -321,7 +321,7 @@ Public Class CashTransactionListForm
             Exit Function
         End Try
     End Function
-    Private Sub msk_dat_makbuztarihi_MaskInputRejected(sender As Object, e As MaskInputRejectedEventArgs) Handles ReceiptDateStartBox.MaskInputRejected
+    Private Sub msk_dat_makbuztarihi_MaskInputRejected(sender As Object, e As MaskInputRejectedEventArgs) Handles msk_dat_makbuztarihi.MaskInputRejected
 
     End Sub
     Private Sub dgv_tbl_kasaislem_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgv_tbl_kasaislem.CellContentClick
@@ -380,13 +380,13 @@ Public Class CashTransactionListForm
 
 
         txt_nva_makbuzno.Text = ""
-        ReceiptDateStartBox.Text = "  .  ."
-        ReceiptDateEndBox.Text = "  .  ."
+        msk_dat_makbuztarihi.Text = "  .  ."
+        msk_dat_makbuztarihi1.Text = "  .  ."
         txt_nva_cariadi.Text = ""
 
 
-        vtb.tarihduzelt(ReceiptDateStartBox)
-        vtb.tarihduzelt(ReceiptDateEndBox)
+        vtb.tarihduzelt(msk_dat_makbuztarihi)
+        vtb.tarihduzelt(msk_dat_makbuztarihi1)
 
 
         ddl_int_kasaislemturu_id.SelectedValue = 0
@@ -425,25 +425,25 @@ Public Class CashTransactionListForm
     ''' Has the same logic as the start-date handler, so changing either box gives the same
     ''' result.
     ''' </summary>
-    Private Sub msk_dat_makbuztarihi1_TextChanged(sender As Object, e As EventArgs) Handles ReceiptDateEndBox.TextChanged
+    Private Sub msk_dat_makbuztarihi1_TextChanged(sender As Object, e As EventArgs) Handles msk_dat_makbuztarihi1.TextChanged
         Try
             sql = ""
 
 
-            If ReceiptDateStartBox.Text <> "  .  ." And ReceiptDateEndBox.Text = "  .  ." Then
-                sql = " and makbuztarihi='" & ReceiptDateStartBox.Text & "' "
+            If msk_dat_makbuztarihi.Text <> "  .  ." And msk_dat_makbuztarihi1.Text = "  .  ." Then
+                sql = " and makbuztarihi='" & msk_dat_makbuztarihi.Text & "' "
             End If
 
-            If ReceiptDateStartBox.Text = "  .  ." And ReceiptDateEndBox.Text <> "  .  ." Then
-                sql = " and makbuztarihi " & " between " & "'" & "01.01.1900" & "' and  " & "'" & ReceiptDateEndBox.Text & "' "
+            If msk_dat_makbuztarihi.Text = "  .  ." And msk_dat_makbuztarihi1.Text <> "  .  ." Then
+                sql = " and makbuztarihi " & " between " & "'" & "01.01.1900" & "' and  " & "'" & msk_dat_makbuztarihi1.Text & "' "
             End If
 
-            If ReceiptDateStartBox.Text = "  .  ." And ReceiptDateEndBox.Text = "  .  ." Then
+            If msk_dat_makbuztarihi.Text = "  .  ." And msk_dat_makbuztarihi1.Text = "  .  ." Then
                 sql = " and 1=1 "
             End If
 
-            If ReceiptDateStartBox.Text <> "  .  ." And ReceiptDateEndBox.Text <> "  .  ." Then
-                sql = " and makbuztarihi" & ">=" & "'" & ReceiptDateStartBox.Text & "'" & " and makbuztarihi" & "<=" & "'" & ReceiptDateEndBox.Text & "'"
+            If msk_dat_makbuztarihi.Text <> "  .  ." And msk_dat_makbuztarihi1.Text <> "  .  ." Then
+                sql = " and makbuztarihi" & ">=" & "'" & msk_dat_makbuztarihi.Text & "'" & " and makbuztarihi" & "<=" & "'" & msk_dat_makbuztarihi1.Text & "'"
             End If
             sql = "set dateformat dmy select kasahareket_id,makbuztarihi,makbuzsaati,makbuzno,kasaislemturu,kasaislemturu_id,kasaadi,kasa_id,cari_id,cariadi,tutar,aciklama  from view_kasahareket where 1=1  " & sql & " order by makbuztarihi desc,makbuzsaati desc"
             dt = vtb.oku_tabloya(sql)

@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class CashTransferForm
+Partial Class frmhrkkasaralasivirman
     Inherits System.Windows.Forms.Form
 
     'Form overrides dispose to clean up the component list.
@@ -22,7 +22,7 @@ Partial Class CashTransferForm
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(CashTransferForm))
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmhrkkasaralasivirman))
         Me.pnl_tbl_malzemehareket = New System.Windows.Forms.Panel()
         Me.msk_dat_makbuzsaati = New System.Windows.Forms.MaskedTextBox()
         Me.ddl_int_giriskasa_id = New System.Windows.Forms.ComboBox()

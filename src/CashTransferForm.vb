@@ -2,7 +2,7 @@ Imports System.Data.SqlClient
 ''' <summary>
 ''' Form for entering or editing one transfer between two cash registers.
 ''' </summary>
-Public Class CashTransferForm
+Public Class frmhrkkasaralasivirman
     Dim opr1 As New operator1
     Dim vtb As New veritabani
     Dim dt, dtmalzeme, dtmalzemehareketdetay, dtcari As DataTable

@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class CustomerDebtForm
+Partial Class frmhrkcariborc
     Inherits System.Windows.Forms.Form
 
     'Form overrides dispose to clean up the component list.
@@ -22,7 +22,7 @@ Partial Class CustomerDebtForm
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(CustomerDebtForm))
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmhrkcariborc))
         Me.msk_dat_vadetarihi = New System.Windows.Forms.MaskedTextBox()
         Me.btnodemetarsec = New System.Windows.Forms.Button()
         Me.Label5 = New System.Windows.Forms.Label()
@@ -49,13 +49,13 @@ Partial Class CustomerDebtForm
         Me.txt_nva_makbuzno = New System.Windows.Forms.TextBox()
         Me.lbluyari = New System.Windows.Forms.Label()
         Me.Label4 = New System.Windows.Forms.Label()
-        Me.ReceiptDateMask = New System.Windows.Forms.MaskedTextBox()
+        Me.msk_dat_makbuztarihi = New System.Windows.Forms.MaskedTextBox()
         Me.SelectReceiptDateButton = New System.Windows.Forms.Button()
         Me.Label14 = New System.Windows.Forms.Label()
         Me.Label15 = New System.Windows.Forms.Label()
         Me.txt_nva_aciklama = New System.Windows.Forms.TextBox()
         Me.pnl_tbl_kasahareket = New System.Windows.Forms.Panel()
-        Me.ReceiptTimeMask = New System.Windows.Forms.MaskedTextBox()
+        Me.msk_dat_makbuzsaati = New System.Windows.Forms.MaskedTextBox()
         Me.Label10 = New System.Windows.Forms.Label()
         Me.txt_mny_geneltutar = New System.Windows.Forms.TextBox()
         Me.Label9 = New System.Windows.Forms.Label()
@@ -323,15 +323,15 @@ Partial Class CustomerDebtForm
         Me.Label4.TabIndex = 170
         Me.Label4.Text = "Açıklama:"
         '
-        'ReceiptDateMask
+        'msk_dat_makbuztarihi
         '
-        Me.ReceiptDateMask.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
-        Me.ReceiptDateMask.Location = New System.Drawing.Point(100, 4)
-        Me.ReceiptDateMask.Mask = "00/00/0000"
-        Me.ReceiptDateMask.Name = "ReceiptDateMask"
-        Me.ReceiptDateMask.Size = New System.Drawing.Size(69, 20)
-        Me.ReceiptDateMask.TabIndex = 41
-        Me.ReceiptDateMask.ValidatingType = GetType(Date)
+        Me.msk_dat_makbuztarihi.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.msk_dat_makbuztarihi.Location = New System.Drawing.Point(100, 4)
+        Me.msk_dat_makbuztarihi.Mask = "00/00/0000"
+        Me.msk_dat_makbuztarihi.Name = "msk_dat_makbuztarihi"
+        Me.msk_dat_makbuztarihi.Size = New System.Drawing.Size(69, 20)
+        Me.msk_dat_makbuztarihi.TabIndex = 41
+        Me.msk_dat_makbuztarihi.ValidatingType = GetType(Date)
         '
         'SelectReceiptDateButton
         '
@@ -373,7 +373,7 @@ Partial Class CustomerDebtForm
         '
         'pnl_tbl_kasahareket
         '
-        Me.pnl_tbl_kasahareket.Controls.Add(Me.ReceiptTimeMask)
+        Me.pnl_tbl_kasahareket.Controls.Add(Me.msk_dat_makbuzsaati)
         Me.pnl_tbl_kasahareket.Controls.Add(Me.Label10)
         Me.pnl_tbl_kasahareket.Controls.Add(Me.txt_mny_geneltutar)
         Me.pnl_tbl_kasahareket.Controls.Add(Me.Label9)
@@ -398,7 +398,7 @@ Partial Class CustomerDebtForm
         Me.pnl_tbl_kasahareket.Controls.Add(Me.txt_nva_carikodu)
         Me.pnl_tbl_kasahareket.Controls.Add(Me.Label11)
         Me.pnl_tbl_kasahareket.Controls.Add(Me.txt_nva_makbuzno)
-        Me.pnl_tbl_kasahareket.Controls.Add(Me.ReceiptDateMask)
+        Me.pnl_tbl_kasahareket.Controls.Add(Me.msk_dat_makbuztarihi)
         Me.pnl_tbl_kasahareket.Controls.Add(Me.SelectReceiptDateButton)
         Me.pnl_tbl_kasahareket.Controls.Add(Me.Label14)
         Me.pnl_tbl_kasahareket.Controls.Add(Me.Label15)
@@ -407,15 +407,15 @@ Partial Class CustomerDebtForm
         Me.pnl_tbl_kasahareket.Size = New System.Drawing.Size(1220, 161)
         Me.pnl_tbl_kasahareket.TabIndex = 169
         '
-        'ReceiptTimeMask
+        'msk_dat_makbuzsaati
         '
-        Me.ReceiptTimeMask.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
-        Me.ReceiptTimeMask.Location = New System.Drawing.Point(199, 4)
-        Me.ReceiptTimeMask.Mask = "00:00:00"
-        Me.ReceiptTimeMask.Name = "ReceiptTimeMask"
-        Me.ReceiptTimeMask.Size = New System.Drawing.Size(50, 20)
-        Me.ReceiptTimeMask.TabIndex = 166
-        Me.ReceiptTimeMask.ValidatingType = GetType(Date)
+        Me.msk_dat_makbuzsaati.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.msk_dat_makbuzsaati.Location = New System.Drawing.Point(199, 4)
+        Me.msk_dat_makbuzsaati.Mask = "00:00:00"
+        Me.msk_dat_makbuzsaati.Name = "msk_dat_makbuzsaati"
+        Me.msk_dat_makbuzsaati.Size = New System.Drawing.Size(50, 20)
+        Me.msk_dat_makbuzsaati.TabIndex = 166
+        Me.msk_dat_makbuzsaati.ValidatingType = GetType(Date)
         '
         'Label10
         '
@@ -585,7 +585,7 @@ Partial Class CustomerDebtForm
     Friend WithEvents txt_nva_makbuzno As System.Windows.Forms.TextBox
     Friend WithEvents lbluyari As System.Windows.Forms.Label
     Friend WithEvents Label4 As System.Windows.Forms.Label
-    Friend WithEvents ReceiptDateMask As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents msk_dat_makbuztarihi As System.Windows.Forms.MaskedTextBox
     Friend WithEvents SelectReceiptDateButton As System.Windows.Forms.Button
     Friend WithEvents Label14 As System.Windows.Forms.Label
     Friend WithEvents Label15 As System.Windows.Forms.Label
@@ -607,5 +607,5 @@ Partial Class CustomerDebtForm
     Friend WithEvents geneltutar As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents cariislemturu_id As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents aciklama As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents ReceiptTimeMask As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents msk_dat_makbuzsaati As System.Windows.Forms.MaskedTextBox
 End Class

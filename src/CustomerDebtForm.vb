@@ -3,7 +3,7 @@ Imports System.Data.SqlClient
 ''' Form for entering or editing a customer debt movement in tbl_carihareket, showing the affected
 ''' record in the grid.
 ''' </summary>
-Public Class CustomerDebtForm
+Public Class frmhrkcariborc
     Dim dt, dtmalzeme, dtmalzemehareketdetay, dtcari As DataTable
     Dim dr, drmalzeme, drstokfisdetay, drstokfisbaslik, drcari, drhareket, drmalzemehareket, drmalzemehareketdetay As DataRow
     Dim girissaat, islemtarihim, uyari, sql, sqlmalzeme, sqlcari, sqlmalzemehareketdetay As String
@@ -18,9 +18,9 @@ Public Class CustomerDebtForm
     Dim odemetarih As Date
     Dim str As String = "%"
     Private Sub btnyeni_Click(sender As Object, e As EventArgs) Handles NewButton.Click
-        ReceiptDateMask.Text = Now.ToShortDateString
-        vtb.tarihduzelt(ReceiptDateMask)
-        ReceiptTimeMask.Text = Now.ToLongTimeString
+        msk_dat_makbuztarihi.Text = Now.ToShortDateString
+        vtb.tarihduzelt(msk_dat_makbuztarihi)
+        msk_dat_makbuzsaati.Text = Now.ToLongTimeString
         msk_dat_vadetarihi.Text = Now.ToShortDateString
         vtb.tarihduzelt(msk_dat_vadetarihi)
         txt_nva_makbuzno.Text = ""
@@ -33,7 +33,7 @@ Public Class CustomerDebtForm
         txt_mny_odenentutar.Text = 0
         txt_mny_geneltutar.Text = 0
         txt_nva_aciklama.Text = ""
-        ReceiptDateMask.Focus()
+        msk_dat_makbuztarihi.Focus()
     End Sub
 
     Private Sub btncariliste_Click(sender As Object, e As EventArgs) Handles btncariliste.Click
@@ -94,8 +94,8 @@ Public Class CustomerDebtForm
                     cmd.Connection = vtb.CreateConnection()
                     cmd.CommandText = "set dateformat dmy insert into tbl_carihareket(makbuzno,makbuztarihi,makbuzsaati,vadetarihi,cariislemturu_id,hareket_id,cari_id,tutar,odenentutar,geneltutar,aciklama) values(@makbuzno,@makbuztarihi,@makbuzsaati,@vadetarihi,@cariislemturu_id,@hareket_id,@cari_id,@tutar,@odenentutar,@geneltutar,@aciklama)"
                     cmd.Parameters.Add("@makbuzno", SqlDbType.NVarChar).Value = txt_nva_makbuzno.Text
-                    cmd.Parameters.Add("@makbuztarihi", SqlDbType.Date).Value = ReceiptDateMask.Text
-                    cmd.Parameters.Add("@makbuzsaati", SqlDbType.Time).Value = ReceiptTimeMask.Text
+                    cmd.Parameters.Add("@makbuztarihi", SqlDbType.Date).Value = msk_dat_makbuztarihi.Text
+                    cmd.Parameters.Add("@makbuzsaati", SqlDbType.Time).Value = msk_dat_makbuzsaati.Text
                     cmd.Parameters.Add("@vadetarihi", SqlDbType.Date).Value = msk_dat_vadetarihi.Text
                     ' The combo is hidden and disabled, so its value comes only from doldur or
                     ' from a row loaded in the grid.
@@ -131,8 +131,8 @@ Public Class CustomerDebtForm
             cmd.CommandText = "set dateformat dmy update tbl_carihareket set makbuzno=@makbuzno,makbuztarihi=@makbuztarihi,makbuzsaati=@makbuzsaati,vadetarihi=@vadetarihi,cariislemturu_id=@cariislemturu_id,cari_id=@cari_id,tutar=@tutar,odenentutar=@odenentutar,geneltutar=@geneltutar,aciklama=@aciklama where carihareket_id=@carihareket_id "
             cmd.Parameters.Add("@carihareket_id", SqlDbType.Int).Value = txt_int_carihareket_id.Text
             cmd.Parameters.Add("@makbuzno", SqlDbType.NVarChar).Value = txt_nva_makbuzno.Text
-            cmd.Parameters.Add("@makbuztarihi", SqlDbType.Date).Value = ReceiptDateMask.Text
-            cmd.Parameters.Add("@makbuzsaati", SqlDbType.Time).Value = ReceiptTimeMask.Text
+            cmd.Parameters.Add("@makbuztarihi", SqlDbType.Date).Value = msk_dat_makbuztarihi.Text
+            cmd.Parameters.Add("@makbuzsaati", SqlDbType.Time).Value = msk_dat_makbuzsaati.Text
             cmd.Parameters.Add("@vadetarihi", SqlDbType.Date).Value = msk_dat_vadetarihi.Text
             cmd.Parameters.Add("@cariislemturu_id", SqlDbType.Int).Value = ddl_int_cariislemturu_id.SelectedValue
             cmd.Parameters.Add("@cari_id", SqlDbType.Int).Value = txt_int_cari_id.Text
@@ -254,9 +254,9 @@ Public Class CustomerDebtForm
                 ' remaining fields unfilled. cari_id and makbuzsaati go through ToString, so NULL
                 ' becomes empty text.
                 txt_nva_makbuzno.Text = dr("makbuzno")
-                ReceiptDateMask.Text = dr("makbuztarihi")
-                vtb.tarihduzelt(ReceiptDateMask)
-                ReceiptTimeMask.Text = dr("makbuzsaati").ToString
+                msk_dat_makbuztarihi.Text = dr("makbuztarihi")
+                vtb.tarihduzelt(msk_dat_makbuztarihi)
+                msk_dat_makbuzsaati.Text = dr("makbuzsaati").ToString
                 msk_dat_vadetarihi.Text = dr("vadetarihi")
                 vtb.tarihduzelt(msk_dat_vadetarihi)
                 ddl_int_cariislemturu_id.SelectedValue = dr("cariislemturu_id")

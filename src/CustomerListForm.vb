@@ -1,7 +1,7 @@
 Imports System.Data.SqlClient
 Imports FastReport
 
-Public Class CustomerListForm
+Public Class frmlstcariliste
     Dim opr1 As New operator1
     Dim ddl_deg As Integer
     Dim id As Integer

@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class CustomerReceiptForm
+Partial Class frmhrkcarialacak
     Inherits System.Windows.Forms.Form
 
     'Form overrides dispose to clean up the component list.
@@ -22,7 +22,7 @@ Partial Class CustomerReceiptForm
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(CustomerReceiptForm))
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmhrkcarialacak))
         Me.btnkaydet = New System.Windows.Forms.Button()
         Me.msk_dat_vadetarihi = New System.Windows.Forms.MaskedTextBox()
         Me.btnodemetarsec = New System.Windows.Forms.Button()

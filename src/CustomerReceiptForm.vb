@@ -1,4 +1,4 @@
-Public Class CustomerReceiptForm
+Public Class frmhrkcarialacak
     Dim opr1 As New operator1
     Dim vtb As New veritabani
     Dim dt As DataTable

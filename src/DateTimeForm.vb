@@ -4,7 +4,7 @@
 ''' 23-pixel-high client area, so the key is never shown. The dialog closes itself when the calendar
 ''' drop-down closes.
 ''' </summary>
-Public Class DateTimeForm
+Public Class frmtarihsaat
 
     ''' <summary>
     ''' One instance per dialog, used by every case below to run tarihduzelt on the field just

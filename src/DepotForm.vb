@@ -1,5 +1,5 @@
 Imports System.Data.SqlClient
-Public Class DepotForm
+Public Class frmtbldepo
     Private opr1 As New operator1
     Dim ddl_deg As Integer
     Dim id As Integer

@@ -1,4 +1,4 @@
-Public Class DepotListForm
+Public Class frmlstdepoliste
     Dim opr1 As New operator1
     Dim ddl_deg As Integer
     Dim id As Integer

@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class GidenHavaleForm
+Partial Class frmhrkbankagidenhavale
     Inherits System.Windows.Forms.Form
 
     'Form overrides dispose to clean up the component list.
@@ -22,7 +22,7 @@ Partial Class GidenHavaleForm
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(GidenHavaleForm))
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmhrkbankagidenhavale))
         Me.btnbankakartiac = New System.Windows.Forms.Button()
         Me.txt_nva_bankaadi = New System.Windows.Forms.TextBox()
         Me.Label9 = New System.Windows.Forms.Label()

@@ -3,7 +3,7 @@ Imports System.Data.SqlClient
 ''' Form for one outgoing transfer. An empty hidden txt_int_bankahesaphareket_id means a new record;
 ''' a filled one means the record with that id is updated.
 ''' </summary>
-Public Class GidenHavaleForm
+Public Class frmhrkbankagidenhavale
     Private opr1 As New operator1
     Private vtb As New veritabani
     Private dt As DataTable

@@ -1,4 +1,4 @@
-Partial Class GivenOrderMovementForm
+Partial Class frmhrksiparisverilen
     Inherits System.Windows.Forms.Form
 
     Friend WithEvents txt_nva_durumu As TextBox
@@ -25,7 +25,7 @@ Partial Class GivenOrderMovementForm
     Friend WithEvents ddl_int_depogiris_id As ComboBox
     Friend WithEvents msk_dat_gecerliliktarihi As MaskedTextBox
     Friend WithEvents btnfaturalandir As Button
-    Friend WithEvents ActualShipDateButton As Button
+    Friend WithEvents btnfiilisevktarih As Button
     Friend WithEvents Label10 As Label
     Friend WithEvents btnfaturaolustur As Button
     Friend WithEvents txt_int_cari_id As TextBox
@@ -47,7 +47,7 @@ Partial Class GivenOrderMovementForm
     Friend WithEvents pnl_tbl_malzemehareketdetay As Panel
     Friend WithEvents txtara As TextBox
     Friend WithEvents Label33 As Label
-    Friend WithEvents VatIncludedCombo As ComboBox
+    Friend WithEvents ddl_int_kdvdahilharic_id As ComboBox
     Friend WithEvents Label34 As Label
     Friend WithEvents btnyenistok As Button
     Friend WithEvents txt_nva_barkod As TextBox

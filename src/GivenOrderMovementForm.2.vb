@@ -1,4 +1,4 @@
-Partial Public Class GivenOrderMovementForm
+Partial Public Class frmhrksiparisverilen
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
@@ -19,7 +19,7 @@ Partial Public Class GivenOrderMovementForm
         txt_mny_birimfiyat.Text = 0
         txt_int_iskonto.Text = 0
         txt_mny_tutar.Text = ""
-        VatIncludedCombo.SelectedValue = 2
+        ddl_int_kdvdahilharic_id.SelectedValue = 2
         txt_int_miktar.Text = 1
     End Sub
 
@@ -111,7 +111,7 @@ Partial Public Class GivenOrderMovementForm
         _operations.combo_doldur(ddl_int_birim_id, operator1.combotip.birim, 0, 0)
         _operations.combo_doldur(ddl_int_depogiris_id, operator1.combotip.Warehouse, 0, 0)
         _operations.combo_doldur(ddl_int_faturaislemturu_id, operator1.combotip.siparisislemturu, 0, 0)
-        _operations.combo_doldur(VatIncludedCombo, operator1.combotip.VatInclusiveExclusive, 0, 0)
+        _operations.combo_doldur(ddl_int_kdvdahilharic_id, operator1.combotip.VatInclusiveExclusive, 0, 0)
     End Sub
     Private Sub txt_int_fis_id_TextChanged(sender As Object, e As EventArgs)
 

@@ -1,4 +1,4 @@
-Partial Public Class GivenOrderMovementForm
+Partial Public Class frmhrksiparisverilen
     Inherits System.Windows.Forms.Form
 
     '********************************************************************************

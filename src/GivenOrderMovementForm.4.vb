@@ -1,6 +1,6 @@
 Imports System.Data.SqlClient
 
-Partial Public Class GivenOrderMovementForm
+Partial Public Class frmhrksiparisverilen
     Inherits Form
 
     ''' <summary>
@@ -48,7 +48,7 @@ Partial Public Class GivenOrderMovementForm
             lbluyari.Text = ""
             Dim cmd_siparisfaturaduzenle As New SqlClient.SqlCommand
             With cmd_siparisfaturaduzenle
-                .Connection = _database.bag
+                .Connection = _database.CreateConnection()
                 ' This marks the order header as invoiced. The id comes from this form's
                 ' txt_int_siparis_id, not from the grid row read above.
                 .CommandText = "set dateformat dmy update tbl_siparisbaslik set durumu=@faturalanmadurumu where siparisbaslik_id=@siparisbaslik_id"
@@ -257,7 +257,7 @@ Partial Public Class GivenOrderMovementForm
             If txt_int_stokhareket_id.Text = -1 Then
                 Dim cmd_stokhareketekle As New SqlClient.SqlCommand
                 With cmd_stokhareketekle
-                    .Connection = _database.bag
+                    .Connection = _database.CreateConnection()
                     .CommandText = "set dateformat dmy insert into tbl_siparisdetay(stok_id,depocikis_id,miktar,birimfiyat,tutar,siparisbaslik_id,kdvdahilharic_id,kdvorani,indirimorani,kdvtutari,indirimtutari,aratoplamtutari,geneltutar) values 
                 (@stok_id,@depocikis_id,@miktar,@birimfiyat,@tutar,@siparisbaslik_id,@kdvdahilharic_id,@kdvorani,@indirimorani,@kdvtutari,@indirimtutari,@aratoplamtutari,@geneltutar)"
                     .Parameters.Add("@stok_id", SqlDbType.Int).Value = txt_int_stok_id.Text
@@ -266,25 +266,25 @@ Partial Public Class GivenOrderMovementForm
                     .Parameters.Add("@birimfiyat", SqlDbType.Money).Value = txt_mny_birimfiyat.Text
                     .Parameters.Add("@tutar", SqlDbType.Money).Value = tutarihesapla()
                     .Parameters.Add("@siparisbaslik_id", SqlDbType.Int).Value = txt_int_siparis_id.Text
-                    .Parameters.Add("@kdvdahilharic_id", SqlDbType.Int).Value = VatIncludedCombo.SelectedValue
+                    .Parameters.Add("@kdvdahilharic_id", SqlDbType.Int).Value = ddl_int_kdvdahilharic_id.SelectedValue
                     .Parameters.Add("@kdvorani", SqlDbType.Float).Value = txt_int_kdv.Text
                     .Parameters.Add("@indirimorani", SqlDbType.Float).Value = txt_int_iskonto.Text
-                    ' Only VatIncludedCombo values 2 and 3 add @kdvtutari and @geneltutar.
+                    ' Only ddl_int_kdvdahilharic_id values 2 and 3 add @kdvtutari and @geneltutar.
                     ' With any other selection the statement references undeclared parameters,
                     ' and SQL Server raises an error that is shown in lbluyari.
-                    If VatIncludedCombo.SelectedValue = 2 Then
+                    If ddl_int_kdvdahilharic_id.SelectedValue = 2 Then
                         .Parameters.Add("@kdvtutari", SqlDbType.Float).Value = kdvhesapla()
                     End If
-                    If VatIncludedCombo.SelectedValue = 3 Then
+                    If ddl_int_kdvdahilharic_id.SelectedValue = 3 Then
                         .Parameters.Add("@kdvtutari", SqlDbType.Float).Value = 0
                     End If
                     .Parameters.Add("@indirimtutari", SqlDbType.Float).Value = indirimhesapla()
                     .Parameters.Add("@aratoplamtutari", SqlDbType.Float).Value = tutarihesapla() - indirimhesapla()
-                    If VatIncludedCombo.SelectedValue = 2 Then
+                    If ddl_int_kdvdahilharic_id.SelectedValue = 2 Then
                         ' Grand total is amount minus discount plus VAT: 200 - 20 + 36 = 216.
                         .Parameters.Add("@geneltutar", SqlDbType.Float).Value = tutarihesapla() - indirimhesapla() + kdvhesapla()
                     End If
-                    If VatIncludedCombo.SelectedValue = 3 Then
+                    If ddl_int_kdvdahilharic_id.SelectedValue = 3 Then
                         ' With setting 3 the grand total is 200 - 20 = 180, and VAT is stored
                         ' as 0.
                         .Parameters.Add("@geneltutar", SqlDbType.Float).Value = tutarihesapla() - indirimhesapla()
@@ -298,7 +298,7 @@ Partial Public Class GivenOrderMovementForm
                 lbluyari.Text = ""
                 Dim cmd_stokhareketduzenle As New SqlClient.SqlCommand
                 With cmd_stokhareketduzenle
-                    .Connection = _database.bag
+                    .Connection = _database.CreateConnection()
                     .CommandText = "set dateformat dmy update tbl_siparisdetay set stok_id=@stok_id,depocikis_id=@depocikis_id,miktar=@miktar,birimfiyat=@birimfiyat,tutar=@tutar,siparisbaslik_id=@siparisbaslik_id,kdvdahilharic_id=@kdvdahilharic_id,kdvorani=@kdvorani,
                 indirimorani=@indirimorani,kdvtutari=@kdvtutari,indirimtutari=@indirimtutari,aratoplamtutari=@aratoplamtutari,geneltutar=@geneltutar where siparisdetay_id=@siparisdetay_id "
                     .Parameters.Add("@stok_id", SqlDbType.Int).Value = txt_int_stok_id.Text
@@ -307,7 +307,7 @@ Partial Public Class GivenOrderMovementForm
                     .Parameters.Add("@birimfiyat", SqlDbType.Money).Value = txt_mny_birimfiyat.Text
                     .Parameters.Add("@tutar", SqlDbType.Money).Value = tutarihesapla()
                     .Parameters.Add("@siparisbaslik_id", SqlDbType.Int).Value = txt_int_siparis_id.Text
-                    .Parameters.Add("@kdvdahilharic_id", SqlDbType.Int).Value = VatIncludedCombo.SelectedValue
+                    .Parameters.Add("@kdvdahilharic_id", SqlDbType.Int).Value = ddl_int_kdvdahilharic_id.SelectedValue
                     .Parameters.Add("@kdvorani", SqlDbType.Float).Value = txt_int_kdv.Text
                     .Parameters.Add("@indirimorani", SqlDbType.Float).Value = txt_int_iskonto.Text
                     ' Unlike the insert, this stores the computed VAT for both settings; only
@@ -315,10 +315,10 @@ Partial Public Class GivenOrderMovementForm
                     .Parameters.Add("@kdvtutari", SqlDbType.Float).Value = kdvhesapla()
                     .Parameters.Add("@indirimtutari", SqlDbType.Float).Value = indirimhesapla()
                     .Parameters.Add("@aratoplamtutari", SqlDbType.Float).Value = tutarihesapla() - indirimhesapla()
-                    If VatIncludedCombo.SelectedValue = 2 Then
+                    If ddl_int_kdvdahilharic_id.SelectedValue = 2 Then
                         .Parameters.Add("@geneltutar", SqlDbType.Float).Value = tutarihesapla() - indirimhesapla() + kdvhesapla()
                     End If
-                    If VatIncludedCombo.SelectedValue = 3 Then
+                    If ddl_int_kdvdahilharic_id.SelectedValue = 3 Then
                         .Parameters.Add("@geneltutar", SqlDbType.Float).Value = tutarihesapla() - indirimhesapla()
                     End If
                     .Parameters.Add("@siparisdetay_id", SqlDbType.Int).Value = txt_int_stokhareket_id.Text
@@ -354,7 +354,7 @@ Partial Public Class GivenOrderMovementForm
             lbluyari.Text = ""
             Dim cmd_stokhareketsil As New SqlClient.SqlCommand
             With cmd_stokhareketsil
-                .Connection = _database.bag
+                .Connection = _database.CreateConnection()
                 .CommandText = "delete from tbl_siparisdetay where siparisdetay_id=@siparisdetay_id"
                 ' Deletes the detail line under the grid's current row; a NULL CurrentRow
                 ' throws and is reported.
@@ -387,7 +387,7 @@ Partial Public Class GivenOrderMovementForm
             lbluyari.Text = ""
             Dim cmd_stokhareketguncelle As New SqlClient.SqlCommand
             With cmd_stokhareketguncelle
-                .Connection = _database.bag
+                .Connection = _database.CreateConnection()
                 ' Every detail line carrying this fatura_id is attached to the current order,
                 ' then the totals are recalculated.
                 .CommandText = "set dateformat dmy update tbl_siparisdetay set siparisbaslik_id=@siparisbaslik_id where fatura_id=@fatura_id"

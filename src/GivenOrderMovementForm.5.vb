@@ -1,6 +1,6 @@
 Imports System.Data.SqlClient
 
-Partial Public Class GivenOrderMovementForm
+Partial Public Class frmhrksiparisverilen
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
@@ -104,7 +104,7 @@ Partial Public Class GivenOrderMovementForm
                 txt_nva_stokadi.Text = satir("stokadi")
                 txt_int_miktar.Text = satir("miktar")
                 ddl_int_birim_id.SelectedValue = satir("birim_id")
-                VatIncludedCombo.SelectedValue = satir("kdvdahilharic_id")
+                ddl_int_kdvdahilharic_id.SelectedValue = satir("kdvdahilharic_id")
                 txt_mny_birimfiyat.Text = satir("birimfiyat")
                 txt_mny_tutar.Text = satir("tutar")
                 txt_int_kdv.Text = satir("kdvorani")

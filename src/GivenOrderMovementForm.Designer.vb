@@ -1,4 +1,4 @@
-Partial Class GivenOrderMovementForm
+Partial Class frmhrksiparisverilen
     Inherits System.Windows.Forms.Form
 
     'NOTE: The following procedure is required by the Windows Form Designer
@@ -6,7 +6,7 @@ Partial Class GivenOrderMovementForm
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()>
     Private Sub InitializeComponent()
-        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(GivenOrderMovementForm))
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmhrksiparisverilen))
         Me.txt_nva_durumu = New System.Windows.Forms.TextBox()
         Me.txt_int_stokhareket_id = New System.Windows.Forms.TextBox()
         Me.geneltutar = New System.Windows.Forms.DataGridViewTextBoxColumn()
@@ -31,7 +31,7 @@ Partial Class GivenOrderMovementForm
         Me.ddl_int_depogiris_id = New System.Windows.Forms.ComboBox()
         Me.msk_dat_gecerliliktarihi = New System.Windows.Forms.MaskedTextBox()
         Me.btnfaturalandir = New System.Windows.Forms.Button()
-        Me.ActualShipDateButton = New System.Windows.Forms.Button()
+        Me.btnfiilisevktarih = New System.Windows.Forms.Button()
         Me.Label10 = New System.Windows.Forms.Label()
         Me.btnfaturaolustur = New System.Windows.Forms.Button()
         Me.txt_int_cari_id = New System.Windows.Forms.TextBox()
@@ -54,7 +54,7 @@ Partial Class GivenOrderMovementForm
         Me.Button1 = New System.Windows.Forms.Button()
         Me.txtara = New System.Windows.Forms.TextBox()
         Me.Label33 = New System.Windows.Forms.Label()
-        Me.VatIncludedCombo = New System.Windows.Forms.ComboBox()
+        Me.ddl_int_kdvdahilharic_id = New System.Windows.Forms.ComboBox()
         Me.Label34 = New System.Windows.Forms.Label()
         Me.btnyenistok = New System.Windows.Forms.Button()
         Me.txt_nva_barkod = New System.Windows.Forms.TextBox()
@@ -301,16 +301,16 @@ Partial Class GivenOrderMovementForm
         Me.btnfaturalandir.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.btnfaturalandir.UseVisualStyleBackColor = True
         '
-        'ActualShipDateButton
+        'btnfiilisevktarih
         '
-        Me.ActualShipDateButton.BackgroundImage = CType(resources.GetObject("btnfiilisevktarih.BackgroundImage"), System.Drawing.Image)
-        Me.ActualShipDateButton.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
-        Me.ActualShipDateButton.Image = CType(resources.GetObject("btnfiilisevktarih.Image"), System.Drawing.Image)
-        Me.ActualShipDateButton.Location = New System.Drawing.Point(175, 33)
-        Me.ActualShipDateButton.Name = "btnfiilisevktarih"
-        Me.ActualShipDateButton.Size = New System.Drawing.Size(28, 25)
-        Me.ActualShipDateButton.TabIndex = 138
-        Me.ActualShipDateButton.UseVisualStyleBackColor = True
+        Me.btnfiilisevktarih.BackgroundImage = CType(resources.GetObject("btnfiilisevktarih.BackgroundImage"), System.Drawing.Image)
+        Me.btnfiilisevktarih.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.btnfiilisevktarih.Image = CType(resources.GetObject("btnfiilisevktarih.Image"), System.Drawing.Image)
+        Me.btnfiilisevktarih.Location = New System.Drawing.Point(175, 33)
+        Me.btnfiilisevktarih.Name = "btnfiilisevktarih"
+        Me.btnfiilisevktarih.Size = New System.Drawing.Size(28, 25)
+        Me.btnfiilisevktarih.TabIndex = 138
+        Me.btnfiilisevktarih.UseVisualStyleBackColor = True
         '
         'Label10
         '
@@ -485,7 +485,7 @@ Partial Class GivenOrderMovementForm
         Me.pnl_tbl_malzemehareketdetay.Controls.Add(Me.Button1)
         Me.pnl_tbl_malzemehareketdetay.Controls.Add(Me.txtara)
         Me.pnl_tbl_malzemehareketdetay.Controls.Add(Me.Label33)
-        Me.pnl_tbl_malzemehareketdetay.Controls.Add(Me.VatIncludedCombo)
+        Me.pnl_tbl_malzemehareketdetay.Controls.Add(Me.ddl_int_kdvdahilharic_id)
         Me.pnl_tbl_malzemehareketdetay.Controls.Add(Me.Label34)
         Me.pnl_tbl_malzemehareketdetay.Controls.Add(Me.btnyenistok)
         Me.pnl_tbl_malzemehareketdetay.Controls.Add(Me.txt_nva_barkod)
@@ -545,14 +545,14 @@ Partial Class GivenOrderMovementForm
         Me.Label33.TabIndex = 169
         Me.Label33.Text = "Stok Adı Ara:"
         '
-        'VatIncludedCombo
+        'ddl_int_kdvdahilharic_id
         '
-        Me.VatIncludedCombo.BackColor = System.Drawing.Color.Red
-        Me.VatIncludedCombo.FormattingEnabled = True
-        Me.VatIncludedCombo.Location = New System.Drawing.Point(335, 58)
-        Me.VatIncludedCombo.Name = "ddl_int_kdvdahilharic_id"
-        Me.VatIncludedCombo.Size = New System.Drawing.Size(78, 21)
-        Me.VatIncludedCombo.TabIndex = 166
+        Me.ddl_int_kdvdahilharic_id.BackColor = System.Drawing.Color.Red
+        Me.ddl_int_kdvdahilharic_id.FormattingEnabled = True
+        Me.ddl_int_kdvdahilharic_id.Location = New System.Drawing.Point(335, 58)
+        Me.ddl_int_kdvdahilharic_id.Name = "ddl_int_kdvdahilharic_id"
+        Me.ddl_int_kdvdahilharic_id.Size = New System.Drawing.Size(78, 21)
+        Me.ddl_int_kdvdahilharic_id.TabIndex = 166
         '
         'Label34
         '
@@ -1011,7 +1011,7 @@ Partial Class GivenOrderMovementForm
         Me.pnl_tbl_malzemehareket.Controls.Add(Me.txt_int_fatura_id)
         Me.pnl_tbl_malzemehareket.Controls.Add(Me.ddl_int_depogiris_id)
         Me.pnl_tbl_malzemehareket.Controls.Add(Me.msk_dat_gecerliliktarihi)
-        Me.pnl_tbl_malzemehareket.Controls.Add(Me.ActualShipDateButton)
+        Me.pnl_tbl_malzemehareket.Controls.Add(Me.btnfiilisevktarih)
         Me.pnl_tbl_malzemehareket.Controls.Add(Me.Label10)
         Me.pnl_tbl_malzemehareket.Controls.Add(Me.btnfaturaolustur)
         Me.pnl_tbl_malzemehareket.Controls.Add(Me.txt_int_cari_id)

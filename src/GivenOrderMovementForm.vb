@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Public Class GivenOrderMovementForm
+Partial Public Class frmhrksiparisverilen
     Inherits System.Windows.Forms.Form
 
     'Required by the Windows Form Designer
@@ -40,12 +40,8 @@ Partial Public Class GivenOrderMovementForm
     Friend WithEvents Button1 As Button
     Friend WithEvents Button2 As Button
 
-    ''' <summary>
-    ''' A class-level Dim makes these fields Private to this form. Every reference field below stays
-    ''' Nothing until code assigns it.
-    ''' </summary>
-    Dim _operations As operator1
-    Dim _database As veritabani
+    Dim _operations As New operator1
+    Dim _database As New veritabani
     ''' <summary>
     ''' One As clause types every name in the list, so all seven names are DataTable fields.
     ''' </summary>

@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
-Partial Class GivenQuoteForm
+Partial Class frmhrkverilenteklif
     Inherits System.Windows.Forms.Form
 
     'Form overrides dispose to clean up the component list.
@@ -22,7 +22,7 @@ Partial Class GivenQuoteForm
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()>
     Private Sub InitializeComponent()
-        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(GivenQuoteForm))
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmhrkverilenteklif))
         Me.Button2 = New System.Windows.Forms.Button()
         Me.txt_int_teklifdetay_id = New System.Windows.Forms.TextBox()
         Me.msk_dat_teslimtarihi = New System.Windows.Forms.MaskedTextBox()

@@ -2,7 +2,7 @@ Imports System.Data.SqlClient
 ''' <summary>
 ''' One quote header with its lines. A hidden id box holding -1 means that record is not saved yet.
 ''' </summary>
-Public Class GivenQuoteForm
+Public Class frmhrkverilenteklif
 
     Dim opr1 As New operator1
     Dim vtb As New veritabani

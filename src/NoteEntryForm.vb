@@ -3,7 +3,7 @@
 ''' installment rows in tbl_carihareketdetay. Both id textboxes start at -1, meaning not saved and
 ''' not selected.
 ''' </summary>
-Public Class NoteEntryForm
+Public Class frmhrksenetgirisi
     Dim opr1 As New operator1
     Dim vtb As New veritabani
     Dim dt, dtmalzeme, dtmalzemehareketdetay, dtcari As DataTable

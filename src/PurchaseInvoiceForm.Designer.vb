@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class PurchaseInvoiceForm
+Partial Class frmhrkfaturaalis
     Inherits System.Windows.Forms.Form
 
     'Form overrides dispose to clean up the component list.
@@ -22,7 +22,7 @@ Partial Class PurchaseInvoiceForm
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(PurchaseInvoiceForm))
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmhrkfaturaalis))
         Me.lbldtyid = New System.Windows.Forms.Label()
         Me.txt_int_stok_id = New System.Windows.Forms.TextBox()
         Me.Label26 = New System.Windows.Forms.Label()
@@ -41,7 +41,7 @@ Partial Class PurchaseInvoiceForm
         Me.Button2 = New System.Windows.Forms.Button()
         Me.txtara = New System.Windows.Forms.TextBox()
         Me.Label33 = New System.Windows.Forms.Label()
-        Me.VatIncludedComboBox = New System.Windows.Forms.ComboBox()
+        Me.ddl_int_kdvdahilharic_id = New System.Windows.Forms.ComboBox()
         Me.Label34 = New System.Windows.Forms.Label()
         Me.btnyenistok = New System.Windows.Forms.Button()
         Me.txt_nva_barkod = New System.Windows.Forms.TextBox()
@@ -268,7 +268,7 @@ Partial Class PurchaseInvoiceForm
         Me.pnl_tbl_malzemehareketdetay.Controls.Add(Me.Button2)
         Me.pnl_tbl_malzemehareketdetay.Controls.Add(Me.txtara)
         Me.pnl_tbl_malzemehareketdetay.Controls.Add(Me.Label33)
-        Me.pnl_tbl_malzemehareketdetay.Controls.Add(Me.VatIncludedComboBox)
+        Me.pnl_tbl_malzemehareketdetay.Controls.Add(Me.ddl_int_kdvdahilharic_id)
         Me.pnl_tbl_malzemehareketdetay.Controls.Add(Me.Label34)
         Me.pnl_tbl_malzemehareketdetay.Controls.Add(Me.btnyenistok)
         Me.pnl_tbl_malzemehareketdetay.Controls.Add(Me.txt_nva_barkod)
@@ -328,14 +328,14 @@ Partial Class PurchaseInvoiceForm
         Me.Label33.TabIndex = 169
         Me.Label33.Text = "Stok Adı Ara:"
         '
-        'VatIncludedComboBox
+        'ddl_int_kdvdahilharic_id
         '
-        Me.VatIncludedComboBox.BackColor = System.Drawing.Color.Red
-        Me.VatIncludedComboBox.FormattingEnabled = True
-        Me.VatIncludedComboBox.Location = New System.Drawing.Point(309, 57)
-        Me.VatIncludedComboBox.Name = "VatIncludedComboBox"
-        Me.VatIncludedComboBox.Size = New System.Drawing.Size(78, 21)
-        Me.VatIncludedComboBox.TabIndex = 166
+        Me.ddl_int_kdvdahilharic_id.BackColor = System.Drawing.Color.Red
+        Me.ddl_int_kdvdahilharic_id.FormattingEnabled = True
+        Me.ddl_int_kdvdahilharic_id.Location = New System.Drawing.Point(309, 57)
+        Me.ddl_int_kdvdahilharic_id.Name = "ddl_int_kdvdahilharic_id"
+        Me.ddl_int_kdvdahilharic_id.Size = New System.Drawing.Size(78, 21)
+        Me.ddl_int_kdvdahilharic_id.TabIndex = 166
         '
         'Label34
         '
@@ -1339,7 +1339,7 @@ Partial Class PurchaseInvoiceForm
     Friend WithEvents btnyenistok As Button
     Friend WithEvents Label32 As Label
     Friend WithEvents txt_nva_durumu As TextBox
-    Friend WithEvents VatIncludedComboBox As ComboBox
+    Friend WithEvents ddl_int_kdvdahilharic_id As ComboBox
     Friend WithEvents Label34 As Label
     Friend WithEvents dgv_tbl_stokhareket As DataGridView
     Friend WithEvents stok_id As DataGridViewTextBoxColumn

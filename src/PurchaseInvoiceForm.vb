@@ -1,5 +1,5 @@
 Imports System.Data.SqlClient
-Partial Public Class PurchaseInvoiceForm
+Partial Public Class frmhrkfaturaalis
 
     Private opr1 As New operator1
 
@@ -66,7 +66,7 @@ Partial Public Class PurchaseInvoiceForm
         txt_mny_birimfiyat.Text = 0
         txt_int_iskonto.Text = 0
         txt_mny_tutar.Text = ""
-        VatIncludedComboBox.SelectedValue = 2
+        ddl_int_kdvdahilharic_id.SelectedValue = 2
 
     End Sub
 
@@ -141,7 +141,7 @@ Partial Public Class PurchaseInvoiceForm
             msk_dat_vadetarihi.Text = "0" & msk_dat_vadetarihi.Text
         End If
         msk_dat_faturasaati.Text = Now.ToLongTimeString
-        VatIncludedComboBox.SelectedValue = 2
+        ddl_int_kdvdahilharic_id.SelectedValue = 2
         txt_int_miktar.Text = 1
         txt_nva_aciklama.Text = ""
         txt_int_cari_id.Text = ""
@@ -178,7 +178,7 @@ Partial Public Class PurchaseInvoiceForm
         opr1.combo_doldur(ddl_int_faturaislemturu_id, operator1.combotip.faturaislemturu, 0, 0)
         opr1.combo_doldur(ddl_int_odeme, operator1.combotip.odeme, 0, 0)
         opr1.combo_doldur(ddl_int_odemeturu, operator1.combotip.odemeturu, 0, 0)
-        opr1.combo_doldur(VatIncludedComboBox, operator1.combotip.VatInclusiveExclusive, 0, 0)
+        opr1.combo_doldur(ddl_int_kdvdahilharic_id, operator1.combotip.VatInclusiveExclusive, 0, 0)
 
     End Sub
     Private Sub txt_int_fis_id_TextChanged(sender As Object, e As EventArgs) Handles txt_int_fis_id.TextChanged
@@ -252,7 +252,7 @@ Partial Public Class PurchaseInvoiceForm
         txt_nva_barkod.Text = ""
         txt_nva_stokkodu.Text = ""
         txt_nva_stokadi.Text = ""
-        VatIncludedComboBox.SelectedValue = 2
+        ddl_int_kdvdahilharic_id.SelectedValue = 2
         txt_int_miktar.Text = 1
         ddl_int_birim_id.SelectedValue = 0
         txt_int_kdv.Text = 0
@@ -569,21 +569,21 @@ Partial Public Class PurchaseInvoiceForm
                 cmd.Parameters.Add("@hareket_id", SqlDbType.Int).Value = ddl_int_hareket_id.SelectedValue
                 cmd.Parameters.Add("@tutar", SqlDbType.Money).Value = tutarihesapla()
                 cmd.Parameters.Add("@fatura_id", SqlDbType.Int).Value = txt_int_fatura_id.Text
-                cmd.Parameters.Add("@kdvdahilharic_id", SqlDbType.Int).Value = VatIncludedComboBox.SelectedValue
+                cmd.Parameters.Add("@kdvdahilharic_id", SqlDbType.Int).Value = ddl_int_kdvdahilharic_id.SelectedValue
                 cmd.Parameters.Add("@kdvorani", SqlDbType.Float).Value = txt_int_kdv.Text
                 cmd.Parameters.Add("@indirimorani", SqlDbType.Float).Value = txt_int_iskonto.Text
-                If (VatIncludedComboBox.SelectedValue = 2) Then
+                If (ddl_int_kdvdahilharic_id.SelectedValue = 2) Then
                     cmd.Parameters.Add("@kdvtutari", SqlDbType.Float).Value = kdvhesapla()
                 End If
-                If (VatIncludedComboBox.SelectedValue = 3) Then
+                If (ddl_int_kdvdahilharic_id.SelectedValue = 3) Then
                     cmd.Parameters.Add("@kdvtutari", SqlDbType.Float).Value = 0
                 End If
                 cmd.Parameters.Add("@indirimtutari", SqlDbType.Float).Value = indirimhesapla()
                 cmd.Parameters.Add("@aratoplamtutari", SqlDbType.Float).Value = tutarihesapla() - indirimhesapla()
-                If (VatIncludedComboBox.SelectedValue = 2) Then
+                If (ddl_int_kdvdahilharic_id.SelectedValue = 2) Then
                     cmd.Parameters.Add("@geneltutar", SqlDbType.Float).Value = (tutarihesapla() - indirimhesapla()) + kdvhesapla()
                 End If
-                If (VatIncludedComboBox.SelectedValue = 3) Then
+                If (ddl_int_kdvdahilharic_id.SelectedValue = 3) Then
                     cmd.Parameters.Add("@geneltutar", SqlDbType.Float).Value = (tutarihesapla() - indirimhesapla())
                 End If
 
@@ -612,21 +612,21 @@ Partial Public Class PurchaseInvoiceForm
 
                 cmd.Parameters.Add("@tutar", SqlDbType.Money).Value = tutarihesapla()
                 cmd.Parameters.Add("@fatura_id", SqlDbType.Int).Value = txt_int_fatura_id.Text
-                cmd.Parameters.Add("@kdvdahilharic_id", SqlDbType.Int).Value = VatIncludedComboBox.SelectedValue
+                cmd.Parameters.Add("@kdvdahilharic_id", SqlDbType.Int).Value = ddl_int_kdvdahilharic_id.SelectedValue
                 cmd.Parameters.Add("@kdvorani", SqlDbType.Float).Value = txt_int_kdv.Text
                 cmd.Parameters.Add("@indirimorani", SqlDbType.Float).Value = txt_int_iskonto.Text
-                If (VatIncludedComboBox.SelectedValue = 2) Then
+                If (ddl_int_kdvdahilharic_id.SelectedValue = 2) Then
                     cmd.Parameters.Add("@kdvtutari", SqlDbType.Float).Value = kdvhesapla()
                 End If
-                If (VatIncludedComboBox.SelectedValue = 3) Then
+                If (ddl_int_kdvdahilharic_id.SelectedValue = 3) Then
                     cmd.Parameters.Add("@kdvtutari", SqlDbType.Float).Value = 0
                 End If
                 cmd.Parameters.Add("@indirimtutari", SqlDbType.Float).Value = indirimhesapla()
                 cmd.Parameters.Add("@aratoplamtutari", SqlDbType.Float).Value = tutarihesapla() - indirimhesapla()
-                If (VatIncludedComboBox.SelectedValue = 2) Then
+                If (ddl_int_kdvdahilharic_id.SelectedValue = 2) Then
                     cmd.Parameters.Add("@geneltutar", SqlDbType.Float).Value = (tutarihesapla() - indirimhesapla()) + kdvhesapla()
                 End If
-                If (VatIncludedComboBox.SelectedValue = 3) Then
+                If (ddl_int_kdvdahilharic_id.SelectedValue = 3) Then
                     cmd.Parameters.Add("@geneltutar", SqlDbType.Float).Value = (tutarihesapla() - indirimhesapla())
                 End If
 
@@ -812,7 +812,7 @@ Partial Public Class PurchaseInvoiceForm
                 txt_nva_stokadi.Text = drowx("stokadi")
                 txt_int_miktar.Text = drowx("miktar")
                 ddl_int_birim_id.SelectedValue = drowx("birim_id")
-                VatIncludedComboBox.SelectedValue = drowx("kdvdahilharic_id")
+                ddl_int_kdvdahilharic_id.SelectedValue = drowx("kdvdahilharic_id")
                 txt_mny_birimfiyat.Text = drowx("birimfiyat")
                 txt_mny_tutar.Text = drowx("tutar")
                 txt_int_kdv.Text = drowx("kdvorani")

@@ -1,4 +1,4 @@
-Partial Class ReceivedOrderForm
+Partial Class frmhrksiparisalinan
     Inherits System.Windows.Forms.Form
 
 End Class

@@ -1,4 +1,4 @@
-Partial Public Class ReceivedOrderForm
+Partial Public Class frmhrksiparisalinan
     Inherits System.Windows.Forms.Form
 
     ''' <summary>

@@ -1,7 +1,7 @@
 Imports System.Data.SqlClient
 
 
-Partial Public Class ReceivedOrderForm
+Partial Public Class frmhrksiparisalinan
     Inherits Form
 
     ''' <summary>
@@ -53,7 +53,7 @@ Partial Public Class ReceivedOrderForm
             lbluyari.Text = ""
 
             Dim siparisgoruntule As New SqlCommand
-            siparisgoruntule.Connection = _database.bag
+            siparisgoruntule.Connection = _database.CreateConnection()
             siparisgoruntule.CommandText = "set dateformat dmy update tbl_siparisbaslik set durumu=@faturalanmadurumu where siparisbaslik_id=@siparisbaslik_id"
             txt_nva_durumu.Text = "F"
             siparisgoruntule.Parameters.Add("@faturalanmadurumu", SqlDbType.NVarChar).Value = txt_nva_durumu.Text
@@ -312,7 +312,7 @@ Partial Public Class ReceivedOrderForm
 
 
                 Dim stokhareketekle As New SqlCommand
-                stokhareketekle.Connection = _database.bag
+                stokhareketekle.Connection = _database.CreateConnection()
                 stokhareketekle.CommandText = "set dateformat dmy insert into tbl_siparisdetay(stok_id,depocikis_id,miktar,birimfiyat,tutar,siparisbaslik_id,kdvdahilharic_id,kdvorani,indirimorani,kdvtutari,indirimtutari,aratoplamtutari,geneltutar) values 
                 (@stok_id,@depocikis_id,@miktar,@birimfiyat,@tutar,@siparisbaslik_id,@kdvdahilharic_id,@kdvorani,@indirimorani,@kdvtutari,@indirimtutari,@aratoplamtutari,@geneltutar)"
                 stokhareketekle.Parameters.Add("@stok_id", SqlDbType.Int).Value = txt_int_stok_id.Text
@@ -356,7 +356,7 @@ Partial Public Class ReceivedOrderForm
                 lbluyari.Text = ""
 
                 Dim stokhareketekle As New SqlCommand
-                stokhareketekle.Connection = _database.bag
+                stokhareketekle.Connection = _database.CreateConnection()
                 stokhareketekle.CommandText = "set dateformat dmy update tbl_siparisdetay set stok_id=@stok_id,depocikis_id=@depocikis_id,miktar=@miktar,birimfiyat=@birimfiyat,tutar=@tutar,siparisbaslik_id=@siparisbaslik_id,kdvdahilharic_id=@kdvdahilharic_id,kdvorani=@kdvorani,
                 indirimorani=@indirimorani,kdvtutari=@kdvtutari,indirimtutari=@indirimtutari,aratoplamtutari=@aratoplamtutari,geneltutar=@geneltutar where siparisdetay_id=@siparisdetay_id "
                 stokhareketekle.Parameters.Add("@stok_id", SqlDbType.Int).Value = txt_int_stok_id.Text
@@ -419,7 +419,7 @@ Partial Public Class ReceivedOrderForm
         Try
             lbluyari.Text = ""
             Dim stokhareketcikar As New SqlCommand
-            stokhareketcikar.Connection = _database.bag
+            stokhareketcikar.Connection = _database.CreateConnection()
             stokhareketcikar.CommandText = "delete from tbl_siparisdetay where siparisdetay_id=@siparisdetay_id"
             ' With no current grid row this throws, and the Catch shows the message without
             ' deleting anything.
@@ -453,7 +453,7 @@ Partial Public Class ReceivedOrderForm
 
             lbluyari.Text = ""
             Dim stokguncelle As New SqlCommand
-            stokguncelle.Connection = _database.bag
+            stokguncelle.Connection = _database.CreateConnection()
             ' Ties every detail line of the invoice in txt_int_fatura_id to the current order,
             ' then recalculates the totals from the lines now attached.
             stokguncelle.CommandText = "set dateformat dmy update tbl_siparisdetay set siparisbaslik_id=@siparisbaslik_id where fatura_id=@fatura_id"

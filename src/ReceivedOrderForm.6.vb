@@ -1,6 +1,6 @@
 Imports System.Data.SqlClient
 
-Partial Public Class ReceivedOrderForm
+Partial Public Class frmhrksiparisalinan
     Inherits System.Windows.Forms.Form
 
     Sub faturakaydet()

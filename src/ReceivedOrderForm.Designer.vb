@@ -1,4 +1,4 @@
-Partial Class ReceivedOrderForm
+Partial Class frmhrksiparisalinan
     Inherits System.Windows.Forms.Form
 
     'NOT: Aşağıdaki yordam Windows Form Tasarımcısı için gereklidir.
@@ -6,7 +6,7 @@ Partial Class ReceivedOrderForm
     'Kod düzenleyicisini kullanarak değiştirmeyin.
     <System.Diagnostics.DebuggerStepThrough()>
     Private Sub InitializeComponent()
-        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(ReceivedOrderForm))
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmhrksiparisalinan))
         Me.btnfaturaguncelle = New System.Windows.Forms.Button()
         Me.txt_nva_aciklama = New System.Windows.Forms.TextBox()
         Me.Label4 = New System.Windows.Forms.Label()

@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
-Partial Public Class ReceivedOrderForm
+Partial Public Class frmhrksiparisalinan
     Inherits System.Windows.Forms.Form
 
     'Bileşen tasarımcısı tarafından gerekli
@@ -118,11 +118,8 @@ Partial Public Class ReceivedOrderForm
     Friend WithEvents Label35 As Label
     Friend WithEvents txt_int_teklifbaslik_id As TextBox
 
-    ''' <summary>
-    ''' Dim at class level declares a Private field. It stays Nothing until it is assigned.
-    ''' </summary>
-    Dim _orderOperator As operator1
-    Dim _database As veritabani
+    Dim _orderOperator As New operator1
+    Dim _database As New veritabani
     ''' <summary>
     ''' Each table and row field starts as Nothing. Using it before it is assigned throws
     ''' NullReferenceException.

@@ -1,5 +1,5 @@
 Imports System.Data.SqlClient
-Public Class ReceivedQuoteForm
+Public Class frmhrkteklifalinan
     Dim opr1 As New operator1
     Dim vtb As New veritabani
     ''' <summary>

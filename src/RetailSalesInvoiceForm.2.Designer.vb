@@ -1,4 +1,4 @@
-Partial Class RetailSalesInvoiceForm
+Partial Class frmhrkfaturaperakendesatis
     Inherits System.Windows.Forms.Form
 
     Friend WithEvents Button1 As Button
@@ -36,7 +36,7 @@ Partial Class RetailSalesInvoiceForm
     Friend WithEvents txt_int_fatura_id As TextBox
     Friend WithEvents ddl_int_depocikis_id As ComboBox
     Friend WithEvents msk_dat_fiilisevktarihi As MaskedTextBox
-    Friend WithEvents ShipmentDateButton As Button
+    Friend WithEvents btnfiilisevktarih As Button
     Friend WithEvents Label10 As Label
     Friend WithEvents btnfaturaolustur As Button
     Friend WithEvents txt_int_cari_id As TextBox

@@ -1,4 +1,4 @@
-Partial Public Class RetailSalesInvoiceForm
+Partial Public Class frmhrkfaturaperakendesatis
     Inherits System.Windows.Forms.Form
 
     ''' <summary>

@@ -1,6 +1,6 @@
 Imports System.Data.SqlClient
 
-Partial Public Class RetailSalesInvoiceForm
+Partial Public Class frmhrkfaturaperakendesatis
     Inherits Form
 
     Private Sub txtara_TextChanged(sender As Object, e As EventArgs) Handles txtara.TextChanged
@@ -294,7 +294,7 @@ Partial Public Class RetailSalesInvoiceForm
             ' -1 marks a new line. Any other value is taken as the stokhareket_id of the row to
             ' update.
             If txt_int_stokhareket_id.Text = -1 Then
-                cmd.Connection = _database.bag()
+                cmd.Connection = _database.CreateConnection()
                 cmd.CommandText = "set dateformat dmy insert into tbl_stokhareket(stok_id,depocikis_id,miktar,birimfiyat,hareket_id,tutar,fatura_id,kdvdahilharic_id,kdvorani,indirimorani,kdvtutari,indirimtutari,aratoplamtutari,geneltutar) values 
                 (@stok_id,@depocikis_id,@miktar,@birimfiyat,@hareket_id,@tutar,@fatura_id,@kdvdahilharic_id,@kdvorani,@indirimorani,@kdvtutari,@indirimtutari,@aratoplamtutari,@geneltutar)"
                 cmd.Parameters.Add("@stok_id", SqlDbType.Int).Value = txt_int_stok_id.Text
@@ -334,7 +334,7 @@ Partial Public Class RetailSalesInvoiceForm
             Else
                 lbluyari.Text = ""
                 Dim komut As New SqlCommand
-                komut.Connection = _database.bag()
+                komut.Connection = _database.CreateConnection()
                 komut.CommandText = "set dateformat dmy update tbl_stokhareket set stok_id=@stok_id,depocikis_id=@depocikis_id,miktar=@miktar,birimfiyat=@birimfiyat,hareket_id=@hareket_id,tutar=@tutar,fatura_id=@fatura_id,kdvdahilharic_id=@kdvdahilharic_id,kdvorani=@kdvorani,
                 indirimorani=@indirimorani,kdvtutari=@kdvtutari,indirimtutari=@indirimtutari,aratoplamtutari=@aratoplamtutari,geneltutar=@geneltutar where stokhareket_id=@stokhareket_id "
                 ' Must hold the id of an existing row. If no row has that id, the update changes
@@ -397,7 +397,7 @@ Partial Public Class RetailSalesInvoiceForm
         Try
             lbluyari.Text = ""
             Dim cmd As New SqlCommand
-            cmd.Connection = _database.bag()
+            cmd.Connection = _database.CreateConnection()
             cmd.CommandText = "delete from tbl_stokhareket where stokhareket_id=@stokhareket_id"
             ' CurrentRow is the grid's selected row. With none selected it is Nothing, and the
             ' error is shown in lbluyari.
@@ -425,7 +425,7 @@ Partial Public Class RetailSalesInvoiceForm
         Try
             lbluyari.Text = ""
             Dim cmd As New SqlCommand
-            cmd.Connection = _database.bag()
+            cmd.Connection = _database.CreateConnection()
             ' Moves every line of receipt fis_id onto this invoice in one statement.
             cmd.CommandText = "set dateformat dmy update tbl_stokhareket set fatura_id=@fatura_id where fis_id=@fis_id"
 
@@ -449,7 +449,7 @@ Partial Public Class RetailSalesInvoiceForm
     Private Function okuparametreli(sorgu As String, ParamArray parametreler As SqlParameter()) As DataTable
         Dim tablo As New DataTable
         Dim cmd As New SqlCommand
-        cmd.Connection = _database.bag()
+        cmd.Connection = _database.CreateConnection()
         cmd.CommandText = sorgu
         ' A SqlParameter can belong to only one command's collection. Callers therefore pass
         ' freshly built parameters for every query.

@@ -1,5 +1,5 @@
 Imports System.Data.SqlClient
-Partial Public Class RetailSalesInvoiceForm
+Partial Public Class frmhrkfaturaperakendesatis
     Inherits Form
 
     Sub faturakaydet()
@@ -11,7 +11,7 @@ Partial Public Class RetailSalesInvoiceForm
             If txt_int_fatura_id.Text = -1 Then
                 lbluyari.Text = ""
                 Dim komut As New SqlClient.SqlCommand
-                komut.Connection = _database.bag()
+                komut.Connection = _database.CreateConnection()
                 ' SCOPE_IDENTITY returns the fatura_id created by this insert in this batch. A
                 ' trigger inserting into another table does not change it. ExecuteScalar reads
                 ' it as the batch's single result.
@@ -45,7 +45,7 @@ Partial Public Class RetailSalesInvoiceForm
             Else
                 lbluyari.Text = ""
                 Dim komut As New SqlClient.SqlCommand
-                komut.Connection = _database.bag()
+                komut.Connection = _database.CreateConnection()
                 komut.CommandText = "set dateformat dmy update tbl_fatura set faturano=@faturano,faturatarihi=@faturatarihi,faturasaati=@faturasaati,sevktarihi=@sevktarihi,vadetarihi=@vadetarihi,depocikis_id=@depocikis_id,cari_id=@cari_id,aciklama=@aciklama,
                 faturaislemturu_id=@faturaislemturu_id,toplammiktar=@toplammiktar,toplamtutar=@toplamtutar,toplamiskonto=@toplamiskonto,toplamaratoplam=@toplamaratoplam,toplamkdvtutari=@toplamkdvtutari,geneltoplam=@geneltoplam where fatura_id=@fatura_id "
                 komut.Parameters.Add("@faturano", SqlDbType.NVarChar).Value = txt_nva_faturano.Text
@@ -278,7 +278,7 @@ Partial Public Class RetailSalesInvoiceForm
         Try
             lbluyari.Text = ""
             Dim komut As New SqlClient.SqlCommand
-            komut.Connection = _database.bag()
+            komut.Connection = _database.CreateConnection()
             komut.CommandText = "set dateformat dmy update tbl_fatura set faturano=@faturano,faturatarihi=@faturatarihi,faturasaati=@faturasaati,sevktarihi=@sevktarihi,vadetarihi=@vadetarihi,depocikis_id=@depocikis_id,cari_id=@cari_id,aciklama=@aciklama,
             faturaislemturu_id=@faturaislemturu_id,toplammiktar=@toplammiktar,toplamtutar=@toplamtutar,toplamiskonto=@toplamiskonto,toplamaratoplam=@toplamaratoplam,toplamkdvtutari=@toplamkdvtutari,geneltoplam=@geneltoplam,odeme_id=@odeme_id,
             odemeturu_id=@odemeturu_id where fatura_id=@fatura_id "
@@ -312,7 +312,7 @@ Partial Public Class RetailSalesInvoiceForm
         Try
             lbluyari.Text = ""
             Dim komut As New SqlClient.SqlCommand
-            komut.Connection = _database.bag()
+            komut.Connection = _database.CreateConnection()
             ' Every stock movement of the delivery note is attached to this invoice, whatever
             ' lines the grid shows.
             komut.CommandText = "set dateformat dmy update tbl_stokhareket set fatura_id=@fatura_id where irsaliye_id=@irsaliye_id"

@@ -1,4 +1,4 @@
-Partial Class RetailSalesInvoiceForm
+Partial Class frmhrkfaturaperakendesatis
     Inherits System.Windows.Forms.Form
 
     'NOTE: The following procedure is required by the Windows Form Designer
@@ -6,7 +6,7 @@ Partial Class RetailSalesInvoiceForm
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()>
     Private Sub InitializeComponent()
-        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(RetailSalesInvoiceForm))
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmhrkfaturaperakendesatis))
         Me.Button1 = New System.Windows.Forms.Button()
         Me.txtara = New System.Windows.Forms.TextBox()
         Me.btnyenistok = New System.Windows.Forms.Button()
@@ -45,7 +45,7 @@ Partial Class RetailSalesInvoiceForm
         Me.txt_int_fatura_id = New System.Windows.Forms.TextBox()
         Me.ddl_int_depocikis_id = New System.Windows.Forms.ComboBox()
         Me.msk_dat_fiilisevktarihi = New System.Windows.Forms.MaskedTextBox()
-        Me.ShipmentDateButton = New System.Windows.Forms.Button()
+        Me.btnfiilisevktarih = New System.Windows.Forms.Button()
         Me.Label10 = New System.Windows.Forms.Label()
         Me.btnfaturaolustur = New System.Windows.Forms.Button()
         Me.txt_int_cari_id = New System.Windows.Forms.TextBox()
@@ -336,7 +336,7 @@ Partial Class RetailSalesInvoiceForm
         Me.pnl_tbl_malzemehareket.Controls.Add(Me.txt_int_fatura_id)
         Me.pnl_tbl_malzemehareket.Controls.Add(Me.ddl_int_depocikis_id)
         Me.pnl_tbl_malzemehareket.Controls.Add(Me.msk_dat_fiilisevktarihi)
-        Me.pnl_tbl_malzemehareket.Controls.Add(Me.ShipmentDateButton)
+        Me.pnl_tbl_malzemehareket.Controls.Add(Me.btnfiilisevktarih)
         Me.pnl_tbl_malzemehareket.Controls.Add(Me.Label10)
         Me.pnl_tbl_malzemehareket.Controls.Add(Me.btnfaturaolustur)
         Me.pnl_tbl_malzemehareket.Controls.Add(Me.txt_int_cari_id)
@@ -547,16 +547,16 @@ Partial Class RetailSalesInvoiceForm
         Me.msk_dat_fiilisevktarihi.TabIndex = 136
         Me.msk_dat_fiilisevktarihi.ValidatingType = GetType(Date)
         '
-        'ShipmentDateButton
+        'btnfiilisevktarih
         '
-        Me.ShipmentDateButton.BackgroundImage = CType(resources.GetObject("btnfiilisevktarih.BackgroundImage"), System.Drawing.Image)
-        Me.ShipmentDateButton.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
-        Me.ShipmentDateButton.Image = CType(resources.GetObject("btnfiilisevktarih.Image"), System.Drawing.Image)
-        Me.ShipmentDateButton.Location = New System.Drawing.Point(175, 27)
-        Me.ShipmentDateButton.Name = "btnfiilisevktarih"
-        Me.ShipmentDateButton.Size = New System.Drawing.Size(28, 25)
-        Me.ShipmentDateButton.TabIndex = 138
-        Me.ShipmentDateButton.UseVisualStyleBackColor = True
+        Me.btnfiilisevktarih.BackgroundImage = CType(resources.GetObject("btnfiilisevktarih.BackgroundImage"), System.Drawing.Image)
+        Me.btnfiilisevktarih.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.btnfiilisevktarih.Image = CType(resources.GetObject("btnfiilisevktarih.Image"), System.Drawing.Image)
+        Me.btnfiilisevktarih.Location = New System.Drawing.Point(175, 27)
+        Me.btnfiilisevktarih.Name = "btnfiilisevktarih"
+        Me.btnfiilisevktarih.Size = New System.Drawing.Size(28, 25)
+        Me.btnfiilisevktarih.TabIndex = 138
+        Me.btnfiilisevktarih.UseVisualStyleBackColor = True
         '
         'Label10
         '

@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
-Partial Class RetailSalesInvoiceForm
+Partial Class frmhrkfaturaperakendesatis
     Inherits System.Windows.Forms.Form
 
     Private components As System.ComponentModel.IContainer
@@ -55,12 +55,8 @@ Partial Class RetailSalesInvoiceForm
     Friend WithEvents btnvadetarihi As Button
     Friend WithEvents Label37 As Label
 
-    ''' <summary>
-    ''' Both fields hold Nothing until assigned, so calling a member on either one before then
-    ''' throws NullReferenceException.
-    ''' </summary>
-    Private _operationHelper As operator1
-    Private _database As veritabani
+    Private _operationHelper As New operator1
+    Private _database As New veritabani
 
     ''' <summary>
     ''' Dim at class level declares Private fields. These tables and rows live as long as the

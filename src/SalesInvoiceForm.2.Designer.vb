@@ -1,4 +1,4 @@
-Partial Class SalesInvoiceForm
+Partial Class frmhrkfaturasatis
     Inherits System.Windows.Forms.Form
 
     Friend WithEvents Label32 As Label
@@ -11,7 +11,7 @@ Partial Class SalesInvoiceForm
     Friend WithEvents txt_nva_durumu As TextBox
     Friend WithEvents Label29 As Label
     Friend WithEvents ddl_int_odemeturu As ComboBox
-    Friend WithEvents TaxInclusionComboBox As ComboBox
+    Friend WithEvents ddl_int_kdvdahilharic_id As ComboBox
     Friend WithEvents Label34 As Label
     Friend WithEvents dgv_tbl_stokhareket As DataGridView
     Friend WithEvents stok_id As DataGridViewTextBoxColumn

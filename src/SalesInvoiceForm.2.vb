@@ -1,4 +1,4 @@
-Partial Public Class SalesInvoiceForm
+Partial Public Class frmhrkfaturasatis
     Inherits System.Windows.Forms.Form
 
     Private Sub btnmalzemekartiac_Click(sender As Object, e As EventArgs) Handles btnmalzemekartiac.Click
@@ -21,7 +21,7 @@ Partial Public Class SalesInvoiceForm
         txt_mny_birimfiyat.Text = 0
         txt_int_iskonto.Text = 0
         txt_mny_tutar.Text = ""
-        TaxInclusionComboBox.SelectedValue = 2
+        ddl_int_kdvdahilharic_id.SelectedValue = 2
         txt_int_miktar.Text = 1
     End Sub
     Private Sub btncarikartac_Click(sender As Object, e As EventArgs) Handles btncarikartac.Click
@@ -99,7 +99,7 @@ Partial Public Class SalesInvoiceForm
         _database.tarihduzelt(msk_dat_vadetarihi)
         msk_dat_faturasaati.Text = Now.ToLongTimeString
 
-        TaxInclusionComboBox.SelectedValue = 2
+        ddl_int_kdvdahilharic_id.SelectedValue = 2
         txt_int_miktar.Text = 1
         txt_nva_aciklama.Text = ""
         txt_int_cari_id.Text = ""
@@ -144,7 +144,7 @@ Partial Public Class SalesInvoiceForm
 
         _operationService.combo_doldur(ddl_int_odemeturu, operator1.combotip.odemeturu, 0, 0)
 
-        _operationService.combo_doldur(TaxInclusionComboBox, operator1.combotip.VatInclusiveExclusive, 0, 0)
+        _operationService.combo_doldur(ddl_int_kdvdahilharic_id, operator1.combotip.VatInclusiveExclusive, 0, 0)
 
 
 

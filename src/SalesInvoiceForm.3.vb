@@ -1,4 +1,4 @@
-Partial Public Class SalesInvoiceForm
+Partial Public Class frmhrkfaturasatis
     Inherits System.Windows.Forms.Form
 
     Private Sub txtara_TextChanged(sender As Object, e As EventArgs) Handles txtara.TextChanged
@@ -331,7 +331,7 @@ Partial Public Class SalesInvoiceForm
                 com.Parameters.Add("@hareket_id", SqlDbType.Int).Value = ddl_int_hareket_id.SelectedValue
                 com.Parameters.Add("@tutar", SqlDbType.Money).Value = tutarihesapla()
                 com.Parameters.Add("@fatura_id", SqlDbType.Int).Value = txt_int_fatura_id.Text
-                com.Parameters.Add("@kdvdahilharic_id", SqlDbType.Int).Value = TaxInclusionComboBox.SelectedValue
+                com.Parameters.Add("@kdvdahilharic_id", SqlDbType.Int).Value = ddl_int_kdvdahilharic_id.SelectedValue
                 ' Rates are sent as Float, while tutar and birimfiyat go as Money.
                 com.Parameters.Add("@kdvorani", SqlDbType.Float).Value = txt_int_kdv.Text
 
@@ -341,11 +341,11 @@ Partial Public Class SalesInvoiceForm
                 ' Only inclusion values 2 and 3 add @kdvtutari and @geneltutar; with any other
                 ' value the command lacks those parameters, fails on execute, and the message
                 ' goes to lbluyari.
-                If TaxInclusionComboBox.SelectedValue = 2 Then
+                If ddl_int_kdvdahilharic_id.SelectedValue = 2 Then
                     ' VAT is taken on the gross tutar, not on the amount after discount.
                     com.Parameters.Add("@kdvtutari", SqlDbType.Float).Value = CalculateVat()
                 End If
-                If TaxInclusionComboBox.SelectedValue = 3 Then
+                If ddl_int_kdvdahilharic_id.SelectedValue = 3 Then
                     com.Parameters.Add("@kdvtutari", SqlDbType.Float).Value = 0
                 End If
 
@@ -353,12 +353,12 @@ Partial Public Class SalesInvoiceForm
                 com.Parameters.Add("@indirimtutari", SqlDbType.Float).Value = indirimhesapla()
 
                 com.Parameters.Add("@aratoplamtutari", SqlDbType.Float).Value = tutarihesapla() - indirimhesapla()
-                If TaxInclusionComboBox.SelectedValue = 2 Then
+                If ddl_int_kdvdahilharic_id.SelectedValue = 2 Then
                     ' Example: tutar 200, discount 10% gives 20, VAT 18% gives 36; aratoplam
                     ' is 180 and geneltutar is 216 under value 2, or 180 under value 3.
                     com.Parameters.Add("@geneltutar", SqlDbType.Float).Value = tutarihesapla() - indirimhesapla() + CalculateVat()
                 End If
-                If TaxInclusionComboBox.SelectedValue = 3 Then
+                If ddl_int_kdvdahilharic_id.SelectedValue = 3 Then
                     com.Parameters.Add("@geneltutar", SqlDbType.Float).Value = tutarihesapla() - indirimhesapla()
                 End If
 
@@ -384,14 +384,14 @@ Partial Public Class SalesInvoiceForm
                 com.Parameters.Add("@hareket_id", SqlDbType.Int).Value = ddl_int_hareket_id.SelectedValue
                 com.Parameters.Add("@tutar", SqlDbType.Money).Value = tutarihesapla()
                 com.Parameters.Add("@fatura_id", SqlDbType.Int).Value = txt_int_fatura_id.Text
-                com.Parameters.Add("@kdvdahilharic_id", SqlDbType.Int).Value = TaxInclusionComboBox.SelectedValue
+                com.Parameters.Add("@kdvdahilharic_id", SqlDbType.Int).Value = ddl_int_kdvdahilharic_id.SelectedValue
                 com.Parameters.Add("@kdvorani", SqlDbType.Float).Value = txt_int_kdv.Text
 
                 com.Parameters.Add("@indirimorani", SqlDbType.Float).Value = txt_int_iskonto.Text
-                If TaxInclusionComboBox.SelectedValue = 2 Then
+                If ddl_int_kdvdahilharic_id.SelectedValue = 2 Then
                     com.Parameters.Add("@kdvtutari", SqlDbType.Float).Value = CalculateVat()
                 End If
-                If TaxInclusionComboBox.SelectedValue = 3 Then
+                If ddl_int_kdvdahilharic_id.SelectedValue = 3 Then
                     com.Parameters.Add("@kdvtutari", SqlDbType.Float).Value = 0
                 End If
 
@@ -399,10 +399,10 @@ Partial Public Class SalesInvoiceForm
 
                 com.Parameters.Add("@aratoplamtutari", SqlDbType.Float).Value = tutarihesapla() - indirimhesapla()
 
-                If TaxInclusionComboBox.SelectedValue = 2 Then
+                If ddl_int_kdvdahilharic_id.SelectedValue = 2 Then
                     com.Parameters.Add("@geneltutar", SqlDbType.Float).Value = tutarihesapla() - indirimhesapla() + CalculateVat()
                 End If
-                If TaxInclusionComboBox.SelectedValue = 3 Then
+                If ddl_int_kdvdahilharic_id.SelectedValue = 3 Then
                     com.Parameters.Add("@geneltutar", SqlDbType.Float).Value = tutarihesapla() - indirimhesapla()
                 End If
                 ' The update touches only the row whose id is in txt_int_stokhareket_id;

@@ -1,4 +1,4 @@
-Partial Public Class SalesInvoiceForm
+Partial Public Class frmhrkfaturasatis
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
@@ -119,7 +119,7 @@ Partial Public Class SalesInvoiceForm
                 txt_nva_stokadi.Text = drw("stokadi")
                 txt_int_miktar.Text = drw("miktar")
                 ddl_int_birim_id.SelectedValue = drw("birim_id")
-                TaxInclusionComboBox.SelectedValue = drw("kdvdahilharic_id")
+                ddl_int_kdvdahilharic_id.SelectedValue = drw("kdvdahilharic_id")
                 txt_mny_birimfiyat.Text = drw("birimfiyat")
                 txt_mny_tutar.Text = drw("tutar")
                 txt_int_kdv.Text = drw("kdvorani")
@@ -154,7 +154,7 @@ Partial Public Class SalesInvoiceForm
                 txt_nva_stokadi.Text = drw("stokadi")
                 txt_int_miktar.Text = drw("miktar")
                 ddl_int_birim_id.SelectedValue = drw("birim_id")
-                TaxInclusionComboBox.SelectedValue = drw("kdvdahilharic_id")
+                ddl_int_kdvdahilharic_id.SelectedValue = drw("kdvdahilharic_id")
                 txt_mny_birimfiyat.Text = drw("birimfiyat")
                 txt_mny_tutar.Text = drw("tutar")
                 txt_int_kdv.Text = drw("kdvorani")

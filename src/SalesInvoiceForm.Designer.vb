@@ -1,4 +1,4 @@
-Partial Class SalesInvoiceForm
+Partial Class frmhrkfaturasatis
     Inherits System.Windows.Forms.Form
 
     'NOTE: The following procedure is required by the Windows Form Designer
@@ -6,7 +6,7 @@ Partial Class SalesInvoiceForm
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(SalesInvoiceForm))
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmhrkfaturasatis))
         Me.Label32 = New System.Windows.Forms.Label()
         Me.Label31 = New System.Windows.Forms.Label()
         Me.txt_int_fis_id = New System.Windows.Forms.TextBox()
@@ -17,7 +17,7 @@ Partial Class SalesInvoiceForm
         Me.txt_nva_durumu = New System.Windows.Forms.TextBox()
         Me.Label29 = New System.Windows.Forms.Label()
         Me.ddl_int_odemeturu = New System.Windows.Forms.ComboBox()
-        Me.TaxInclusionComboBox = New System.Windows.Forms.ComboBox()
+        Me.ddl_int_kdvdahilharic_id = New System.Windows.Forms.ComboBox()
         Me.Label34 = New System.Windows.Forms.Label()
         Me.dgv_tbl_stokhareket = New System.Windows.Forms.DataGridView()
         Me.stok_id = New System.Windows.Forms.DataGridViewTextBoxColumn()
@@ -223,14 +223,14 @@ Partial Class SalesInvoiceForm
         Me.ddl_int_odemeturu.Size = New System.Drawing.Size(101, 21)
         Me.ddl_int_odemeturu.TabIndex = 186
         '
-        'TaxInclusionComboBox
+        'ddl_int_kdvdahilharic_id
         '
-        Me.TaxInclusionComboBox.BackColor = System.Drawing.Color.Red
-        Me.TaxInclusionComboBox.FormattingEnabled = True
-        Me.TaxInclusionComboBox.Location = New System.Drawing.Point(319, 60)
-        Me.TaxInclusionComboBox.Name = "ddl_int_kdvdahilharic_id"
-        Me.TaxInclusionComboBox.Size = New System.Drawing.Size(78, 21)
-        Me.TaxInclusionComboBox.TabIndex = 166
+        Me.ddl_int_kdvdahilharic_id.BackColor = System.Drawing.Color.Red
+        Me.ddl_int_kdvdahilharic_id.FormattingEnabled = True
+        Me.ddl_int_kdvdahilharic_id.Location = New System.Drawing.Point(319, 60)
+        Me.ddl_int_kdvdahilharic_id.Name = "ddl_int_kdvdahilharic_id"
+        Me.ddl_int_kdvdahilharic_id.Size = New System.Drawing.Size(78, 21)
+        Me.ddl_int_kdvdahilharic_id.TabIndex = 166
         '
         'Label34
         '
@@ -1034,7 +1034,7 @@ Partial Class SalesInvoiceForm
         Me.pnl_tbl_malzemehareketdetay.Controls.Add(Me.Button1)
         Me.pnl_tbl_malzemehareketdetay.Controls.Add(Me.txtara)
         Me.pnl_tbl_malzemehareketdetay.Controls.Add(Me.Label33)
-        Me.pnl_tbl_malzemehareketdetay.Controls.Add(Me.TaxInclusionComboBox)
+        Me.pnl_tbl_malzemehareketdetay.Controls.Add(Me.ddl_int_kdvdahilharic_id)
         Me.pnl_tbl_malzemehareketdetay.Controls.Add(Me.Label34)
         Me.pnl_tbl_malzemehareketdetay.Controls.Add(Me.btnyenistok)
         Me.pnl_tbl_malzemehareketdetay.Controls.Add(Me.txt_nva_barkod)

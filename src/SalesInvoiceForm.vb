@@ -2,7 +2,7 @@ Imports FastReport
 Imports FastReport.Data
 
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Public Class SalesInvoiceForm
+Partial Public Class frmhrkfaturasatis
     Inherits System.Windows.Forms.Form
 
     'Required by the Windows Form Designer
@@ -50,12 +50,8 @@ Partial Public Class SalesInvoiceForm
     Friend WithEvents btnvadetarihi As Button
     Friend WithEvents Label37 As Label
 
-    ''' <summary>
-    ''' Class-level Dim fields are Private and start as Nothing, so these must be assigned before
-    ''' any call through them.
-    ''' </summary>
-    Dim _operationService As operator1
-    Dim _database As veritabani
+    Dim _operationService As New operator1
+    Dim _database As New veritabani
 
     ''' <summary>
     ''' One As clause covers every name in a Dim list, so all six of these are DataTable and all

@@ -1,4 +1,4 @@
-Public Class StockEntryForm
+Public Class frmhrkstokgiris
     Dim opr1 As New operator1
     Dim vtb As New veritabani
     Dim dt As DataTable

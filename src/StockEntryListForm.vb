@@ -1,4 +1,4 @@
-Public Class StockEntryListForm
+Public Class frmlststokgirisliste
     Dim opr1 As New operator1
     Dim ddl_deg, id As Integer
     Dim dr As DataRow

@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class StockExitForm
+Partial Class frmhrkstokcikis
     Inherits System.Windows.Forms.Form
 
     'Form overrides dispose to clean up the component list.
@@ -22,11 +22,11 @@ Partial Class StockExitForm
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(StockExitForm))
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmhrkstokcikis))
         Me.pnl_tbl_malzemehareketdetay = New System.Windows.Forms.Panel()
         Me.Button2 = New System.Windows.Forms.Button()
         Me.txt_nva_barkod = New System.Windows.Forms.TextBox()
-        Me.VatIncludedComboBox = New System.Windows.Forms.ComboBox()
+        Me.ddl_int_kdvdahilharic_id = New System.Windows.Forms.ComboBox()
         Me.Label34 = New System.Windows.Forms.Label()
         Me.txtara = New System.Windows.Forms.TextBox()
         Me.Label33 = New System.Windows.Forms.Label()
@@ -135,7 +135,7 @@ Partial Class StockExitForm
         '
         Me.pnl_tbl_malzemehareketdetay.Controls.Add(Me.Button2)
         Me.pnl_tbl_malzemehareketdetay.Controls.Add(Me.txt_nva_barkod)
-        Me.pnl_tbl_malzemehareketdetay.Controls.Add(Me.VatIncludedComboBox)
+        Me.pnl_tbl_malzemehareketdetay.Controls.Add(Me.ddl_int_kdvdahilharic_id)
         Me.pnl_tbl_malzemehareketdetay.Controls.Add(Me.Label34)
         Me.pnl_tbl_malzemehareketdetay.Controls.Add(Me.txtara)
         Me.pnl_tbl_malzemehareketdetay.Controls.Add(Me.Label33)
@@ -190,14 +190,14 @@ Partial Class StockExitForm
         Me.txt_nva_barkod.TabIndex = 165
         Me.txt_nva_barkod.Text = "0"
         '
-        'VatIncludedComboBox
+        'ddl_int_kdvdahilharic_id
         '
-        Me.VatIncludedComboBox.BackColor = System.Drawing.Color.Red
-        Me.VatIncludedComboBox.FormattingEnabled = True
-        Me.VatIncludedComboBox.Location = New System.Drawing.Point(366, 59)
-        Me.VatIncludedComboBox.Name = "VatIncludedComboBox"
-        Me.VatIncludedComboBox.Size = New System.Drawing.Size(78, 21)
-        Me.VatIncludedComboBox.TabIndex = 164
+        Me.ddl_int_kdvdahilharic_id.BackColor = System.Drawing.Color.Red
+        Me.ddl_int_kdvdahilharic_id.FormattingEnabled = True
+        Me.ddl_int_kdvdahilharic_id.Location = New System.Drawing.Point(366, 59)
+        Me.ddl_int_kdvdahilharic_id.Name = "ddl_int_kdvdahilharic_id"
+        Me.ddl_int_kdvdahilharic_id.Size = New System.Drawing.Size(78, 21)
+        Me.ddl_int_kdvdahilharic_id.TabIndex = 164
         '
         'Label34
         '
@@ -1182,7 +1182,7 @@ Partial Class StockExitForm
     End Sub
     Friend WithEvents pnl_tbl_malzemehareketdetay As System.Windows.Forms.Panel
     Friend WithEvents txt_nva_barkod As System.Windows.Forms.TextBox
-    Friend WithEvents VatIncludedComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents ddl_int_kdvdahilharic_id As System.Windows.Forms.ComboBox
     Friend WithEvents Label34 As System.Windows.Forms.Label
     Friend WithEvents txtara As System.Windows.Forms.TextBox
     Friend WithEvents Label33 As System.Windows.Forms.Label

@@ -5,7 +5,7 @@ Imports System.Data.SqlClient
 ''' Stock exit slip screen. The slip header is stored in tbl_fis and each line in tbl_stokhareket.
 ''' The hidden id boxes hold the current keys, with -1 meaning not saved yet.
 ''' </summary>
-Public Class StockExitForm
+Public Class frmhrkstokcikis
     Dim opr1 As New operator1
     Dim vtb As New veritabani
     ''' <summary>
@@ -63,7 +63,7 @@ Public Class StockExitForm
         txt_int_miktar.Text = 1
         ' 2 is the mode under which stokfisdetayekle adds computed VAT to each line. 3 stores zero
         ' VAT.
-        VatIncludedComboBox.SelectedValue = 2
+        ddl_int_kdvdahilharic_id.SelectedValue = 2
         txt_int_kdv.Text = ""
         txt_int_iskonto.Text = 0
         txt_mny_tutar.Text = ""
@@ -200,24 +200,24 @@ Public Class StockExitForm
                 kmt.Parameters.Add("@hareket_id", SqlDbType.Int).Value = ddl_int_hareket_id.SelectedValue
                 kmt.Parameters.Add("@tutar", SqlDbType.Money).Value = tutarihesapla()
                 kmt.Parameters.Add("@fis_id", SqlDbType.Int).Value = txt_int_fis_id.Text
-                kmt.Parameters.Add("@kdvdahilharic_id", SqlDbType.Int).Value = VatIncludedComboBox.SelectedValue
+                kmt.Parameters.Add("@kdvdahilharic_id", SqlDbType.Int).Value = ddl_int_kdvdahilharic_id.SelectedValue
                 kmt.Parameters.Add("@kdvorani", SqlDbType.Float).Value = txt_int_kdv.Text
                 kmt.Parameters.Add("@indirimorani", SqlDbType.Float).Value = txt_int_iskonto.Text
                 ' VAT is taken on tutar before the discount. Only values 2 and 3 add @kdvtutari
                 ' and @geneltutar. With any other value those parameters are never added, the
                 ' statement fails and the message goes to lbluyari.
-                If VatIncludedComboBox.SelectedValue = 2 Then
+                If ddl_int_kdvdahilharic_id.SelectedValue = 2 Then
                     kmt.Parameters.Add("@kdvtutari", SqlDbType.Float).Value = CalculateVatAmount()
                 End If
-                If VatIncludedComboBox.SelectedValue = 3 Then
+                If ddl_int_kdvdahilharic_id.SelectedValue = 3 Then
                     kmt.Parameters.Add("@kdvtutari", SqlDbType.Float).Value = 0
                 End If
                 kmt.Parameters.Add("@indirimtutari", SqlDbType.Float).Value = indirimhesapla()
                 kmt.Parameters.Add("@aratoplamtutari", SqlDbType.Float).Value = tutarihesapla() - indirimhesapla()
-                If VatIncludedComboBox.SelectedValue = 2 Then
+                If ddl_int_kdvdahilharic_id.SelectedValue = 2 Then
                     kmt.Parameters.Add("@geneltutar", SqlDbType.Float).Value = (tutarihesapla() - indirimhesapla()) + CalculateVatAmount()
                 End If
-                If VatIncludedComboBox.SelectedValue = 3 Then
+                If ddl_int_kdvdahilharic_id.SelectedValue = 3 Then
                     kmt.Parameters.Add("@geneltutar", SqlDbType.Float).Value = tutarihesapla() - indirimhesapla()
                 End If
                 kmt.Connection.Open()
@@ -237,21 +237,21 @@ Public Class StockExitForm
                 kmt.Parameters.Add("@hareket_id", SqlDbType.Int).Value = ddl_int_hareket_id.SelectedValue
                 kmt.Parameters.Add("@tutar", SqlDbType.Money).Value = tutarihesapla()
                 kmt.Parameters.Add("@fis_id", SqlDbType.Int).Value = txt_int_fis_id.Text
-                kmt.Parameters.Add("@kdvdahilharic_id", SqlDbType.Int).Value = VatIncludedComboBox.SelectedValue
+                kmt.Parameters.Add("@kdvdahilharic_id", SqlDbType.Int).Value = ddl_int_kdvdahilharic_id.SelectedValue
                 kmt.Parameters.Add("@kdvorani", SqlDbType.Float).Value = txt_int_kdv.Text
                 kmt.Parameters.Add("@indirimorani", SqlDbType.Float).Value = txt_int_iskonto.Text
-                If VatIncludedComboBox.SelectedValue = 2 Then
+                If ddl_int_kdvdahilharic_id.SelectedValue = 2 Then
                     kmt.Parameters.Add("@kdvtutari", SqlDbType.Float).Value = CalculateVatAmount()
                 End If
-                If VatIncludedComboBox.SelectedValue = 3 Then
+                If ddl_int_kdvdahilharic_id.SelectedValue = 3 Then
                     kmt.Parameters.Add("@kdvtutari", SqlDbType.Float).Value = 0
                 End If
                 kmt.Parameters.Add("@indirimtutari", SqlDbType.Float).Value = indirimhesapla()
                 kmt.Parameters.Add("@aratoplamtutari", SqlDbType.Float).Value = tutarihesapla() - indirimhesapla()
-                If VatIncludedComboBox.SelectedValue = 2 Then
+                If ddl_int_kdvdahilharic_id.SelectedValue = 2 Then
                     kmt.Parameters.Add("@geneltutar", SqlDbType.Float).Value = (tutarihesapla() - indirimhesapla()) + CalculateVatAmount()
                 End If
-                If VatIncludedComboBox.SelectedValue = 3 Then
+                If ddl_int_kdvdahilharic_id.SelectedValue = 3 Then
                     kmt.Parameters.Add("@geneltutar", SqlDbType.Float).Value = tutarihesapla() - indirimhesapla()
                 End If
                 kmt.Parameters.Add("@stokhareket_id", SqlDbType.Int).Value = txt_int_stokhareket_id.Text
@@ -314,7 +314,7 @@ Public Class StockExitForm
             For Each dr As DataRow In dt.Rows
                 txt_int_stokhareket_id.Text = dr("stokhareket_id").ToString
                 txt_int_fis_id.Text = dr("fis_id")
-                VatIncludedComboBox.SelectedValue = dr("kdvdahilharic_id")
+                ddl_int_kdvdahilharic_id.SelectedValue = dr("kdvdahilharic_id")
                 ' Set stok_id before the stored values. Its TextChanged reloads barcode, code,
                 ' name, VAT, unit and price from the stock card, and the lines below then
                 ' overwrite those with what this movement saved.
@@ -365,7 +365,7 @@ Public Class StockExitForm
         opr1.combo_doldur(ddl_int_hareket_id, operator1.combotip.hareket, 0, 0)
         opr1.combo_doldur(ddl_int_odeme, operator1.combotip.odeme, 0, 0)
         opr1.combo_doldur(ddl_int_odemeturu, operator1.combotip.odemeturu, 0, 0)
-        opr1.combo_doldur(VatIncludedComboBox, operator1.combotip.VatInclusiveExclusive, 0, 0)
+        opr1.combo_doldur(ddl_int_kdvdahilharic_id, operator1.combotip.VatInclusiveExclusive, 0, 0)
     End Sub
     ''' <summary>
     ''' The next slip number is the largest numeric fisno among fisislemturu_id 3 slips plus one,
@@ -902,7 +902,7 @@ Public Class StockExitForm
         txt_mny_birimfiyat.Text = 0
         txt_int_iskonto.Text = 0
         txt_mny_tutar.Text = ""
-        VatIncludedComboBox.SelectedValue = 2
+        ddl_int_kdvdahilharic_id.SelectedValue = 2
         txt_int_miktar.Text = 1
     End Sub
 

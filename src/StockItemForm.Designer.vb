@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class StockItemForm
+Partial Class frmtblmalzemekayit
     Inherits System.Windows.Forms.Form
 
     'Form overrides dispose to clean up the component list.
@@ -22,7 +22,7 @@ Partial Class StockItemForm
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(StockItemForm))
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmtblmalzemekayit))
         Me.pnl_tbl_stok = New System.Windows.Forms.Panel()
         Me.txt_int_kdv = New System.Windows.Forms.TextBox()
         Me.txt_mny_satisfiyati = New System.Windows.Forms.TextBox()

@@ -9,7 +9,7 @@ Imports FastReport.Format
 Imports FastReport.Labels
 
 
-Public Class StockItemForm
+Public Class frmtblmalzemekayit
 
 
     Dim opr1 As New operator1

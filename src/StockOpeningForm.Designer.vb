@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class StockOpeningForm
+Partial Class frmhrkstokacilis
     Inherits System.Windows.Forms.Form
 
     'Form overrides dispose to clean up the component list.
@@ -22,7 +22,7 @@ Partial Class StockOpeningForm
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(StockOpeningForm))
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmhrkstokacilis))
         Me.txt_int_toplammiktar = New System.Windows.Forms.TextBox()
         Me.miktar = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.birim = New System.Windows.Forms.DataGridViewTextBoxColumn()

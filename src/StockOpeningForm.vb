@@ -6,7 +6,7 @@ Imports FastReport
 ''' tbl_stokhareket. A value of -1 in txt_int_fis_id means the header is not saved yet, and -1 in
 ''' txt_int_stokhareket_id means the next line save is an insert rather than an update.
 ''' </summary>
-Public Class StockOpeningForm
+Public Class frmhrkstokacilis
 
 
     Private opr1 As New operator1

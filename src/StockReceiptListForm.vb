@@ -3,7 +3,7 @@ Imports System.Data.SqlClient
 ''' Each filter handler rebuilds the whole query from its own control alone and replaces the grid's
 ''' DataSource. The last filter touched decides which rows are shown.
 ''' </summary>
-Public Class StockReceiptListForm
+Public Class frmlststokfisleri
     Dim opr1 As New operator1
     Dim ddl_deg As Integer
     Dim id As Integer

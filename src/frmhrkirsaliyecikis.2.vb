@@ -60,7 +60,7 @@ Partial Public Class frmhrkirsaliyecikis
             If txt_int_irsaliye_id.Text = -1 Then
                 lbluyari.Text = ""
                 Dim Komut As New SqlCommand
-                Komut.Connection = _database.bag()
+                Komut.Connection = _database.CreateConnection()
                 ' "set dateformat dmy" makes SQL Server read the date text as day-month-year.
                 ' Without it, a date such as 03/04 could be stored with day and month swapped.
                 Komut.CommandText = "set dateformat dmy insert into tbl_irsaliye(irsaliyeno,durumu,irsaliyetarihi,irsaliyesaati,vadetarihi,depocikis_id,cari_id,aciklama,irsaliyeislemturu_id,toplammiktar,toplamtutar,toplamiskonto,toplamaratoplam,toplamkdvtutari,geneltoplam) 
@@ -89,7 +89,7 @@ Partial Public Class frmhrkirsaliyecikis
             Else
                 lbluyari.Text = ""
                 Dim Komut As New SqlCommand
-                Komut.Connection = _database.bag()
+                Komut.Connection = _database.CreateConnection()
                 Komut.CommandText = "set dateformat dmy update tbl_irsaliye set irsaliyeno=@irsaliyeno,irsaliyetarihi=@irsaliyetarihi,irsaliyesaati=@irsaliyesaati,vadetarihi=@vadetarihi,depocikis_id=@depocikis_id,cari_id=@cari_id,aciklama=@aciklama,
                 irsaliyeislemturu_id=@irsaliyeislemturu_id,toplammiktar=@toplammiktar,toplamtutar=@toplamtutar,toplamiskonto=@toplamiskonto,toplamaratoplam=@toplamaratoplam,toplamkdvtutari=@toplamkdvtutari,geneltoplam=@geneltoplam where irsaliye_id=@irsaliye_id"
                 Komut.Parameters.Add("@irsaliye_id", SqlDbType.Int).Value = txt_int_irsaliye_id.Text

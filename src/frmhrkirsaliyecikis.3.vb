@@ -11,7 +11,7 @@ Partial Public Class frmhrkirsaliyecikis
             If txt_int_stokhareket_id.Text = -1 Then
                 Dim komut4 As New SqlCommand
 
-                komut4.Connection = _database.bag()
+                komut4.Connection = _database.CreateConnection()
 
 
                 komut4.CommandText = "insert into tbl_stokhareket(stok_id,depocikis_id,miktar,birimfiyat,hareket_id,tutar,irsaliye_id,kdvdahilharic_id,kdvorani,indirimorani,kdvtutari,indirimtutari,aratoplamtutari,geneltutar) values 
@@ -53,7 +53,7 @@ Partial Public Class frmhrkirsaliyecikis
 
                 Dim komut3 As New SqlCommand
 
-                komut3.Connection = _database.bag()
+                komut3.Connection = _database.CreateConnection()
 
                 komut3.CommandText = "set dateformat dmy update tbl_stokhareket set stok_id=@stok_id,depocikis_id=@depocikis_id,miktar=@miktar,birimfiyat=@birimfiyat,hareket_id=@hareket_id,tutar=@tutar,irsaliye_id=@irsaliye_id,kdvdahilharic_id=@kdvdahilharic_id,kdvorani=@kdvorani,
                 indirimorani=@indirimorani,kdvtutari=@kdvtutari,indirimtutari=@indirimtutari,aratoplamtutari=@aratoplamtutari,geneltutar=@geneltutar where stokhareket_id=@stokhareket_id "
@@ -94,7 +94,7 @@ Partial Public Class frmhrkirsaliyecikis
             lbluyari.Text = ""
             Dim komut2 As New SqlCommand
 
-            komut2.Connection = _database.bag()
+            komut2.Connection = _database.CreateConnection()
 
             komut2.CommandText = "delete from tbl_stokhareket where stokhareket_id=@stokhareket_id"
 

@@ -172,7 +172,7 @@ Partial Public Class frmhrkirsaliyecikis
             ' the grid row. It runs after the invoice form is filled, and each statement opens and
             ' closes the connection itself with no transaction. If a later step throws, the note
             ' stays marked F.
-            cmd.Connection = _database.bag : cmd.CommandText = "set dateformat dmy update tbl_irsaliye set durumu=@durumu where irsaliye_id=@irsaliye_id"
+            cmd.Connection = _database.CreateConnection() : cmd.CommandText = "set dateformat dmy update tbl_irsaliye set durumu=@durumu where irsaliye_id=@irsaliye_id"
             ' The parameter value is taken from the text box, so the text must be set to F before
             ' the parameter is added.
             txt_nva_durumu.Text = "F"
@@ -190,7 +190,7 @@ Partial Public Class frmhrkirsaliyecikis
                     siparis_id = dr("siparis_id")
                     ' cmd still holds @durumu and @irsaliye_id from the first update. This
                     ' statement refers only to @durumu1 and the integer siparis_id.
-                    cmd.Connection = _database.bag : cmd.CommandText = "set dateformat dmy update tbl_siparisbaslik set durumu=@durumu1 where siparisbaslik_id=" & siparis_id
+                    cmd.Connection = _database.CreateConnection() : cmd.CommandText = "set dateformat dmy update tbl_siparisbaslik set durumu=@durumu1 where siparisbaslik_id=" & siparis_id
                     txt_nva_durumu.Text = "F"
                     cmd.Parameters.Add("@durumu1", SqlDbType.NVarChar).Value = Me.txt_nva_durumu.Text
                     cmd.Connection.Open() : cmd.ExecuteNonQuery() : cmd.Connection.Close()
@@ -212,7 +212,7 @@ Partial Public Class frmhrkirsaliyecikis
         Try
             lbluyari.Text = ""
             Dim cmd As New SqlCommand
-            cmd.Connection = _database.bag : cmd.CommandText = "set dateformat dmy update tbl_irsaliye set irsaliyeno=@irsaliyeno,irsaliyetarihi=@irsaliyetarihi,irsaliyesaati=@irsaliyesaati,vadetarihi=@vadetarihi,depocikis_id=@depocikis_id,cari_id=@cari_id,aciklama=@aciklama,
+            cmd.Connection = _database.CreateConnection() : cmd.CommandText = "set dateformat dmy update tbl_irsaliye set irsaliyeno=@irsaliyeno,irsaliyetarihi=@irsaliyetarihi,irsaliyesaati=@irsaliyesaati,vadetarihi=@vadetarihi,depocikis_id=@depocikis_id,cari_id=@cari_id,aciklama=@aciklama,
                 irsaliyeislemturu_id=@irsaliyeislemturu_id,toplammiktar=@toplammiktar,toplamtutar=@toplamtutar,toplamiskonto=@toplamiskonto,toplamaratoplam=@toplamaratoplam,toplamkdvtutari=@toplamkdvtutari,geneltoplam=@geneltoplam,
                 odeme_id=@odeme_id where irsaliye_id=@irsaliye_id"
             ' Values go in as text and are converted to the declared SQL types at execute time.

@@ -106,7 +106,7 @@ Partial Class frmhrkirsaliyecikis
         Me.pnl_tbl_malzemehareketdetay = New System.Windows.Forms.Panel()
         Me.Button2 = New System.Windows.Forms.Button()
         Me.Label11 = New System.Windows.Forms.Label()
-        Me.NewButton = New System.Windows.Forms.Button()
+        Me.btnyeni = New System.Windows.Forms.Button()
         Me.btnstokcikar = New System.Windows.Forms.Button()
         Me.txt_nva_stokadi = New System.Windows.Forms.TextBox()
         Me.MessageLabel = New System.Windows.Forms.Label()
@@ -1051,7 +1051,7 @@ Partial Class frmhrkirsaliyecikis
         Me.pnl_tbl_malzemehareketdetay.Controls.Add(Me.txt_int_miktar)
         Me.pnl_tbl_malzemehareketdetay.Controls.Add(Me.btnmalzemekartiac)
         Me.pnl_tbl_malzemehareketdetay.Controls.Add(Me.Label11)
-        Me.pnl_tbl_malzemehareketdetay.Controls.Add(Me.NewButton)
+        Me.pnl_tbl_malzemehareketdetay.Controls.Add(Me.btnyeni)
         Me.pnl_tbl_malzemehareketdetay.Controls.Add(Me.btnstokcikar)
         Me.pnl_tbl_malzemehareketdetay.Controls.Add(Me.btnfisliste)
         Me.pnl_tbl_malzemehareketdetay.Controls.Add(Me.btnstokekle)
@@ -1089,17 +1089,17 @@ Partial Class frmhrkirsaliyecikis
         Me.Label11.TabIndex = 138
         Me.Label11.Text = "Barkod:"
         '
-        'NewButton
+        'btnyeni
         '
-        Me.NewButton.Image = CType(resources.GetObject("btnyeni.Image"), System.Drawing.Image)
-        Me.NewButton.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.NewButton.Location = New System.Drawing.Point(299, 146)
-        Me.NewButton.Name = "NewButton"
-        Me.NewButton.Size = New System.Drawing.Size(65, 28)
-        Me.NewButton.TabIndex = 134
-        Me.NewButton.Text = "&Yeni Fiş"
-        Me.NewButton.TextAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.NewButton.UseVisualStyleBackColor = True
+        Me.btnyeni.Image = CType(resources.GetObject("btnyeni.Image"), System.Drawing.Image)
+        Me.btnyeni.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.btnyeni.Location = New System.Drawing.Point(299, 146)
+        Me.btnyeni.Name = "btnyeni"
+        Me.btnyeni.Size = New System.Drawing.Size(65, 28)
+        Me.btnyeni.TabIndex = 134
+        Me.btnyeni.Text = "&Yeni Fiş"
+        Me.btnyeni.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.btnyeni.UseVisualStyleBackColor = True
         '
         'btnstokcikar
         '

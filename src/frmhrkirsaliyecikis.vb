@@ -34,7 +34,7 @@ Partial Public Class frmhrkirsaliyecikis
     Friend WithEvents Label26 As Label
     Friend WithEvents pnl_tbl_malzemehareketdetay As Panel
     Friend WithEvents Label11 As Label
-    Friend WithEvents NewButton As Button
+    Friend WithEvents btnyeni As Button
     Friend WithEvents btnstokcikar As Button
     Friend WithEvents txt_nva_stokadi As TextBox
     Friend WithEvents Label1 As Label
@@ -50,8 +50,8 @@ Partial Public Class frmhrkirsaliyecikis
     ''' Fields declared with Dim in a class are Private and live as long as the form, so a value
     ''' left by one event handler is still there for the next one unless it is reset.
     ''' </summary>
-    Dim _currentOperator As operator1
-    Dim _database As veritabani
+    Dim _currentOperator As New operator1
+    Dim _database As New veritabani
     ''' <summary>
     ''' In a Dim with several names the As clause applies to every name, so dt and dtcari are both
     ''' DataTable, and the same holds for the lines below.

@@ -38,7 +38,7 @@ Partial Class rpfaturaliste
         Me.Label17 = New System.Windows.Forms.Label()
         Me.msk_dat_sontarih = New System.Windows.Forms.MaskedTextBox()
         Me.btnsontarihsec = New System.Windows.Forms.Button()
-        Me.StartDateMaskedBox = New System.Windows.Forms.MaskedTextBox()
+        Me.msk_dat_ilktarih = New System.Windows.Forms.MaskedTextBox()
         Me.StartDateButton = New System.Windows.Forms.Button()
         Me.Label14 = New System.Windows.Forms.Label()
         Me.btnara = New System.Windows.Forms.Button()
@@ -201,15 +201,15 @@ Partial Class rpfaturaliste
         Me.btnsontarihsec.TabIndex = 138
         Me.btnsontarihsec.UseVisualStyleBackColor = True
         '
-        'StartDateMaskedBox
+        'msk_dat_ilktarih
         '
-        Me.StartDateMaskedBox.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
-        Me.StartDateMaskedBox.Location = New System.Drawing.Point(96, 78)
-        Me.StartDateMaskedBox.Mask = "00/00/0000"
-        Me.StartDateMaskedBox.Name = "StartDateMaskedBox"
-        Me.StartDateMaskedBox.Size = New System.Drawing.Size(69, 20)
-        Me.StartDateMaskedBox.TabIndex = 133
-        Me.StartDateMaskedBox.ValidatingType = GetType(Date)
+        Me.msk_dat_ilktarih.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.msk_dat_ilktarih.Location = New System.Drawing.Point(96, 78)
+        Me.msk_dat_ilktarih.Mask = "00/00/0000"
+        Me.msk_dat_ilktarih.Name = "msk_dat_ilktarih"
+        Me.msk_dat_ilktarih.Size = New System.Drawing.Size(69, 20)
+        Me.msk_dat_ilktarih.TabIndex = 133
+        Me.msk_dat_ilktarih.ValidatingType = GetType(Date)
         '
         'StartDateButton
         '
@@ -326,7 +326,7 @@ Partial Class rpfaturaliste
         Me.pnl_tbl_malzemehareketdetay.Controls.Add(Me.Label17)
         Me.pnl_tbl_malzemehareketdetay.Controls.Add(Me.msk_dat_sontarih)
         Me.pnl_tbl_malzemehareketdetay.Controls.Add(Me.btnsontarihsec)
-        Me.pnl_tbl_malzemehareketdetay.Controls.Add(Me.StartDateMaskedBox)
+        Me.pnl_tbl_malzemehareketdetay.Controls.Add(Me.msk_dat_ilktarih)
         Me.pnl_tbl_malzemehareketdetay.Controls.Add(Me.StartDateButton)
         Me.pnl_tbl_malzemehareketdetay.Controls.Add(Me.Label14)
         Me.pnl_tbl_malzemehareketdetay.Controls.Add(Me.btnara)
@@ -404,7 +404,7 @@ Partial Class rpfaturaliste
     Friend WithEvents Label17 As Label
     Friend WithEvents msk_dat_sontarih As MaskedTextBox
     Friend WithEvents btnsontarihsec As Button
-    Friend WithEvents StartDateMaskedBox As MaskedTextBox
+    Friend WithEvents msk_dat_ilktarih As MaskedTextBox
     Friend WithEvents StartDateButton As Button
     Friend WithEvents Label14 As Label
     Friend WithEvents btnara As Button

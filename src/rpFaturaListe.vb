@@ -70,7 +70,7 @@ Public Class rpfaturaliste
     Private Sub btnyeni_Click(sender As Object, e As EventArgs) Handles NewButton.Click
         ddl_int_depo_id.SelectedValue = 0
         ddl_int_faturaislemturu_id.SelectedValue = 0
-        StartDateMaskedBox.Text = "  .  ."
+        msk_dat_ilktarih.Text = "  .  ."
         msk_dat_sontarih.Text = "  .  ."
         txt_int_cari_id.Text = ""
         txt_nva_carikodu.Text = ""
@@ -115,17 +115,17 @@ Public Class rpfaturaliste
                 sql = sql & " and cariadi like '" & sqlmetin(txt_nva_cariadi.Text) & str & "'"
             End If
 
-            If Not StartDateMaskedBox.Text = "  .  ." And msk_dat_sontarih.Text = "  .  ." Then
-                sql = sql & " and faturatarihi='" & StartDateMaskedBox.Text & "' "
+            If Not msk_dat_ilktarih.Text = "  .  ." And msk_dat_sontarih.Text = "  .  ." Then
+                sql = sql & " and faturatarihi='" & msk_dat_ilktarih.Text & "' "
             End If
-            If StartDateMaskedBox.Text = "  .  ." And Not msk_dat_sontarih.Text = "  .  ." Then
+            If msk_dat_ilktarih.Text = "  .  ." And Not msk_dat_sontarih.Text = "  .  ." Then
                 sql = sql & " and faturatarihi  between '" & "01.01.1900" & "' and  '" & msk_dat_sontarih.Text & "' "
             End If
-            If StartDateMaskedBox.Text = "  .  ." And msk_dat_sontarih.Text = "  .  ." Then
+            If msk_dat_ilktarih.Text = "  .  ." And msk_dat_sontarih.Text = "  .  ." Then
                 sql = " and 1=1 " & sql
             End If
-            If Not StartDateMaskedBox.Text = "  .  ." And Not msk_dat_sontarih.Text = "  .  ." Then
-                sql = " and faturatarihi>='" & StartDateMaskedBox.Text & "' and faturatarihi<='" & msk_dat_sontarih.Text & "'" & sql
+            If Not msk_dat_ilktarih.Text = "  .  ." And Not msk_dat_sontarih.Text = "  .  ." Then
+                sql = " and faturatarihi>='" & msk_dat_ilktarih.Text & "' and faturatarihi<='" & msk_dat_sontarih.Text & "'" & sql
             End If
 
             sql = "set dateformat dmy select faturatarihi,faturano,faturaislemturu,cariadi,toplamtutar,toplamkdvtutari,geneltoplam from view_fatura where 1=1" & sql & " order by faturatarihi desc,faturasaati desc"
@@ -136,24 +136,24 @@ Public Class rpfaturaliste
     Public Function depotarihsql()
 
         sql = ""
-        If Not StartDateMaskedBox.Text = "  .  ." And Not msk_dat_sontarih.Text = "  .  ." Then
-            sql = sql & " and view_fatura.faturatarihi  between '" & StartDateMaskedBox.Text & "' and  '" & msk_dat_sontarih.Text & "'"
+        If Not msk_dat_ilktarih.Text = "  .  ." And Not msk_dat_sontarih.Text = "  .  ." Then
+            sql = sql & " and view_fatura.faturatarihi  between '" & msk_dat_ilktarih.Text & "' and  '" & msk_dat_sontarih.Text & "'"
         End If
-        If Not StartDateMaskedBox.Text = "  .  ." And msk_dat_sontarih.Text = "  .  ." Then
-            sql = sql & " and view_fatura.faturatarihi='" & StartDateMaskedBox.Text & "' "
+        If Not msk_dat_ilktarih.Text = "  .  ." And msk_dat_sontarih.Text = "  .  ." Then
+            sql = sql & " and view_fatura.faturatarihi='" & msk_dat_ilktarih.Text & "' "
         End If
-        If StartDateMaskedBox.Text = "  .  ." And Not msk_dat_sontarih.Text = "  .  ." Then
+        If msk_dat_ilktarih.Text = "  .  ." And Not msk_dat_sontarih.Text = "  .  ." Then
             sql = sql & " and view_fatura.faturatarihi between '" & "01.01.1900" & "' and  '" & msk_dat_sontarih.Text & "'"
         End If
 
-        If StartDateMaskedBox.Text = "  .  ." And msk_dat_sontarih.Text = "  .  ." Then
+        If msk_dat_ilktarih.Text = "  .  ." And msk_dat_sontarih.Text = "  .  ." Then
             sql = "faturatarihi='TÜM TARİHLER' from view_fatura where 1=1 " & sql
-        ElseIf Not StartDateMaskedBox.Text = "  .  ." And msk_dat_sontarih.Text = "  .  ." Then
+        ElseIf Not msk_dat_ilktarih.Text = "  .  ." And msk_dat_sontarih.Text = "  .  ." Then
             sql = "faturatarihi  from view_fatura where 1=1 " & sql
-        ElseIf StartDateMaskedBox.Text = "  .  ." And Not msk_dat_sontarih.Text = "  .  ." Then
-            sql = "faturatarihi= '" & StartDateMaskedBox.Text & " - " & msk_dat_sontarih.Text & "'  from view_fatura where 1=1 " & sql
-        ElseIf Not StartDateMaskedBox.Text = "  .  ." And Not msk_dat_sontarih.Text = "  .  ." Then
-            sql = "faturatarihi='" & StartDateMaskedBox.Text & " - " & msk_dat_sontarih.Text & "' from view_fatura where 1=1 " & sql
+        ElseIf msk_dat_ilktarih.Text = "  .  ." And Not msk_dat_sontarih.Text = "  .  ." Then
+            sql = "faturatarihi= '" & msk_dat_ilktarih.Text & " - " & msk_dat_sontarih.Text & "'  from view_fatura where 1=1 " & sql
+        ElseIf Not msk_dat_ilktarih.Text = "  .  ." And Not msk_dat_sontarih.Text = "  .  ." Then
+            sql = "faturatarihi='" & msk_dat_ilktarih.Text & " - " & msk_dat_sontarih.Text & "' from view_fatura where 1=1 " & sql
         End If
 
         If ddl_int_depo_id.Text = "" Then
@@ -190,17 +190,17 @@ Public Class rpfaturaliste
                 sql = sql & " and cariadi like '" & sqlmetin(txt_nva_cariadi.Text) & str & "'"
             End If
 
-            If Not StartDateMaskedBox.Text = "  .  ." And msk_dat_sontarih.Text = "  .  ." Then
-                sql = sql & " and faturatarihi='" & StartDateMaskedBox.Text & "' "
+            If Not msk_dat_ilktarih.Text = "  .  ." And msk_dat_sontarih.Text = "  .  ." Then
+                sql = sql & " and faturatarihi='" & msk_dat_ilktarih.Text & "' "
             End If
-            If StartDateMaskedBox.Text = "  .  ." And Not msk_dat_sontarih.Text = "  .  ." Then
+            If msk_dat_ilktarih.Text = "  .  ." And Not msk_dat_sontarih.Text = "  .  ." Then
                 sql = sql & " and faturatarihi  between '" & "01.01.1900" & "' and  '" & msk_dat_sontarih.Text & "' "
             End If
-            If StartDateMaskedBox.Text = "  .  ." And msk_dat_sontarih.Text = "  .  ." Then
+            If msk_dat_ilktarih.Text = "  .  ." And msk_dat_sontarih.Text = "  .  ." Then
                 sql = " and 1=1 " & sql
             End If
-            If Not StartDateMaskedBox.Text = "  .  ." And Not msk_dat_sontarih.Text = "  .  ." Then
-                sql = " and faturatarihi>='" & StartDateMaskedBox.Text & "' and faturatarihi<='" & msk_dat_sontarih.Text & "'" & sql
+            If Not msk_dat_ilktarih.Text = "  .  ." And Not msk_dat_sontarih.Text = "  .  ." Then
+                sql = " and faturatarihi>='" & msk_dat_ilktarih.Text & "' and faturatarihi<='" & msk_dat_sontarih.Text & "'" & sql
             End If
 
             sql = "set dateformat dmy select sum(geneltoplam) As FaturaToplami from view_fatura where 1=1" & sql

@@ -35,7 +35,7 @@ Partial Class rpaylikalissatis
         Me.Label17 = New System.Windows.Forms.Label()
         Me.msk_dat_sontarih = New System.Windows.Forms.MaskedTextBox()
         Me.btnsontarihsec = New System.Windows.Forms.Button()
-        Me.StartDateBox = New System.Windows.Forms.MaskedTextBox()
+        Me.msk_dat_ilktarih = New System.Windows.Forms.MaskedTextBox()
         Me.SelectStartDateButton = New System.Windows.Forms.Button()
         Me.Label14 = New System.Windows.Forms.Label()
         Me.lbldtyid = New System.Windows.Forms.Label()
@@ -171,15 +171,15 @@ Partial Class rpaylikalissatis
         Me.btnsontarihsec.TabIndex = 138
         Me.btnsontarihsec.UseVisualStyleBackColor = True
         '
-        'StartDateBox
+        'msk_dat_ilktarih
         '
-        Me.StartDateBox.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
-        Me.StartDateBox.Location = New System.Drawing.Point(98, 84)
-        Me.StartDateBox.Mask = "00/00/0000"
-        Me.StartDateBox.Name = "StartDateBox"
-        Me.StartDateBox.Size = New System.Drawing.Size(69, 20)
-        Me.StartDateBox.TabIndex = 133
-        Me.StartDateBox.ValidatingType = GetType(Date)
+        Me.msk_dat_ilktarih.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.msk_dat_ilktarih.Location = New System.Drawing.Point(98, 84)
+        Me.msk_dat_ilktarih.Mask = "00/00/0000"
+        Me.msk_dat_ilktarih.Name = "msk_dat_ilktarih"
+        Me.msk_dat_ilktarih.Size = New System.Drawing.Size(69, 20)
+        Me.msk_dat_ilktarih.TabIndex = 133
+        Me.msk_dat_ilktarih.ValidatingType = GetType(Date)
         '
         'SelectStartDateButton
         '
@@ -280,7 +280,7 @@ Partial Class rpaylikalissatis
         Me.pnl_tbl_malzemehareketdetay.Controls.Add(Me.Label17)
         Me.pnl_tbl_malzemehareketdetay.Controls.Add(Me.msk_dat_sontarih)
         Me.pnl_tbl_malzemehareketdetay.Controls.Add(Me.btnsontarihsec)
-        Me.pnl_tbl_malzemehareketdetay.Controls.Add(Me.StartDateBox)
+        Me.pnl_tbl_malzemehareketdetay.Controls.Add(Me.msk_dat_ilktarih)
         Me.pnl_tbl_malzemehareketdetay.Controls.Add(Me.SelectStartDateButton)
         Me.pnl_tbl_malzemehareketdetay.Controls.Add(Me.Label14)
         Me.pnl_tbl_malzemehareketdetay.Controls.Add(Me.lbldtyid)
@@ -423,7 +423,7 @@ Partial Class rpaylikalissatis
     Friend WithEvents Label17 As System.Windows.Forms.Label
     Friend WithEvents msk_dat_sontarih As System.Windows.Forms.MaskedTextBox
     Friend WithEvents btnsontarihsec As System.Windows.Forms.Button
-    Friend WithEvents StartDateBox As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents msk_dat_ilktarih As System.Windows.Forms.MaskedTextBox
     Friend WithEvents SelectStartDateButton As System.Windows.Forms.Button
     Friend WithEvents Label14 As System.Windows.Forms.Label
     Friend WithEvents lbldtyid As System.Windows.Forms.Label

@@ -130,20 +130,20 @@ Public Class rpaylikalissatis
 
             ' "  .  ." is taken as an empty date box. With only a start date, only that exact day
             ' matches.
-            If StartDateBox.Text <> "  .  ." And msk_dat_sontarih.Text = "  .  ." Then
-                sql = sql & " and view_fatura.faturatarihi='" & StartDateBox.Text & "' "
+            If msk_dat_ilktarih.Text <> "  .  ." And msk_dat_sontarih.Text = "  .  ." Then
+                sql = sql & " and view_fatura.faturatarihi='" & msk_dat_ilktarih.Text & "' "
             End If
             ' With only an end date, the range runs from 01.01.1900 up to that day.
-            If StartDateBox.Text = "  .  ." And msk_dat_sontarih.Text <> "  .  ." Then
+            If msk_dat_ilktarih.Text = "  .  ." And msk_dat_sontarih.Text <> "  .  ." Then
                 sql = sql & " and view_fatura.faturatarihi  between '01.01.1900' and  '" & msk_dat_sontarih.Text & "' "
             End If
-            If StartDateBox.Text = "  .  ." And msk_dat_sontarih.Text = "  .  ." Then
+            If msk_dat_ilktarih.Text = "  .  ." And msk_dat_sontarih.Text = "  .  ." Then
                 sql = sql & " and 1=1 "
             End If
             ' With both dates set, the range includes both ends. Every case is further limited by
             ' the month cutoff above.
-            If StartDateBox.Text <> "  .  ." And msk_dat_sontarih.Text <> "  .  ." Then
-                sql = sql & " and view_fatura.faturatarihi>='" & StartDateBox.Text & "' and view_fatura.faturatarihi<='" & msk_dat_sontarih.Text & "'"
+            If msk_dat_ilktarih.Text <> "  .  ." And msk_dat_sontarih.Text <> "  .  ." Then
+                sql = sql & " and view_fatura.faturatarihi>='" & msk_dat_ilktarih.Text & "' and view_fatura.faturatarihi<='" & msk_dat_sontarih.Text & "'"
             End If
 
             ' Only the month name is grouped, so the same month of different years sums into one
@@ -210,7 +210,7 @@ Public Class rpaylikalissatis
         ddl_int_depo_id.SelectedValue = 0
         ddl_int_faturaislemturu_id.SelectedValue = 0
         ' Restores the empty-box text that sorgula treats as no date filter.
-        StartDateBox.Text = "  .  ."
+        msk_dat_ilktarih.Text = "  .  ."
         msk_dat_sontarih.Text = "  .  ."
         txt_int_cari_id.Text = ""
         txt_nva_carikodu.Text = ""

@@ -32,7 +32,7 @@ Partial Class rpkasadurum
         Me.bakiye = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.msk_dat_sontarih = New System.Windows.Forms.MaskedTextBox()
         Me.btnsontarihsec = New System.Windows.Forms.Button()
-        Me.StartDateBox = New System.Windows.Forms.MaskedTextBox()
+        Me.msk_dat_ilktarih = New System.Windows.Forms.MaskedTextBox()
         Me.StartDatePickButton = New System.Windows.Forms.Button()
         Me.Label14 = New System.Windows.Forms.Label()
         CType(Me.dgv_view_stokhareket, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -128,15 +128,15 @@ Partial Class rpkasadurum
         Me.btnsontarihsec.TabIndex = 176
         Me.btnsontarihsec.UseVisualStyleBackColor = True
         '
-        'StartDateBox
+        'msk_dat_ilktarih
         '
-        Me.StartDateBox.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
-        Me.StartDateBox.Location = New System.Drawing.Point(95, 3)
-        Me.StartDateBox.Mask = "00/00/0000"
-        Me.StartDateBox.Name = "StartDateBox"
-        Me.StartDateBox.Size = New System.Drawing.Size(69, 20)
-        Me.StartDateBox.TabIndex = 172
-        Me.StartDateBox.ValidatingType = GetType(Date)
+        Me.msk_dat_ilktarih.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.msk_dat_ilktarih.Location = New System.Drawing.Point(95, 3)
+        Me.msk_dat_ilktarih.Mask = "00/00/0000"
+        Me.msk_dat_ilktarih.Name = "msk_dat_ilktarih"
+        Me.msk_dat_ilktarih.Size = New System.Drawing.Size(69, 20)
+        Me.msk_dat_ilktarih.TabIndex = 172
+        Me.msk_dat_ilktarih.ValidatingType = GetType(Date)
         '
         'StartDatePickButton
         '
@@ -171,7 +171,7 @@ Partial Class rpkasadurum
         Me.Controls.Add(Me.dgv_view_stokhareket)
         Me.Controls.Add(Me.msk_dat_sontarih)
         Me.Controls.Add(Me.btnsontarihsec)
-        Me.Controls.Add(Me.StartDateBox)
+        Me.Controls.Add(Me.msk_dat_ilktarih)
         Me.Controls.Add(Me.StartDatePickButton)
         Me.Controls.Add(Me.Label14)
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
@@ -191,7 +191,7 @@ Partial Class rpkasadurum
     Friend WithEvents dgv_view_stokhareket As System.Windows.Forms.DataGridView
     Friend WithEvents msk_dat_sontarih As System.Windows.Forms.MaskedTextBox
     Friend WithEvents btnsontarihsec As System.Windows.Forms.Button
-    Friend WithEvents StartDateBox As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents msk_dat_ilktarih As System.Windows.Forms.MaskedTextBox
     Friend WithEvents StartDatePickButton As System.Windows.Forms.Button
     Friend WithEvents Label14 As System.Windows.Forms.Label
     Friend WithEvents CashboxNameColumn As System.Windows.Forms.DataGridViewTextBoxColumn

@@ -48,7 +48,7 @@ Public Class rpkasadurum
 
     End Sub
     Private Sub btnyeni_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewButton.Click
-        StartDateBox.Text = "  .  ."
+        msk_dat_ilktarih.Text = "  .  ."
         msk_dat_sontarih.Text = "  .  ."
     End Sub
     Function sorgula()
@@ -64,25 +64,25 @@ Public Class rpkasadurum
             ' Every branch compares against "  .  .", the text the boxes hold when no date is
             ' typed; the reset button writes the same text back. The four conditions cover each
             ' empty/filled pair, so exactly one applies.
-            If StartDateBox.Text <> "  .  ." And msk_dat_sontarih.Text = "  .  ." Then
+            If msk_dat_ilktarih.Text <> "  .  ." And msk_dat_sontarih.Text = "  .  ." Then
                 ' With only a start date, the filter matches that single day, not the range from
                 ' that day onward.
-                sql = sql & " and view_kasabakiye.makbuztarihi='" & StartDateBox.Text & "' "
+                sql = sql & " and view_kasabakiye.makbuztarihi='" & msk_dat_ilktarih.Text & "' "
             End If
 
-            If StartDateBox.Text = "  .  ." And msk_dat_sontarih.Text <> "  .  ." Then
+            If msk_dat_ilktarih.Text = "  .  ." And msk_dat_sontarih.Text <> "  .  ." Then
                 ' With only an end date, the range runs from 01.01.1900 up to and including the
                 ' end date.
                 sql = sql & " and view_kasabakiye.makbuztarihi between '01.01.1900' and  '" & msk_dat_sontarih.Text & "' "
             End If
 
-            If StartDateBox.Text = "  .  ." And msk_dat_sontarih.Text = "  .  ." Then
+            If msk_dat_ilktarih.Text = "  .  ." And msk_dat_sontarih.Text = "  .  ." Then
                 sql = sql & " and 1=1 "
             End If
 
-            If StartDateBox.Text <> "  .  ." And msk_dat_sontarih.Text <> "  .  ." Then
+            If msk_dat_ilktarih.Text <> "  .  ." And msk_dat_sontarih.Text <> "  .  ." Then
                 ' With both dates, both bounds are inclusive.
-                sql = sql & " and view_kasabakiye.makbuztarihi>='" & StartDateBox.Text & "' and view_kasabakiye.makbuztarihi<='" & msk_dat_sontarih.Text & "'"
+                sql = sql & " and view_kasabakiye.makbuztarihi>='" & msk_dat_ilktarih.Text & "' and view_kasabakiye.makbuztarihi<='" & msk_dat_sontarih.Text & "'"
             End If
             sql = sql & " group by kasaadi "
             Return sql
@@ -135,27 +135,27 @@ Public Class rpkasadurum
     Function depotarihsql()
         sql = ""
 
-        If StartDateBox.Text <> "  .  ." And msk_dat_sontarih.Text <> "  .  ." Then
-            sql = sql & " And view_kasabakiye.makbuztarihi " & " between '" & StartDateBox.Text & "' and  '" & msk_dat_sontarih.Text & "'"
+        If msk_dat_ilktarih.Text <> "  .  ." And msk_dat_sontarih.Text <> "  .  ." Then
+            sql = sql & " And view_kasabakiye.makbuztarihi " & " between '" & msk_dat_ilktarih.Text & "' and  '" & msk_dat_sontarih.Text & "'"
         End If
-        If StartDateBox.Text <> "  .  ." And msk_dat_sontarih.Text = "  .  ." Then
-            sql = sql & " and view_kasabakiye.makbuztarihi='" & StartDateBox.Text & "' "
+        If msk_dat_ilktarih.Text <> "  .  ." And msk_dat_sontarih.Text = "  .  ." Then
+            sql = sql & " and view_kasabakiye.makbuztarihi='" & msk_dat_ilktarih.Text & "' "
         End If
-        If StartDateBox.Text = "  .  ." And msk_dat_sontarih.Text <> "  .  ." Then
+        If msk_dat_ilktarih.Text = "  .  ." And msk_dat_sontarih.Text <> "  .  ." Then
             sql = sql & " and view_kasabakiye.makbuztarihi between '01.01.1900' and  '" & msk_dat_sontarih.Text & "'"
         End If
 
-        If StartDateBox.Text = "  .  ." And msk_dat_sontarih.Text = "  .  ." Then
+        If msk_dat_ilktarih.Text = "  .  ." And msk_dat_sontarih.Text = "  .  ." Then
 
             ' With no dates, the label column is a constant text instead of a range, and no filter
             ' is appended.
             sql = "makbuztarihi='TÜM TARİHLER' from view_kasabakiye where 1=1 " & sql
-        ElseIf StartDateBox.Text <> "  .  ." And msk_dat_sontarih.Text = "  .  ." Then
+        ElseIf msk_dat_ilktarih.Text <> "  .  ." And msk_dat_sontarih.Text = "  .  ." Then
             sql = "makbuztarihi " & " from view_kasabakiye where 1=1 " & sql
-        ElseIf StartDateBox.Text = "  .  ." And msk_dat_sontarih.Text <> "  .  ." Then
-            sql = "makbuztarihi= '" & StartDateBox.Text & " - " & msk_dat_sontarih.Text & "' " & " from view_kasabakiye where 1=1 " & sql
-        ElseIf StartDateBox.Text <> "  .  ." And msk_dat_sontarih.Text <> "  .  ." Then
-            sql = "makbuztarihi='" & StartDateBox.Text & " - " & msk_dat_sontarih.Text & "'" & " from view_kasabakiye where 1=1 " & sql
+        ElseIf msk_dat_ilktarih.Text = "  .  ." And msk_dat_sontarih.Text <> "  .  ." Then
+            sql = "makbuztarihi= '" & msk_dat_ilktarih.Text & " - " & msk_dat_sontarih.Text & "' " & " from view_kasabakiye where 1=1 " & sql
+        ElseIf msk_dat_ilktarih.Text <> "  .  ." And msk_dat_sontarih.Text <> "  .  ." Then
+            sql = "makbuztarihi='" & msk_dat_ilktarih.Text & " - " & msk_dat_sontarih.Text & "'" & " from view_kasabakiye where 1=1 " & sql
         End If
         sql = "set dateformat dmy select  " & sql
         Return sql

@@ -27,7 +27,7 @@ Partial Class rpstokdurum
         Me.Label17 = New System.Windows.Forms.Label()
         Me.msk_dat_sontarih = New System.Windows.Forms.MaskedTextBox()
         Me.btnsontarihsec = New System.Windows.Forms.Button()
-        Me.StartDateBox = New System.Windows.Forms.MaskedTextBox()
+        Me.msk_dat_ilktarih = New System.Windows.Forms.MaskedTextBox()
         Me.StartDateButton = New System.Windows.Forms.Button()
         Me.Label14 = New System.Windows.Forms.Label()
         Me.dgv_view_stokhareket = New System.Windows.Forms.DataGridView()
@@ -90,15 +90,15 @@ Partial Class rpstokdurum
         Me.btnsontarihsec.TabIndex = 149
         Me.btnsontarihsec.UseVisualStyleBackColor = True
         '
-        'StartDateBox
+        'msk_dat_ilktarih
         '
-        Me.StartDateBox.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
-        Me.StartDateBox.Location = New System.Drawing.Point(85, 12)
-        Me.StartDateBox.Mask = "00/00/0000"
-        Me.StartDateBox.Name = "StartDateBox"
-        Me.StartDateBox.Size = New System.Drawing.Size(69, 20)
-        Me.StartDateBox.TabIndex = 145
-        Me.StartDateBox.ValidatingType = GetType(Date)
+        Me.msk_dat_ilktarih.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.msk_dat_ilktarih.Location = New System.Drawing.Point(85, 12)
+        Me.msk_dat_ilktarih.Mask = "00/00/0000"
+        Me.msk_dat_ilktarih.Name = "msk_dat_ilktarih"
+        Me.msk_dat_ilktarih.Size = New System.Drawing.Size(69, 20)
+        Me.msk_dat_ilktarih.TabIndex = 145
+        Me.msk_dat_ilktarih.ValidatingType = GetType(Date)
         '
         'StartDateButton
         '
@@ -282,7 +282,7 @@ Partial Class rpstokdurum
         Me.Controls.Add(Me.Label17)
         Me.Controls.Add(Me.msk_dat_sontarih)
         Me.Controls.Add(Me.btnsontarihsec)
-        Me.Controls.Add(Me.StartDateBox)
+        Me.Controls.Add(Me.msk_dat_ilktarih)
         Me.Controls.Add(Me.StartDateButton)
         Me.Controls.Add(Me.Label14)
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
@@ -299,7 +299,7 @@ Partial Class rpstokdurum
     Friend WithEvents Label17 As Label
     Friend WithEvents msk_dat_sontarih As MaskedTextBox
     Friend WithEvents btnsontarihsec As Button
-    Friend WithEvents StartDateBox As MaskedTextBox
+    Friend WithEvents msk_dat_ilktarih As MaskedTextBox
     Friend WithEvents StartDateButton As Button
     Friend WithEvents Label14 As Label
     Friend WithEvents dgv_view_stokhareket As DataGridView

@@ -8,7 +8,7 @@ Public Class rpstokdurum
     Private Sub NewButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewButton.Click
         ddl_int_depo_id.SelectedValue = 0
         txt_nva_stokadi.Text = ""
-        StartDateBox.Text = "  .  ."
+        msk_dat_ilktarih.Text = "  .  ."
         msk_dat_sontarih.Text = "  .  ."
     End Sub
 
@@ -29,19 +29,19 @@ Public Class rpstokdurum
 
             ' An empty date box is recognised by the literal "  .  ." text. The clear in
             ' NewButton_Click writes the same text, so the two must change together.
-            If StartDateBox.Text <> "  .  ." And msk_dat_sontarih.Text = "  .  ." Then
-                sql = sql + " and makbuztarihi='" & StartDateBox.Text & "' "
+            If msk_dat_ilktarih.Text <> "  .  ." And msk_dat_sontarih.Text = "  .  ." Then
+                sql = sql + " and makbuztarihi='" & msk_dat_ilktarih.Text & "' "
             End If
-            If StartDateBox.Text = "  .  ." And msk_dat_sontarih.Text <> "  .  ." Then
+            If msk_dat_ilktarih.Text = "  .  ." And msk_dat_sontarih.Text <> "  .  ." Then
                 sql = sql + " and Makbuztarihi>='01.01.1900' and Makbuztarihi<='" & msk_dat_sontarih.Text & "'"
             End If
 
             ' Every filter fragment begins with " and" because the final query ends in "where
             ' 1=1". The date condition is prepended here and on the next branch, so it comes
             ' before the warehouse and name filters.
-            If StartDateBox.Text = "  .  ." And msk_dat_sontarih.Text = "  .  ." Then sql = " and 1=1 " + sql
-            If StartDateBox.Text <> "  .  ." And msk_dat_sontarih.Text <> "  .  ." Then
-                sql = " and makbuztarihi>='" & StartDateBox.Text & "' and makbuztarihi<='" & msk_dat_sontarih.Text & "'" + sql
+            If msk_dat_ilktarih.Text = "  .  ." And msk_dat_sontarih.Text = "  .  ." Then sql = " and 1=1 " + sql
+            If msk_dat_ilktarih.Text <> "  .  ." And msk_dat_sontarih.Text <> "  .  ." Then
+                sql = " and makbuztarihi>='" & msk_dat_ilktarih.Text & "' and makbuztarihi<='" & msk_dat_sontarih.Text & "'" + sql
             End If
             ' Dates go into the SQL as typed day-first text, and "set dateformat dmy" makes SQL
             ' Server read them as day/month/year.
@@ -71,23 +71,23 @@ Public Class rpstokdurum
         sql = ""
         If ddl_int_depo_id.Text <> "" Then sql = sql + " and (depocikis = '" & ddl_int_depo_id.Text.Replace("'", "''") & "'"
         If ddl_int_depo_id.Text <> "" Then sql = sql + " or depogiris = '" & ddl_int_depo_id.Text.Replace("'", "''") & "')"
-        If StartDateBox.Text <> "  .  ." And msk_dat_sontarih.Text <> "  .  ." Then
-            sql = sql + " and view_fisfaturaiadeirsaliyestokhareket.makbuztarihi " & " between '" & StartDateBox.Text & "' and " & " '" & msk_dat_sontarih.Text & "'"
+        If msk_dat_ilktarih.Text <> "  .  ." And msk_dat_sontarih.Text <> "  .  ." Then
+            sql = sql + " and view_fisfaturaiadeirsaliyestokhareket.makbuztarihi " & " between '" & msk_dat_ilktarih.Text & "' and " & " '" & msk_dat_sontarih.Text & "'"
         End If
-        If StartDateBox.Text <> "  .  ." And msk_dat_sontarih.Text = "  .  ." Then
-            sql = sql + " and view_fisfaturaiadeirsaliyestokhareket.makbuztarihi" & "='" & StartDateBox.Text & "' "
+        If msk_dat_ilktarih.Text <> "  .  ." And msk_dat_sontarih.Text = "  .  ." Then
+            sql = sql + " and view_fisfaturaiadeirsaliyestokhareket.makbuztarihi" & "='" & msk_dat_ilktarih.Text & "' "
         End If
-        If StartDateBox.Text = "  .  ." And msk_dat_sontarih.Text <> "  .  ." Then
+        If msk_dat_ilktarih.Text = "  .  ." And msk_dat_sontarih.Text <> "  .  ." Then
             sql = sql + " and view_fisfaturaiadeirsaliyestokhareket.makbuztarihi between '01.01.1900' and " & " '" & msk_dat_sontarih.Text & "'"
         End If
 
         ' These lines run after the filters because they prepend the select list and FROM clause.
         ' The single makbuztarihi column is a label: 'TÜM TARİHLER' with no dates, or the "start -
         ' end" text.
-        If StartDateBox.Text = "  .  ." And msk_dat_sontarih.Text = "  .  ." Then sql = "makbuztarihi='TÜM TARİHLER' from view_fisfaturaiadeirsaliyestokhareket where 1=1 " + sql
-        If StartDateBox.Text <> "  .  ." And msk_dat_sontarih.Text = "  .  ." Then sql = "makbuztarihi " + " from view_fisfaturaiadeirsaliyestokhareket where 1=1 " + sql
-        If StartDateBox.Text = "  .  ." And msk_dat_sontarih.Text <> "  .  ." Then sql = "makbuztarihi= '" & StartDateBox.Text & " - " & msk_dat_sontarih.Text & "'  from view_fisfaturaiadeirsaliyestokhareket where 1=1 " + sql
-        If StartDateBox.Text <> "  .  ." And msk_dat_sontarih.Text <> "  .  ." Then sql = "makbuztarihi='" & StartDateBox.Text & " - " & msk_dat_sontarih.Text & "' from view_fisfaturaiadeirsaliyestokhareket where 1=1 " + sql
+        If msk_dat_ilktarih.Text = "  .  ." And msk_dat_sontarih.Text = "  .  ." Then sql = "makbuztarihi='TÜM TARİHLER' from view_fisfaturaiadeirsaliyestokhareket where 1=1 " + sql
+        If msk_dat_ilktarih.Text <> "  .  ." And msk_dat_sontarih.Text = "  .  ." Then sql = "makbuztarihi " + " from view_fisfaturaiadeirsaliyestokhareket where 1=1 " + sql
+        If msk_dat_ilktarih.Text = "  .  ." And msk_dat_sontarih.Text <> "  .  ." Then sql = "makbuztarihi= '" & msk_dat_ilktarih.Text & " - " & msk_dat_sontarih.Text & "'  from view_fisfaturaiadeirsaliyestokhareket where 1=1 " + sql
+        If msk_dat_ilktarih.Text <> "  .  ." And msk_dat_sontarih.Text <> "  .  ." Then sql = "makbuztarihi='" & msk_dat_ilktarih.Text & " - " & msk_dat_sontarih.Text & "' from view_fisfaturaiadeirsaliyestokhareket where 1=1 " + sql
         sql = "set dateformat dmy select  " + sql
         Return sql
     End Function

@@ -1,11 +1,11 @@
 Public Class veritabani
     Function CreateConnection() As SqlClient.SqlConnection
-        Dim con As New SqlClient.SqlConnection("server=203.0.113.10;database=ornek_onmuhasebe;uid=ornek_kullanici;pwd=PASSWORD_PLACEHOLDER")
+        Dim con As New SqlClient.SqlConnection(My.Settings.baglanti)
 
         Return con
     End Function
     Function CreateSecondConnection() As SqlClient.SqlConnection
-        Dim con As New SqlClient.SqlConnection("server=203.0.113.10;database=ornek_onmuhasebe;uid=ornek_kullanici;pwd=PASSWORD_PLACEHOLDER")
+        Dim con As New SqlClient.SqlConnection(My.Settings.baglanti)
 
         Return con
     End Function

@@ -39,6 +39,16 @@ Namespace My
                 Return defaultInstance
             End Get
         End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.SpecialSettingAttribute(Global.System.Configuration.SpecialSetting.ConnectionString),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("server=127.0.0.1;database=ornek_onmuhasebe;uid=ornek_kullanici;pwd=ornek_sifre")>  _
+        Public ReadOnly Property baglanti() As String
+            Get
+                Return CType(Me("baglanti"),String)
+            End Get
+        End Property
     End Class
 End Namespace
 
