@@ -1,0 +1,78 @@
+' Test harness: starts the SQL Server stand-in (stubs/SqlServer) on a new database file for this
+' test run and stops it after; drives the program's own forms through their default instances.
+Imports System.IO
+Imports System.Net.Sockets
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+Public Module Harness
+    Private server As Process
+    Private ReadOnly startLock As New Object
+
+    ''' <summary>The program's default form instances (My.Forms of cylevia).</summary>
+    Public ReadOnly Property Forms As cylevia.My.MyProject.MyForms
+        Get
+            Return cylevia.My.MyProject.Forms
+        End Get
+    End Property
+
+    Public Sub StartDatabase()
+        SyncLock startLock
+            If server IsNot Nothing Then Return
+            Dim root = AppDomain.CurrentDomain.BaseDirectory
+            Do Until Directory.Exists(Path.Combine(root, "stubs"))
+                root = Path.GetDirectoryName(root.TrimEnd("/"c, "\"c))
+            Loop
+            Dim dll = Path.Combine(root, "stubs", "SqlServer", "bin", "Debug", "net10.0", "SqlServer.dll")
+            Dim db = Path.Combine(Path.GetTempPath(), "cylevia-test-" & Guid.NewGuid().ToString("N") & ".db")
+            Dim info As New ProcessStartInfo("dotnet", """" & dll & """ --db """ & db & """ --schema """ & Path.Combine(root, "src", "onmuhasebe.sql") & """ --port 1433")
+            info.UseShellExecute = False
+            server = Process.Start(info)
+            AddHandler AppDomain.CurrentDomain.ProcessExit, Sub()
+                                                                 If Not server.HasExited Then server.Kill()
+                                                                 File.Delete(db)
+                                                             End Sub
+            Dim until = Now.AddSeconds(60)
+            Do
+                Try
+                    Using c As New TcpClient("127.0.0.1", 1433)
+                    End Using
+                    Exit Do
+                Catch ex As SocketException
+                    If Now > until OrElse server.HasExited Then Throw New InvalidOperationException("SQL Server stand-in did not start")
+                    Threading.Thread.Sleep(200)
+                End Try
+            Loop
+        End SyncLock
+    End Sub
+
+    ''' <summary>Reads the database back through the program's own veritabani.</summary>
+    Public Function Query(sql As String) As DataTable
+        Return New cylevia.veritabani().oku_tabloya(sql)
+    End Function
+
+    Public Function Scalar(sql As String) As Object
+        Dim t = Query(sql)
+        Return If(t.Rows.Count = 0, Nothing, t.Rows(0)(0))
+    End Function
+
+    ''' <summary>Closes every open window, so the next test gets new default instances.</summary>
+    Public Sub CloseAll()
+        For Each f In Application.OpenForms.Cast(Of Form)().ToList()
+            f.Dispose()
+        Next
+    End Sub
+End Module
+
+''' <summary>Base of every test class: the database is up, and each test ends with its windows closed.</summary>
+Public MustInherit Class FormTest
+    Implements IDisposable
+
+    Protected Sub New()
+        StartDatabase()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        CloseAll()
+    End Sub
+End Class
