@@ -5,7 +5,7 @@ Imports System.Net.Sockets
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
-Public Module Harness
+Friend Module Harness
     Private server As Process
     Private ReadOnly startLock As New Object
 
@@ -25,7 +25,10 @@ Public Module Harness
             Loop
             Dim dll = Path.Combine(root, "stubs", "SqlServer", "bin", "Debug", "net10.0", "SqlServer.dll")
             Dim db = Path.Combine(Path.GetTempPath(), "cylevia-test-" & Guid.NewGuid().ToString("N") & ".db")
-            Dim info As New ProcessStartInfo("dotnet", """" & dll & """ --db """ & db & """ --schema """ & Path.Combine(root, "src", "onmuhasebe.sql") & """ --port 1433")
+            ' CYLEVIA_TEST_PORT lets two test runs on one machine use servers of their own.
+            Dim port = If(Environment.GetEnvironmentVariable("CYLEVIA_TEST_PORT"), "1433")
+            cylevia.My.MySettings.Default("baglanti") = "server=127.0.0.1," & port & ";database=ornek_onmuhasebe;uid=ornek_kullanici;pwd=ornek_sifre"
+            Dim info As New ProcessStartInfo("dotnet", """" & dll & """ --db """ & db & """ --schema """ & Path.Combine(root, "src", "onmuhasebe.sql") & """ --port " & port & " --parent " & Process.GetCurrentProcess().Id)
             info.UseShellExecute = False
             server = Process.Start(info)
             AddHandler AppDomain.CurrentDomain.ProcessExit, Sub()
@@ -35,7 +38,7 @@ Public Module Harness
             Dim until = Now.AddSeconds(60)
             Do
                 Try
-                    Using c As New TcpClient("127.0.0.1", 1433)
+                    Using c As New TcpClient("127.0.0.1", CInt(port))
                     End Using
                     Exit Do
                 Catch ex As SocketException
