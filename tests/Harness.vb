@@ -59,6 +59,15 @@ Friend Module Harness
         Return If(t.Rows.Count = 0, Nothing, t.Rows(0)(0))
     End Function
 
+    ''' <summary>Logs in as the administrator through the login form, as a user does, and returns the main window.</summary>
+    Public Function Login() As cylevia.onmuhasebe
+        Forms.frmtblgiris.Show()
+        Forms.frmtblgiris.txt_nva_kod.Text = "admin"
+        Forms.frmtblgiris.txt_nva_sifre.Text = "admin"
+        Forms.frmtblgiris.btngiris.PerformClick()
+        Return Forms.onmuhasebe
+    End Function
+
     ''' <summary>Closes every open window, so the next test gets new default instances.</summary>
     Public Sub CloseAll()
         For Each f In Application.OpenForms.Cast(Of Form)().ToList()
@@ -79,3 +88,33 @@ Public MustInherit Class FormTest
         CloseAll()
     End Sub
 End Class
+
+Friend Module Dialogs
+    ''' <summary>
+    ''' Runs action; each modal window that opens meanwhile (a message box, a picker opened with ShowDialog)
+    ''' is handed to answer and then closed. Returns the texts of the windows, message boxes by their message.
+    ''' </summary>
+    Public Function Modal(action As Action, Optional answer As Action(Of Form) = Nothing) As List(Of String)
+        Dim texts As New List(Of String)
+        Dim t As New Timer With {.Interval = 50}
+        AddHandler t.Tick, Sub()
+                               For Each f In Application.OpenForms.Cast(Of Form)().ToList()
+                                   If f.Modal AndAlso f.Visible Then
+                                       t.Stop()
+                                       Dim field = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                                       texts.Add(If(field Is Nothing, f.Name, CStr(field.GetValue(f))))
+                                       If answer IsNot Nothing Then answer(f)
+                                       If f.Visible Then f.Close()
+                                       t.Start()
+                                   End If
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            action()
+        Finally
+            t.Dispose()
+        End Try
+        Return texts
+    End Function
+End Module
