@@ -1,0 +1,129 @@
+Public Class InvoiceTests
+    Inherits FormTest
+
+    ' A stock item and a cari of this test's own, made once per run and found by their codes.
+    Private Shared Function NewStock(code As String, barkod As String) As Integer
+        If Query("select stok_id from tbl_stok where stokkodu='" & code & "'").Rows.Count = 0 Then
+            Query("insert into tbl_stok (barkod,stokkodu,stokadi,birim_id,depo_id,alisfiyati,satisfiyati,kdv,minumumseviye,stokgrubu_id,stokaltgrubu_id) values ('" & barkod & "','" & code & "','Kalem " & code & "',1,2,10,15,18,0,1,1)")
+        End If
+        Return CInt(Scalar("select stok_id from tbl_stok where stokkodu='" & code & "'"))
+    End Function
+
+    Private Shared Function NewCari(code As String) As Integer
+        If Query("select cari_id from tbl_carikart where carikodu='" & code & "'").Rows.Count = 0 Then
+            Query("insert into tbl_carikart (carikodu,cariadi,il_id) values ('" & code & "','Firma " & code & "',1)")
+        End If
+        Return CInt(Scalar("select cari_id from tbl_carikart where carikodu='" & code & "'"))
+    End Function
+
+    ' Clicks a grid cell as a user does: the cell becomes current and the grid raises CellClick.
+    Private Shared Sub ClickCell(dgv As DataGridView, row As Integer, col As String, Optional twice As Boolean = False)
+        dgv.CurrentCell = dgv.Rows(row).Cells(col)
+        Dim args As New DataGridViewCellEventArgs(dgv.Columns(col).Index, row)
+        GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(dgv, {args})
+        If twice Then GetType(DataGridView).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(dgv, {args})
+    End Sub
+
+    Private Shared Function RowOf(dgv As DataGridView, col As String, value As Object) As Integer
+        For Each r As DataGridViewRow In dgv.Rows
+            If Not r.IsNewRow AndAlso CStr(r.Cells(col).Value) = CStr(value) Then Return r.Index
+        Next
+        Throw New InvalidOperationException(col & "=" & CStr(value) & " is not in the grid")
+    End Function
+
+    <Fact>
+    Public Sub APurchaseInvoiceIsWrittenFromTheMenu()
+        Dim stok = NewStock("FA-1", "8800001")
+        Dim cari = NewCari("FA-C1")
+        Dim next2 = CInt(Scalar("select isnull(max(convert(int,faturano)),0) from tbl_fatura where faturaislemturu_id=2")) + 1
+        Login().AlışFaturasıToolStripMenuItem1.PerformClick()
+        Dim f = Forms.frmhrkfaturaalis
+        Assert.Equal(2, f.ddl_int_faturaislemturu_id.SelectedValue)
+        Assert.Equal(2, f.ddl_int_hareket_id.SelectedValue)
+        Assert.Equal(2, f.ddl_int_kdvdahilharic_id.SelectedValue)
+        Assert.Equal(2, f.ddl_int_odeme.SelectedValue)
+        Assert.Equal(2, f.ddl_int_odemeturu.SelectedValue)
+        Assert.Equal(CStr(next2), f.txt_nva_faturano.Text)
+        Assert.Equal(Today.ToString("dd.MM.yyyy"), f.msk_dat_faturatarihi.Text)
+        Assert.Equal(Today.ToString("dd.MM.yyyy"), f.msk_dat_vadetarihi.Text)
+
+        f.btnfaturatarihsec.PerformClick()
+        Forms.frmtarihsaat.dtp_dat_tarih.Value = New Date(2024, 5, 6, 10, 20, 30)
+        Forms.frmtarihsaat.Close()
+        f.btnvadetarihi.PerformClick()
+        Forms.frmtarihsaat.dtp_dat_tarih.Value = New Date(2024, 6, 5)
+        Forms.frmtarihsaat.Close()
+        f.PickShipDateButton.PerformClick()
+        Forms.frmfiilisevktarih.dtp_dat_tarih.Value = New Date(2024, 5, 7)
+        Forms.frmfiilisevktarih.Close()
+        Assert.Equal("06.05.2024", f.msk_dat_faturatarihi.Text)
+        Assert.Equal("05.06.2024", f.msk_dat_vadetarihi.Text)
+        Assert.Equal("07.05.2024", f.msk_dat_fiilisevktarihi.Text)
+
+        f.btncarikartac.PerformClick()
+        Dim cl = Forms.frmlstcariliste
+        ClickCell(cl.dgv_tbl_malzemeliste, RowOf(cl.dgv_tbl_malzemeliste, "cari_id", cari), "cari_id")
+        Assert.Equal("Firma FA-C1", f.txt_nva_cariadi.Text)
+        f.btnmalzemekartiac.PerformClick()
+        Dim sl = Forms.frmlststokgirisliste
+        ClickCell(sl.dgv_tbl_malzemeliste, RowOf(sl.dgv_tbl_malzemeliste, "stok_id", stok), "stok_id")
+        Assert.Equal("Kalem FA-1", f.txt_nva_stokadi.Text)
+        Assert.Equal("10", f.txt_mny_birimfiyat.Text.Split(","c)(0))
+        f.ddl_int_depogiris_id.SelectedValue = 2
+        f.txt_int_miktar.Text = "3"
+        f.txt_int_iskonto.Text = "10"
+        Dim msgs = Modal(Sub() f.btnstokekle.PerformClick())
+        Assert.Empty(msgs)
+        Assert.Equal("", f.lbluyari.Text)
+        Dim id = CInt(f.txt_int_fatura_id.Text)
+        Dim l = Query("select * from tbl_stokhareket where fatura_id=" & id).Rows(0)
+        Assert.Equal(30D, CDec(l("tutar")))
+        Assert.Equal(3.0, CDbl(l("indirimtutari")), 3)
+        Assert.Equal(5.4, CDbl(l("kdvtutari")), 3)
+        Assert.Equal(32.4, CDbl(l("geneltutar")), 3)
+
+        ' A second line by barcode, VAT included: no VAT is added on top.
+        NewStock("FA-2", "8800002")
+        f.btnyenistok.PerformClick()
+        f.txt_nva_barkod.Text = "8800002"
+        Assert.Equal("Kalem FA-2", f.txt_nva_stokadi.Text)
+        f.txt_int_miktar.Text = "2"
+        f.ddl_int_kdvdahilharic_id.SelectedValue = 3
+        Assert.Empty(Modal(Sub() f.btnstokekle.PerformClick()))
+        Assert.Equal("52,4", f.txt_mny_geneltoplam.Text)
+        Dim h = Query("select * from tbl_fatura where fatura_id=" & id).Rows(0)
+        Assert.Equal(CStr(next2), h("faturano"))
+        Assert.Equal(New Date(2024, 5, 6), CDate(h("faturatarihi")))
+        Assert.Equal(New Date(2024, 6, 5), CDate(h("vadetarihi")))
+        Assert.Equal(New Date(2024, 5, 7), CDate(h("sevktarihi")))
+        Assert.Equal(cari, CInt(h("cari_id")))
+        Assert.Equal(5, CInt(h("toplammiktar")))
+        Assert.Equal(50D, CDec(h("toplamtutar")))
+        Assert.Equal(47D, CDec(h("toplamaratoplam")))
+        Assert.Equal(52.4D, CDec(h("geneltoplam")))
+
+        ' A click on the first line loads it; Stok Ekle then changes that line.
+        Dim g = f.dgv_tbl_stokhareket
+        ClickCell(g, RowOf(g, "stokkodu", "FA-1"), "stokkodu")
+        Assert.Equal("3", f.txt_int_miktar.Text)
+        Assert.Equal("10", f.txt_int_iskonto.Text)
+        f.txt_int_miktar.Text = "4"
+        Assert.Empty(Modal(Sub() f.btnstokekle.PerformClick()))
+        Assert.Equal(2, Query("select * from tbl_stokhareket where fatura_id=" & id).Rows.Count)
+        Assert.Equal(40D, CDec(Scalar("select tutar from tbl_stokhareket where fatura_id=" & id & " and stok_id=" & stok)))
+
+        ' Stok Çıkar removes the current line and the totals follow.
+        g.CurrentCell = g.Rows(RowOf(g, "stokkodu", "FA-2")).Cells("stokkodu")
+        f.btnstokcikar.PerformClick()
+        Assert.Equal(1, Query("select * from tbl_stokhareket where fatura_id=" & id).Rows.Count)
+        Assert.Equal(43.2D, CDec(Scalar("select geneltoplam from tbl_fatura where fatura_id=" & id)))
+
+        f.btnfaturaguncelle.PerformClick()
+        Assert.True(Forms.frmlstfaturaliste.Visible)
+        h = Query("select * from tbl_fatura where fatura_id=" & id).Rows(0)
+        Assert.Equal(2, CInt(h("odeme_id")))
+        Assert.Equal(2, CInt(h("odemeturu_id")))
+        Assert.Equal(4, CInt(h("toplammiktar")))
+        RowOf(Forms.frmlstfaturaliste.dgv_tbl_faturaliste, "fatura_id", id)
+    End Sub
+End Class
