@@ -178,6 +178,9 @@ Public Class frmtarihsaat
                 frmhrkfaturaperakendesatis.msk_dat_faturatarihi.Text = dtp_dat_tarih.Value.ToShortDateString
                 vtb.tarihduzelt(frmhrkfaturaperakendesatis.msk_dat_faturatarihi)
                 frmhrkfaturaperakendesatis.msk_dat_faturasaati.Text = dtp_dat_tarih.Value.ToLongTimeString
+            Case "hizlisatisfaturasivadetarihi"
+                frmhrkfaturaperakendesatis.msk_dat_vadetarihi.Text = dtp_dat_tarih.Value.ToShortDateString
+                vtb.tarihduzelt(frmhrkfaturaperakendesatis.msk_dat_vadetarihi)
             Case "hizlisatisfaturasifiilisevktarihi"
                 frmhrkfaturaperakendesatis.msk_dat_fiilisevktarihi.Text = dtp_dat_tarih.Value.ToShortDateString
                 vtb.tarihduzelt(frmhrkfaturaperakendesatis.msk_dat_fiilisevktarihi)

@@ -126,4 +126,127 @@ Public Class InvoiceTests
         Assert.Equal(4, CInt(h("toplammiktar")))
         RowOf(Forms.frmlstfaturaliste.dgv_tbl_faturaliste, "fatura_id", id)
     End Sub
+    <Fact>
+    Public Sub ASalesInvoiceIsWrittenFromTheMenu()
+        Dim stok = NewStock("FS-1", "8800011")
+        NewStock("FS-2", "8800012")
+        Dim cari = NewCari("FS-C1")
+        Dim next3 = CInt(Scalar("select isnull(max(convert(int,faturano)),0) from tbl_fatura where faturaislemturu_id=3")) + 1
+        Login().SatışFaturasıToolStripMenuItem.PerformClick()
+        Dim f = Forms.frmhrkfaturasatis
+        Assert.Equal(3, f.ddl_int_faturaislemturu_id.SelectedValue)
+        Assert.Equal(3, f.ddl_int_hareket_id.SelectedValue)
+        Assert.Equal(2, f.ddl_int_kdvdahilharic_id.SelectedValue)
+        Assert.Equal(2, f.ddl_int_odeme.SelectedValue)
+        Assert.Equal(2, f.ddl_int_odemeturu.SelectedValue)
+        Assert.Equal(CStr(next3), f.txt_nva_faturano.Text)
+        Assert.Equal(Today.ToString("dd.MM.yyyy"), f.msk_dat_fiilisevktarihi.Text)
+
+        f.btnfaturatarihsec.PerformClick()
+        Forms.frmtarihsaat.dtp_dat_tarih.Value = New Date(2024, 7, 8, 9, 10, 11)
+        Forms.frmtarihsaat.Close()
+        f.btnvadetarihi.PerformClick()
+        Forms.frmtarihsaat.dtp_dat_tarih.Value = New Date(2024, 8, 7)
+        Forms.frmtarihsaat.Close()
+        f.btnfiilisevktarih.PerformClick()
+        Forms.frmfiilisevktarih.dtp_dat_tarih.Value = New Date(2024, 7, 9)
+        Forms.frmfiilisevktarih.Close()
+        Assert.Equal("09:10:11", f.msk_dat_faturasaati.Text)
+
+        f.btncarikartac.PerformClick()
+        Dim cl = Forms.frmlstcariliste
+        ClickCell(cl.dgv_tbl_malzemeliste, RowOf(cl.dgv_tbl_malzemeliste, "cari_id", cari), "cari_id")
+        Assert.Equal("Firma FS-C1", f.txt_nva_cariadi.Text)
+        f.btnmalzemekartiac.PerformClick()
+        Dim sl = Forms.frmlststokgirisliste
+        ClickCell(sl.dgv_tbl_malzemeliste, RowOf(sl.dgv_tbl_malzemeliste, "stok_id", stok), "stok_id")
+        Assert.Equal("15", f.txt_mny_birimfiyat.Text.Split(","c)(0))
+        f.ddl_int_depocikis_id.SelectedValue = 2
+        f.txt_int_miktar.Text = "2"
+        f.txt_int_iskonto.Text = "10"
+        Assert.Empty(Modal(Sub() f.btnstokekle.PerformClick()))
+        Assert.Equal("", f.lbluyari.Text)
+        Dim id = CInt(f.txt_int_fatura_id.Text)
+        f.btnyenistok.PerformClick()
+        f.txt_nva_barkod.Text = "8800012"
+        f.ddl_int_kdvdahilharic_id.SelectedValue = 3
+        Assert.Empty(Modal(Sub() f.btnstokekle.PerformClick()))
+        ' 2 x 15 less 10% plus 18% VAT on 30 = 32,4; 1 x 15 VAT included = 15.
+        Dim h = Query("select * from tbl_fatura where fatura_id=" & id).Rows(0)
+        Assert.Equal(CStr(next3), h("faturano"))
+        Assert.Equal(3, CInt(h("faturaislemturu_id")))
+        Assert.Equal(2, CInt(h("depocikis_id")))
+        Assert.Equal(New Date(2024, 7, 8), CDate(h("faturatarihi")))
+        Assert.Equal(New Date(2024, 8, 7), CDate(h("vadetarihi")))
+        Assert.Equal(New Date(2024, 7, 9), CDate(h("sevktarihi")))
+        Assert.Equal(45D, CDec(h("toplamtutar")))
+        Assert.Equal(3D, CDec(h("toplamiskonto")))
+        Assert.Equal(5.4D, CDec(h("toplamkdvtutari")))
+        Assert.Equal(47.4D, CDec(h("geneltoplam")))
+        Assert.Equal(3, CInt(Scalar("select hareket_id from tbl_stokhareket where fatura_id=" & id & " and stok_id=" & stok)))
+
+        Dim g = f.dgv_tbl_stokhareket
+        ClickCell(g, RowOf(g, "stokkodu", "FS-1"), "stokkodu")
+        Assert.Equal("2", f.txt_int_miktar.Text)
+        Assert.Equal(2, f.ddl_int_kdvdahilharic_id.SelectedValue)
+        f.btnstokcikar.PerformClick()
+        Assert.Equal(1, Query("select * from tbl_stokhareket where fatura_id=" & id).Rows.Count)
+        Assert.Equal(15D, CDec(Scalar("select geneltoplam from tbl_fatura where fatura_id=" & id)))
+
+        f.btnfaturaguncelle.PerformClick()
+        Assert.True(Forms.frmlstfaturaliste.Visible)
+        Assert.Equal(2, CInt(Scalar("select odeme_id from tbl_fatura where fatura_id=" & id)))
+    End Sub
+    <Fact>
+    Public Sub AQuickSaleAddsALineOnEnterInTheBarcodeBoxAndIsSaved()
+        NewStock("FH-1", "8800021")
+        Dim stok2 = NewStock("FH-2", "8800022")
+        Dim next3 = CInt(Scalar("select isnull(max(convert(int,faturano)),0) from tbl_fatura where faturaislemturu_id=3")) + 1
+        Login().HızlıSatışFaturasıToolStripMenuItem.PerformClick()
+        Dim f = Forms.frmhrkfaturaperakendesatis
+        Assert.Equal(3, f.ddl_int_faturaislemturu_id.SelectedValue)
+        Assert.Equal(3, f.ddl_int_hareket_id.SelectedValue)
+        Assert.Equal(3, f.ddl_int_odeme.SelectedValue)
+        Assert.Equal(2, f.ddl_int_odemeturu.SelectedValue)
+        Assert.Equal(2, f.ddl_int_depocikis_id.SelectedValue)
+        Assert.Equal("PERAKENDE", f.txt_nva_carikodu.Text)
+        Assert.Equal(CStr(next3), f.txt_nva_faturano.Text)
+
+        f.btnfaturatarihsec.PerformClick()
+        Forms.frmtarihsaat.dtp_dat_tarih.Value = New Date(2024, 9, 10, 11, 12, 13)
+        Forms.frmtarihsaat.Close()
+        f.btnvadetarihi.PerformClick()
+        Forms.frmtarihsaat.dtp_dat_tarih.Value = New Date(2024, 10, 9)
+        Forms.frmtarihsaat.Close()
+        f.btnfiilisevktarih.PerformClick()
+        Forms.frmfiilisevktarih.dtp_dat_tarih.Value = New Date(2024, 9, 11)
+        Forms.frmfiilisevktarih.Close()
+        Assert.Equal("09.10.2024", f.msk_dat_vadetarihi.Text)
+
+        ' Enter in the barcode box adds the line at once, for each item scanned.
+        For Each code In {"8800021", "8800022"}
+            f.txt_nva_barkod.Text = code
+            Assert.Empty(Modal(Sub() GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.txt_nva_barkod, {New KeyEventArgs(Keys.Enter)})))
+        Next
+        Assert.Equal("", f.lbluyari.Text)
+        Dim id = CInt(f.txt_int_fatura_id.Text)
+        Assert.Equal(2, Query("select * from tbl_stokhareket where fatura_id=" & id).Rows.Count)
+        Assert.Equal(35.4D, CDec(Scalar("select geneltoplam from tbl_fatura where fatura_id=" & id)))
+
+        Dim g = f.dgv_tbl_stokhareket
+        ClickCell(g, RowOf(g, "stokkodu", "FH-2"), "stokkodu")
+        Assert.Equal(CStr(stok2), f.txt_int_stok_id.Text)
+        f.btnstokcikar.PerformClick()
+        Assert.Equal(1, Query("select * from tbl_stokhareket where fatura_id=" & id).Rows.Count)
+
+        Assert.Equal({"Fatura Kaydedildi"}, Modal(Sub() f.btnfaturaguncelle.PerformClick()))
+        Dim h = Query("select * from tbl_fatura where fatura_id=" & id).Rows(0)
+        Assert.Equal(CStr(next3), h("faturano"))
+        Assert.Equal(43, CInt(h("cari_id")))
+        Assert.Equal(3, CInt(h("odeme_id")))
+        Assert.Equal(New Date(2024, 9, 10), CDate(h("faturatarihi")))
+        Assert.Equal(New Date(2024, 10, 9), CDate(h("vadetarihi")))
+        Assert.Equal(New Date(2024, 9, 11), CDate(h("sevktarihi")))
+        Assert.Equal(17.7D, CDec(h("geneltoplam")))
+    End Sub
 End Class
