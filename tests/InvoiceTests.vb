@@ -31,6 +31,39 @@ Public Class InvoiceTests
         Throw New InvalidOperationException(col & "=" & CStr(value) & " is not in the grid")
     End Function
 
+    ' Writes an invoice through its own screen from the menu (a purchase, or a sales invoice when
+    ' sales is set) with one line by barcode, keeping the line or taking it out again, and saves it.
+    Private Shared Function MakeInvoice(sales As Boolean, cari As Integer, barkod As String, tarih As String, keepLine As Boolean) As Integer
+        Dim f As Form
+        If sales Then
+            Login().SatışFaturasıToolStripMenuItem.PerformClick()
+            f = Forms.frmhrkfaturasatis
+            Forms.frmhrkfaturasatis.ddl_int_depocikis_id.SelectedValue = 2
+        Else
+            Login().AlışFaturasıToolStripMenuItem1.PerformClick()
+            f = Forms.frmhrkfaturaalis
+            Forms.frmhrkfaturaalis.ddl_int_depogiris_id.SelectedValue = 2
+        End If
+        Dim c = Function(name As String) f.Controls.Find(name, True)(0)
+        c("msk_dat_faturatarihi").Text = tarih
+        c("txt_int_cari_id").Text = CStr(cari)
+        c("txt_nva_barkod").Text = barkod
+        Assert.Empty(Modal(Sub() CType(c("btnstokekle"), Button).PerformClick()))
+        Dim id = CInt(c("txt_int_fatura_id").Text)
+        If Not keepLine Then
+            Dim g = CType(c("dgv_tbl_stokhareket"), DataGridView)
+            g.CurrentCell = g.Rows(0).Cells("stokkodu")
+            CType(c("btnstokcikar"), Button).PerformClick()
+        End If
+        CType(c("btnfaturaguncelle"), Button).PerformClick()
+        CloseAll()
+        Return id
+    End Function
+
+    Private Shared Function Ids(dgv As DataGridView) As List(Of Integer)
+        Return dgv.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).Select(Function(r) CInt(r.Cells("fatura_id").Value)).ToList()
+    End Function
+
     <Fact>
     Public Sub APurchaseInvoiceIsWrittenFromTheMenu()
         Dim stok = NewStock("FA-1", "8800001")
@@ -248,5 +281,107 @@ Public Class InvoiceTests
         Assert.Equal(New Date(2024, 10, 9), CDate(h("vadetarihi")))
         Assert.Equal(New Date(2024, 9, 11), CDate(h("sevktarihi")))
         Assert.Equal(17.7D, CDec(h("geneltoplam")))
+    End Sub
+    <Fact>
+    Public Sub TheInvoiceListFiltersAndDeletesOnlyAnInvoiceWithoutLines()
+        Dim c1 = NewCari("FL-C1")
+        Dim c2 = NewCari("FL-C2")
+        NewStock("FL-1", "8800031")
+        NewStock("FL-2", "8800032")
+        Dim a = MakeInvoice(False, c1, "8800031", "15.03.2023", True)
+        Dim b = MakeInvoice(True, c2, "8800032", "20.03.2023", False)
+        Login().AlışFaturasıToolStripMenuItem.PerformClick()
+        Dim l = Forms.frmlstfaturaliste
+        Dim g = l.dgv_tbl_faturaliste
+        Assert.Subset(New HashSet(Of Integer)(Ids(g)), New HashSet(Of Integer)({a, b}))
+
+        l.txt_nva_firmaadi.Text = "Firma FL-"
+        Assert.Equal({b, a}, Ids(g))
+        l.txt_nva_malzemeadi.Text = "Kalem FL-1"
+        Assert.Equal({a}, Ids(g))
+        l.ddl_int_faturaislemturu_id.SelectedValue = 3
+        Assert.Contains(b, Ids(g))
+        Assert.DoesNotContain(a, Ids(g))
+        Modal(Sub() l.btnfaturatarihsec.PerformClick(), Sub(d) CType(d, cylevia.frmtarihsaat).dtp_dat_tarih.Value = New Date(2023, 3, 14))
+        Modal(Sub() l.btnsontarihsec.PerformClick(), Sub(d) CType(d, cylevia.frmtarihsaat).dtp_dat_tarih.Value = New Date(2023, 3, 16))
+        Assert.Equal("14.03.2023", l.msk_dat_faturatarihi.Text)
+        Assert.Equal({a}, Ids(g))
+        l.btntemizle.PerformClick()
+        Assert.Subset(New HashSet(Of Integer)(Ids(g)), New HashSet(Of Integer)({a, b}))
+
+        ' Sil is refused while the invoice has lines, and deletes one without.
+        g.CurrentCell = g.Rows(Ids(g).IndexOf(a)).Cells("faturano")
+        l.btnsil.PerformClick()
+        Assert.Equal("Fatura satırında İşlem Görmüş", l.lbluyari.Text)
+        Assert.Equal(1, Query("select * from tbl_fatura where fatura_id=" & a).Rows.Count)
+        g.CurrentCell = g.Rows(Ids(g).IndexOf(b)).Cells("faturano")
+        l.btnsil.PerformClick()
+        Assert.Equal(0, Query("select * from tbl_fatura where fatura_id=" & b).Rows.Count)
+        Assert.DoesNotContain(b, Ids(g))
+    End Sub
+
+    <Fact>
+    Public Sub ChangeAndADoubleClickOpenTheInvoiceInItsScreenWithItsLines()
+        Dim c = NewCari("FD-C1")
+        NewStock("FD-1", "8800041")
+        NewStock("FD-2", "8800042")
+        Dim a = MakeInvoice(False, c, "8800041", "05.04.2023", True)
+        Dim b = MakeInvoice(True, c, "8800042", "06.04.2023", True)
+
+        Login().AlışFaturasıToolStripMenuItem.PerformClick()
+        Dim g = Forms.frmlstfaturaliste.dgv_tbl_faturaliste
+        g.CurrentCell = g.Rows(Ids(g).IndexOf(a)).Cells("faturano")
+        Forms.frmlstfaturaliste.btnduzelt.PerformClick()
+        Dim f = Forms.frmhrkfaturaalis
+        Assert.True(f.Visible)
+        Assert.Equal(Scalar("select faturano from tbl_fatura where fatura_id=" & a), f.txt_nva_faturano.Text)
+        Assert.Equal("05.04.2023", f.msk_dat_faturatarihi.Text)
+        Assert.Equal("Firma FD-C1", f.txt_nva_cariadi.Text)
+        Assert.Equal(2, f.ddl_int_depogiris_id.SelectedValue)
+        Assert.Equal("FD-1", f.dgv_tbl_stokhareket.Rows(0).Cells("stokkodu").Value)
+        Assert.True(f.btnstokekle.Enabled)
+        f.txt_nva_aciklama.Text = "düzeltildi"
+        f.btnfaturaguncelle.PerformClick()
+        Assert.Equal("düzeltildi", Scalar("select aciklama from tbl_fatura where fatura_id=" & a))
+        Assert.Equal(1, Query("select * from tbl_stokhareket where fatura_id=" & a).Rows.Count)
+        CloseAll()
+
+        Login().AlışFaturasıToolStripMenuItem.PerformClick()
+        g = Forms.frmlstfaturaliste.dgv_tbl_faturaliste
+        ClickCell(g, Ids(g).IndexOf(b), "faturano", twice:=True)
+        Dim s = Forms.frmhrkfaturasatis
+        Assert.True(s.Visible)
+        Assert.Equal("06.04.2023", s.msk_dat_faturatarihi.Text)
+        Assert.Equal(2, s.ddl_int_depocikis_id.SelectedValue)
+        Assert.Equal(3, s.ddl_int_faturaislemturu_id.SelectedValue)
+        Assert.Equal("FD-2", s.dgv_tbl_stokhareket.Rows(0).Cells("stokkodu").Value)
+    End Sub
+
+    <Fact>
+    Public Sub TheListsNewInvoiceButtonsOpenTheScreensWithTheirDefaults()
+        Dim next2 = CInt(Scalar("select isnull(max(convert(int,faturano)),0) from tbl_fatura where faturaislemturu_id=2")) + 1
+        Dim next3 = CInt(Scalar("select isnull(max(convert(int,faturano)),0) from tbl_fatura where faturaislemturu_id=3")) + 1
+        Dim main = Login()
+        main.AlışFaturasıToolStripMenuItem.PerformClick()
+        Forms.frmlstfaturaliste.btnalisfaturasi.PerformClick()
+        Dim a = Forms.frmhrkfaturaalis
+        Assert.False(Forms.frmlstfaturaliste.Visible)
+        Assert.Equal({2, 2, 2, 2, 2}, {a.ddl_int_faturaislemturu_id.SelectedValue, a.ddl_int_hareket_id.SelectedValue, a.ddl_int_odeme.SelectedValue, a.ddl_int_odemeturu.SelectedValue, a.ddl_int_kdvdahilharic_id.SelectedValue})
+        Assert.Equal(CStr(next2), a.txt_nva_faturano.Text)
+        Assert.Equal(Today.ToString("dd.MM.yyyy"), a.msk_dat_vadetarihi.Text)
+
+        main.AlışFaturasıToolStripMenuItem.PerformClick()
+        Forms.frmlstfaturaliste.btnsatisfaturasi.PerformClick()
+        Dim s = Forms.frmhrkfaturasatis
+        Assert.Equal({3, 3, 2, 2, 2}, {s.ddl_int_faturaislemturu_id.SelectedValue, s.ddl_int_hareket_id.SelectedValue, s.ddl_int_odeme.SelectedValue, s.ddl_int_odemeturu.SelectedValue, s.ddl_int_kdvdahilharic_id.SelectedValue})
+        Assert.Equal(CStr(next3), s.txt_nva_faturano.Text)
+        Assert.Equal(Today.ToString("dd.MM.yyyy"), s.msk_dat_fiilisevktarihi.Text)
+
+        main.AlışFaturasıToolStripMenuItem.PerformClick()
+        Forms.frmlstfaturaliste.bthhizlisatis.PerformClick()
+        Dim h = Forms.frmhrkfaturaperakendesatis
+        Assert.Equal({3, 3, 3, 2, 2}, {h.ddl_int_faturaislemturu_id.SelectedValue, h.ddl_int_hareket_id.SelectedValue, h.ddl_int_odeme.SelectedValue, h.ddl_int_odemeturu.SelectedValue, h.ddl_int_kdvdahilharic_id.SelectedValue})
+        Assert.Equal(CStr(next3), h.txt_nva_faturano.Text)
+        Assert.Equal(Today.ToString("dd.MM.yyyy"), h.msk_dat_faturatarihi.Text)
     End Sub
 End Class
