@@ -384,4 +384,94 @@ Public Class InvoiceTests
         Assert.Equal(CStr(next3), h.txt_nva_faturano.Text)
         Assert.Equal(Today.ToString("dd.MM.yyyy"), h.msk_dat_faturatarihi.Text)
     End Sub
+    <Fact>
+    Public Sub AStockSlipIsInvoicedInThePurchaseInvoiceScreen()
+        Dim cari = NewCari("FF-C1")
+        Dim stok = NewStock("FF-1", "8800051")
+        Login().ToolStripMenuItem17.PerformClick()
+        Dim s = Forms.frmhrkstokgiris
+        s.ddl_int_depogiris_id.SelectedValue = 2
+        s.ddl_int_bolum_id.SelectedValue = 1
+        s.txt_int_cari_id.Text = CStr(cari)
+        s.txt_nva_barkod.Text = "8800051"
+        s.txt_int_miktar.Text = "3"
+        Assert.Empty(Modal(Sub() s.btnstokekle.PerformClick()))
+        Dim fis = CInt(s.txt_int_fis_id.Text)
+        s.dgv_tbl_stokhareket.CurrentCell = s.dgv_tbl_stokhareket.Rows(0).Cells("stokkodu")
+        s.btnfaturalandir.PerformClick()
+
+        Dim f = Forms.frmhrkfaturaalis
+        Assert.True(f.Visible)
+        Assert.Equal(CStr(fis), f.txt_int_fis_id.Text)
+        Assert.Equal("Firma FF-C1", f.txt_nva_cariadi.Text)
+        Assert.Equal("FF-1", f.dgv_tbl_stokhareket.Rows(0).Cells("stokkodu").Value)
+        f.btnfaturaguncelle.PerformClick()
+        Dim id = CInt(Scalar("select fatura_id from tbl_stokhareket where fis_id=" & fis))
+        Dim h = Query("select * from tbl_fatura where fatura_id=" & id).Rows(0)
+        Assert.Equal("S", h("durumu"))
+        Assert.Equal(cari, CInt(h("cari_id")))
+        Assert.Equal(2, CInt(h("faturaislemturu_id")))
+        Assert.Equal(3, CInt(h("toplammiktar")))
+        Assert.Equal(35.4D, CDec(h("geneltoplam")))
+        Assert.Equal("F", Scalar("select faturalanmadurumu from tbl_fis where fis_id=" & fis))
+    End Sub
+    <Fact>
+    Public Sub AReceivedOrderIsInvoicedInTheSalesInvoiceScreen()
+        Dim cari = NewCari("FO-C1")
+        NewStock("FO-1", "8800061")
+        Login().AlınanSiparişToolStripMenuItem.PerformClick()
+        Dim o = Forms.frmhrksiparisalinan
+        o.ddl_int_depocikis_id.SelectedValue = 2
+        o.txt_int_cari_id.Text = CStr(cari)
+        o.txt_nva_barkod.Text = "8800061"
+        o.txt_int_miktar.Text = "2"
+        Assert.Empty(Modal(Sub() o.btnstokekle.PerformClick()))
+        Dim siparis = CInt(o.txt_int_siparis_id.Text)
+        Assert.Empty(Modal(Sub() o.btnfaturalandir.PerformClick()))
+
+        Dim f = Forms.frmhrkfaturasatis
+        Assert.True(f.Visible)
+        Assert.Equal("Firma FO-C1", f.txt_nva_cariadi.Text)
+        Assert.Equal("FO-1", f.dgv_tbl_stokhareket.Rows(0).Cells("stokkodu").Value)
+        Dim id = CInt(f.txt_int_fatura_id.Text)
+        f.txt_nva_aciklama.Text = "siparişten"
+        f.btnfaturaguncelle.PerformClick()
+        Dim h = Query("select * from tbl_fatura where fatura_id=" & id).Rows(0)
+        Assert.Equal("Sip.", h("durumu"))
+        Assert.Equal("siparişten", h("aciklama"))
+        Assert.Equal(3, CInt(h("faturaislemturu_id")))
+        Assert.Equal(2, CInt(h("toplammiktar")))
+        Assert.Equal(35.4D, CDec(h("geneltoplam")))
+        Assert.Equal(id, CInt(Scalar("select fatura_id from tbl_stokhareket where siparis_id=" & siparis)))
+    End Sub
+    <Fact>
+    Public Sub ADispatchWaybillIsInvoicedInTheSalesInvoiceScreen()
+        Dim cari = NewCari("FI-C1")
+        NewStock("FI-1", "8800071")
+        Login().SevkİrsaliyesiToolStripMenuItem.PerformClick()
+        Dim w = Forms.frmhrkirsaliyecikis
+        w.ddl_int_depocikis_id.SelectedValue = 2
+        w.txt_int_cari_id.Text = CStr(cari)
+        w.txt_nva_barkod.Text = "8800071"
+        w.txt_int_miktar.Text = "2"
+        Assert.Empty(Modal(Sub() w.btnstokekle.PerformClick()))
+        Dim irsaliye = CInt(w.txt_int_irsaliye_id.Text)
+        w.dgv_tbl_stokhareket.CurrentCell = w.dgv_tbl_stokhareket.Rows(0).Cells("stokkodu")
+        Assert.Empty(Modal(Sub() w.btnfaturalandir.PerformClick()))
+
+        Dim f = Forms.frmhrkfaturasatis
+        Assert.True(f.Visible)
+        Assert.Equal(CStr(irsaliye), f.txt_int_irsaliye_id.Text)
+        Assert.Equal("Firma FI-C1", f.txt_nva_cariadi.Text)
+        Assert.Equal("FI-1", f.dgv_tbl_stokhareket.Rows(0).Cells("stokkodu").Value)
+        f.btnfaturaguncelle.PerformClick()
+        Dim id = CInt(Scalar("select fatura_id from tbl_stokhareket where irsaliye_id=" & irsaliye))
+        Dim h = Query("select * from tbl_fatura where fatura_id=" & id).Rows(0)
+        Assert.Equal("İrs.", h("durumu"))
+        Assert.Equal(cari, CInt(h("cari_id")))
+        Assert.Equal(3, CInt(h("faturaislemturu_id")))
+        Assert.Equal(2, CInt(h("toplammiktar")))
+        Assert.Equal(35.4D, CDec(h("geneltoplam")))
+        Assert.Equal("F", Scalar("select durumu from tbl_irsaliye where irsaliye_id=" & irsaliye))
+    End Sub
 End Class
