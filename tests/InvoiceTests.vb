@@ -397,7 +397,7 @@ Public Class InvoiceTests
         s.txt_int_miktar.Text = "3"
         Assert.Empty(Modal(Sub() s.btnstokekle.PerformClick()))
         Dim fis = CInt(s.txt_int_fis_id.Text)
-        s.dgv_tbl_stokhareket.CurrentCell = s.dgv_tbl_stokhareket.Rows(0).Cells("stokkodu")
+        s.dgv_tbl_stokhareket.CurrentCell = s.dgv_tbl_stokhareket.Rows(RowOf(s.dgv_tbl_stokhareket, "stokkodu", "FF-1")).Cells("stokkodu")
         s.btnfaturalandir.PerformClick()
 
         Dim f = Forms.frmhrkfaturaalis
@@ -414,6 +414,13 @@ Public Class InvoiceTests
         Assert.Equal(3, CInt(h("toplammiktar")))
         Assert.Equal(35.4D, CDec(h("geneltoplam")))
         Assert.Equal("F", Scalar("select faturalanmadurumu from tbl_fis where fis_id=" & fis))
+
+        ' Opened again from the list, an invoice made from a slip takes no new lines.
+        Dim g = Forms.frmlstfaturaliste.dgv_tbl_faturaliste
+        g.CurrentCell = g.Rows(Ids(g).IndexOf(id)).Cells("faturano")
+        Forms.frmlstfaturaliste.btnduzelt.PerformClick()
+        Assert.False(Forms.frmhrkfaturaalis.btnstokekle.Enabled)
+        Assert.Equal("FF-1", Forms.frmhrkfaturaalis.dgv_tbl_stokhareket.Rows(0).Cells("stokkodu").Value)
     End Sub
     <Fact>
     Public Sub AReceivedOrderIsInvoicedInTheSalesInvoiceScreen()
@@ -456,7 +463,7 @@ Public Class InvoiceTests
         w.txt_int_miktar.Text = "2"
         Assert.Empty(Modal(Sub() w.btnstokekle.PerformClick()))
         Dim irsaliye = CInt(w.txt_int_irsaliye_id.Text)
-        w.dgv_tbl_stokhareket.CurrentCell = w.dgv_tbl_stokhareket.Rows(0).Cells("stokkodu")
+        w.dgv_tbl_stokhareket.CurrentCell = w.dgv_tbl_stokhareket.Rows(RowOf(w.dgv_tbl_stokhareket, "stokkodu", "FI-1")).Cells("stokkodu")
         Assert.Empty(Modal(Sub() w.btnfaturalandir.PerformClick()))
 
         Dim f = Forms.frmhrkfaturasatis
@@ -473,5 +480,64 @@ Public Class InvoiceTests
         Assert.Equal(2, CInt(h("toplammiktar")))
         Assert.Equal(35.4D, CDec(h("geneltoplam")))
         Assert.Equal("F", Scalar("select durumu from tbl_irsaliye where irsaliye_id=" & irsaliye))
+    End Sub
+    <Fact>
+    Public Sub StokEkleAsksForTheDepotCariAndStockBeforeWritingAnything()
+        Dim cari = NewCari("FV-C1")
+        NewStock("FV-1", "8800081")
+        Dim count = CInt(Scalar("select count(*) from tbl_fatura"))
+        Login().SatışFaturasıToolStripMenuItem.PerformClick()
+        Dim f = Forms.frmhrkfaturasatis
+        Assert.Equal({"Depo seçiniz"}, Modal(Sub() f.btnstokekle.PerformClick()))
+        f.ddl_int_depocikis_id.SelectedValue = 2
+        Assert.Equal({"Cari Seçiniz"}, Modal(Sub() f.btnstokekle.PerformClick()))
+        f.txt_int_cari_id.Text = CStr(cari)
+        Assert.Equal({"Stok Seçiniz"}, Modal(Sub() f.btnstokekle.PerformClick()))
+        Assert.Equal(count, CInt(Scalar("select count(*) from tbl_fatura")))
+        Assert.Equal("-1", f.txt_int_fatura_id.Text)
+        f.txt_nva_barkod.Text = "8800081"
+        Assert.Empty(Modal(Sub() f.btnstokekle.PerformClick()))
+        Assert.Equal(count + 1, CInt(Scalar("select count(*) from tbl_fatura")))
+    End Sub
+    <Fact>
+    Public Sub YeniFaturaStartsTheNextInvoiceAndItsFirstLineIsWrittenOnIt()
+        Dim cari = NewCari("FY-C1")
+        NewStock("FY-1", "8800091")
+        For Each sales In {False, True}
+            Dim a = MakeInvoice(sales, cari, "8800091", "01.02.2023", True)
+            Dim f As Form
+            If sales Then
+                Login().SatışFaturasıToolStripMenuItem.PerformClick()
+                f = Forms.frmhrkfaturasatis
+                Forms.frmhrkfaturasatis.btnyenifatura.PerformClick()
+                Forms.frmhrkfaturasatis.ddl_int_depocikis_id.SelectedValue = 2
+            Else
+                Login().AlışFaturasıToolStripMenuItem1.PerformClick()
+                f = Forms.frmhrkfaturaalis
+                Forms.frmhrkfaturaalis.btnyenifatura.PerformClick()
+                Forms.frmhrkfaturaalis.ddl_int_depogiris_id.SelectedValue = 2
+            End If
+            Dim c = Function(name As String) f.Controls.Find(name, True)(0)
+            Assert.Equal("-1", c("txt_int_fatura_id").Text)
+            Assert.Equal(CStr(CInt(Scalar("select faturano from tbl_fatura where fatura_id=" & a)) + 1), c("txt_nva_faturano").Text)
+            c("txt_int_cari_id").Text = CStr(cari)
+            c("txt_nva_barkod").Text = "8800091"
+            c("txt_int_miktar").Text = "2"
+            Assert.Empty(Modal(Sub() CType(c("btnstokekle"), Button).PerformClick()))
+            Dim id = CInt(c("txt_int_fatura_id").Text)
+            Assert.Equal(id, CInt(Scalar("select max(fatura_id) from tbl_stokhareket")))
+            Assert.Equal(2, CInt(Scalar("select toplammiktar from tbl_fatura where fatura_id=" & id)))
+            CloseAll()
+        Next
+
+        Login().HızlıSatışFaturasıToolStripMenuItem.PerformClick()
+        Dim h = Forms.frmhrkfaturaperakendesatis
+        h.btnyenifatura.PerformClick()
+        Assert.Equal("PERAKENDE-2", h.txt_nva_carikodu.Text)
+        h.txt_nva_barkod.Text = "8800091"
+        Assert.Empty(Modal(Sub() GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(h.txt_nva_barkod, {New KeyEventArgs(Keys.Enter)})))
+        Dim q = CInt(h.txt_int_fatura_id.Text)
+        Assert.Equal(2, CInt(Scalar("select cari_id from tbl_fatura where fatura_id=" & q)))
+        Assert.Equal(1, Query("select * from tbl_stokhareket where fatura_id=" & q).Rows.Count)
     End Sub
 End Class
