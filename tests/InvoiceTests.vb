@@ -302,6 +302,15 @@ Public Class InvoiceTests
         l.ddl_int_faturaislemturu_id.SelectedValue = 3
         Assert.Contains(b, Ids(g))
         Assert.DoesNotContain(a, Ids(g))
+        l.ddl_int_depo_id.SelectedValue = 2
+        Assert.Subset(New HashSet(Of Integer)(Ids(g)), New HashSet(Of Integer)({a, b}))
+        l.ddl_int_odeme_id.SelectedValue = 3
+        Assert.DoesNotContain(a, Ids(g))
+        l.ddl_int_odemeturu_id.SelectedValue = 2
+        Assert.Contains(a, Ids(g))
+        ' The start date alone picks that day; with the end date it is a range.
+        Modal(Sub() l.btnfaturatarihsec.PerformClick(), Sub(d) CType(d, cylevia.frmtarihsaat).dtp_dat_tarih.Value = New Date(2023, 3, 20))
+        Assert.Equal({b}, Ids(g))
         Modal(Sub() l.btnfaturatarihsec.PerformClick(), Sub(d) CType(d, cylevia.frmtarihsaat).dtp_dat_tarih.Value = New Date(2023, 3, 14))
         Modal(Sub() l.btnsontarihsec.PerformClick(), Sub(d) CType(d, cylevia.frmtarihsaat).dtp_dat_tarih.Value = New Date(2023, 3, 16))
         Assert.Equal("14.03.2023", l.msk_dat_faturatarihi.Text)
@@ -539,5 +548,28 @@ Public Class InvoiceTests
         Dim q = CInt(h.txt_int_fatura_id.Text)
         Assert.Equal(2, CInt(Scalar("select cari_id from tbl_fatura where fatura_id=" & q)))
         Assert.Equal(1, Query("select * from tbl_stokhareket where fatura_id=" & q).Rows.Count)
+    End Sub
+    <Fact>
+    Public Sub TheInvoiceScreensButtonsOpenTheDepotAndUnitCardsRenumberAndOpenTheList()
+        ' Per screen: the menu item, the screen, its depot-card button and its unit-card button.
+        Dim screens = {(New Action(Of cylevia.onmuhasebe)(Sub(m) m.AlışFaturasıToolStripMenuItem1.PerformClick()), New Func(Of Form)(Function() Forms.frmhrkfaturaalis), "Button1", "Button2", 2),
+                       (New Action(Of cylevia.onmuhasebe)(Sub(m) m.SatışFaturasıToolStripMenuItem.PerformClick()), New Func(Of Form)(Function() Forms.frmhrkfaturasatis), "Button2", "Button1", 3),
+                       (New Action(Of cylevia.onmuhasebe)(Sub(m) m.HızlıSatışFaturasıToolStripMenuItem.PerformClick()), New Func(Of Form)(Function() Forms.frmhrkfaturaperakendesatis), "Button2", "Button1", 3)}
+        For Each sc In screens
+            sc.Item1(Login())
+            Dim f = sc.Item2()
+            Dim c = Function(name As String) CType(f.Controls.Find(name, True)(0), Control)
+            CType(c(sc.Item3), Button).PerformClick()
+            Assert.True(Forms.frmtbldepo.Visible)
+            CType(c(sc.Item4), Button).PerformClick()
+            Assert.True(Forms.frmsbtbirim.Visible)
+            c("txt_nva_faturano").Text = ""
+            CType(c("btnfaturaolustur"), Button).PerformClick()
+            Assert.Equal(CStr(CInt(Scalar("select isnull(max(convert(int,faturano)),0) from tbl_fatura where faturaislemturu_id=" & sc.Item5)) + 1), c("txt_nva_faturano").Text)
+            CType(c("btnfisliste"), Button).PerformClick()
+            Assert.True(Forms.frmlstfaturaliste.Visible)
+            Assert.True(f.IsDisposed OrElse Not f.Visible)
+            CloseAll()
+        Next
     End Sub
 End Class
