@@ -1,0 +1,197 @@
+Imports System.Reflection
+
+' Cash and bank movements (issue 11): the cash and bank movement screens and their two lists,
+' run from the menu as a user runs them.
+Public Class CashBankTests
+    Inherits FormTest
+
+    ' ---- fixtures: a cash box, a cari, a bank and accounts of this test class's own ----
+
+    Private Shared Sub Exec(sql As String)
+        Call New cylevia.veritabani().islem(sql)
+    End Sub
+
+    Private Shared Function Kasa(name As String) As Integer
+        If CInt(Scalar("select count(*) from sbt_kasa where kasaadi='" & name & "'")) = 0 Then
+            Exec("insert into sbt_kasa(kasakodu,kasaadi) values('" & name & "','" & name & "')")
+        End If
+        Return CInt(Scalar("select kasa_id from sbt_kasa where kasaadi='" & name & "'"))
+    End Function
+
+    Private Shared Function Cari(kod As String) As Integer
+        If CInt(Scalar("select count(*) from tbl_carikart where carikodu='" & kod & "'")) = 0 Then
+            Exec("insert into tbl_carikart(carikodu,cariadi,il_id) values('" & kod & "','" & kod & " Ltd',1)")
+        End If
+        Return CInt(Scalar("select cari_id from tbl_carikart where carikodu='" & kod & "'"))
+    End Function
+
+    ''' <summary>An account of bank "banka" owned by "sahibi" (unique per test).</summary>
+    Private Shared Function Hesap(banka As String, sahibi As String) As Integer
+        If CInt(Scalar("select count(*) from sbt_banka where banka='" & banka & "'")) = 0 Then
+            Exec("insert into sbt_banka(banka) values('" & banka & "')")
+        End If
+        If CInt(Scalar("select count(*) from tbl_bankahesap where hesapsahibi='" & sahibi & "'")) = 0 Then
+            Exec("insert into tbl_bankahesap(banka_id,hesapsahibi,hesapno,iban,sube) select banka_id,'" & sahibi & "','1','TR1','Merkez' from sbt_banka where banka='" & banka & "'")
+        End If
+        Return CInt(Scalar("select hesap_id from tbl_bankahesap where hesapsahibi='" & sahibi & "'"))
+    End Function
+
+    ' ---- the user's gestures ----
+
+    ''' <summary>Makes the row current and raises the grid's own CellClick (or CellDoubleClick).</summary>
+    Private Shared Sub ClickRow(grid As DataGridView, row As Integer, Optional twice As Boolean = False)
+        Dim cell = grid.Rows(row).Cells.Cast(Of DataGridViewCell)().First(Function(c) c.Visible)
+        grid.CurrentCell = cell
+        Dim args As New DataGridViewCellEventArgs(cell.ColumnIndex, row)
+        GetType(DataGridView).GetMethod(If(twice, "OnCellDoubleClick", "OnCellClick"), BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {args})
+    End Sub
+
+    Private Shared Function RowOf(grid As DataGridView, column As String, value As Object) As Integer
+        For Each r As DataGridViewRow In grid.Rows
+            If Equals(CStr(r.Cells(column).Value.ToString()), CStr(value)) Then Return r.Index
+        Next
+        Return -1
+    End Function
+
+    Private Shared Sub PickDate(button As Button, d As Date)
+        Modal(Sub() button.PerformClick(), Sub(f) CType(f, cylevia.frmtarihsaat).dtp_dat_tarih.Value = d)
+    End Sub
+
+    Private Shared Sub PickCari(button As Button, kod As String)
+        button.PerformClick()
+        Forms.frmlstcariliste.txtara.Text = kod
+        ClickRow(Forms.frmlstcariliste.dgv_tbl_malzemeliste, 0)
+    End Sub
+
+    Private Shared Sub PickHesap(button As Button, sahibi As String)
+        button.PerformClick()
+        Forms.frmlstbankahesap.txtara.Text = sahibi
+        ClickRow(Forms.frmlstbankahesap.dgv_tbl_bankahesapliste, 0)
+    End Sub
+
+    Private Shared Function NextNo(table As String, typeColumn As String, type As Integer) As String
+        Dim max = Scalar("select max(convert(int,makbuzno)) from " & table & " where " & typeColumn & "=" & type)
+        Return (If(IsDBNull(max), 0, CInt(max)) + 1).ToString()
+    End Function
+
+    ' ---- cash ----
+
+    <Fact>
+    Public Sub ACashCollectionIsSavedFromTheMenuThenOpenedFromTheListAndUpdated()
+        Dim kasaId = Kasa("Kasa T1")
+        Dim cariId = Cari("CB-T1")
+        Dim no = NextNo("tbl_kasahareket", "kasaislemturu_id", 2)
+        Login().KasaTahsilatToolStripMenuItem.PerformClick()
+        Dim f = Forms.frmhrkkasayatahsilat
+        Assert.Equal(2, f.ddl_int_kasaislemturu_id.SelectedValue)
+        Assert.Equal(2, f.ddl_int_hareket_id.SelectedValue)
+        Assert.Equal(no, f.txt_nva_makbuzno.Text)
+        Assert.Equal(Today.ToString("dd.MM.yyyy"), f.msk_dat_makbuztarihi.Text)
+        PickDate(f.PickReceiptDateButton, New Date(2024, 5, 6))
+        Assert.Equal("06.05.2024", f.msk_dat_makbuztarihi.Text)
+        PickCari(f.btncarikartac, "CB-T1")
+        Assert.Equal("CB-T1 Ltd", f.txt_nva_cariadi.Text)
+        f.ddl_int_kasagiris_id.SelectedValue = kasaId
+        f.txt_mny_tutar.Text = "150,50"
+        f.txt_nva_aciklama.Text = "tahsilat T1"
+        f.SaveButton.PerformClick()
+        Dim rows = Query("select * from tbl_kasahareket where aciklama='tahsilat T1'")
+        Assert.Equal(1, rows.Rows.Count)
+        Dim r = rows.Rows(0)
+        Assert.Equal(New Object() {no, New Date(2024, 5, 6), 2, kasaId, kasaId, 2, cariId, 150.5D},
+                     New Object() {r("makbuzno"), CDate(r("makbuztarihi")), CInt(r("kasaislemturu_id")), CInt(r("kasa_id")), CInt(r("kasagiris_id")), CInt(r("hareket_id")), CInt(r("cari_id")), CDec(r("tutar"))})
+
+        Dim l = Forms.frmlstkasaislemleri
+        Assert.True(l.Visible)
+        Dim i = RowOf(l.dgv_tbl_kasaislem, "aciklama", "tahsilat T1")
+        Assert.True(i >= 0)
+        ClickRow(l.dgv_tbl_kasaislem, i, twice:=True)
+        f = Forms.frmhrkkasayatahsilat
+        Assert.True(f.Visible)
+        Assert.Equal("tahsilat T1", f.dgv_tbl_kasaislem.Rows(0).Cells("aciklama").Value)
+        ClickRow(f.dgv_tbl_kasaislem, 0)
+        Assert.Equal(no, f.txt_nva_makbuzno.Text)
+        Assert.Equal("06.05.2024", f.msk_dat_makbuztarihi.Text)
+        Assert.Equal("CB-T1 Ltd", f.txt_nva_cariadi.Text)
+        Assert.Equal(kasaId, f.ddl_int_kasagiris_id.SelectedValue)
+        f.txt_mny_tutar.Text = "175"
+        f.SaveButton.PerformClick()
+        Assert.Equal(175D, CDec(Scalar("select tutar from tbl_kasahareket where aciklama='tahsilat T1'")))
+        Assert.Equal(1, CInt(Scalar("select count(*) from tbl_kasahareket where aciklama='tahsilat T1'")))
+
+        Login().KasaTahsilatToolStripMenuItem.PerformClick()
+        f = Forms.frmhrkkasayatahsilat
+        PickCari(f.btncarikartac, "CB-T1")
+        f.NewButton.PerformClick()
+        Assert.Equal({"", "", "", Today.ToString("dd.MM.yyyy")}, {f.txt_nva_makbuzno.Text, f.txt_int_cari_id.Text, f.txt_nva_cariadi.Text, f.msk_dat_makbuztarihi.Text})
+    End Sub
+    <Fact>
+    Public Sub ACashPaymentIsSavedFromTheMenuThenOpenedWithDegistirAndUpdated()
+        Dim kasaId = Kasa("Kasa O1")
+        Dim cariId = Cari("CB-O1")
+        Dim no = NextNo("tbl_kasahareket", "kasaislemturu_id", 3)
+        Login().KasadanÖdemeToolStripMenuItem.PerformClick()
+        Dim f = Forms.frmhrkkasadanodeme
+        Assert.Equal({3, 3}, {f.ddl_int_kasaislemturu_id.SelectedValue, f.ddl_int_hareket_id.SelectedValue})
+        Assert.Equal(no, f.txt_nva_makbuzno.Text)
+        PickDate(f.btnmakbuztarihsec, New Date(2024, 6, 7))
+        PickCari(f.btncarikartac, "CB-O1")
+        Assert.Equal("CB-O1", f.txt_nva_carikodu.Text)
+        f.ddl_int_kasacikis_id.SelectedValue = kasaId
+        f.txt_mny_tutar.Text = "80"
+        f.txt_nva_aciklama.Text = "odeme O1"
+        f.btnkaydet.PerformClick()
+        Dim r = Query("select * from tbl_kasahareket where aciklama='odeme O1'")
+        Assert.Equal(1, r.Rows.Count)
+        Assert.Equal(New Object() {no, New Date(2024, 6, 7), 3, kasaId, kasaId, 3, cariId, 80D},
+                     New Object() {r.Rows(0)("makbuzno"), CDate(r.Rows(0)("makbuztarihi")), CInt(r.Rows(0)("kasaislemturu_id")), CInt(r.Rows(0)("kasa_id")), CInt(r.Rows(0)("kasacikis_id")), CInt(r.Rows(0)("hareket_id")), CInt(r.Rows(0)("cari_id")), CDec(r.Rows(0)("tutar"))})
+
+        Dim l = Forms.frmlstkasaislemleri
+        l.dgv_tbl_kasaislem.CurrentCell = l.dgv_tbl_kasaislem.Rows(RowOf(l.dgv_tbl_kasaislem, "aciklama", "odeme O1")).Cells("makbuzno")
+        l.btnduzelt.PerformClick()
+        f = Forms.frmhrkkasadanodeme
+        Assert.True(f.Visible)
+        ClickRow(f.dgv_tbl_kasaislem, 0)
+        Assert.Equal({no, "07.06.2024", "CB-O1 Ltd"}, {f.txt_nva_makbuzno.Text, f.msk_dat_makbuztarihi.Text, f.txt_nva_cariadi.Text})
+        f.txt_nva_aciklama.Text = "odeme O1 duzeltildi"
+        f.btnkaydet.PerformClick()
+        Assert.Equal(1, CInt(Scalar("select count(*) from tbl_kasahareket where aciklama='odeme O1 duzeltildi' and tutar=80")))
+    End Sub
+
+    <Fact>
+    Public Sub ACashTransferIsSavedFromTheMenuThenOpenedFromTheListAndUpdated()
+        Dim k1 = Kasa("Kasa V1")
+        Dim k2 = Kasa("Kasa V2")
+        Dim no = NextNo("tbl_kasahareket", "kasaislemturu_id", 4)
+        Login().KasalarArasıVirmanToolStripMenuItem.PerformClick()
+        Dim f = Forms.frmhrkkasaralasivirman
+        Assert.Equal(4, f.ddl_int_kasaislemturu_id.SelectedValue)
+        Assert.Equal(no, f.txt_nva_makbuzno.Text)
+        PickDate(f.btnmakbuztarihsec, New Date(2024, 7, 8))
+        f.ddl_int_cikiskasa_id.SelectedValue = k1
+        f.ddl_int_giriskasa_id.SelectedValue = k2
+        f.txt_flt_tutar.Text = "300"
+        f.txt_nva_aciklama.Text = "virman V1"
+        f.btnkaydet.PerformClick()
+        Dim r = Query("select * from tbl_kasahareket where aciklama='virman V1'")
+        Assert.Equal(1, r.Rows.Count)
+        Assert.Equal(New Object() {no, New Date(2024, 7, 8), 4, k1, k2, 300D},
+                     New Object() {r.Rows(0)("makbuzno"), CDate(r.Rows(0)("makbuztarihi")), CInt(r.Rows(0)("kasaislemturu_id")), CInt(r.Rows(0)("kasacikis_id")), CInt(r.Rows(0)("kasagiris_id")), CDec(r.Rows(0)("tutar"))})
+
+        Dim l = Forms.frmlstkasaislemleri
+        Dim i = RowOf(l.dgv_tbl_kasaislem, "aciklama", "virman V1")
+        Assert.Equal("Kasa V1", l.dgv_tbl_kasaislem.Rows(i).Cells("kasaadi").Value)
+        ClickRow(l.dgv_tbl_kasaislem, i, twice:=True)
+        f = Forms.frmhrkkasaralasivirman
+        ClickRow(f.dgv_tbl_kasaislem, 0)
+        Assert.Equal({k1, k2}, {f.ddl_int_cikiskasa_id.SelectedValue, f.ddl_int_giriskasa_id.SelectedValue})
+        f.txt_flt_tutar.Text = "325"
+        f.btnkaydet.PerformClick()
+        Assert.Equal(325D, CDec(Scalar("select tutar from tbl_kasahareket where aciklama='virman V1'")))
+        Login().KasalarArasıVirmanToolStripMenuItem.PerformClick()
+        f = Forms.frmhrkkasaralasivirman
+        f.txt_nva_aciklama.Text = "x"
+        f.btnyeni.PerformClick()
+        Assert.Equal({"", ""}, {f.txt_nva_makbuzno.Text, f.txt_nva_aciklama.Text})
+    End Sub
+End Class
