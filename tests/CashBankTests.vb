@@ -194,4 +194,57 @@ Public Class CashBankTests
         f.btnyeni.PerformClick()
         Assert.Equal({"", ""}, {f.txt_nva_makbuzno.Text, f.txt_nva_aciklama.Text})
     End Sub
+    <Fact>
+    Public Sub TheCashListFiltersOpensNewMovementsByTypeAndDeletes()
+        Dim k1 = Kasa("Kasa L1")
+        Dim k2 = Kasa("Kasa L2")
+        Dim c1 = Cari("CB-L1")
+        Dim c2 = Cari("CB-L2")
+        Exec("insert into tbl_kasahareket(makbuzno,makbuztarihi,makbuzsaati,kasaislemturu_id,kasa_id,kasagiris_id,hareket_id,cari_id,tutar,aciklama) values('7001','2031-02-01','10:00:00',2," & k1 & "," & k1 & ",2," & c1 & ",10,'liste A')")
+        Exec("insert into tbl_kasahareket(makbuzno,makbuztarihi,makbuzsaati,kasaislemturu_id,kasa_id,kasacikis_id,hareket_id,cari_id,tutar,aciklama) values('7002','2031-02-15','10:00:00',3," & k2 & "," & k2 & ",3," & c2 & ",20,'liste B')")
+        Exec("insert into tbl_kasahareket(makbuzno,makbuztarihi,makbuzsaati,kasaislemturu_id,kasacikis_id,kasagiris_id,tutar,aciklama) values('7003','2031-03-01','10:00:00',4," & k1 & "," & k2 & ",30,'liste C')")
+        Login().kasaislem.PerformClick()
+        Dim l = Forms.frmlstkasaislemleri
+        Dim g = l.dgv_tbl_kasaislem
+        Dim shown = Function() String.Join(",", g.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow AndAlso CStr(r.Cells("aciklama").Value).StartsWith("liste ")).Select(Function(r) CStr(r.Cells("aciklama").Value).Substring(6)).OrderBy(Function(x) x))
+        Assert.Equal("A,B,C", shown())
+        l.txt_nva_makbuzno.Text = "7002"
+        Assert.Equal("B", shown())
+        l.txt_nva_makbuzno.Text = ""
+        l.txt_nva_cariadi.Text = "CB-L2"
+        Assert.Equal("B", shown())
+        l.btntemizle.PerformClick()
+        Assert.Equal("A,B,C", shown())
+        PickDate(l.btnkasatarihsec, New Date(2031, 2, 1))
+        Assert.Equal("A", shown())
+        PickDate(l.btnsontarihsec, New Date(2031, 2, 20))
+        Assert.Equal("A,B", shown())
+        l.btntemizle.PerformClick()
+        Assert.Equal("A,B,C", shown())
+        PickDate(l.btnsontarihsec, New Date(2031, 2, 16))
+        Assert.Equal("A,B", shown())
+        l.ddl_int_kasaislemturu_id.SelectedValue = 4
+        Assert.Equal("C", shown())
+        l.ddl_int_kasa_id.SelectedValue = k1
+        Assert.Equal("A,C", shown())
+
+        g.CurrentCell = g.Rows(RowOf(g, "aciklama", "liste A")).Cells("makbuzno")
+        l.btnsil.PerformClick()
+        Assert.Equal("B,C", shown())
+        Assert.Equal(0, CInt(Scalar("select count(*) from tbl_kasahareket where aciklama='liste A'")))
+
+        l.btntahsilat.PerformClick()
+        Assert.False(l.Visible)
+        Assert.Equal({2, 2}, {Forms.frmhrkkasayatahsilat.ddl_int_kasaislemturu_id.SelectedValue, Forms.frmhrkkasayatahsilat.ddl_int_hareket_id.SelectedValue})
+        Assert.Equal(NextNo("tbl_kasahareket", "kasaislemturu_id", 2), Forms.frmhrkkasayatahsilat.txt_nva_makbuzno.Text)
+        Login().kasaislem.PerformClick()
+        Forms.frmlstkasaislemleri.ddl_int_kasa_id.SelectedValue = k2
+        Forms.frmlstkasaislemleri.btnodeme.PerformClick()
+        Assert.Equal({3, 3, k2}, {Forms.frmhrkkasadanodeme.ddl_int_kasaislemturu_id.SelectedValue, Forms.frmhrkkasadanodeme.ddl_int_hareket_id.SelectedValue, Forms.frmhrkkasadanodeme.ddl_int_kasacikis_id.SelectedValue})
+        Assert.Equal(NextNo("tbl_kasahareket", "kasaislemturu_id", 3), Forms.frmhrkkasadanodeme.txt_nva_makbuzno.Text)
+        Login().kasaislem.PerformClick()
+        Forms.frmlstkasaislemleri.btnvirman.PerformClick()
+        Assert.Equal(4, Forms.frmhrkkasaralasivirman.ddl_int_kasaislemturu_id.SelectedValue)
+        Assert.Equal(NextNo("tbl_kasahareket", "kasaislemturu_id", 4), Forms.frmhrkkasaralasivirman.txt_nva_makbuzno.Text)
+    End Sub
 End Class
