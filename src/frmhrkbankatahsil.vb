@@ -157,7 +157,7 @@ Public Class frmhrkbankatahsil
         doldur()
     End Sub
     Private Sub btnmakbuztarihsec_Click(sender As Object, e As EventArgs) Handles btnmakbuztarihsec.Click
-        frmtarihsaat.secim.Text = "tahsilbankamakbuztarihi"
+        frmtarihsaat.secim.Text = "tahsilatbankamakbuztarihi"
         frmtarihsaat.ShowDialog()
     End Sub
     Sub makbuznoolustur()

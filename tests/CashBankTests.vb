@@ -247,4 +247,137 @@ Public Class CashBankTests
         Assert.Equal(4, Forms.frmhrkkasaralasivirman.ddl_int_kasaislemturu_id.SelectedValue)
         Assert.Equal(NextNo("tbl_kasahareket", "kasaislemturu_id", 4), Forms.frmhrkkasaralasivirman.txt_nva_makbuzno.Text)
     End Sub
+
+    ' ---- bank ----
+
+    ''' <summary>A control of a form by its name (the designer's fields are Friend).</summary>
+    Private Shared Function Ctl(Of T)(f As Form, name As String) As T
+        Return CType(f.GetType().GetProperty(name, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).GetValue(f), T)
+    End Function
+
+    ''' <summary>
+    ''' Runs one bank movement screen as a user does: the menu item opens it with its type, hareket and
+    ''' next number; the date is picked, fill picks the account(s), cari or kasa; Kaydet inserts and
+    ''' opens the list; a double-click on the row opens it in its screen, a grid click loads it, Kaydet
+    ''' updates it; Yeni clears the number. Returns the saved row.
+    ''' </summary>
+    Private Shared Function BankMovement(menu As Func(Of cylevia.onmuhasebe, ToolStripMenuItem), form As Func(Of Form), type As Integer, hareket As Object,
+                                         dateButton As String, saveButton As String, newButton As String, fill As Action, text As String) As DataRow
+        Dim no = NextNo("tbl_bankahesaphareket", "bankaislemturu_id", type)
+        menu(Login()).PerformClick()
+        Dim f = form()
+        Assert.Equal(type, Ctl(Of ComboBox)(f, "ddl_int_bankaislemturu_id").SelectedValue)
+        If hareket IsNot Nothing Then Assert.Equal(hareket, Ctl(Of ComboBox)(f, "ddl_int_hareket_id").SelectedValue)
+        Assert.Equal(no, Ctl(Of TextBox)(f, "txt_nva_makbuzno").Text)
+        PickDate(Ctl(Of Button)(f, dateButton), New Date(2024, 8, type))
+        Assert.Equal(New Date(2024, 8, type).ToString("dd.MM.yyyy"), Ctl(Of MaskedTextBox)(f, "msk_dat_makbuztarihi").Text)
+        fill()
+        Ctl(Of TextBox)(f, "txt_mny_tutar").Text = "1000,25"
+        Ctl(Of TextBox)(f, "txt_nva_aciklama").Text = text
+        Ctl(Of Button)(f, saveButton).PerformClick()
+        Dim rows = Query("select * from tbl_bankahesaphareket where aciklama='" & text & "'")
+        Assert.Equal(1, rows.Rows.Count)
+        Dim r = rows.Rows(0)
+        Assert.Equal(New Object() {no, New Date(2024, 8, type), type, If(hareket, DBNull.Value), 1000.25D},
+                     New Object() {r("makbuzno"), CDate(r("makbuztarihi")), CInt(r("bankaislemturu_id")), If(IsDBNull(r("hareket_id")), DBNull.Value, CInt(r("hareket_id"))), CDec(r("tutar"))})
+
+        Dim l = Forms.frmlstbankahesapislemleri
+        Assert.True(l.Visible)
+        ClickRow(l.dgv_tbl_bankaislem, RowOf(l.dgv_tbl_bankaislem, "aciklama", text), twice:=True)
+        f = form()
+        Assert.True(f.Visible)
+        ClickRow(Ctl(Of DataGridView)(f, "dgv_tbl_bankaislem"), 0)
+        Assert.Equal({no, New Date(2024, 8, type).ToString("dd.MM.yyyy")}, {Ctl(Of TextBox)(f, "txt_nva_makbuzno").Text, Ctl(Of MaskedTextBox)(f, "msk_dat_makbuztarihi").Text})
+        Ctl(Of TextBox)(f, "txt_mny_tutar").Text = "1100"
+        Ctl(Of Button)(f, saveButton).PerformClick()
+        rows = Query("select * from tbl_bankahesaphareket where aciklama='" & text & "'")
+        Assert.Equal(1, rows.Rows.Count)
+        Assert.Equal(1100D, CDec(rows.Rows(0)("tutar")))
+
+        menu(Login()).PerformClick()
+        f = form()
+        Ctl(Of Button)(f, newButton).PerformClick()
+        Assert.Equal("", Ctl(Of TextBox)(f, "txt_nva_makbuzno").Text)
+        Return rows.Rows(0)
+    End Function
+
+    <Fact>
+    Public Sub AnIncomingTransferIsSavedWithItsAccountAndCari()
+        Dim h = Hesap("Banka CB", "Sahibi GH")
+        Dim c = Cari("CB-GH")
+        Dim r = BankMovement(Function(m) m.BankadanTahsilatToolStripMenuItem, Function() Forms.frmhrkbankagelenhavale, 2, 2, "btnmakbuztarihsec", "btnkaydet", "btnyeni",
+                             Sub()
+                                 PickHesap(Forms.frmhrkbankagelenhavale.btnbankakartiac, "Sahibi GH")
+                                 Assert.Equal("Banka CB", Forms.frmhrkbankagelenhavale.txt_nva_bankaadi.Text)
+                                 PickCari(Forms.frmhrkbankagelenhavale.btncarikartac, "CB-GH")
+                                 Assert.Equal("CB-GH Ltd", Forms.frmhrkbankagelenhavale.txt_nva_cariadi.Text)
+                             End Sub, "gelen havale")
+        Assert.Equal({h, c}, {CInt(r("gonderenhesap_id")), CInt(r("cari_id"))})
+    End Sub
+
+    <Fact>
+    Public Sub AnOutgoingTransferIsSavedWithItsAccountAndCari()
+        Dim h = Hesap("Banka CB", "Sahibi GD")
+        Dim c = Cari("CB-GD")
+        Dim r = BankMovement(Function(m) m.BankayaÖdemeToolStripMenuItem, Function() Forms.frmhrkbankagidenhavale, 3, 3, "btnmakbuztarihsec", "btnkaydet", "btnyeni",
+                             Sub()
+                                 PickHesap(Forms.frmhrkbankagidenhavale.btnbankakartiac, "Sahibi GD")
+                                 PickCari(Forms.frmhrkbankagidenhavale.btncarikartac, "CB-GD")
+                                 Assert.Equal("CB-GD Ltd", Forms.frmhrkbankagidenhavale.txt_nva_cariadi.Text)
+                             End Sub, "giden havale")
+        Assert.Equal({h, c}, {CInt(r("alicihesap_id")), CInt(r("cari_id"))})
+    End Sub
+
+    <Fact>
+    Public Sub ABankToBankTransferIsSavedWithItsTwoAccounts()
+        Dim h1 = Hesap("Banka CB", "Sahibi V1")
+        Dim h2 = Hesap("Banka CB2", "Sahibi V2")
+        Dim r = BankMovement(Function(m) m.BankalarArasıTransferToolStripMenuItem, Function() Forms.frmhrkbankavirman, 4, Nothing, "PickReceiptDateButton", "SaveButton", "NewButton",
+                             Sub()
+                                 PickHesap(Forms.frmhrkbankavirman.btnbankakartiac, "Sahibi V1")
+                                 PickHesap(Forms.frmhrkbankavirman.btnalicibankakartiac, "Sahibi V2")
+                                 Assert.Equal({"Banka CB", "Banka CB2"}, {Forms.frmhrkbankavirman.txt_nva_gonderenbankaadi.Text, Forms.frmhrkbankavirman.txt_nva_alicibankaadi.Text})
+                             End Sub, "banka virman")
+        Assert.Equal({h1, h2}, {CInt(r("gonderenhesap_id")), CInt(r("alicihesap_id"))})
+    End Sub
+
+    <Fact>
+    Public Sub ADepositIsSavedWithItsAccountAndCashBox()
+        Dim h = Hesap("Banka CB", "Sahibi PY")
+        Dim k = Kasa("Kasa PY")
+        Dim r = BankMovement(Function(m) m.BankayaParaYatırmaToolStripMenuItem, Function() Forms.frmhrkbankayaparayatirma, 5, 2, "SelectReceiptDateButton", "SaveButton", "NewButton",
+                             Sub()
+                                 PickHesap(Forms.frmhrkbankayaparayatirma.btnbankakartiac, "Sahibi PY")
+                                 Forms.frmhrkbankayaparayatirma.ddl_int_kasa_id.SelectedValue = k
+                             End Sub, "para yatirma")
+        Assert.Equal({h, k}, {CInt(r("alicihesap_id")), CInt(r("kasa_id"))})
+    End Sub
+
+    <Fact>
+    Public Sub AWithdrawalIsSavedWithItsAccountAndCashBox()
+        Dim h = Hesap("Banka CB", "Sahibi PC")
+        Dim k = Kasa("Kasa PC")
+        Dim r = BankMovement(Function(m) m.BankadanParaÇekmeToolStripMenuItem, Function() Forms.frmhrkbankadanparacekme, 6, 3, "btnmakbuztarihsec", "btnkaydet", "btnyeni",
+                             Sub()
+                                 PickHesap(Forms.frmhrkbankadanparacekme.btnbankakartiac, "Sahibi PC")
+                                 Forms.frmhrkbankadanparacekme.ddl_int_kasa_id.SelectedValue = k
+                             End Sub, "para cekme")
+        Assert.Equal({h, k}, {CInt(r("gonderenhesap_id")), CInt(r("kasa_id"))})
+    End Sub
+
+    <Fact>
+    Public Sub ABankCollectionIsSavedWithItsAccount()
+        Dim h = Hesap("Banka CB", "Sahibi TH")
+        Dim r = BankMovement(Function(m) m.BankayaTahsilToolStripMenuItem, Function() Forms.frmhrkbankatahsil, 7, 2, "btnmakbuztarihsec", "btnkaydet", "btnyeni",
+                             Sub() PickHesap(Forms.frmhrkbankatahsil.btnbankakartiac, "Sahibi TH"), "banka tahsil")
+        Assert.Equal(h, CInt(r("alicihesap_id")))
+    End Sub
+
+    <Fact>
+    Public Sub ABankPaymentIsSavedWithItsAccount()
+        Dim h = Hesap("Banka CB", "Sahibi TD")
+        Dim r = BankMovement(Function(m) m.BankadanÖdemeToolStripMenuItem, Function() Forms.frmhrkbankatediye, 8, 3, "PickReceiptDateButton", "SaveButton", "NewButton",
+                             Sub() PickHesap(Forms.frmhrkbankatediye.btnbankakartiac, "Sahibi TD"), "banka tediye")
+        Assert.Equal(h, CInt(r("gonderenhesap_id")))
+    End Sub
 End Class
