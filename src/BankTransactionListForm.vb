@@ -79,8 +79,8 @@ Public Class frmlstbankahesapislemleri
             End If
 
             If aramaturu = 4 Then
-                frmhrkkasaralasivirman.txt_int_kasahareket_id.Text = id
-                frmhrkkasaralasivirman.Show()
+                frmhrkbankavirman.txt_int_bankahesaphareket_id.Text = id
+                frmhrkbankavirman.Show()
             End If
 
         Catch ex As Exception
