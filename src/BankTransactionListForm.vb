@@ -82,6 +82,22 @@ Public Class frmlstbankahesapislemleri
                 frmhrkbankavirman.txt_int_bankahesaphareket_id.Text = id
                 frmhrkbankavirman.Show()
             End If
+            If aramaturu = 5 Then
+                frmhrkbankayaparayatirma.txt_int_bankahesaphareket_id.Text = id
+                frmhrkbankayaparayatirma.Show()
+            End If
+            If aramaturu = 6 Then
+                frmhrkbankadanparacekme.txt_int_bankahesaphareket_id.Text = id
+                frmhrkbankadanparacekme.Show()
+            End If
+            If aramaturu = 7 Then
+                frmhrkbankatahsil.txt_int_bankahesaphareket_id.Text = id
+                frmhrkbankatahsil.Show()
+            End If
+            If aramaturu = 8 Then
+                frmhrkbankatediye.txt_int_bankahesaphareket_id.Text = id
+                frmhrkbankatediye.Show()
+            End If
 
         Catch ex As Exception
         End Try

@@ -48,7 +48,7 @@ Public Class CashBankTests
 
     Private Shared Function RowOf(grid As DataGridView, column As String, value As Object) As Integer
         For Each r As DataGridViewRow In grid.Rows
-            If Equals(CStr(r.Cells(column).Value.ToString()), CStr(value)) Then Return r.Index
+            If Not r.IsNewRow AndAlso r.Cells(column).Value.ToString() = CStr(value) Then Return r.Index
         Next
         Return -1
     End Function
@@ -379,5 +379,88 @@ Public Class CashBankTests
         Dim r = BankMovement(Function(m) m.BankadanÖdemeToolStripMenuItem, Function() Forms.frmhrkbankatediye, 8, 3, "PickReceiptDateButton", "SaveButton", "NewButton",
                              Sub() PickHesap(Forms.frmhrkbankatediye.btnbankakartiac, "Sahibi TD"), "banka tediye")
         Assert.Equal(h, CInt(r("gonderenhesap_id")))
+    End Sub
+    <Fact>
+    Public Sub TheBankListFiltersOpensEachMovementInItsScreenStartsNewOnesAndDeletes()
+        Dim h1 = Hesap("Banka LST", "Sahibi L1")
+        Dim h2 = Hesap("Banka LST2", "Sahibi L2")
+        Dim k = Kasa("Kasa BL")
+        Dim c = Cari("CB-BL1")
+        Dim ins = Sub(no As String, d As String, type As Integer, cols As String, vals As String)
+                      Exec("insert into tbl_bankahesaphareket(makbuzno,makbuztarihi,makbuzsaati,bankaislemturu_id,tutar,aciklama" & cols & ") values('" & no & "','" & d & "','10:00:00'," & type & ",5,'bliste " & no & "'" & vals & ")")
+                  End Sub
+        ins("8001", "2032-03-01", 2, ",gonderenhesap_id,cari_id,hareket_id", "," & h1 & "," & c & ",2")
+        ins("8002", "2032-03-10", 6, ",gonderenhesap_id,kasa_id,hareket_id", "," & h1 & "," & k & ",3")
+        ins("8003", "2032-04-01", 5, ",alicihesap_id,kasa_id,hareket_id", "," & h2 & "," & k & ",2")
+        ins("8004", "2032-05-01", 3, ",alicihesap_id,cari_id,hareket_id", "," & h2 & "," & c & ",3")
+        ins("8005", "2032-05-01", 4, ",gonderenhesap_id,alicihesap_id", "," & h1 & "," & h2)
+        ins("8006", "2032-05-01", 7, ",alicihesap_id,hareket_id", "," & h1 & ",2")
+        ins("8007", "2032-05-01", 8, ",gonderenhesap_id,hareket_id", "," & h1 & ",3")
+        Login().BankaİşlemleriToolStripMenuItem.PerformClick()
+        Dim l = Forms.frmlstbankahesapislemleri
+        Dim g = l.dgv_tbl_bankaislem
+        Dim shown = Function() String.Join(",", g.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow AndAlso CStr(r.Cells("aciklama").Value).StartsWith("bliste ")).Select(Function(r) CStr(r.Cells("makbuzno").Value)).OrderBy(Function(x) x))
+        Assert.Equal("8001,8002,8003,8004,8005,8006,8007", shown())
+        l.txt_nva_makbuzno.Text = "8002"
+        Assert.Equal("8002", shown())
+        l.txt_nva_makbuzno.Text = ""
+        l.txt_nva_cariadi.Text = "CB-BL1"
+        Assert.Equal("8001,8004", shown())
+        l.btntemizle.PerformClick()
+        PickDate(l.btnkasatarihsec, New Date(2032, 3, 1))
+        Assert.Equal("8001", shown())
+        PickDate(l.btnsontarihsec, New Date(2032, 4, 1))
+        Assert.Equal("8001,8002,8003", shown())
+        l.btntemizle.PerformClick()
+        Assert.Equal("8001,8002,8003,8004,8005,8006,8007", shown())
+        PickDate(l.btnsontarihsec, New Date(2032, 3, 10))
+        Assert.Equal("8001,8002", shown())
+        l.ddl_int_bankaislemturu_id.SelectedValue = 5
+        Assert.Equal("8003", shown())
+        l.ddl_int_banka_id.SelectedValue = CInt(Scalar("select banka_id from sbt_banka where banka='Banka LST'"))
+        Assert.Contains("8001", shown())
+        Assert.DoesNotContain("8003", shown())
+
+        l.btntemizle.PerformClick()
+        Assert.Equal("8001,8002,8003,8004,8005,8006,8007", shown())
+        Dim screens As New Dictionary(Of String, Func(Of Form)) From {
+            {"8001", Function() Forms.frmhrkbankagelenhavale}, {"8004", Function() Forms.frmhrkbankagidenhavale},
+            {"8005", Function() Forms.frmhrkbankavirman}, {"8003", Function() Forms.frmhrkbankayaparayatirma},
+            {"8002", Function() Forms.frmhrkbankadanparacekme}, {"8006", Function() Forms.frmhrkbankatahsil},
+            {"8007", Function() Forms.frmhrkbankatediye}}
+        For Each s In screens
+            g.CurrentCell = g.Rows(RowOf(g, "makbuzno", s.Key)).Cells("makbuzno")
+            l.btnduzelt.PerformClick()
+            Dim f = s.Value.Invoke()
+            Assert.True(f.Visible, s.Key)
+            Assert.Equal(s.Key, CType(Ctl(Of DataGridView)(f, "dgv_tbl_bankaislem").Rows(0).DataBoundItem, DataRowView)("makbuzno"))
+        Next
+        Assert.False(Forms.frmhrkkasaralasivirman.Visible)
+
+        g.CurrentCell = g.Rows(RowOf(g, "makbuzno", "8001")).Cells("makbuzno")
+        l.btnsil.PerformClick()
+        Assert.Equal("8002,8003,8004,8005,8006,8007", shown())
+        Assert.Equal(0, CInt(Scalar("select count(*) from tbl_bankahesaphareket where makbuzno='8001'")))
+
+        Dim buttons As New List(Of Tuple(Of Func(Of Button), Func(Of Form), Integer, Object)) From {
+            Tuple.Create(Of Func(Of Button), Func(Of Form), Integer, Object)(Function() Forms.frmlstbankahesapislemleri.btngelenhavale, Function() Forms.frmhrkbankagelenhavale, 2, 2),
+            Tuple.Create(Of Func(Of Button), Func(Of Form), Integer, Object)(Function() Forms.frmlstbankahesapislemleri.btngidenhavale, Function() Forms.frmhrkbankagidenhavale, 3, 3),
+            Tuple.Create(Of Func(Of Button), Func(Of Form), Integer, Object)(Function() Forms.frmlstbankahesapislemleri.btnvirman, Function() Forms.frmhrkbankavirman, 4, Nothing),
+            Tuple.Create(Of Func(Of Button), Func(Of Form), Integer, Object)(Function() Forms.frmlstbankahesapislemleri.btnbankayaparayatirma, Function() Forms.frmhrkbankayaparayatirma, 5, 2),
+            Tuple.Create(Of Func(Of Button), Func(Of Form), Integer, Object)(Function() Forms.frmlstbankahesapislemleri.btnbankadanparacekme, Function() Forms.frmhrkbankadanparacekme, 6, 3),
+            Tuple.Create(Of Func(Of Button), Func(Of Form), Integer, Object)(Function() Forms.frmlstbankahesapislemleri.btnbankatahsil, Function() Forms.frmhrkbankatahsil, 7, 2),
+            Tuple.Create(Of Func(Of Button), Func(Of Form), Integer, Object)(Function() Forms.frmlstbankahesapislemleri.bankatediye, Function() Forms.frmhrkbankatediye, 8, 3)}
+        For Each b In buttons
+            CloseAll()
+            Login().BankaİşlemleriToolStripMenuItem.PerformClick()
+            b.Item1.Invoke().PerformClick()
+            Dim f = b.Item2.Invoke()
+            Assert.True(f.Visible)
+            Assert.False(Forms.frmlstbankahesapislemleri.Visible)
+            Assert.Equal(b.Item3, Ctl(Of ComboBox)(f, "ddl_int_bankaislemturu_id").SelectedValue)
+            If b.Item4 IsNot Nothing Then Assert.Equal(b.Item4, Ctl(Of ComboBox)(f, "ddl_int_hareket_id").SelectedValue)
+            Assert.Equal(NextNo("tbl_bankahesaphareket", "bankaislemturu_id", b.Item3), Ctl(Of TextBox)(f, "txt_nva_makbuzno").Text)
+            Assert.Equal(Today.ToString("dd.MM.yyyy"), Ctl(Of MaskedTextBox)(f, "msk_dat_makbuztarihi").Text)
+        Next
     End Sub
 End Class
