@@ -153,10 +153,10 @@ Public Class frmhrkbankavirman
     Sub makbuznoolustur()
         Dim snc_id As Integer = 0
         Try
-            ' Only receipts with bankaislemturu_id 3 are counted, and their makbuzno is cast to
+            ' Only receipts with bankaislemturu_id 4 are counted, and their makbuzno is cast to
             ' int. With a maximum of 41 the next number is 42. With no matching rows MAX returns
             ' NULL and the number becomes 1.
-            Dim sql As String = "select MAX(CONVERT(int,makbuzno)) AS makbuzno from tbl_bankahesaphareket where bankaislemturu_id=3"
+            Dim sql As String = "select MAX(CONVERT(int,makbuzno)) AS makbuzno from tbl_bankahesaphareket where bankaislemturu_id=4"
             dt = vtb.oku_tabloya(sql)
             dr = dt.Rows(0)
             If String.IsNullOrEmpty(dr("makbuzno").ToString) Then

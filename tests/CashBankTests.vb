@@ -87,6 +87,9 @@ Public Class CashBankTests
         Assert.Equal(2, f.ddl_int_hareket_id.SelectedValue)
         Assert.Equal(no, f.txt_nva_makbuzno.Text)
         Assert.Equal(Today.ToString("dd.MM.yyyy"), f.msk_dat_makbuztarihi.Text)
+        f.txt_nva_makbuzno.Text = ""
+        f.GenerateReceiptNoButton.PerformClick()
+        Assert.Equal(no, f.txt_nva_makbuzno.Text)
         PickDate(f.PickReceiptDateButton, New Date(2024, 5, 6))
         Assert.Equal("06.05.2024", f.msk_dat_makbuztarihi.Text)
         PickCari(f.btncarikartac, "CB-T1")
@@ -134,6 +137,9 @@ Public Class CashBankTests
         Dim f = Forms.frmhrkkasadanodeme
         Assert.Equal({3, 3}, {f.ddl_int_kasaislemturu_id.SelectedValue, f.ddl_int_hareket_id.SelectedValue})
         Assert.Equal(no, f.txt_nva_makbuzno.Text)
+        f.txt_nva_makbuzno.Text = ""
+        f.btnmakbuznoolustur.PerformClick()
+        Assert.Equal(no, f.txt_nva_makbuzno.Text)
         PickDate(f.btnmakbuztarihsec, New Date(2024, 6, 7))
         PickCari(f.btncarikartac, "CB-O1")
         Assert.Equal("CB-O1", f.txt_nva_carikodu.Text)
@@ -166,6 +172,9 @@ Public Class CashBankTests
         Login().KasalarArasıVirmanToolStripMenuItem.PerformClick()
         Dim f = Forms.frmhrkkasaralasivirman
         Assert.Equal(4, f.ddl_int_kasaislemturu_id.SelectedValue)
+        Assert.Equal(no, f.txt_nva_makbuzno.Text)
+        f.txt_nva_makbuzno.Text = ""
+        f.btnmakbuznoolustur.PerformClick()
         Assert.Equal(no, f.txt_nva_makbuzno.Text)
         PickDate(f.btnmakbuztarihsec, New Date(2024, 7, 8))
         f.ddl_int_cikiskasa_id.SelectedValue = k1
@@ -257,17 +266,20 @@ Public Class CashBankTests
 
     ''' <summary>
     ''' Runs one bank movement screen as a user does: the menu item opens it with its type, hareket and
-    ''' next number; the date is picked, fill picks the account(s), cari or kasa; Kaydet inserts and
+    ''' next number, and its Makbuz No button gives that number again; the date is picked, fill picks the account(s), cari or kasa; Kaydet inserts and
     ''' opens the list; a double-click on the row opens it in its screen, a grid click loads it, Kaydet
     ''' updates it; Yeni clears the number. Returns the saved row.
     ''' </summary>
     Private Shared Function BankMovement(menu As Func(Of cylevia.onmuhasebe, ToolStripMenuItem), form As Func(Of Form), type As Integer, hareket As Object,
-                                         dateButton As String, saveButton As String, newButton As String, fill As Action, text As String) As DataRow
+                                         noButton As String, dateButton As String, saveButton As String, newButton As String, fill As Action, text As String) As DataRow
         Dim no = NextNo("tbl_bankahesaphareket", "bankaislemturu_id", type)
         menu(Login()).PerformClick()
         Dim f = form()
         Assert.Equal(type, Ctl(Of ComboBox)(f, "ddl_int_bankaislemturu_id").SelectedValue)
         If hareket IsNot Nothing Then Assert.Equal(hareket, Ctl(Of ComboBox)(f, "ddl_int_hareket_id").SelectedValue)
+        Assert.Equal(no, Ctl(Of TextBox)(f, "txt_nva_makbuzno").Text)
+        Ctl(Of TextBox)(f, "txt_nva_makbuzno").Text = ""
+        Ctl(Of Button)(f, noButton).PerformClick()
         Assert.Equal(no, Ctl(Of TextBox)(f, "txt_nva_makbuzno").Text)
         PickDate(Ctl(Of Button)(f, dateButton), New Date(2024, 8, type))
         Assert.Equal(New Date(2024, 8, type).ToString("dd.MM.yyyy"), Ctl(Of MaskedTextBox)(f, "msk_dat_makbuztarihi").Text)
@@ -305,7 +317,7 @@ Public Class CashBankTests
     Public Sub AnIncomingTransferIsSavedWithItsAccountAndCari()
         Dim h = Hesap("Banka CB", "Sahibi GH")
         Dim c = Cari("CB-GH")
-        Dim r = BankMovement(Function(m) m.BankadanTahsilatToolStripMenuItem, Function() Forms.frmhrkbankagelenhavale, 2, 2, "btnmakbuztarihsec", "btnkaydet", "btnyeni",
+        Dim r = BankMovement(Function(m) m.BankadanTahsilatToolStripMenuItem, Function() Forms.frmhrkbankagelenhavale, 2, 2, "btnmakbuznoolustur", "btnmakbuztarihsec", "btnkaydet", "btnyeni",
                              Sub()
                                  PickHesap(Forms.frmhrkbankagelenhavale.btnbankakartiac, "Sahibi GH")
                                  Assert.Equal("Banka CB", Forms.frmhrkbankagelenhavale.txt_nva_bankaadi.Text)
@@ -319,7 +331,7 @@ Public Class CashBankTests
     Public Sub AnOutgoingTransferIsSavedWithItsAccountAndCari()
         Dim h = Hesap("Banka CB", "Sahibi GD")
         Dim c = Cari("CB-GD")
-        Dim r = BankMovement(Function(m) m.BankayaÖdemeToolStripMenuItem, Function() Forms.frmhrkbankagidenhavale, 3, 3, "btnmakbuztarihsec", "btnkaydet", "btnyeni",
+        Dim r = BankMovement(Function(m) m.BankayaÖdemeToolStripMenuItem, Function() Forms.frmhrkbankagidenhavale, 3, 3, "btnmakbuznoolustur", "btnmakbuztarihsec", "btnkaydet", "btnyeni",
                              Sub()
                                  PickHesap(Forms.frmhrkbankagidenhavale.btnbankakartiac, "Sahibi GD")
                                  PickCari(Forms.frmhrkbankagidenhavale.btncarikartac, "CB-GD")
@@ -332,7 +344,9 @@ Public Class CashBankTests
     Public Sub ABankToBankTransferIsSavedWithItsTwoAccounts()
         Dim h1 = Hesap("Banka CB", "Sahibi V1")
         Dim h2 = Hesap("Banka CB2", "Sahibi V2")
-        Dim r = BankMovement(Function(m) m.BankalarArasıTransferToolStripMenuItem, Function() Forms.frmhrkbankavirman, 4, Nothing, "PickReceiptDateButton", "SaveButton", "NewButton",
+        ' an outgoing transfer (type 3) numbered far ahead: a transfer's number is counted over type 4 only
+        Exec("insert into tbl_bankahesaphareket(makbuzno,makbuztarihi,bankaislemturu_id,alicihesap_id,tutar,aciklama) values('9500','2024-01-01',3," & h2 & ",1,'numara V')")
+        Dim r = BankMovement(Function(m) m.BankalarArasıTransferToolStripMenuItem, Function() Forms.frmhrkbankavirman, 4, Nothing, "GenerateReceiptNoButton", "PickReceiptDateButton", "SaveButton", "NewButton",
                              Sub()
                                  PickHesap(Forms.frmhrkbankavirman.btnbankakartiac, "Sahibi V1")
                                  PickHesap(Forms.frmhrkbankavirman.btnalicibankakartiac, "Sahibi V2")
@@ -345,7 +359,7 @@ Public Class CashBankTests
     Public Sub ADepositIsSavedWithItsAccountAndCashBox()
         Dim h = Hesap("Banka CB", "Sahibi PY")
         Dim k = Kasa("Kasa PY")
-        Dim r = BankMovement(Function(m) m.BankayaParaYatırmaToolStripMenuItem, Function() Forms.frmhrkbankayaparayatirma, 5, 2, "SelectReceiptDateButton", "SaveButton", "NewButton",
+        Dim r = BankMovement(Function(m) m.BankayaParaYatırmaToolStripMenuItem, Function() Forms.frmhrkbankayaparayatirma, 5, 2, "GenerateReceiptNoButton", "SelectReceiptDateButton", "SaveButton", "NewButton",
                              Sub()
                                  PickHesap(Forms.frmhrkbankayaparayatirma.btnbankakartiac, "Sahibi PY")
                                  Forms.frmhrkbankayaparayatirma.ddl_int_kasa_id.SelectedValue = k
@@ -357,7 +371,7 @@ Public Class CashBankTests
     Public Sub AWithdrawalIsSavedWithItsAccountAndCashBox()
         Dim h = Hesap("Banka CB", "Sahibi PC")
         Dim k = Kasa("Kasa PC")
-        Dim r = BankMovement(Function(m) m.BankadanParaÇekmeToolStripMenuItem, Function() Forms.frmhrkbankadanparacekme, 6, 3, "btnmakbuztarihsec", "btnkaydet", "btnyeni",
+        Dim r = BankMovement(Function(m) m.BankadanParaÇekmeToolStripMenuItem, Function() Forms.frmhrkbankadanparacekme, 6, 3, "btnmakbuznoolustur", "btnmakbuztarihsec", "btnkaydet", "btnyeni",
                              Sub()
                                  PickHesap(Forms.frmhrkbankadanparacekme.btnbankakartiac, "Sahibi PC")
                                  Forms.frmhrkbankadanparacekme.ddl_int_kasa_id.SelectedValue = k
@@ -368,7 +382,7 @@ Public Class CashBankTests
     <Fact>
     Public Sub ABankCollectionIsSavedWithItsAccount()
         Dim h = Hesap("Banka CB", "Sahibi TH")
-        Dim r = BankMovement(Function(m) m.BankayaTahsilToolStripMenuItem, Function() Forms.frmhrkbankatahsil, 7, 2, "btnmakbuztarihsec", "btnkaydet", "btnyeni",
+        Dim r = BankMovement(Function(m) m.BankayaTahsilToolStripMenuItem, Function() Forms.frmhrkbankatahsil, 7, 2, "btnmakbuznoolustur", "btnmakbuztarihsec", "btnkaydet", "btnyeni",
                              Sub() PickHesap(Forms.frmhrkbankatahsil.btnbankakartiac, "Sahibi TH"), "banka tahsil")
         Assert.Equal(h, CInt(r("alicihesap_id")))
     End Sub
@@ -376,7 +390,7 @@ Public Class CashBankTests
     <Fact>
     Public Sub ABankPaymentIsSavedWithItsAccount()
         Dim h = Hesap("Banka CB", "Sahibi TD")
-        Dim r = BankMovement(Function(m) m.BankadanÖdemeToolStripMenuItem, Function() Forms.frmhrkbankatediye, 8, 3, "PickReceiptDateButton", "SaveButton", "NewButton",
+        Dim r = BankMovement(Function(m) m.BankadanÖdemeToolStripMenuItem, Function() Forms.frmhrkbankatediye, 8, 3, "GenerateReceiptNumberButton", "PickReceiptDateButton", "SaveButton", "NewButton",
                              Sub() PickHesap(Forms.frmhrkbankatediye.btnbankakartiac, "Sahibi TD"), "banka tediye")
         Assert.Equal(h, CInt(r("gonderenhesap_id")))
     End Sub
