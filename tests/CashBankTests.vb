@@ -127,6 +127,8 @@ Public Class CashBankTests
         PickCari(f.btncarikartac, "CB-T1")
         f.NewButton.PerformClick()
         Assert.Equal({"", "", "", Today.ToString("dd.MM.yyyy")}, {f.txt_nva_makbuzno.Text, f.txt_int_cari_id.Text, f.txt_nva_cariadi.Text, f.msk_dat_makbuztarihi.Text})
+        f.btnkasaliste.PerformClick()
+        Assert.True(Forms.frmlstkasaislemleri.Visible)
     End Sub
     <Fact>
     Public Sub ACashPaymentIsSavedFromTheMenuThenOpenedWithDegistirAndUpdated()
@@ -268,7 +270,7 @@ Public Class CashBankTests
     ''' Runs one bank movement screen as a user does: the menu item opens it with its type, hareket and
     ''' next number, and its Makbuz No button gives that number again; the date is picked, fill picks the account(s), cari or kasa; Kaydet inserts and
     ''' opens the list; a double-click on the row opens it in its screen, a grid click loads it, Kaydet
-    ''' updates it; Yeni clears the number. Returns the saved row.
+    ''' updates it; Yeni clears the number; the list button opens the list. Returns the saved row.
     ''' </summary>
     Private Shared Function BankMovement(menu As Func(Of cylevia.onmuhasebe, ToolStripMenuItem), form As Func(Of Form), type As Integer, hareket As Object,
                                          noButton As String, dateButton As String, saveButton As String, newButton As String, fill As Action, text As String) As DataRow
@@ -310,6 +312,9 @@ Public Class CashBankTests
         f = form()
         Ctl(Of Button)(f, newButton).PerformClick()
         Assert.Equal("", Ctl(Of TextBox)(f, "txt_nva_makbuzno").Text)
+        Ctl(Of Button)(f, "btnkasaliste").PerformClick()
+        Assert.True(Forms.frmlstbankahesapislemleri.Visible)
+        Assert.False(f.Visible)
         Return rows.Rows(0)
     End Function
 
