@@ -98,14 +98,14 @@ Public Class frmlstcariislem
             Try
                 Dim cariislemturu_id As Integer
                 cariislemturu_id = dgv_tbl_cariislem.CurrentRow.Cells("cariislemturu_id").Value
-                If cariislemturu_id = 2 Then
+                If cariislemturu_id = 3 Then
                     ' The id is written before Show, so it is already in place when the target
                     ' form loads.
                     frmhrksenetcikis.txt_int_carihareket_id.Text = id
                     Me.Close()
                     frmhrksenetcikis.Show()
                 End If
-                If cariislemturu_id = 3 Then
+                If cariislemturu_id = 2 Then
                     frmhrksenetgirisi.txt_int_carihareket_id.Text = id
                     Me.Close()
                     frmhrksenetgirisi.Show()
@@ -120,20 +120,20 @@ Public Class frmlstcariislem
                 Dim cariislemturu_id As Integer
                 cariislemturu_id = dgv_tbl_cariislem.CurrentRow.Cells("cariislemturu_id").Value
 
-                If cariislemturu_id = 2 Then
+                If cariislemturu_id = 3 Then
                     frmhrkcarialacak.txt_int_carihareket_id.Text = carihareket_id
                     Me.Close()
                     frmhrkcarialacak.Show()
                 End If
-                If cariislemturu_id = 3 Then
+                If cariislemturu_id = 2 Then
                     frmhrkcariborc.txt_int_carihareket_id.Text = carihareket_id
                     Me.Close()
                     frmhrkcariborc.Show()
                 End If
                 If cariislemturu_id = 4 Then
-                    frmhrkkasaralasivirman.txt_int_kasahareket_id.Text = carihareket_id
+                    frmhrksenetgirisi.txt_int_carihareket_id.Text = carihareket_id
                     Me.Close()
-                    frmhrkkasaralasivirman.Show()
+                    frmhrksenetgirisi.Show()
                 End If
             Catch ex As Exception
             End Try

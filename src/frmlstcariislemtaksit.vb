@@ -300,7 +300,7 @@ Public Class frmlstcariislemtaksit
             End If
             sql = sql & " or  cariislemturu_id=4 " & sql
             sql = sql & " or  cariislemturu_id=3 " & sql
-            sql = "set dateformat dmy select carihareket_id,cariadi,makbuztarihi,makbuzsaati,vadetarihi,makbuzno,cariislemturu,cariislemturu_id,cari_id,tutar,geneltutar,aciklama from view_carihareket where cariislemturu_id=4 or cariislemturu_id=5  " & sql & " order by makbuztarihi desc,makbuzsaati desc"
+            sql = "set dateformat dmy select carihareket_id,cariadi,makbuztarihi,makbuzsaati,vadetarihi,makbuzno,cariislemturu,cariislemturu_id,cari_id,tutar,geneltutar,aciklama from view_carihareket where (cariislemturu_id=4 or cariislemturu_id=5)  " & sql & " order by makbuztarihi desc,makbuzsaati desc"
             dt = vtb.oku_tabloya(sql)
             dgv_tbl_cariislem.DataSource = dt
         Catch ex As Exception
