@@ -695,11 +695,12 @@ Partial Class frmhrksenetcikis
         '
         'dgv_tbl_kasaislem
         '
+        ' AllCells autosizing throws while columns are added under Mono; the columns keep their designed widths.
+        Me.dgv_tbl_kasaislem.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.None
         Me.dgv_tbl_kasaislem.AutoSizeRowsMode = System.Windows.Forms.DataGridViewAutoSizeRowsMode.DisplayedHeaders
         Me.dgv_tbl_kasaislem.BackgroundColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
         Me.dgv_tbl_kasaislem.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.dgv_tbl_kasaislem.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.carihareket_id, Me.carihareketdetay_id, Me.hareket_id, Me.makbuzno, Me.makbuztarihi, Me.vadetarihi, Me.cariislemturu, Me.cariislemturu_id, Me.cari_id, Me.tutar, Me.odenentutar, Me.taksitsayisi, Me.taksittutari, Me.aciklama})
-        Me.dgv_tbl_kasaislem.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.AllCells
         Me.dgv_tbl_kasaislem.Location = New System.Drawing.Point(3, 294)
         Me.dgv_tbl_kasaislem.Name = "dgv_tbl_kasaislem"
         Me.dgv_tbl_kasaislem.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
