@@ -1,0 +1,108 @@
+Public Class StockSlipTests
+    Inherits FormTest
+
+    ' Cards the slips use; each test makes its own with unique codes.
+    Private Shared ReadOnly vtb As New cylevia.veritabani()
+
+    Private Shared Function Id(sql As String) As Integer
+        Return CInt(Scalar(sql))
+    End Function
+
+    Private Shared Function NewDepot(name As String) As Integer
+        vtb.islem("insert into sbt_depo(depokodu,depoadi) values(N'" & name & "',N'" & name & "')")
+        Return Id("select max(depo_id) from sbt_depo")
+    End Function
+
+    Private Shared Function NewBolum(name As String) As Integer
+        vtb.islem("insert into sbt_bolum(bolum) values(N'" & name & "')")
+        Return Id("select max(bolum_id) from sbt_bolum")
+    End Function
+
+    Private Shared Function NewCari(code As String) As Integer
+        vtb.islem("insert into tbl_carikart(carikodu,cariadi) values(N'" & code & "',N'" & code & " Ltd')")
+        Return Id("select max(cari_id) from tbl_carikart")
+    End Function
+
+    Private Shared Function NewStock(code As String, alis As Decimal, satis As Decimal, kdv As Integer) As Integer
+        vtb.islem("insert into sbt_birim(birimkodu,birim,katsayi) values(N'AD',N'Adet',1)")
+        Dim birim = Id("select max(birim_id) from sbt_birim")
+        vtb.islem("insert into tbl_stok(barkod,stokkodu,stokadi,birim_id,alisfiyati,satisfiyati,kdv,minumumseviye) values(N'B" & code & "',N'" & code & "',N'" & code & " Vida'," & birim & "," & alis.ToString(Globalization.CultureInfo.InvariantCulture) & "," & satis.ToString(Globalization.CultureInfo.InvariantCulture) & "," & kdv & ",0)")
+        Return Id("select max(stok_id) from tbl_stok")
+    End Function
+
+    ''' <summary>Raises a grid's CellClick (or CellDoubleClick) for a row as the user's click does.</summary>
+    Private Shared Sub ClickCell(dgv As DataGridView, row As Integer, col As String, Optional twice As Boolean = False)
+        dgv.CurrentCell = dgv.Rows(row).Cells(col)
+        Dim args As New DataGridViewCellEventArgs(dgv.Columns(col).Index, row)
+        Dim m = GetType(DataGridView).GetMethod(If(twice, "OnCellDoubleClick", "OnCellClick"), Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        m.Invoke(dgv, New Object() {args})
+    End Sub
+
+    Private Shared Function RowOf(dgv As DataGridView, col As String, value As Object) As Integer
+        For Each r As DataGridViewRow In dgv.Rows
+            If Not r.IsNewRow AndAlso Object.Equals(CStr(r.Cells(col).Value), CStr(value)) Then Return r.Index
+        Next
+        Return -1
+    End Function
+
+    ''' <summary>Opens the stock picker with the form's button and picks the item by its code.</summary>
+    Private Shared Sub PickStock(button As Button, code As String)
+        button.PerformClick()
+        Dim p = Forms.frmlststokgirisliste
+        p.txtara.Text = code
+        ClickCell(p.dgv_tbl_malzemeliste, RowOf(p.dgv_tbl_malzemeliste, "stokkodu", code), "stokkodu")
+    End Sub
+
+    <Fact>
+    Public Sub AnOpeningSlipIsNumberedDatedFilledLineByLineAndListed()
+        Dim depo = NewDepot("SS-ACL"), bolum = NewBolum("SS-ACL")
+        Dim stok = NewStock("SSACL1", 12.5D, 20D, 18), stok2 = NewStock("SSACL2", 3D, 5D, 18)
+        Dim nextNo = Id("select isnull(max(convert(int,fisno)),0) from tbl_fis where fisislemturu_id=4") + 1
+        Login().StokAçılışFişiToolStripMenuItem.PerformClick()
+        Dim f = Forms.frmhrkstokacilis
+        Assert.Equal(CStr(nextNo), f.txt_nva_fisno.Text)
+        Assert.Equal(Today.ToString("dd.MM.yyyy"), f.msk_dat_fistarihi.Text)
+
+        Modal(Sub() f.btnfaturatarihsec.PerformClick(), Sub(d) CType(d, cylevia.frmtarihsaat).dtp_dat_tarih.Value = New Date(2024, 1, 2))
+        Assert.Equal("02.01.2024", f.msk_dat_fistarihi.Text)
+        f.ddl_int_depogiris_id.SelectedValue = depo
+        f.ddl_int_bolum_id.SelectedValue = bolum
+        PickStock(f.btnmalzemekartiac, "SSACL1")
+        Assert.Equal("SSACL1 Vida", f.txt_nva_stokadi.Text)
+        f.txt_int_miktar.Text = "3"
+        Assert.Empty(Modal(Sub() f.btnstokekle.PerformClick()))
+        Assert.Equal("", f.lbluyari.Text)
+        Dim fis = Id("select fis_id from tbl_fis where fisislemturu_id=4 and fisno='" & nextNo & "'")
+        Dim h = Query("select * from tbl_stokhareket where fis_id=" & fis)
+        Assert.Equal(1, h.Rows.Count)
+        Assert.Equal(3, CInt(h.Rows(0)("miktar")))
+        Assert.Equal(37.5D, CDec(h.Rows(0)("tutar")))
+        Assert.Equal(2, CInt(h.Rows(0)("hareket_id")))
+
+        ' A second item by its barcode box (the opening slip reads it as the stock id).
+        f.txt_int_stokhareket_id.Text = "-1"
+        f.txt_nva_barkod.Text = CStr(stok2)
+        Assert.Equal("SSACL2", f.txt_nva_stokkodu.Text)
+        f.txt_int_miktar.Text = "2"
+        Modal(Sub() f.btnstokekle.PerformClick())
+        Dim t = Query("select * from tbl_fis where fis_id=" & fis).Rows(0)
+        Assert.Equal(5, CInt(t("toplammiktar")))
+        Assert.Equal(43.5D, CDec(t("toplamtutar")))
+        Assert.Equal(New Date(2024, 1, 2), CDate(t("fistarihi")))
+
+        ' A grid click loads the line; Stok Çıkar deletes it and the totals follow.
+        Dim g = f.dgv_tbl_malzemehareketdetay
+        ClickCell(g, RowOf(g, "stokkodu", "SSACL1"), "stokkodu")
+        Assert.Equal("3", f.txt_int_miktar.Text)
+        f.btnstokcikar.PerformClick()
+        t = Query("select * from tbl_fis where fis_id=" & fis).Rows(0)
+        Assert.Equal(2, CInt(t("toplammiktar")))
+        Assert.Equal(6D, CDec(t("toplamtutar")))
+        Assert.Equal(1, Query("select * from tbl_stokhareket where fis_id=" & fis).Rows.Count)
+
+        f.btnfisliste.PerformClick()
+        Dim l = Forms.frmlststokfisleri
+        Assert.True(l.Visible)
+        Assert.True(RowOf(l.dgv_tbl_stokfisliste, "fis_id", fis) >= 0)
+    End Sub
+End Class
