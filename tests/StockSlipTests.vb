@@ -105,4 +105,73 @@ Public Class StockSlipTests
         Assert.True(l.Visible)
         Assert.True(RowOf(l.dgv_tbl_stokfisliste, "fis_id", fis) >= 0)
     End Sub
+
+    Private Shared Sub PickCari(button As Button, code As String)
+        button.PerformClick()
+        Dim p = Forms.frmlstcariliste
+        p.txtara.Text = code
+        ClickCell(p.dgv_tbl_malzemeliste, RowOf(p.dgv_tbl_malzemeliste, "carikodu", code), "carikodu")
+    End Sub
+
+    <Fact>
+    Public Sub AnEntrySlipIsSavedListedReopenedAndInvoiced()
+        Dim depo = NewDepot("SS-GRS"), bolum = NewBolum("SS-GRS"), cari = NewCari("SSGRSC")
+        Dim stok = NewStock("SSGRS1", 100D, 150D, 18)
+        Dim nextNo = Id("select isnull(max(convert(int,fisno)),0) from tbl_fis where fisislemturu_id=2") + 1
+        Login().ToolStripMenuItem17.PerformClick()
+        Dim f = Forms.frmhrkstokgiris
+        Assert.Equal(CStr(nextNo), f.txt_nva_fisno.Text)
+        Modal(Sub() f.btnfaturatarihsec.PerformClick(), Sub(d) CType(d, cylevia.frmtarihsaat).dtp_dat_tarih.Value = New Date(2024, 2, 3))
+        PickCari(f.btncarikartac, "SSGRSC")
+        Assert.Equal("SSGRSC Ltd", f.txt_nva_cariadi.Text)
+        f.ddl_int_depogiris_id.SelectedValue = depo
+        f.ddl_int_bolum_id.SelectedValue = bolum
+        PickStock(f.btnmalzemekartiac, "SSGRS1")
+        Assert.Equal("100", f.txt_mny_birimfiyat.Text.Split(","c)(0))
+        f.txt_int_miktar.Text = "3"
+        f.txt_int_iskonto.Text = "10"
+        Assert.Empty(Modal(Sub() f.btnstokekle.PerformClick()))
+        Assert.Equal("", f.lbluyari.Text)
+        Dim fis = Id("select fis_id from tbl_fis where fisislemturu_id=2 and fisno='" & nextNo & "'")
+        Dim t = Query("select * from tbl_fis where fis_id=" & fis).Rows(0)
+        Assert.Equal(cari, CInt(t("cari_id")))
+        Assert.Equal(New Date(2024, 2, 3), CDate(t("fistarihi")))
+        Assert.Equal(300D, CDec(t("toplamtutar")))
+        Assert.Equal(30D, CDec(t("toplamiskonto")))
+        Assert.Equal(270D, CDec(t("toplamaratoplam")))
+        Assert.Equal(54D, CDec(t("toplamkdvtutari")))
+        Assert.Equal(324D, CDec(t("geneltoplam")))
+
+        f.txt_nva_aciklama.Text = "SS giris notu"
+        f.btnfisguncelle.PerformClick()
+        Assert.Equal("SS giris notu", Scalar("select aciklama from tbl_fis where fis_id=" & fis))
+        Dim l = Forms.frmlststokfisleri
+        Assert.True(l.Visible)
+        l.dgv_tbl_stokfisliste.CurrentCell = l.dgv_tbl_stokfisliste.Rows(RowOf(l.dgv_tbl_stokfisliste, "fis_id", fis)).Cells("fisno")
+        l.btnguncelle.PerformClick()
+        f = Forms.frmhrkstokgiris
+        Assert.True(f.Visible)
+        Assert.Equal(CStr(nextNo), f.txt_nva_fisno.Text)
+        Assert.Equal("SSGRSC Ltd", f.txt_nva_cariadi.Text)
+        Assert.Equal(1, f.dgv_tbl_stokhareket.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
+
+        ClickCell(f.dgv_tbl_stokhareket, 0, "stokkodu")
+        f.btnfaturalandir.PerformClick()
+        Assert.Equal("F", Scalar("select faturalanmadurumu from tbl_fis where fis_id=" & fis))
+        Dim a = Forms.frmhrkfaturaalis
+        Assert.True(a.Visible)
+        Assert.Equal(CStr(fis), a.txt_int_fis_id.Text)
+        Assert.Equal(CStr(cari), a.txt_int_cari_id.Text)
+        Assert.Equal(324D, CDec(a.txt_mny_geneltoplam.Text))
+        Assert.Equal(2, CInt(a.ddl_int_faturaislemturu_id.SelectedValue))
+        Assert.Equal(depo, CInt(a.ddl_int_depogiris_id.SelectedValue))
+        Assert.Equal("SSGRS1", a.dgv_tbl_stokhareket.Rows(0).Cells("stokkodu").Value)
+        Assert.False(f.Visible)
+
+        ' Saving the invoice ties the slip's lines to it.
+        Modal(Sub() a.btnfaturaguncelle.PerformClick())
+        Dim fatura = Scalar("select fatura_id from tbl_stokhareket where fis_id=" & fis)
+        Assert.IsNotType(Of DBNull)(fatura)
+        Assert.Equal(cari, CInt(Scalar("select cari_id from tbl_fatura where fatura_id=" & CInt(fatura))))
+    End Sub
 End Class
