@@ -174,4 +174,46 @@ Public Class StockSlipTests
         Assert.IsNotType(Of DBNull)(fatura)
         Assert.Equal(cari, CInt(Scalar("select cari_id from tbl_fatura where fatura_id=" & CInt(fatura))))
     End Sub
+
+    <Fact>
+    Public Sub AnExitSlipFromTheListIsInvoicedAsASale()
+        Dim depo = NewDepot("SS-CKS"), bolum = NewBolum("SS-CKS"), cari = NewCari("SSCKSC")
+        Dim stok = NewStock("SSCKS1", 100D, 150D, 8)
+        Dim nextNo = Id("select isnull(max(convert(int,fisno)),0) from tbl_fis where fisislemturu_id=3") + 1
+        Login().ToolStripMenuItem19.PerformClick()
+        Forms.frmlststokfisleri.btncikisfisi.PerformClick()
+        Assert.False(Forms.frmlststokfisleri.Visible)
+        Dim f = Forms.frmhrkstokcikis
+        Assert.True(f.Visible)
+        Assert.Equal(CStr(nextNo), f.txt_nva_fisno.Text)
+        Assert.Equal(Today.ToString("dd.MM.yyyy"), f.msk_dat_fistarihi.Text)
+        PickCari(f.btncarikartac, "SSCKSC")
+        f.ddl_int_depocikis_id.SelectedValue = depo
+        f.ddl_int_bolum_id.SelectedValue = bolum
+        PickStock(f.btnmalzemekartiac, "SSCKS1")
+        Assert.Equal(150D, CDec(f.txt_mny_birimfiyat.Text))
+        f.txt_int_miktar.Text = "2"
+        Assert.Empty(Modal(Sub() f.btnstokekle.PerformClick()))
+        Assert.Equal("", f.lbluyari.Text)
+        Dim fis = Id("select fis_id from tbl_fis where fisislemturu_id=3 and fisno='" & nextNo & "'")
+        Dim h = Query("select * from tbl_stokhareket where fis_id=" & fis).Rows(0)
+        Assert.Equal(3, CInt(h("hareket_id")))
+        Assert.Equal(depo, CInt(h("depocikis_id")))
+        Assert.Equal(324D, CDec(Scalar("select geneltoplam from tbl_fis where fis_id=" & fis)))
+
+        ClickCell(f.dgv_tbl_stokhareket, 0, "stokkodu")
+        f.btnfaturalandir.PerformClick()
+        Assert.Equal("F", Scalar("select faturalanmadurumu from tbl_fis where fis_id=" & fis))
+        Dim s = Forms.frmhrkfaturasatis
+        Assert.True(s.Visible)
+        Assert.Equal(CStr(cari), s.txt_int_cari_id.Text)
+        Assert.Equal(3, CInt(s.ddl_int_faturaislemturu_id.SelectedValue))
+        Assert.Equal(depo, CInt(s.ddl_int_depocikis_id.SelectedValue))
+        Assert.Equal(324D, CDec(s.txt_mny_geneltoplam.Text))
+        Assert.Equal("SSCKS1", s.dgv_tbl_stokhareket.Rows(0).Cells("stokkodu").Value)
+        Modal(Sub() s.btnfaturaguncelle.PerformClick())
+        Dim fatura = Scalar("select fatura_id from tbl_stokhareket where fis_id=" & fis)
+        Assert.IsNotType(Of DBNull)(fatura)
+        Assert.Equal(3, CInt(Scalar("select faturaislemturu_id from tbl_fatura where fatura_id=" & CInt(fatura))))
+    End Sub
 End Class
