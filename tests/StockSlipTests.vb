@@ -216,4 +216,69 @@ Public Class StockSlipTests
         Assert.IsNotType(Of DBNull)(fatura)
         Assert.Equal(3, CInt(Scalar("select faturaislemturu_id from tbl_fatura where fatura_id=" & CInt(fatura))))
     End Sub
+
+    Private Shared Function Rows(dgv As DataGridView, col As String) As List(Of String)
+        Return dgv.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) CStr(r.Cells(col).Value)).ToList()
+    End Function
+
+    Private Shared Function PickDate(button As Button, d As Date) As List(Of String)
+        Return Modal(Sub() button.PerformClick(), Sub(w) CType(w, cylevia.frmtarihsaat).dtp_dat_tarih.Value = d)
+    End Function
+
+    <Fact>
+    Public Sub TheSlipListFiltersByDateAndLineOpensASlipAndDeletesOnlyAnEmptyOne()
+        Dim depo = NewDepot("SS-LST"), bolum = NewBolum("SS-LST")
+        NewStock("SSLST1", 5D, 9D, 18)
+        Login().StokAçılışFişiToolStripMenuItem.PerformClick()
+        Dim f = Forms.frmhrkstokacilis
+        PickDate(f.btnfaturatarihsec, New Date(2019, 5, 10))
+        f.ddl_int_depogiris_id.SelectedValue = depo
+        f.ddl_int_bolum_id.SelectedValue = bolum
+        PickStock(f.btnmalzemekartiac, "SSLST1")
+        f.txt_int_miktar.Text = "4"
+        Modal(Sub() f.btnstokekle.PerformClick())
+        Dim full = f.txt_int_fis_id.Text
+        ' Yeni Fiş, then a line added and taken out again: a slip with no lines.
+        f.btnyeni.PerformClick()
+        Assert.Equal("-1", f.txt_int_fis_id.Text)
+        PickDate(f.btnfaturatarihsec, New Date(2019, 5, 20))
+        f.ddl_int_depogiris_id.SelectedValue = depo
+        f.ddl_int_bolum_id.SelectedValue = bolum
+        PickStock(f.btnmalzemekartiac, "SSLST1")
+        Modal(Sub() f.btnstokekle.PerformClick())
+        Dim empty = f.txt_int_fis_id.Text
+        Assert.NotEqual(full, empty)
+        ClickCell(f.dgv_tbl_malzemehareketdetay, 0, "stokkodu")
+        f.btnstokcikar.PerformClick()
+        Assert.Equal(0, Query("select * from tbl_stokhareket where fis_id=" & empty).Rows.Count)
+
+        f.btnfisliste.PerformClick()
+        Dim l = Forms.frmlststokfisleri, g = l.dgv_tbl_stokfisliste
+        PickDate(l.btnfaturatarihsec, New Date(2019, 5, 10))
+        Assert.Equal({full}, Rows(g, "fis_id"))
+        PickDate(l.btnsontarihsec, New Date(2019, 5, 31))
+        Assert.Equal({empty, full}, Rows(g, "fis_id"))
+        l.txt_nva_stokadi.Text = "SSLST1"
+        Assert.Equal({full}, Rows(g, "fis_id"))
+        l.btntemizle.PerformClick()
+        l.ddl_int_depocikis_id.SelectedValue = depo
+        Assert.Equal({empty, full}, Rows(g, "fis_id"))
+
+        ' Fiş Sil refuses a slip with lines and deletes an empty one.
+        g.CurrentCell = g.Rows(RowOf(g, "fis_id", full)).Cells("fisno")
+        l.btnfissil.PerformClick()
+        Assert.Equal("Fiş satırında İşlem Görmüş", l.lbluyari.Text)
+        g.CurrentCell = g.Rows(RowOf(g, "fis_id", empty)).Cells("fisno")
+        l.btnfissil.PerformClick()
+        Assert.Equal(1, Query("select * from tbl_fis where fis_id in (" & full & "," & empty & ")").Rows.Count)
+
+        ' A double-click opens the slip in its own screen.
+        ClickCell(g, RowOf(g, "fis_id", full), "fisno", twice:=True)
+        f = Forms.frmhrkstokacilis
+        Assert.True(f.Visible)
+        Assert.Equal(full, f.txt_int_fis_id.Text)
+        Assert.Equal("10.05.2019", f.msk_dat_fistarihi.Text)
+        Assert.Equal(depo, CInt(f.ddl_int_depogiris_id.SelectedValue))
+        Assert.Equal({"SSLST1"}, Rows(f.dgv_tbl_malzemehareketdetay, "stokkodu"))
+    End Sub
 End Class
