@@ -411,6 +411,7 @@ Public Class frmhrkdepolararasiaktarimfisi
         Call stokfisdetaycikar()
         ' After the delete, the slip is saved again so the recalculated total is written back to
         ' tbl_fis.
+        txt_int_toplammiktar.Text = toplammiktarhesapla()
         txt_int_stokhareket_id.Text = -1
         stokfiskaydet()
         stokfisdetaygöster()

@@ -281,4 +281,63 @@ Public Class StockSlipTests
         Assert.Equal(depo, CInt(f.ddl_int_depogiris_id.SelectedValue))
         Assert.Equal({"SSLST1"}, Rows(f.dgv_tbl_malzemehareketdetay, "stokkodu"))
     End Sub
+
+    <Fact>
+    Public Sub ADepotTransferMovesEachLineOutOfOneDepotIntoTheOther()
+        Dim out = NewDepot("SS-DOUT"), into = NewDepot("SS-DIN")
+        Dim stok = NewStock("SSDEP1", 5D, 9D, 18), stok2 = NewStock("SSDEP2", 5D, 9D, 18)
+        Dim nextNo = Id("select isnull(max(convert(int,fisno)),0) from tbl_fis where fisislemturu_id=5") + 1
+        Login().DepolarArasıAktarımFişiToolStripMenuItem.PerformClick()
+        Forms.frmlstdepofisliste.btnyeni.PerformClick()
+        Dim f = Forms.frmhrkdepolararasiaktarimfisi
+        Assert.True(f.Visible)
+        Assert.Equal(CStr(nextNo), f.txt_nva_fisno.Text)
+        PickDate(f.btnfaturatarihsec, New Date(2024, 3, 4))
+        f.ddl_int_depocikis_id.SelectedValue = out
+        f.ddl_int_depogiris_id.SelectedValue = into
+        PickStock(f.btnmalzemekartiac, "SSDEP1")
+        f.txt_int_miktar.Text = "7"
+        Assert.Empty(Modal(Sub() f.btnstokekle.PerformClick()))
+        Assert.Equal("", f.lbluyari.Text)
+        Dim fis = Id("select fis_id from tbl_fis where fisislemturu_id=5 and fisno='" & nextNo & "'")
+        Dim h = Query("select hareket_id,depocikis_id,miktar from tbl_stokhareket where fis_id=" & fis & " order by hareket_id")
+        Assert.Equal(2, h.Rows.Count)
+        Assert.Equal({2, into, 7}, h.Rows(0).ItemArray.Select(Function(v) CInt(v)))
+        Assert.Equal({3, out, 7}, h.Rows(1).ItemArray.Select(Function(v) CInt(v)))
+        Dim t = Query("select * from tbl_fis where fis_id=" & fis).Rows(0)
+        Assert.Equal(New Date(2024, 3, 4), CDate(t("fistarihi")))
+        Assert.Equal(out, CInt(t("depocikis_id")))
+        Assert.Equal(into, CInt(t("depogiris_id")))
+
+        ' A second line by the barcode box, then taken out again: both its rows go.
+        f.txt_int_stokhareket_id.Text = "-1"
+        f.txt_nva_barkod.Text = CStr(stok2)
+        Assert.Equal("SSDEP2", f.txt_nva_stokkodu.Text)
+        f.txt_int_miktar.Text = "2"
+        Modal(Sub() f.btnstokekle.PerformClick())
+        Assert.Equal(4, Query("select * from tbl_stokhareket where fis_id=" & fis).Rows.Count)
+        Dim g = f.dgv_tbl_malzemehareketdetay
+        ClickCell(g, RowOf(g, "stokkodu", "SSDEP2"), "stokkodu")
+        Assert.Equal("2", f.txt_int_miktar.Text)
+        f.btnstokcikar.PerformClick()
+        Assert.Equal({stok, stok}, Query("select stok_id from tbl_stokhareket where fis_id=" & fis).Rows.Cast(Of DataRow).Select(Function(r) CInt(r(0))))
+        Assert.Equal(14, CInt(Scalar("select toplammiktar from tbl_fis where fis_id=" & fis)))
+
+        ' The list shows it; a depot filter finds it; a double-click opens it; Sil refuses it.
+        f.btnfisliste.PerformClick()
+        Dim l = Forms.frmlstdepofisliste, lg = l.dgv_tbl_stokfisliste
+        l.ddl_int_depogiris_id.SelectedValue = into
+        Assert.Equal({CStr(fis)}, Rows(lg, "fis_id"))
+        PickDate(l.btnfaturatarihsec, New Date(2024, 3, 4))
+        Assert.Contains(CStr(fis), Rows(lg, "fis_id"))
+        ClickCell(lg, RowOf(lg, "fis_id", fis), "fisno", twice:=True)
+        f = Forms.frmhrkdepolararasiaktarimfisi
+        Assert.True(f.Visible)
+        Assert.Equal(CStr(nextNo), f.txt_nva_fisno.Text)
+        Assert.Equal(out, CInt(f.ddl_int_depocikis_id.SelectedValue))
+        Assert.Equal(2, Rows(f.dgv_tbl_malzemehareketdetay, "stokkodu").Count)
+        lg.CurrentCell = lg.Rows(RowOf(lg, "fis_id", fis)).Cells("fisno")
+        l.btnsil.PerformClick()
+        Assert.Equal("Fiş satırında İşlem Görmüş", l.lbluyari.Text)
+    End Sub
 End Class
