@@ -340,4 +340,37 @@ Public Class StockSlipTests
         l.btnsil.PerformClick()
         Assert.Equal("Fiş satırında İşlem Görmüş", l.lbluyari.Text)
     End Sub
+
+    <Fact>
+    Public Sub ThePickerShowsTheRemainingQuantityAfterAnOpeningAndATransfer()
+        Dim a = NewDepot("SS-KLA"), b = NewDepot("SS-KLB"), bolum = NewBolum("SS-KLN")
+        NewStock("SSKLN1", 5D, 9D, 18)
+        Login().StokAçılışFişiToolStripMenuItem.PerformClick()
+        Dim o = Forms.frmhrkstokacilis
+        o.ddl_int_depogiris_id.SelectedValue = a
+        o.ddl_int_bolum_id.SelectedValue = bolum
+        PickStock(o.btnmalzemekartiac, "SSKLN1")
+        o.txt_int_miktar.Text = "10"
+        Modal(Sub() o.btnstokekle.PerformClick())
+        o.Close()
+
+        Forms.onmuhasebe.DepolarArasıAktarımFişiToolStripMenuItem.PerformClick()
+        Forms.frmlstdepofisliste.btnyeni.PerformClick()
+        Dim f = Forms.frmhrkdepolararasiaktarimfisi
+        PickStock(f.btnmalzemekartiac, "SSKLN1")
+        f.txt_int_miktar.Text = "4"
+        ' Without the depots the line is refused and nothing is written.
+        Dim count = Query("select * from tbl_fis").Rows.Count
+        Assert.Equal({"Depo Çıkışı seçiniz"}, Modal(Sub() f.btnstokekle.PerformClick()))
+        Assert.Equal(count, Query("select * from tbl_fis").Rows.Count)
+        f.ddl_int_depocikis_id.SelectedValue = a
+        f.ddl_int_depogiris_id.SelectedValue = b
+        Modal(Sub() f.btnstokekle.PerformClick())
+
+        f.btnmalzemekartiac.PerformClick()
+        Dim p = Forms.frmlststokgirisliste
+        p.txtara.Text = "SSKLN1"
+        Dim r = p.dgv_tbl_malzemeliste.Rows(RowOf(p.dgv_tbl_malzemeliste, "stokkodu", "SSKLN1"))
+        Assert.Equal({14, 4, 10}, {r.Cells("giris").Value, r.Cells("cikis").Value, r.Cells("kalan").Value}.Select(Function(v) CInt(v)))
+    End Sub
 End Class
