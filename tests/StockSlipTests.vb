@@ -263,6 +263,15 @@ Public Class StockSlipTests
         l.btntemizle.PerformClick()
         l.ddl_int_depocikis_id.SelectedValue = depo
         Assert.Equal({empty, full}, Rows(g, "fis_id"))
+        l.ddl_int_bolum_id.SelectedValue = bolum
+        Assert.Equal({empty, full}, Rows(g, "fis_id"))
+        l.ddl_int_fisislemturu_id.SelectedValue = 4
+        Assert.Contains(full, Rows(g, "fis_id"))
+        Assert.All(Rows(g, "fisislemturu_id"), Sub(v) Assert.Equal("4", v))
+        Dim no = CStr(Scalar("select fisno from tbl_fis where fis_id=" & full))
+        l.txt_nva_fisno.Text = no
+        Assert.Contains(full, Rows(g, "fis_id"))
+        Assert.All(Rows(g, "fisno"), Sub(v) Assert.Equal(no, v))
 
         ' Fiş Sil refuses a slip with lines and deletes an empty one.
         g.CurrentCell = g.Rows(RowOf(g, "fis_id", full)).Cells("fisno")
@@ -372,5 +381,42 @@ Public Class StockSlipTests
         p.txtara.Text = "SSKLN1"
         Dim r = p.dgv_tbl_malzemeliste.Rows(RowOf(p.dgv_tbl_malzemeliste, "stokkodu", "SSKLN1"))
         Assert.Equal({14, 4, 10}, {r.Cells("giris").Value, r.Cells("cikis").Value, r.Cells("kalan").Value}.Select(Function(v) CInt(v)))
+    End Sub
+
+    <Fact>
+    Public Sub AnExitLineTypedByBarcodeIsEditedFromTheGridAndTakenOut()
+        Dim depo = NewDepot("SS-EDT"), bolum = NewBolum("SS-EDT")
+        NewCari("SSEDTC")
+        NewStock("SSEDT1", 6D, 10D, 18)
+        Login().ToolStripMenuItem18.PerformClick()
+        Dim f = Forms.frmhrkstokcikis
+        PickCari(f.btncarikartac, "SSEDTC")
+        f.ddl_int_depocikis_id.SelectedValue = depo
+        f.ddl_int_bolum_id.SelectedValue = bolum
+        f.txt_nva_barkod.Text = "BSSEDT1"
+        Assert.Equal("SSEDT1", f.txt_nva_stokkodu.Text)
+        Assert.Equal(10D, CDec(f.txt_mny_birimfiyat.Text))
+        f.txt_int_miktar.Text = "3"
+        ' KDV Dahil: no VAT is added to the line.
+        f.ddl_int_kdvdahilharic_id.SelectedValue = 3
+        Modal(Sub() f.btnstokekle.PerformClick())
+        Dim fis = f.txt_int_fis_id.Text
+        Assert.Equal(30D, CDec(Scalar("select geneltoplam from tbl_fis where fis_id=" & fis)))
+
+        ' A grid click loads the line, so Stok Ekle updates it instead of adding one.
+        ClickCell(f.dgv_tbl_stokhareket, 0, "stokkodu")
+        Assert.Equal("3", f.txt_int_miktar.Text)
+        f.txt_int_miktar.Text = "5"
+        Modal(Sub() f.btnstokekle.PerformClick())
+        Dim h = Query("select miktar,tutar from tbl_stokhareket where fis_id=" & fis)
+        Assert.Equal(1, h.Rows.Count)
+        Assert.Equal(5, CInt(h.Rows(0)("miktar")))
+        Dim t = Query("select toplammiktar,toplamtutar,geneltoplam from tbl_fis where fis_id=" & fis).Rows(0)
+        Assert.Equal({5D, 50D, 50D}, t.ItemArray.Select(Function(v) CDec(v)))
+
+        ClickCell(f.dgv_tbl_stokhareket, 0, "stokkodu")
+        f.btnstokcikar.PerformClick()
+        Assert.Equal(0, Query("select * from tbl_stokhareket where fis_id=" & fis).Rows.Count)
+        Assert.Equal(0, Rows(f.dgv_tbl_stokhareket, "stokkodu").Count)
     End Sub
 End Class
