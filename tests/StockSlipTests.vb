@@ -348,6 +348,13 @@ Public Class StockSlipTests
         lg.CurrentCell = lg.Rows(RowOf(lg, "fis_id", fis)).Cells("fisno")
         l.btnsil.PerformClick()
         Assert.Equal("Fiş satırında İşlem Görmüş", l.lbluyari.Text)
+        ' With its last line taken out, Sil deletes it.
+        ClickCell(f.dgv_tbl_malzemehareketdetay, 0, "stokkodu")
+        f.btnstokcikar.PerformClick()
+        lg.CurrentCell = lg.Rows(RowOf(lg, "fis_id", fis)).Cells("fisno")
+        l.btnsil.PerformClick()
+        Assert.Equal(0, Query("select * from tbl_fis where fis_id=" & fis).Rows.Count)
+        Assert.Equal(-1, RowOf(lg, "fis_id", fis))
     End Sub
 
     <Fact>
