@@ -318,6 +318,13 @@ Public Class StockSlipTests
         Assert.Equal(out, CInt(t("depocikis_id")))
         Assert.Equal(into, CInt(t("depogiris_id")))
 
+        ' A click on either row of the line loads it; Stok Ekle then changes both rows.
+        ClickCell(f.dgv_tbl_malzemehareketdetay, RowOf(f.dgv_tbl_malzemehareketdetay, "hareket_id", 2), "stokkodu")
+        f.txt_int_miktar.Text = "9"
+        Modal(Sub() f.btnstokekle.PerformClick())
+        Assert.Equal({9, 9}, Query("select miktar from tbl_stokhareket where fis_id=" & fis).Rows.Cast(Of DataRow).Select(Function(r) CInt(r(0))))
+        Assert.Equal(18, CInt(Scalar("select toplammiktar from tbl_fis where fis_id=" & fis)))
+
         ' A second line by the barcode box, then taken out again: both its rows go.
         f.txt_int_stokhareket_id.Text = "-1"
         f.txt_nva_barkod.Text = CStr(stok2)
@@ -330,7 +337,7 @@ Public Class StockSlipTests
         Assert.Equal("2", f.txt_int_miktar.Text)
         f.btnstokcikar.PerformClick()
         Assert.Equal({stok, stok}, Query("select stok_id from tbl_stokhareket where fis_id=" & fis).Rows.Cast(Of DataRow).Select(Function(r) CInt(r(0))))
-        Assert.Equal(14, CInt(Scalar("select toplammiktar from tbl_fis where fis_id=" & fis)))
+        Assert.Equal(18, CInt(Scalar("select toplammiktar from tbl_fis where fis_id=" & fis)))
 
         ' The list shows it; a depot filter finds it; a double-click opens it; Sil refuses it.
         f.btnfisliste.PerformClick()
