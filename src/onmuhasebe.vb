@@ -579,7 +579,7 @@ Public Class onmuhasebe
         frmhrkirsaliyegiris.ddl_int_hareket_id.SelectedValue = 2
         frmhrkirsaliyegiris.ddl_int_kdvdahilharic_id.SelectedValue = 2
         frmhrkirsaliyegiris.txt_int_miktar.Text = 1
-        frmhrkirsaliyegiris.txt_nva_fisno.Text = faturanoolustur(2)
+        frmhrkirsaliyegiris.txt_nva_fisno.Text = irsaliyenoolustur(2)
         frmhrkirsaliyegiris.msk_dat_fistarihi.Text = Now.ToShortDateString
         frmhrkirsaliyegiris.msk_dat_fissaati.Text = Now.ToLongTimeString
         vtb.tarihduzelt(frmhrkirsaliyegiris.msk_dat_fistarihi)
@@ -596,7 +596,7 @@ Public Class onmuhasebe
         frmhrkirsaliyecikis.ddl_int_hareket_id.SelectedValue = 3
         frmhrkirsaliyecikis.txt_int_miktar.Text = 1
         frmhrkirsaliyecikis.ddl_int_kdvdahilharic_id.SelectedValue = 2
-        frmhrkirsaliyecikis.txt_nva_fisno.Text = faturanoolustur(3)
+        frmhrkirsaliyecikis.txt_nva_fisno.Text = irsaliyenoolustur(3)
         frmhrkirsaliyecikis.msk_dat_fistarihi.Text = Now.ToShortDateString
         frmhrkirsaliyecikis.msk_dat_fissaati.Text = Now.ToLongTimeString
         vtb.tarihduzelt(frmhrkirsaliyecikis.msk_dat_fistarihi)

@@ -1,0 +1,111 @@
+Imports System.Reflection
+
+Public Class WaybillReturnTests
+    Inherits FormTest
+
+    Private Shared seq As Integer = CInt(Now.Ticks Mod 100000)
+
+    ''' <summary>A cari and a stock card of this test's own (rows the forms pick from).</summary>
+    Private Shared Function NewCari() As Integer
+        seq += 1
+        Return CInt(Scalar("insert into tbl_carikart(carikodu,cariadi,il_id) values('WR" & seq & "','Cari WR" & seq & "',1) select SCOPE_IDENTITY()"))
+    End Function
+
+    Private Shared Function NewStok(alis As Decimal, satis As Decimal, kdv As Integer) As Integer
+        seq += 1
+        Return CInt(Scalar("insert into tbl_stok(barkod,stokkodu,stokadi,birim_id,alisfiyati,satisfiyati,kdv) values('86" & seq & "','S" & seq & "','Stok WR" & seq & "',1," &
+                           alis.ToString(Globalization.CultureInfo.InvariantCulture) & "," & satis.ToString(Globalization.CultureInfo.InvariantCulture) & "," & kdv & ") select SCOPE_IDENTITY()"))
+    End Function
+
+    ''' <summary>Raises a grid's cell event (CellClick, CellDoubleClick) on a row, as a user's click does.</summary>
+    Private Shared Sub ClickCell(dgv As DataGridView, row As Integer, col As String, Optional handler As String = "OnCellClick")
+        dgv.CurrentCell = dgv.Rows(row).Cells(col)
+        GetType(DataGridView).GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {GetType(DataGridViewCellEventArgs)}, Nothing).
+            Invoke(dgv, {New DataGridViewCellEventArgs(dgv.Columns(col).Index, row)})
+    End Sub
+
+    Private Shared Function RowOf(dgv As DataGridView, col As String, value As Object) As Integer
+        For Each r As DataGridViewRow In dgv.Rows
+            If Not r.IsNewRow AndAlso Convert.ToString(r.Cells(col).Value) = Convert.ToString(value) Then Return r.Index
+        Next
+        Return -1
+    End Function
+
+    Private Shared Function PickDate(d As Date) As Action(Of Form)
+        Return Sub(f) CType(f, cylevia.frmtarihsaat).dtp_dat_tarih.Value = d
+    End Function
+
+    <Fact>
+    Public Sub APurchaseWaybillIsNumberedFilledWithLinesAndSavedToTheList()
+        Dim cari = NewCari()
+        Dim stok1 = NewStok(10D, 15D, 18)
+        Dim stok2 = NewStok(4D, 6D, 8)
+        Dim main = Login()
+        main.AlımİrsaliyesiToolStripMenuItem.PerformClick()
+        Dim f = Forms.frmhrkirsaliyegiris
+        Dim no = CInt(f.txt_nva_fisno.Text)
+        Assert.Equal(CInt(Scalar("select ISNULL(MAX(CONVERT(int,irsaliyeno)),0) from tbl_irsaliye where irsaliyeislemturu_id=2")) + 1, no)
+        Assert.Equal(2, f.ddl_int_fisislemturu_id.SelectedValue)
+
+        Modal(Sub() f.btnfaturatarihsec.PerformClick(), PickDate(New Date(2024, 3, 5)))
+        Modal(Sub() f.btnvadetarihi.PerformClick(), PickDate(New Date(2024, 4, 6)))
+        Assert.Equal("05.03.2024", f.msk_dat_fistarihi.Text)
+        Assert.Equal("06.04.2024", f.msk_dat_vadetarihi.Text)
+
+        f.btncarikartac.PerformClick()
+        Dim cl = Forms.frmlstcariliste
+        cl.txtara.Text = CStr(Scalar("select carikodu from tbl_carikart where cari_id=" & cari))
+        ClickCell(cl.dgv_tbl_malzemeliste, RowOf(cl.dgv_tbl_malzemeliste, "cari_id", cari), "cariadi")
+        Assert.Equal(CStr(cari), f.txt_int_cari_id.Text)
+        f.ddl_int_depogiris_id.SelectedValue = 2
+
+        ' Line 1 from the stock list: 3 × 10 with 10% discount and 18% VAT = 30 − 3 + 5.4 = 32.4.
+        f.btnmalzemekartiac.PerformClick()
+        Dim sl = Forms.frmlststokgirisliste
+        ClickCell(sl.dgv_tbl_malzemeliste, RowOf(sl.dgv_tbl_malzemeliste, "stok_id", stok1), "stokadi")
+        Assert.Equal(10D, CDec(f.txt_mny_birimfiyat.Text))
+        f.txt_int_miktar.Text = "3"
+        f.txt_int_iskonto.Text = "10"
+        f.btnstokekle.PerformClick()
+        Assert.Equal("", f.lbluyari.Text)
+        Dim id = CInt(f.txt_int_irsaliye_id.Text)
+        Assert.True(id > 0)
+
+        ' Line 2 by barcode: 5 × 4 with 8% VAT = 21.6.
+        f.btnyenistok.PerformClick()
+        f.txt_nva_barkod.Text = CStr(Scalar("select barkod from tbl_stok where stok_id=" & stok2))
+        f.txt_int_miktar.Text = "5"
+        f.btnstokekle.PerformClick()
+        Assert.Equal(2, Query("select * from tbl_stokhareket where irsaliye_id=" & id & " and hareket_id=2").Rows.Count)
+        Assert.Equal(54D, CDec(Scalar("select geneltoplam from tbl_irsaliye where irsaliye_id=" & id)))
+
+        ' A grid click loads line 1; Stok Ekle then changes it in place (4 × 10 − 4 + 7.2 = 43.2).
+        Dim g = f.dgv_tbl_stokhareket
+        ClickCell(g, RowOf(g, "stok_id", stok1), "stokadi")
+        Assert.Equal("3", f.txt_int_miktar.Text)
+        f.txt_int_miktar.Text = "4"
+        f.btnstokekle.PerformClick()
+        Assert.Equal(2, Query("select * from tbl_stokhareket where irsaliye_id=" & id).Rows.Count)
+        Assert.Equal(64.8D, CDec(Scalar("select geneltoplam from tbl_irsaliye where irsaliye_id=" & id)))
+
+        ' Stok Çıkar removes the current line (line 2) and the totals follow.
+        ClickCell(g, RowOf(g, "stok_id", stok2), "stokadi")
+        f.btnstokcikar.PerformClick()
+        Dim h = Query("select toplammiktar,toplamtutar,toplamiskonto,toplamkdvtutari,geneltoplam from tbl_irsaliye where irsaliye_id=" & id).Rows(0)
+        Assert.Equal({4D, 40D, 4D, 7.2D, 43.2D}, h.ItemArray.Select(Function(v) CDec(v)).ToArray())
+        Assert.Equal("43,2", CDec(f.txt_mny_geneltoplam.Text).ToString())
+
+        f.txt_nva_aciklama.Text = "alım irsaliyesi testi"
+        f.btnfisguncelle.PerformClick()
+        Dim row = Query("select irsaliyeno,irsaliyetarihi,vadetarihi,cari_id,depogiris_id,aciklama,irsaliyeislemturu_id from tbl_irsaliye where irsaliye_id=" & id).Rows(0)
+        Assert.Equal({CStr(no), "2024-03-05", "2024-04-06", CStr(cari), "2", "alım irsaliyesi testi", "2"},
+                     {row(0), CDate(row(1)).ToString("yyyy-MM-dd"), CDate(row(2)).ToString("yyyy-MM-dd"), row(3), row(4), row(5), row(6)}.Select(Function(v) CStr(v)).ToArray())
+        Dim lst = Forms.frmlstirsaliye
+        Assert.True(lst.Visible)
+        Assert.NotEqual(-1, RowOf(lst.dgv_tbl_stokfisliste, "irsaliye_id", id))
+
+        ' The next waybill from the menu takes the next number of the waybill sequence.
+        main.AlımİrsaliyesiToolStripMenuItem.PerformClick()
+        Assert.Equal(CStr(no + 1), Forms.frmhrkirsaliyegiris.txt_nva_fisno.Text)
+    End Sub
+End Class
