@@ -232,6 +232,8 @@ Partial Public Class frmhrkirsaliyecikis
             cmd.Parameters.Add("@toplamkdvtutari", SqlDbType.Money).Value = Me.txt_mny_toplamkdvtutari.Text
             cmd.Parameters.Add("@geneltoplam", SqlDbType.Money).Value = Me.txt_mny_geneltoplam.Text
             cmd.Parameters.Add("@irsaliye_id", SqlDbType.Int).Value = Me.txt_int_irsaliye_id.Text
+            ' A waybill has no payment choice; odeme_id stays NULL, as the insert leaves it.
+            cmd.Parameters.Add("@odeme_id", SqlDbType.Int).Value = System.DBNull.Value
             cmd.Connection.Open() : cmd.ExecuteNonQuery() : cmd.Connection.Close()
             ' This runs only when the update did not throw.
             fisaltbasliklariguncelle()

@@ -108,4 +108,67 @@ Public Class WaybillReturnTests
         main.AlımİrsaliyesiToolStripMenuItem.PerformClick()
         Assert.Equal(CStr(no + 1), Forms.frmhrkirsaliyegiris.txt_nva_fisno.Text)
     End Sub
+
+    <Fact>
+    Public Sub ADispatchWaybillTakesLinesAtTheSalesPriceIsSavedAndYeniStartsTheNext()
+        Dim cari = NewCari()
+        Dim stok1 = NewStok(10D, 20D, 18)
+        Dim stok2 = NewStok(5D, 8D, 0)
+        Login().SevkİrsaliyesiToolStripMenuItem.PerformClick()
+        Dim f = Forms.frmhrkirsaliyecikis
+        Dim no = CInt(f.txt_nva_fisno.Text)
+        Assert.Equal(CInt(Scalar("select ISNULL(MAX(CONVERT(int,irsaliyeno)),0) from tbl_irsaliye where irsaliyeislemturu_id=3")) + 1, no)
+        Assert.Equal(3, f.ddl_int_fisislemturu_id.SelectedValue)
+        Assert.Equal(3, f.ddl_int_hareket_id.SelectedValue)
+
+        Modal(Sub() f.btnfaturatarihsec.PerformClick(), PickDate(New Date(2024, 5, 7)))
+        Modal(Sub() f.btnvadetarihi.PerformClick(), PickDate(New Date(2024, 6, 8)))
+        f.btncarikartac.PerformClick()
+        Dim cl = Forms.frmlstcariliste
+        ClickCell(cl.dgv_tbl_malzemeliste, RowOf(cl.dgv_tbl_malzemeliste, "cari_id", cari), "cariadi")
+        f.ddl_int_depocikis_id.SelectedValue = 2
+
+        ' 2 × 20 (the sales price) + 18% VAT = 47.2.
+        f.btnmalzemekartiac.PerformClick()
+        Dim sl = Forms.frmlststokgirisliste
+        ClickCell(sl.dgv_tbl_malzemeliste, RowOf(sl.dgv_tbl_malzemeliste, "stok_id", stok1), "stokadi")
+        Assert.Equal(20D, CDec(f.txt_mny_birimfiyat.Text))
+        f.txt_int_miktar.Text = "2"
+        f.btnstokekle.PerformClick()
+        Dim id = CInt(f.txt_int_irsaliye_id.Text)
+        ' 3 × 8, VAT included (no VAT added) = 24.
+        f.btnyenistok.PerformClick()
+        f.txt_nva_barkod.Text = CStr(Scalar("select barkod from tbl_stok where stok_id=" & stok2))
+        f.txt_int_miktar.Text = "3"
+        f.ddl_int_kdvdahilharic_id.SelectedValue = 3
+        f.btnstokekle.PerformClick()
+        Assert.Equal(71.2D, CDec(Scalar("select geneltoplam from tbl_irsaliye where irsaliye_id=" & id)))
+        Assert.Equal(0, Query("select * from tbl_stokhareket where irsaliye_id=" & id & " and (hareket_id<>3 or depocikis_id<>2)").Rows.Count)
+
+        Dim g = f.dgv_tbl_stokhareket
+        ClickCell(g, RowOf(g, "stok_id", stok1), "stokadi")
+        Assert.Equal("2", f.txt_int_miktar.Text)
+        f.btnstokcikar.PerformClick()
+        Assert.Equal(24D, CDec(Scalar("select geneltoplam from tbl_irsaliye where irsaliye_id=" & id)))
+        Assert.Equal(1, g.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
+
+        f.btnyeni.PerformClick()
+        Assert.Equal(CStr(no + 1), f.txt_nva_fisno.Text)
+        Assert.Equal("-1", f.txt_int_irsaliye_id.Text)
+        Assert.Equal("", f.txt_int_cari_id.Text)
+
+        ' İrsaliye Kaydet on the saved waybill (opened again from the list) stores the header.
+        f.btnfisliste.PerformClick()
+        Dim lst = Forms.frmlstirsaliye
+        ClickCell(lst.dgv_tbl_stokfisliste, RowOf(lst.dgv_tbl_stokfisliste, "irsaliye_id", id), "irsaliyeno", "OnCellDoubleClick")
+        f = Forms.frmhrkirsaliyecikis
+        Assert.Equal(CStr(no), f.txt_nva_fisno.Text)
+        Assert.Equal("07.05.2024", f.msk_dat_fistarihi.Text)
+        f.txt_nva_aciklama.Text = "sevk testi"
+        f.btnfisguncelle.PerformClick()
+        Assert.Equal("", f.MessageLabel.Text)
+        Dim row = Query("select aciklama,cari_id,depocikis_id,vadetarihi from tbl_irsaliye where irsaliye_id=" & id).Rows(0)
+        Assert.Equal({"sevk testi", CStr(cari), "2", "08.06.2024"}, {CStr(row(0)), CStr(row(1)), CStr(row(2)), CDate(row(3)).ToString("dd.MM.yyyy")})
+        Assert.True(Forms.frmlstirsaliye.Visible)
+    End Sub
 End Class
