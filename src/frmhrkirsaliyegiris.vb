@@ -621,8 +621,8 @@ Public Class frmhrkirsaliyegiris
                 dr = dt.Rows(0)
                 frmhrkfaturaalis.txt_int_irsaliye_id.Text = id
                 frmhrkfaturaalis.txt_int_fatura_id.Text = faturaid
-                ' The invoice number is taken from frmhrkfaturasatis.faturanoolustur.
-                frmhrkfaturaalis.txt_nva_faturano.Text = frmhrkfaturasatis.faturanoolustur
+                ' The invoice number is taken from frmhrkfaturaalis.faturanoolustur.
+                frmhrkfaturaalis.txt_nva_faturano.Text = frmhrkfaturaalis.faturanoolustur
                 frmhrkfaturaalis.txt_int_cari_id.Text = dr("cari_id")
                 frmhrkfaturaalis.txt_nva_aciklama.Text = dr("aciklama")
                 frmhrkfaturaalis.txt_int_toplammiktar.Text = dr("toplammiktar")
@@ -670,8 +670,8 @@ Public Class frmhrkirsaliyegiris
 
             lbluyari.Text = ""
             frmhrkfaturaalis.txt_nva_durumu.Text = "İrs."
-            frmhrkfaturaalis.ddl_int_faturaislemturu_id.SelectedValue = 3
-            frmhrkfaturaalis.ddl_int_hareket_id.SelectedValue = 3
+            frmhrkfaturaalis.ddl_int_faturaislemturu_id.SelectedValue = 2
+            frmhrkfaturaalis.ddl_int_hareket_id.SelectedValue = 2
             Dim cmd As New SqlCommand
             cmd.Connection = vtb.CreateConnection
             ' Marks the waybill "F". This uses this form's txt_int_irsaliye_id, not the

@@ -171,4 +171,89 @@ Public Class WaybillReturnTests
         Assert.Equal({"sevk testi", CStr(cari), "2", "08.06.2024"}, {CStr(row(0)), CStr(row(1)), CStr(row(2)), CDate(row(3)).ToString("dd.MM.yyyy")})
         Assert.True(Forms.frmlstirsaliye.Visible)
     End Sub
+
+    ''' <summary>A waybill with one line (3 × the card price, 18% VAT) made from the menu; the line links an order.</summary>
+    Private Shared Function WaybillWithOrder(giris As Boolean, ByRef siparis As Integer) As Integer
+        Dim cari = NewCari()
+        Dim stok = NewStok(10D, 20D, 18)
+        Dim id As Integer
+        If giris Then
+            Login().AlımİrsaliyesiToolStripMenuItem.PerformClick()
+            Dim f = Forms.frmhrkirsaliyegiris
+            f.ddl_int_depogiris_id.SelectedValue = 2
+            f.txt_int_cari_id.Text = CStr(cari)
+            f.txt_int_stok_id.Text = CStr(stok)
+            f.txt_int_miktar.Text = "3"
+            f.btnstokekle.PerformClick()
+            id = CInt(f.txt_int_irsaliye_id.Text)
+        Else
+            Login().SevkİrsaliyesiToolStripMenuItem.PerformClick()
+            Dim f = Forms.frmhrkirsaliyecikis
+            f.ddl_int_depocikis_id.SelectedValue = 2
+            f.txt_int_cari_id.Text = CStr(cari)
+            f.txt_int_stok_id.Text = CStr(stok)
+            f.txt_int_miktar.Text = "3"
+            f.btnstokekle.PerformClick()
+            id = CInt(f.txt_int_irsaliye_id.Text)
+        End If
+        siparis = CInt(Scalar("insert into tbl_siparisbaslik(siparisno,durumu,cari_id) values('WR" & id & "','S'," & cari & ") select SCOPE_IDENTITY()"))
+        Query("update tbl_stokhareket set siparis_id=" & siparis & " where irsaliye_id=" & id & " select 1")
+        Return id
+    End Function
+
+    <Fact>
+    Public Sub FaturalandirOpensThePurchaseInvoiceFromTheWaybillAndMarksWaybillAndOrderInvoiced()
+        ' A sales invoice numbered far ahead: the purchase invoice must not take its sequence.
+        Query("insert into tbl_fatura(faturano,faturaislemturu_id) values('7000',3) select 1")
+        Dim siparis As Integer
+        Dim id = WaybillWithOrder(True, siparis)
+        Dim f = Forms.frmhrkirsaliyegiris
+        ClickCell(f.dgv_tbl_stokhareket, 0, "stokadi")
+        f.btnfaturalandir.PerformClick()
+        Assert.True(f.IsDisposed)
+        Dim fa = Forms.frmhrkfaturaalis
+        Assert.True(fa.Visible)
+        Assert.Equal(CStr(id), fa.txt_int_irsaliye_id.Text)
+        Assert.Equal(CStr(CInt(Scalar("select ISNULL(MAX(CONVERT(int,faturano)),0) from tbl_fatura where faturaislemturu_id=2")) + 1), fa.txt_nva_faturano.Text)
+        Assert.Equal(2, fa.ddl_int_faturaislemturu_id.SelectedValue)
+        Assert.Equal(2, fa.ddl_int_hareket_id.SelectedValue)
+        Assert.Equal(CStr(Scalar("select cari_id from tbl_irsaliye where irsaliye_id=" & id)), fa.txt_int_cari_id.Text)
+        Assert.Equal(35.4D, CDec(fa.txt_mny_geneltoplam.Text))
+        Assert.Equal(1, fa.dgv_tbl_stokhareket.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
+        Assert.Equal("F", Scalar("select durumu from tbl_irsaliye where irsaliye_id=" & id))
+        Assert.Equal("F", Scalar("select durumu from tbl_siparisbaslik where siparisbaslik_id=" & siparis))
+
+        ' Saving the invoice links the waybill's line to it.
+        fa.btnfaturaguncelle.PerformClick()
+        Dim fatura = Scalar("select fatura_id from tbl_stokhareket where irsaliye_id=" & id)
+        Assert.Equal(2, CInt(Scalar("select faturaislemturu_id from tbl_fatura where fatura_id=" & CInt(fatura))))
+
+        ' The invoiced waybill opens from the list with Stok Ekle shut.
+        Forms.onmuhasebe.İrsaliyeListesiToolStripMenuItem.PerformClick()
+        Dim lst = Forms.frmlstirsaliye
+        lst.dgv_tbl_stokfisliste.CurrentCell = lst.dgv_tbl_stokfisliste.Rows(RowOf(lst.dgv_tbl_stokfisliste, "irsaliye_id", id)).Cells("irsaliyeno")
+        lst.btnguncelle.PerformClick()
+        Assert.False(Forms.frmhrkirsaliyegiris.btnstokekle.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub FaturalandirOpensTheSalesInvoiceFromTheDispatchWaybillAndMarksWaybillAndOrderInvoiced()
+        Dim siparis As Integer
+        Dim id = WaybillWithOrder(False, siparis)
+        Dim f = Forms.frmhrkirsaliyecikis
+        ClickCell(f.dgv_tbl_stokhareket, 0, "stokadi")
+        f.btnfaturalandir.PerformClick()
+        Assert.True(f.IsDisposed)
+        Dim fs = Forms.frmhrkfaturasatis
+        Assert.True(fs.Visible)
+        Assert.Equal(CStr(id), fs.txt_int_irsaliye_id.Text)
+        Assert.Equal(CStr(CInt(Scalar("select ISNULL(MAX(CONVERT(int,faturano)),0) from tbl_fatura where faturaislemturu_id=3")) + 1), fs.txt_nva_faturano.Text)
+        Assert.Equal(3, fs.ddl_int_faturaislemturu_id.SelectedValue)
+        Assert.Equal(70.8D, CDec(fs.txt_mny_geneltoplam.Text))
+        Assert.Equal("F", Scalar("select durumu from tbl_irsaliye where irsaliye_id=" & id))
+        Assert.Equal("F", Scalar("select durumu from tbl_siparisbaslik where siparisbaslik_id=" & siparis))
+        fs.btnfaturaguncelle.PerformClick()
+        Dim fatura = Scalar("select fatura_id from tbl_stokhareket where irsaliye_id=" & id)
+        Assert.Equal(3, CInt(Scalar("select faturaislemturu_id from tbl_fatura where fatura_id=" & CInt(fatura))))
+    End Sub
 End Class
