@@ -256,4 +256,63 @@ Public Class WaybillReturnTests
         Dim fatura = Scalar("select fatura_id from tbl_stokhareket where irsaliye_id=" & id)
         Assert.Equal(3, CInt(Scalar("select faturaislemturu_id from tbl_fatura where fatura_id=" & CInt(fatura))))
     End Sub
+
+    Private Shared Function Ids(dgv As DataGridView, col As String, mine As IEnumerable(Of Integer)) As Integer()
+        Return dgv.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) CInt(r.Cells(col).Value)).Where(Function(v) mine.Contains(v)).OrderBy(Function(v) v).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub TheWaybillListFiltersOpensNewWaybillsByTypeAndDeletesOnlyEmptyOnes()
+        Dim c1 = NewCari(), c2 = NewCari()
+        Dim stok = NewStok(1D, 2D, 18)
+        Dim ins = Function(no As Integer, tur As Integer, tarih As String, cari As Integer, giris As Integer, cikis As Integer) CInt(Scalar(
+            "set dateformat dmy insert into tbl_irsaliye(irsaliyeno,durumu,irsaliyetarihi,irsaliyesaati,vadetarihi,depogiris_id,depocikis_id,cari_id,aciklama,irsaliyeislemturu_id) values('" &
+            no & "','','" & tarih & "','10:00:00','" & tarih & "'," & giris & "," & cikis & "," & cari & ",''," & tur & ") select SCOPE_IDENTITY()"))
+        Dim a = ins(seq + 900000, 2, "10.01.2019", c1, 2, 1)
+        Dim b = ins(seq + 900001, 3, "20.01.2019", c2, 1, 2)
+        Dim c = ins(seq + 900002, 2, "10.02.2019", c2, 1, 1)
+        Query("insert into tbl_stokhareket(stok_id,miktar,hareket_id,irsaliye_id) values(" & stok & ",1,2," & a & ") select 1")
+        Dim mine = {a, b, c}
+
+        Login().İrsaliyeListesiToolStripMenuItem.PerformClick()
+        Dim l = Forms.frmlstirsaliye
+        Dim g = l.dgv_tbl_stokfisliste
+        Assert.Equal(mine, Ids(g, "irsaliye_id", mine))
+        Modal(Sub() l.btnfaturatarihsec.PerformClick(), PickDate(New Date(2019, 1, 10)))
+        Assert.Equal({a}, Ids(g, "irsaliye_id", mine))
+        Modal(Sub() l.btnsontarihsec.PerformClick(), PickDate(New Date(2019, 1, 31)))
+        Assert.Equal({a, b}, Ids(g, "irsaliye_id", mine))
+        l.btntemizle.PerformClick()
+        Assert.Equal(mine, Ids(g, "irsaliye_id", mine))
+        l.ddl_int_irsaliyeislemturu_id.SelectedValue = 3
+        Assert.Equal({b}, Ids(g, "irsaliye_id", mine))
+        l.ddl_int_depocikis_id.SelectedValue = 2
+        Assert.Equal({a, b}, Ids(g, "irsaliye_id", mine))
+        l.txt_nva_irsaliyeno.Text = CStr(seq + 900002)
+        Assert.Equal({c}, Ids(g, "irsaliye_id", mine))
+        l.txt_nva_firmaadi.Text = CStr(Scalar("select cariadi from tbl_carikart where cari_id=" & c2))
+        Assert.Equal({b, c}, Ids(g, "irsaliye_id", mine))
+        l.txt_nva_stokadi.Text = CStr(Scalar("select stokadi from tbl_stok where stok_id=" & stok))
+        Assert.Equal({a}, Ids(g, "irsaliye_id", mine))
+        l.btntemizle.PerformClick()
+
+        ' Sil: a waybill with lines stays, an empty one goes.
+        g.CurrentCell = g.Rows(RowOf(g, "irsaliye_id", a)).Cells("irsaliyeno")
+        l.btnfissil.PerformClick()
+        Assert.Equal("Fiş satırında İşlem Görmüş", l.lbluyari.Text)
+        g.CurrentCell = g.Rows(RowOf(g, "irsaliye_id", c)).Cells("irsaliyeno")
+        l.btnfissil.PerformClick()
+        Assert.Equal(1, Query("select * from tbl_irsaliye where irsaliye_id in (" & a & "," & c & ")").Rows.Count)
+        Assert.Equal({a, b}, Ids(g, "irsaliye_id", mine))
+
+        ' The new buttons open each type with the next number of its own sequence.
+        l.btncikisfisi.PerformClick()
+        Assert.True(l.IsDisposed)
+        Assert.Equal(3, Forms.frmhrkirsaliyecikis.ddl_int_fisislemturu_id.SelectedValue)
+        Assert.Equal(CStr(seq + 900002), Forms.frmhrkirsaliyecikis.txt_nva_fisno.Text)
+        Forms.onmuhasebe.İrsaliyeListesiToolStripMenuItem.PerformClick()
+        Forms.frmlstirsaliye.btngirisfisi.PerformClick()
+        Assert.Equal(2, Forms.frmhrkirsaliyegiris.ddl_int_fisislemturu_id.SelectedValue)
+        Assert.Equal(CStr(CInt(Scalar("select MAX(CONVERT(int,irsaliyeno)) from tbl_irsaliye where irsaliyeislemturu_id=2")) + 1), Forms.frmhrkirsaliyegiris.txt_nva_fisno.Text)
+    End Sub
 End Class
