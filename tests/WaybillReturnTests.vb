@@ -315,4 +315,115 @@ Public Class WaybillReturnTests
         Assert.Equal(2, Forms.frmhrkirsaliyegiris.ddl_int_fisislemturu_id.SelectedValue)
         Assert.Equal(CStr(CInt(Scalar("select MAX(CONVERT(int,irsaliyeno)) from tbl_irsaliye where irsaliyeislemturu_id=2")) + 1), Forms.frmhrkirsaliyegiris.txt_nva_fisno.Text)
     End Sub
+
+    <Fact>
+    Public Sub APurchaseReturnIsNumberedFilledWithLinesAndSavedToTheReturnList()
+        Dim cari = NewCari()
+        Dim stok1 = NewStok(10D, 15D, 18)
+        Dim stok2 = NewStok(4D, 6D, 8)
+        Dim main = Login()
+        main.AlıştanİadeToolStripMenuItem.PerformClick()
+        Dim f = Forms.frmhrkiadealistan
+        Dim no = CInt(f.txt_nva_faturano.Text)
+        Assert.Equal(CInt(Scalar("select ISNULL(MAX(CONVERT(int,iadeno)),0) from tbl_iade where iadeislemturu_id=2")) + 1, no)
+        Assert.Equal({2, 3, 2, 2}, {f.ddl_int_faturaislemturu_id.SelectedValue, f.ddl_int_hareket_id.SelectedValue, f.ddl_int_odeme.SelectedValue, f.ddl_int_odemeturu.SelectedValue})
+
+        ' The date pickers open modeless; a pick writes the field at once.
+        f.btnfaturatarihsec.PerformClick()
+        Forms.frmtarihsaat.dtp_dat_tarih.Value = New Date(2024, 2, 3)
+        f.btnfiilisevktarih.PerformClick()
+        Forms.frmtarihsaat.dtp_dat_tarih.Value = New Date(2024, 3, 4)
+        Assert.Equal({"03.02.2024", "04.03.2024"}, {f.msk_dat_faturatarihi.Text, f.msk_dat_vadetarihi.Text})
+
+        f.btncarikartac.PerformClick()
+        Dim cl = Forms.frmlstcariliste
+        ClickCell(cl.dgv_tbl_malzemeliste, RowOf(cl.dgv_tbl_malzemeliste, "cari_id", cari), "cariadi")
+        f.ddl_int_depocikis_id.SelectedValue = 2
+        ' 2 × 10 (purchase price) + 18% VAT = 23.6.
+        f.btnmalzemekartiac.PerformClick()
+        Dim sl = Forms.frmlststokgirisliste
+        ClickCell(sl.dgv_tbl_malzemeliste, RowOf(sl.dgv_tbl_malzemeliste, "stok_id", stok1), "stokadi")
+        Assert.Equal(10D, CDec(f.txt_mny_birimfiyat.Text))
+        f.txt_int_miktar.Text = "2"
+        f.btnstokekle.PerformClick()
+        Assert.Equal("", f.lbluyari.Text)
+        Dim id = CInt(f.txt_int_iade_id.Text)
+        ' 5 × 4 by barcode, 10% discount, 8% VAT = 20 − 2 + 1.6 = 19.6.
+        f.btnyenistok.PerformClick()
+        f.txt_nva_barkod.Text = CStr(Scalar("select barkod from tbl_stok where stok_id=" & stok2))
+        f.txt_int_miktar.Text = "5"
+        f.txt_int_iskonto.Text = "10"
+        f.btnstokekle.PerformClick()
+        Dim h = Query("select toplammiktar,toplamtutar,toplamiskonto,toplamkdvtutari,geneltoplam from tbl_iade where iade_id=" & id).Rows(0)
+        Assert.Equal({7D, 40D, 2D, 5.2D, 43.2D}, h.ItemArray.Select(Function(v) CDec(v)).ToArray())
+        Assert.Equal(0, Query("select * from tbl_stokhareket where iade_id=" & id & " and (hareket_id<>3 or depocikis_id<>2)").Rows.Count)
+
+        ' A grid click loads a line; Stok Çıkar removes it and the totals follow.
+        Dim g = f.dgv_tbl_stokhareket
+        ClickCell(g, RowOf(g, "stok_id", stok1), "stokadi")
+        Assert.Equal("2", f.txt_int_miktar.Text)
+        f.btnstokcikar.PerformClick()
+        Assert.Equal(19.6D, CDec(Scalar("select geneltoplam from tbl_iade where iade_id=" & id)))
+
+        f.txt_nva_aciklama.Text = "alıştan iade testi"
+        f.btnfaturaguncelle.PerformClick()
+        Dim row = Query("select iadeno,iadetarihi,vadetarihi,cari_id,aciklama,odeme_id,odemeturu_id,iadeislemturu_id from tbl_iade where iade_id=" & id).Rows(0)
+        Assert.Equal({CStr(no), "03.02.2024", "04.03.2024", CStr(cari), "alıştan iade testi", "2", "2", "2"},
+                     {CStr(row(0)), CDate(row(1)).ToString("dd.MM.yyyy"), CDate(row(2)).ToString("dd.MM.yyyy"), CStr(row(3)), CStr(row(4)), CStr(row(5)), CStr(row(6)), CStr(row(7))})
+        Assert.True(Forms.frmlstiade.Visible)
+        Assert.NotEqual(-1, RowOf(Forms.frmlstiade.dgv_tbl_faturaliste, "iade_id", id))
+        main.AlıştanİadeToolStripMenuItem.PerformClick()
+        Assert.Equal(CStr(no + 1), Forms.frmhrkiadealistan.txt_nva_faturano.Text)
+    End Sub
+
+    <Fact>
+    Public Sub ASalesReturnTakesLinesAtTheSalesPriceIsSavedAndYeniStartsTheNext()
+        Dim cari = NewCari()
+        Dim stok = NewStok(10D, 25D, 18)
+        Login().SatıştanİadeToolStripMenuItem.PerformClick()
+        Dim f = Forms.frmhrkiadesatistan
+        Dim no = CInt(f.txt_nva_faturano.Text)
+        Assert.Equal(CInt(Scalar("select ISNULL(MAX(CONVERT(int,iadeno)),0) from tbl_iade where iadeislemturu_id=3")) + 1, no)
+        Assert.Equal({3, 2, 2, 2}, {f.ddl_int_faturaislemturu_id.SelectedValue, f.ddl_int_hareket_id.SelectedValue, f.ddl_int_odeme.SelectedValue, f.ddl_int_odemeturu.SelectedValue})
+        f.btnfaturatarihsec.PerformClick()
+        Forms.frmtarihsaat.dtp_dat_tarih.Value = New Date(2024, 7, 9)
+        f.btnfiilisevktarih.PerformClick()
+        Forms.frmtarihsaat.dtp_dat_tarih.Value = New Date(2024, 8, 10)
+        Assert.Equal({"09.07.2024", "10.08.2024"}, {f.msk_dat_faturatarihi.Text, f.msk_dat_vadetarihi.Text})
+        f.btncarikartac.PerformClick()
+        Dim cl = Forms.frmlstcariliste
+        ClickCell(cl.dgv_tbl_malzemeliste, RowOf(cl.dgv_tbl_malzemeliste, "cari_id", cari), "cariadi")
+        f.ddl_int_depogiris_id.SelectedValue = 2
+        f.btnmalzemekartiac.PerformClick()
+        Dim sl = Forms.frmlststokgirisliste
+        ClickCell(sl.dgv_tbl_malzemeliste, RowOf(sl.dgv_tbl_malzemeliste, "stok_id", stok), "stokadi")
+        Assert.Equal(25D, CDec(f.txt_mny_birimfiyat.Text))
+        ' 4 × 25, VAT included = 100; then the line is changed to 2 (= 50) from a grid click.
+        f.txt_int_miktar.Text = "4"
+        f.ddl_int_kdvdahilharic_id.SelectedValue = 3
+        f.btnstokekle.PerformClick()
+        Dim id = CInt(f.txt_int_iade_id.Text)
+        Assert.Equal(100D, CDec(Scalar("select geneltoplam from tbl_iade where iade_id=" & id)))
+        ClickCell(f.dgv_tbl_stokhareket, 0, "stokadi")
+        f.txt_int_miktar.Text = "2"
+        f.btnstokekle.PerformClick()
+        Assert.Equal(1, Query("select * from tbl_stokhareket where iade_id=" & id & " and hareket_id=2 and depocikis_id=2").Rows.Count)
+        Assert.Equal(50D, CDec(Scalar("select geneltoplam from tbl_iade where iade_id=" & id)))
+
+        f.btnyenifatura.PerformClick()
+        Assert.Equal({CStr(no + 1), "-1", ""}, {f.txt_nva_faturano.Text, f.txt_int_iade_id.Text, f.txt_int_cari_id.Text})
+
+        ' İade Kaydet on the saved return, opened again from the return list.
+        f.btnfisliste.PerformClick()
+        Dim lst = Forms.frmlstiade
+        ClickCell(lst.dgv_tbl_faturaliste, RowOf(lst.dgv_tbl_faturaliste, "iade_id", id), "iadeno", "OnCellDoubleClick")
+        f = Forms.frmhrkiadesatistan
+        Assert.Equal({CStr(no), "09.07.2024", CStr(cari)}, {f.txt_nva_faturano.Text, f.msk_dat_faturatarihi.Text, f.txt_int_cari_id.Text})
+        f.txt_nva_aciklama.Text = "satıştan iade testi"
+        f.btnfaturaguncelle.PerformClick()
+        Dim row = Query("select aciklama,depogiris_id,odeme_id,iadeislemturu_id,geneltoplam from tbl_iade where iade_id=" & id).Rows(0)
+        Assert.Equal({"satıştan iade testi", "2", "2", "3"}, {CStr(row(0)), CStr(row(1)), CStr(row(2)), CStr(row(3))})
+        Assert.Equal(50D, CDec(row(4)))
+        Assert.True(Forms.frmlstiade.Visible)
+    End Sub
 End Class
