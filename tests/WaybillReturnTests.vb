@@ -426,4 +426,70 @@ Public Class WaybillReturnTests
         Assert.Equal(50D, CDec(row(4)))
         Assert.True(Forms.frmlstiade.Visible)
     End Sub
+
+    <Fact>
+    Public Sub TheReturnListFiltersOpensReturnsByTypeAndDeletesOnlyEmptyOnes()
+        Dim c1 = NewCari(), c2 = NewCari()
+        Dim stok = NewStok(1D, 2D, 18)
+        Dim ins = Function(no As Integer, tur As Integer, tarih As String, cari As Integer, giris As Integer, cikis As Integer) CInt(Scalar(
+            "set dateformat dmy insert into tbl_iade(iadeno,iadetarihi,iadesaati,vadetarihi,depogiris_id,depocikis_id,cari_id,aciklama,iadeislemturu_id,odeme_id,odemeturu_id) values('" &
+            no & "','" & tarih & "','10:00:00','" & tarih & "'," & giris & "," & cikis & "," & cari & ",''," & tur & ",2,2) select SCOPE_IDENTITY()"))
+        Dim a = ins(seq + 800000, 2, "11.01.2018", c1, 1, 2)
+        Dim b = ins(seq + 800001, 3, "21.01.2018", c2, 2, 1)
+        Dim c = ins(seq + 800002, 2, "11.02.2018", c2, 1, 1)
+        Query("insert into tbl_stokhareket(stok_id,miktar,hareket_id,iade_id) values(" & stok & ",1,3," & a & ") select 1")
+        Dim mine = {a, b, c}
+
+        Login().İadeListesiToolStripMenuItem.PerformClick()
+        Dim l = Forms.frmlstiade
+        Dim g = l.dgv_tbl_faturaliste
+        Assert.Equal(mine, Ids(g, "iade_id", mine))
+        Modal(Sub() l.btnfaturatarihsec.PerformClick(), PickDate(New Date(2018, 1, 11)))
+        Assert.Equal({a}, Ids(g, "iade_id", mine))
+        Modal(Sub() l.btnsontarihsec.PerformClick(), PickDate(New Date(2018, 1, 31)))
+        Assert.Equal({a, b}, Ids(g, "iade_id", mine))
+        l.btntemizle.PerformClick()
+        Assert.Equal(mine, Ids(g, "iade_id", mine))
+        l.ddl_int_iadeislemturu_id.SelectedValue = 3
+        Assert.Equal({b}, Ids(g, "iade_id", mine))
+        l.ddl_int_depo_id.SelectedValue = 2
+        Assert.Equal({a, b}, Ids(g, "iade_id", mine))
+        l.txt_nva_iadeno.Text = CStr(seq + 800002)
+        Assert.Equal({c}, Ids(g, "iade_id", mine))
+        l.txt_nva_firmaadi.Text = CStr(Scalar("select cariadi from tbl_carikart where cari_id=" & c2))
+        Assert.Equal({b, c}, Ids(g, "iade_id", mine))
+        l.txt_nva_malzemeadi.Text = CStr(Scalar("select stokadi from tbl_stok where stok_id=" & stok))
+        Assert.Equal({a}, Ids(g, "iade_id", mine))
+        l.btntemizle.PerformClick()
+
+        ' Sil: a return with lines stays, an empty one goes.
+        g.CurrentCell = g.Rows(RowOf(g, "iade_id", a)).Cells("iadeno")
+        l.btnsil.PerformClick()
+        Assert.Equal("Fiş satırında İşlem Görmüş", l.lbluyari.Text)
+        g.CurrentCell = g.Rows(RowOf(g, "iade_id", c)).Cells("iadeno")
+        l.btnsil.PerformClick()
+        Assert.Equal({a, b}, Ids(g, "iade_id", mine))
+        Assert.Equal(1, Query("select * from tbl_iade where iade_id in (" & a & "," & c & ")").Rows.Count)
+
+        ' Değiştir opens each return in the form of its type.
+        g.CurrentCell = g.Rows(RowOf(g, "iade_id", b)).Cells("iadeno")
+        l.btnduzelt.PerformClick()
+        Assert.Equal({CStr(b), CStr(c2), "21.01.2018"}, {Forms.frmhrkiadesatistan.txt_int_iade_id.Text, Forms.frmhrkiadesatistan.txt_int_cari_id.Text, Forms.frmhrkiadesatistan.msk_dat_faturatarihi.Text})
+        Assert.Equal(2, Forms.frmhrkiadesatistan.ddl_int_depogiris_id.SelectedValue)
+        Forms.onmuhasebe.İadeListesiToolStripMenuItem.PerformClick()
+        l = Forms.frmlstiade
+        ClickCell(l.dgv_tbl_faturaliste, RowOf(l.dgv_tbl_faturaliste, "iade_id", a), "iadeno", "OnCellDoubleClick")
+        Assert.Equal({CStr(a), CStr(c1)}, {Forms.frmhrkiadealistan.txt_int_iade_id.Text, Forms.frmhrkiadealistan.txt_int_cari_id.Text})
+        Assert.Equal(2, Forms.frmhrkiadealistan.ddl_int_depocikis_id.SelectedValue)
+
+        ' The new buttons: "Satıştan İade" opens type 3, "Alıştan İade" type 2, each with its next number.
+        Forms.onmuhasebe.İadeListesiToolStripMenuItem.PerformClick()
+        Forms.frmlstiade.btnalisfaturasi.PerformClick()
+        Assert.Equal(3, Forms.frmhrkiadesatistan.ddl_int_faturaislemturu_id.SelectedValue)
+        Assert.Equal(CStr(CInt(Scalar("select MAX(CONVERT(int,iadeno)) from tbl_iade where iadeislemturu_id=3")) + 1), Forms.frmhrkiadesatistan.txt_nva_faturano.Text)
+        Forms.onmuhasebe.İadeListesiToolStripMenuItem.PerformClick()
+        Forms.frmlstiade.btnsatisfaturasi.PerformClick()
+        Assert.Equal(2, Forms.frmhrkiadealistan.ddl_int_faturaislemturu_id.SelectedValue)
+        Assert.Equal(CStr(CInt(Scalar("select MAX(CONVERT(int,iadeno)) from tbl_iade where iadeislemturu_id=2")) + 1), Forms.frmhrkiadealistan.txt_nva_faturano.Text)
+    End Sub
 End Class
