@@ -128,9 +128,9 @@ Partial Public Class frmhrkirsaliyecikis
         dr = dt.Rows(0)
         Dim ToplamKalem As Decimal
         ' This branch is taken when the note has no rows in tbl_stokhareket. It returns the
-        ' current quantity total shown on screen.
+        ' grand total already shown on screen.
         If IsDBNull(dr("ToplamGeneltutar")) Then
-            ToplamKalem = txt_int_toplammiktar.Text
+            ToplamKalem = txt_mny_geneltoplam.Text
         Else
             ' The aggregate gives exactly one row, so this loop runs once and leaves the sum in
             ' ToplamKalem.
@@ -141,8 +141,6 @@ Partial Public Class frmhrkirsaliyecikis
         Return ToplamKalem
     End Function
     Sub fisaltbasliklariguncelle()
-        ' This must run before toplamgeneltutarhesapla. When the note has no stock rows, that
-        ' function reads this field.
         txt_int_toplammiktar.Text = toplammiktarhesapla()
         txt_mny_tutar.Text = tutarihesapla()
         txt_mny_toplamtutar.Text = toplamtutarhesapla()

@@ -502,7 +502,7 @@ Partial Class frmlstiade
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.Name = "frmlstiade"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
-        Me.Text = "Senet Girişi"
+        Me.Text = "İade Liste"
         Me.grbislem.ResumeLayout(False)
         Me.grbislem.PerformLayout()
         CType(Me.dgv_tbl_faturaliste, System.ComponentModel.ISupportInitialize).EndInit()

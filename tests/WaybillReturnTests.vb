@@ -151,6 +151,11 @@ Public Class WaybillReturnTests
         f.btnstokcikar.PerformClick()
         Assert.Equal(24D, CDec(Scalar("select geneltoplam from tbl_irsaliye where irsaliye_id=" & id)))
         Assert.Equal(1, g.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
+        ' Removing the last line leaves the totals as shown (sums of no lines are NULL): the grand
+        ' total stays 24 like the amount, not the quantity 3.
+        ClickCell(g, 0, "stokadi")
+        f.btnstokcikar.PerformClick()
+        Assert.Equal({24D, 24D}, {CDec(f.txt_mny_toplamtutar.Text), CDec(f.txt_mny_geneltoplam.Text)})
 
         f.btnyeni.PerformClick()
         Assert.Equal(CStr(no + 1), f.txt_nva_fisno.Text)
@@ -442,6 +447,7 @@ Public Class WaybillReturnTests
 
         Login().İadeListesiToolStripMenuItem.PerformClick()
         Dim l = Forms.frmlstiade
+        Assert.Equal("İade Liste", l.Text)
         Dim g = l.dgv_tbl_faturaliste
         Assert.Equal(mine, Ids(g, "iade_id", mine))
         Modal(Sub() l.btnfaturatarihsec.PerformClick(), PickDate(New Date(2018, 1, 11)))
