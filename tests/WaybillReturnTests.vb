@@ -239,6 +239,11 @@ Public Class WaybillReturnTests
         lst.dgv_tbl_stokfisliste.CurrentCell = lst.dgv_tbl_stokfisliste.Rows(RowOf(lst.dgv_tbl_stokfisliste, "irsaliye_id", id)).Cells("irsaliyeno")
         lst.btnguncelle.PerformClick()
         Assert.False(Forms.frmhrkirsaliyegiris.btnstokekle.Enabled)
+        ' Yeni starts a new waybill with Stok Ekle open again.
+        Forms.frmhrkirsaliyegiris.btnyeni.PerformClick()
+        Assert.True(Forms.frmhrkirsaliyegiris.btnstokekle.Enabled)
+        Assert.Equal({"-1", CStr(CInt(Scalar("select MAX(CONVERT(int,irsaliyeno)) from tbl_irsaliye where irsaliyeislemturu_id=2")) + 1)},
+                     {Forms.frmhrkirsaliyegiris.txt_int_irsaliye_id.Text, Forms.frmhrkirsaliyegiris.txt_nva_fisno.Text})
     End Sub
 
     <Fact>
@@ -487,6 +492,9 @@ Public Class WaybillReturnTests
         ClickCell(l.dgv_tbl_faturaliste, RowOf(l.dgv_tbl_faturaliste, "iade_id", a), "iadeno", "OnCellDoubleClick")
         Assert.Equal({CStr(a), CStr(c1)}, {Forms.frmhrkiadealistan.txt_int_iade_id.Text, Forms.frmhrkiadealistan.txt_int_cari_id.Text})
         Assert.Equal(2, Forms.frmhrkiadealistan.ddl_int_depocikis_id.SelectedValue)
+        Forms.frmhrkiadealistan.btnyenifatura.PerformClick()
+        Assert.Equal({"-1", "", CStr(CInt(Scalar("select MAX(CONVERT(int,iadeno)) from tbl_iade where iadeislemturu_id=2")) + 1)},
+                     {Forms.frmhrkiadealistan.txt_int_iade_id.Text, Forms.frmhrkiadealistan.txt_int_cari_id.Text, Forms.frmhrkiadealistan.txt_nva_faturano.Text})
 
         ' The new buttons: "Satıştan İade" opens type 3, "Alıştan İade" type 2, each with its next number.
         Forms.onmuhasebe.İadeListesiToolStripMenuItem.PerformClick()
@@ -497,5 +505,31 @@ Public Class WaybillReturnTests
         Forms.frmlstiade.btnsatisfaturasi.PerformClick()
         Assert.Equal(2, Forms.frmhrkiadealistan.ddl_int_faturaislemturu_id.SelectedValue)
         Assert.Equal(CStr(CInt(Scalar("select MAX(CONVERT(int,iadeno)) from tbl_iade where iadeislemturu_id=2")) + 1), Forms.frmhrkiadealistan.txt_nva_faturano.Text)
+    End Sub
+
+    <Fact>
+    Public Sub StokEkleRefusesAWaybillOrReturnWithoutCariOrStockAndWritesNothing()
+        Dim stok = NewStok(3D, 5D, 18)
+        Dim irsaliye = CInt(Scalar("select count(*) from tbl_irsaliye")), iade = CInt(Scalar("select count(*) from tbl_iade"))
+        Dim main = Login()
+        main.AlımİrsaliyesiToolStripMenuItem.PerformClick()
+        Forms.frmhrkirsaliyegiris.txt_int_stok_id.Text = CStr(stok)
+        Assert.Equal({"Depo seçiniz"}, Modal(Sub() Forms.frmhrkirsaliyegiris.btnstokekle.PerformClick()))
+        Forms.frmhrkirsaliyegiris.ddl_int_depogiris_id.SelectedValue = 2
+        Assert.Equal({"Cari Seçiniz"}, Modal(Sub() Forms.frmhrkirsaliyegiris.btnstokekle.PerformClick()))
+        main.SevkİrsaliyesiToolStripMenuItem.PerformClick()
+        Forms.frmhrkirsaliyecikis.ddl_int_depocikis_id.SelectedValue = 2
+        Forms.frmhrkirsaliyecikis.txt_int_cari_id.Text = CStr(NewCari())
+        Assert.Equal({"Stok Seçiniz"}, Modal(Sub() Forms.frmhrkirsaliyecikis.btnstokekle.PerformClick()))
+        main.AlıştanİadeToolStripMenuItem.PerformClick()
+        Forms.frmhrkiadealistan.ddl_int_depocikis_id.SelectedValue = 2
+        Forms.frmhrkiadealistan.txt_int_stok_id.Text = CStr(stok)
+        Assert.Equal({"Cari Seçiniz"}, Modal(Sub() Forms.frmhrkiadealistan.btnstokekle.PerformClick()))
+        main.SatıştanİadeToolStripMenuItem.PerformClick()
+        Forms.frmhrkiadesatistan.ddl_int_depogiris_id.SelectedValue = 2
+        Forms.frmhrkiadesatistan.txt_int_cari_id.Text = CStr(NewCari())
+        Assert.Equal({"Stok Seçiniz"}, Modal(Sub() Forms.frmhrkiadesatistan.btnstokekle.PerformClick()))
+        Assert.Equal(irsaliye, CInt(Scalar("select count(*) from tbl_irsaliye")))
+        Assert.Equal(iade, CInt(Scalar("select count(*) from tbl_iade")))
     End Sub
 End Class
