@@ -335,7 +335,7 @@ Public Class frmtblmalzemekayit
     Private Sub txt_nva_minumumseviye_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txt_int_minumumseviye.KeyPress
         vtb.altagecir(Me.txt_mny_alisfiyati, e)
     End Sub
-    Private Sub txt_mny_alisfiyati_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txt_mny_alisfiyati_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txt_mny_alisfiyati.KeyPress
         vtb.altagecir(Me.txt_mny_satisfiyati, e)
         If Asc(e.KeyChar) < 48 Or Asc(e.KeyChar) > 57 Then
             e.Handled = True
@@ -345,7 +345,7 @@ Public Class frmtblmalzemekayit
         End If
     End Sub
 
-    Private Sub txt_mny_satisfiyati_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txt_mny_satisfiyati_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txt_mny_satisfiyati.KeyPress
         vtb.altagecir(Me.txt_int_kdv, e)
         If Asc(e.KeyChar) < 48 Or Asc(e.KeyChar) > 57 Then
             e.Handled = True
@@ -355,7 +355,7 @@ Public Class frmtblmalzemekayit
         End If
     End Sub
 
-    Private Sub txt_int_kdv_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txt_int_kdv_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txt_int_kdv.KeyPress
         vtb.altagecir(Me.txt_nva_barkod, e)
         If Asc(e.KeyChar) < 48 Or Asc(e.KeyChar) > 57 Then
             e.Handled = True

@@ -50,6 +50,7 @@ Partial Class onmuhasebe
         Me.DepoToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.DepoKartıToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.DepolarArasıAktarımFişiToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.DepoListeToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.SenetToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripMenuItem12 = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripMenuItem14 = New System.Windows.Forms.ToolStripMenuItem()
@@ -231,7 +232,7 @@ Partial Class onmuhasebe
         '
         'DepoToolStripMenuItem
         '
-        Me.DepoToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.DepoKartıToolStripMenuItem, Me.DepolarArasıAktarımFişiToolStripMenuItem})
+        Me.DepoToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.DepoKartıToolStripMenuItem, Me.DepolarArasıAktarımFişiToolStripMenuItem, Me.DepoListeToolStripMenuItem})
         Me.DepoToolStripMenuItem.Name = "DepoToolStripMenuItem"
         resources.ApplyResources(Me.DepoToolStripMenuItem, "DepoToolStripMenuItem")
         '
@@ -244,6 +245,11 @@ Partial Class onmuhasebe
         '
         resources.ApplyResources(Me.DepolarArasıAktarımFişiToolStripMenuItem, "DepolarArasıAktarımFişiToolStripMenuItem")
         Me.DepolarArasıAktarımFişiToolStripMenuItem.Name = "DepolarArasıAktarımFişiToolStripMenuItem"
+        '
+        'DepoListeToolStripMenuItem
+        '
+        resources.ApplyResources(Me.DepoListeToolStripMenuItem, "DepoListeToolStripMenuItem")
+        Me.DepoListeToolStripMenuItem.Name = "DepoListeToolStripMenuItem"
         '
         'SenetToolStripMenuItem
         '
@@ -546,6 +552,7 @@ Partial Class onmuhasebe
     Friend WithEvents DepoToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents DepolarArasıAktarımFişiToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents DepoKartıToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents DepoListeToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents StokGrubuToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents StokBirimiToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents BölümToolStripMenuItem As ToolStripMenuItem

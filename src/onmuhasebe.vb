@@ -163,7 +163,7 @@ Public Class onmuhasebe
         frmlstcariliste.Show()
     End Sub
 
-    Private Sub DepoListeToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub DepoListeToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DepoListeToolStripMenuItem.Click
 
 
         frmlstdepoliste.MdiParent = Me
