@@ -412,13 +412,13 @@ Public Class frmtblmalzemekayit
                 txt_nva_stokkodu.Text = r("stokkodu").ToString
                 txt_nva_stokadi.Text = r("stokadi").ToString
                 txt_nva_ozelkod.Text = r("ozelkod").ToString
-                ddl_int_stokgrubu_id.SelectedValue = r("stokgrubu_id").ToString
+                ddl_int_stokgrubu_id.SelectedValue = r("stokgrubu_id")
                 ' The subgroup list was refilled by the group's SelectedIndexChanged on the line
                 ' above. The subgroup value must be set after the group, or it may not be in the
                 ' list.
-                ddl_int_stokaltgrubu_id.SelectedValue = r("stokaltgrubu_id").ToString
-                ddl_int_birim_id.SelectedValue = r("birim_id").ToString
-                ddl_int_depo_id.SelectedValue = r("depo_id").ToString
+                ddl_int_stokaltgrubu_id.SelectedValue = r("stokaltgrubu_id")
+                ddl_int_birim_id.SelectedValue = r("birim_id")
+                ddl_int_depo_id.SelectedValue = r("depo_id")
                 txt_nva_raf.Text = r("raf").ToString
                 txt_nva_goz.Text = r("goz").ToString
                 txt_int_minumumseviye.Text = r("minumumseviye").ToString

@@ -223,7 +223,7 @@ Public Class frmsbtstokaltgrubu
             For Each data In dt.Rows
                 ' The combo is matched on ust_id, so it selects the parent group of the clicked
                 ' subgroup.
-                ddl_int_stokgrubu_id.SelectedValue = data("ust_id").ToString
+                ddl_int_stokgrubu_id.SelectedValue = data("ust_id")
                 txt_nva_stokgrubkodu.Text = data("stokaltgrubkodu").ToString
                 txt_nva_stokgrubu.Text = data("stokaltgrubu").ToString
                 txt_nva_aciklama.Text = data("aciklama").ToString

@@ -357,7 +357,7 @@ Public Class frmtblcari
                 txt_nva_cariadi.Text = satir("cariadi").ToString
                 txt_nva_yetkiliadisoyadi.Text = satir("yetkiliadisoyadi").ToString
                 txt_nva_tcno.Text = satir("tcno").ToString
-                ddl_int_il_id.SelectedValue = satir("il_id").ToString
+                ddl_int_il_id.SelectedValue = satir("il_id")
                 txt_nva_telefon.Text = satir("telefon").ToString
                 txt_nva_vergidairesi.Text = satir("vergidairesi").ToString
                 txt_nva_vergino.Text = satir("vergino").ToString

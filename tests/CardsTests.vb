@@ -1,0 +1,180 @@
+Imports System.Reflection
+
+' Issue 5: the cards and definitions (stock, groups, unit, department, depot, cash box, bank account,
+' cari) and the pickers, driven through the program's own forms.
+Public Class CardsTests
+    Inherits FormTest
+
+    ' Rows that a job only reads (a using movement, a lookup) are set up directly.
+    Private Shared Sub Exec(sql As String)
+        Call New cylevia.veritabani().islem(sql)
+    End Sub
+
+    Private Shared Function Id(sql As String) As Integer
+        Return CInt(Scalar(sql))
+    End Function
+
+    ' A user's click on a grid cell: the cell becomes current and the grid raises CellClick.
+    Private Shared Sub ClickRow(dgv As DataGridView, column As String, value As Object)
+        For Each r As DataGridViewRow In dgv.Rows
+            If Not r.IsNewRow AndAlso CStr(r.Cells(column).Value.ToString) = CStr(value.ToString) Then
+                dgv.CurrentCell = r.Cells(column)
+                GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.NonPublic Or BindingFlags.Instance).
+                    Invoke(dgv, {New DataGridViewCellEventArgs(r.Cells(column).ColumnIndex, r.Index)})
+                Return
+            End If
+        Next
+        Throw New InvalidOperationException(value.ToString & " is not in " & dgv.Name)
+    End Sub
+
+    Private Shared Function Has(dgv As DataGridView, column As String, value As Object) As Boolean
+        Return dgv.Rows.Cast(Of DataGridViewRow)().Any(Function(r) Not r.IsNewRow AndAlso r.Cells(column).Value IsNot Nothing AndAlso r.Cells(column).Value.ToString = value.ToString)
+    End Function
+
+    Private Shared Function Count(dgv As DataGridView) As Integer
+        Return dgv.Rows.Cast(Of DataGridViewRow)().Count(Function(r) Not r.IsNewRow)
+    End Function
+
+    Private Shared Function Lists(ddl As ComboBox, text As String) As Boolean
+        Return CType(ddl.DataSource, DataTable).Rows.Cast(Of DataRow)().Any(Function(r) r(ddl.DisplayMember).ToString = text)
+    End Function
+
+    Private Shared Function KeyPress(box As Control, c As Char) As Boolean
+        Dim e As New KeyPressEventArgs(c)
+        GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(box, {e})
+        Return e.Handled
+    End Function
+
+    ' A group, its subgroup, a unit and a depot named after tag; returns their ids.
+    Private Shared Function Basics(tag As String) As Integer()
+        Exec("insert into sbt_stokgrubu(ust_id,stokgrubkodu,stokgrubu,aciklama) values(0,'" & tag & "G','" & tag & " Grup','')")
+        Dim g = Id("select stokgrubu_id from sbt_stokgrubu where stokgrubkodu='" & tag & "G'")
+        Exec("insert into sbt_stokgrubu(ust_id,stokgrubkodu,stokgrubu,aciklama) values(" & g & ",'" & tag & "A','" & tag & " Alt','')")
+        Exec("insert into sbt_birim(birimkodu,birim,katsayi) values('" & tag & "B','" & tag & " Birim',1)")
+        Exec("insert into sbt_depo(depokodu,depoadi) values('" & tag & "D','" & tag & " Depo')")
+        Return {g, Id("select stokgrubu_id from sbt_stokgrubu where stokgrubkodu='" & tag & "A'"),
+                Id("select birim_id from sbt_birim where birimkodu='" & tag & "B'"), Id("select depo_id from sbt_depo where depokodu='" & tag & "D'")}
+    End Function
+
+    Private Shared Function Stock(tag As String, b As Integer()) As Integer
+        Exec("insert into tbl_stok(barkod,stokkodu,stokadi,birim_id,ozelkod,stokgrubu_id,stokaltgrubu_id,raf,goz,depo_id,minumumseviye,alisfiyati,satisfiyati,kdv,ozellikler) values('" &
+             tag & "','" & tag & "K','" & tag & " Urun'," & b(2) & ",''," & b(0) & "," & b(1) & ",'','', " & b(3) & ",1,10,20,18,'')")
+        Return Id("select stok_id from tbl_stok where stokkodu='" & tag & "K'")
+    End Function
+
+    ' ---- Stok Kayıt ----
+
+    <Fact>
+    Public Sub TheStockCardPresetsTheNextBarcodeAndSavesAnItemWithItsSubgroup()
+        Dim b = Basics("SK1")
+        Dim max = Scalar("select MAX(CONVERT(float,barkod)) from tbl_stok")
+        Login().StokKayıtToolStripMenuItem.PerformClick()
+        Dim f = Forms.frmtblmalzemekayit
+        Dim barkod = If(IsDBNull(max), 100000000001.0, CDbl(max) + 1)
+        Assert.Equal(barkod.ToString, f.txt_nva_barkod.Text)
+
+        f.ddl_int_stokgrubu_id.SelectedValue = b(0)
+        Assert.Equal(1, CType(f.ddl_int_stokaltgrubu_id.DataSource, DataTable).Rows.Count)
+        f.ddl_int_stokaltgrubu_id.SelectedValue = b(1)
+        f.txt_nva_stokkodu.Text = "SK1K"
+        f.txt_nva_stokadi.Text = "SK1 Vida"
+        f.ddl_int_birim_id.SelectedValue = b(2)
+        f.ddl_int_depo_id.SelectedValue = b(3)
+        f.txt_int_minumumseviye.Text = "5"
+        f.txt_mny_alisfiyati.Text = "12,5"
+        f.txt_mny_satisfiyati.Text = "20"
+        f.txt_int_kdv.Text = "18"
+        f.btnkaydet.PerformClick()
+        Assert.Equal("", f.lbluyari.Text)
+        Dim r = Query("select * from tbl_stok where stokkodu='SK1K'").Rows(0)
+        Assert.Equal(barkod.ToString, r("barkod").ToString)
+        Assert.Equal({b(0), b(1), b(2), b(3), 5, 18}, {CInt(r("stokgrubu_id")), CInt(r("stokaltgrubu_id")), CInt(r("birim_id")), CInt(r("depo_id")), CInt(r("minumumseviye")), CInt(r("kdv"))})
+        Assert.Equal(12.5D, CDec(r("alisfiyati")))
+        Assert.True(Has(f.dgv_tbl_malzeme, "stokkodu", "SK1K"))
+
+        f.btnolustur.PerformClick()
+        Assert.Equal((barkod + 1).ToString, f.txt_nva_barkod.Text)
+        Assert.Equal("", f.txt_nva_stokadi.Text)
+        f.btnyeni.PerformClick()
+        Assert.Equal("", f.txt_nva_barkod.Text)
+
+        ' A missing field is named and nothing is saved.
+        f.txt_nva_barkod.Text = "SK1X"
+        Assert.Equal({"Stok grubu seçiniz"}, Modal(Sub() f.btnkaydet.PerformClick()))
+        Assert.Equal(0, Query("select * from tbl_stok where barkod='SK1X'").Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub TheStockCardFindsAnItemLoadsItOnAClickAndUpdatesIt()
+        Dim b = Basics("SK2")
+        Dim s = Stock("SK2", b)
+        Login().StokKayıtToolStripMenuItem.PerformClick()
+        Dim f = Forms.frmtblmalzemekayit
+        f.txtara.Text = "SK2 Ur"
+        Assert.Equal(1, Count(f.dgv_tbl_malzeme))
+        ClickRow(f.dgv_tbl_malzeme, "stok_id", s)
+        Assert.Equal("SK2 Urun", f.txt_nva_stokadi.Text)
+        Assert.Equal(b(1), CInt(f.ddl_int_stokaltgrubu_id.SelectedValue))
+        Assert.Equal(b(3), CInt(f.ddl_int_depo_id.SelectedValue))
+        f.txt_mny_satisfiyati.Text = "25"
+        f.txt_nva_raf.Text = "R7"
+        f.btnguncelle.PerformClick()
+        Assert.Equal("", f.lbluyari.Text)
+        Assert.Equal(25D, CDec(Scalar("select satisfiyati from tbl_stok where stok_id=" & s)))
+        Assert.Equal("R7", Scalar("select raf from tbl_stok where stok_id=" & s))
+
+        f.btnyeni.PerformClick()
+        f.txt_nva_stokkodu.Text = "SK2"
+        f.btnara.PerformClick()
+        Assert.Equal(1, Count(f.dgv_tbl_malzeme))
+        Assert.Equal(s, CInt(f.dgv_tbl_malzeme.Rows(0).Cells("stok_id").Value))
+    End Sub
+
+    <Fact>
+    Public Sub AnItemIsDeletedOnlyWhileNoMovementOrOrderLineUsesIt()
+        Dim b = Basics("SK3")
+        Dim moved = Stock("SK3M", b), ordered = Stock("SK3O", b), free = Stock("SK3F", b)
+        Exec("insert into tbl_stokhareket(stok_id,depocikis_id,hareket_id,miktar) values(" & moved & "," & b(3) & ",2,1)")
+        Exec("insert into tbl_siparisdetay(stok_id,depocikis_id,miktar) values(" & ordered & "," & b(3) & ",1)")
+        Login().StokKayıtToolStripMenuItem.PerformClick()
+        Dim f = Forms.frmtblmalzemekayit
+        For Each used In {moved, ordered}
+            f.txtara.Text = "SK3"
+            ClickRow(f.dgv_tbl_malzeme, "stok_id", used)
+            f.btnsil.PerformClick()
+            Assert.Equal("Stok İşlem Görmüş", f.lbluyari.Text)
+            Assert.Equal(1, Query("select * from tbl_stok where stok_id=" & used).Rows.Count)
+        Next
+        f.txtara.Text = "SK3"
+        ClickRow(f.dgv_tbl_malzeme, "stok_id", free)
+        f.btnsil.PerformClick()
+        Assert.Equal(0, Query("select * from tbl_stok where stok_id=" & free).Rows.Count)
+        Assert.False(Has(f.dgv_tbl_malzeme, "stok_id", free))
+    End Sub
+
+    <Fact>
+    Public Sub ThePriceAndKdvBoxesTakeDigitsOnly()
+        Login().StokKayıtToolStripMenuItem.PerformClick()
+        Dim f = Forms.frmtblmalzemekayit
+        For Each box In {f.txt_mny_alisfiyati, f.txt_mny_satisfiyati, f.txt_int_kdv}
+            Assert.True(KeyPress(box, "a"c))
+            Assert.False(KeyPress(box, "7"c))
+            Assert.False(KeyPress(box, ChrW(8)))
+            Assert.True(KeyPress(box, ChrW(13)))
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub TheButtonsBesideTheStockCardsCombosOpenTheGroupSubgroupUnitAndDepotCards()
+        Login().StokKayıtToolStripMenuItem.PerformClick()
+        Dim f = Forms.frmtblmalzemekayit
+        f.Button1.PerformClick()
+        f.Button3.PerformClick()
+        f.Button2.PerformClick()
+        f.btncarikartac.PerformClick()
+        Assert.True(Forms.frmsbtstokgrubu.Visible)
+        Assert.True(Forms.frmsbtstokaltgrubu.Visible)
+        Assert.True(Forms.frmsbtbirim.Visible)
+        Assert.True(Forms.frmtbldepo.Visible)
+    End Sub
+End Class
