@@ -29,7 +29,7 @@ Public Class frmsbtstokaltgrubu
             ' A SelectedValue of 0 means no parent group is chosen, and then no parent filter is
             ' applied.
             If ddl_int_stokgrubu_id.SelectedValue <> 0 Then
-                sql = sql + " and ust_id = '" + ddl_int_stokgrubu_id.SelectedValue + "'"
+                sql = sql + " and ust_id = '" & ddl_int_stokgrubu_id.SelectedValue & "'"
             End If
             If txt_nva_stokgrubkodu.Text <> "" Then
 
@@ -98,7 +98,7 @@ Public Class frmsbtstokaltgrubu
             Dim id As Integer = dgv_sbt_stokgrubu.CurrentRow.Cells("stokgrubu_id").Value
             ' A subgroup that any stock card references is never deleted. The user only sees the
             ' warning.
-            dt = vtb.oku_tabloya("set dateformat dmy select stokgrubu_id from tbl_stok where stokgrubu_id=" + id.ToString + "")
+            dt = vtb.oku_tabloya("set dateformat dmy select stokaltgrubu_id from tbl_stok where stokaltgrubu_id=" + id.ToString + "")
             If dt.Rows.Count > 0 Then
                 lbluyari.Text = "Stok Kartında İşlem Görmüş"
             Else

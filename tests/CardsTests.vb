@@ -177,4 +177,268 @@ Public Class CardsTests
         Assert.True(Forms.frmsbtbirim.Visible)
         Assert.True(Forms.frmtbldepo.Visible)
     End Sub
+
+    ' ---- Stok Grubu, Stok Alt Grubu ----
+
+    <Fact>
+    Public Sub AStockGroupIsSavedFoundUpdatedAndOfferedOnTheStockCard()
+        Dim main = Login()
+        main.StokKayıtToolStripMenuItem.PerformClick()
+        main.StokGrubuToolStripMenuItem.PerformClick()
+        Dim f = Forms.frmsbtstokgrubu
+        f.txt_nva_stokgrubkodu.Text = "GR1"
+        f.txt_nva_stokgrubu.Text = "GR1 Hırdavat"
+        f.txt_nva_aciklama.Text = "el aletleri"
+        f.btnkaydet.PerformClick()
+        Assert.Equal("", f.lbluyari.Text)
+        Dim g = Id("select stokgrubu_id from sbt_stokgrubu where stokgrubkodu='GR1' and ust_id=0")
+        Assert.True(Lists(Forms.frmtblmalzemekayit.ddl_int_stokgrubu_id, "GR1 Hırdavat"))
+
+        f.txtara.Text = "GR1"
+        Assert.Equal(1, Count(f.dgv_sbt_stokgrubu))
+        ClickRow(f.dgv_sbt_stokgrubu, "stokgrubu_id", g)
+        Assert.Equal("el aletleri", f.txt_nva_aciklama.Text)
+        f.txt_nva_stokgrubu.Text = "GR1 Nalbur"
+        f.btnduzelt.PerformClick()
+        Assert.Equal("GR1 Nalbur", Scalar("select stokgrubu from sbt_stokgrubu where stokgrubu_id=" & g))
+        Assert.True(Lists(Forms.frmtblmalzemekayit.ddl_int_stokgrubu_id, "GR1 Nalbur"))
+    End Sub
+
+    <Fact>
+    Public Sub AStockGroupIsDeletedOnlyWhileNoStockCardUsesIt()
+        Dim b = Basics("GR2")
+        Stock("GR2", b)
+        Exec("insert into sbt_stokgrubu(ust_id,stokgrubkodu,stokgrubu,aciklama) values(0,'GR2X','GR2 Bos','')")
+        Login().StokGrubuToolStripMenuItem.PerformClick()
+        Dim f = Forms.frmsbtstokgrubu
+        f.txtara.Text = "GR2"
+        ClickRow(f.dgv_sbt_stokgrubu, "stokgrubu_id", b(0))
+        f.btnsil.PerformClick()
+        Assert.Equal("Stok Kartında İşlem Görmüş", f.lbluyari.Text)
+        Assert.Equal(1, Query("select * from sbt_stokgrubu where stokgrubu_id=" & b(0)).Rows.Count)
+        f.txtara.Text = "GR2X"
+        ClickRow(f.dgv_sbt_stokgrubu, "stokgrubkodu", "GR2X")
+        f.btnsil.PerformClick()
+        Assert.Equal(0, Query("select * from sbt_stokgrubu where stokgrubkodu='GR2X'").Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub ASubgroupIsSavedUnderItsGroupFoundUpdatedAndOfferedOnTheStockCard()
+        Exec("insert into sbt_stokgrubu(ust_id,stokgrubkodu,stokgrubu,aciklama) values(0,'AG1G','AG1 Grup','')")
+        Dim g = Id("select stokgrubu_id from sbt_stokgrubu where stokgrubkodu='AG1G'")
+        Dim main = Login()
+        main.StokKayıtToolStripMenuItem.PerformClick()
+        main.StokAltGrubuToolStripMenuItem.PerformClick()
+        Dim f = Forms.frmsbtstokaltgrubu
+        f.ddl_int_stokgrubu_id.SelectedValue = g
+        f.txt_nva_stokgrubkodu.Text = "AG1A"
+        f.txt_nva_stokgrubu.Text = "AG1 Vida"
+        f.SaveButton.PerformClick()
+        Assert.Equal("", f.lbluyari.Text)
+        Dim a = Id("select stokgrubu_id from sbt_stokgrubu where stokgrubkodu='AG1A'")
+        Assert.Equal(g, Id("select ust_id from sbt_stokgrubu where stokgrubu_id=" & a))
+        Assert.True(Lists(Forms.frmtblmalzemekayit.ddl_int_stokaltgrubu_id, "AG1 Vida"))
+
+        f.ddl_int_stokgrubu_id.SelectedValue = g
+        f.btnara.PerformClick()
+        Assert.Equal("", f.lbluyari.Text)
+        Assert.Equal(1, Count(f.dgv_sbt_stokgrubu))
+        f.txtara.Text = "AG1"
+        ClickRow(f.dgv_sbt_stokgrubu, "stokgrubu_id", a)
+        Assert.Equal(g, CInt(f.ddl_int_stokgrubu_id.SelectedValue))
+        Assert.Equal("AG1 Vida", f.txt_nva_stokgrubu.Text)
+        f.txt_nva_stokgrubu.Text = "AG1 Civata"
+        f.btnduzelt.PerformClick()
+        Assert.Equal("AG1 Civata", Scalar("select stokgrubu from sbt_stokgrubu where stokgrubu_id=" & a))
+        Assert.Equal(g, Id("select ust_id from sbt_stokgrubu where stokgrubu_id=" & a))
+    End Sub
+
+    <Fact>
+    Public Sub ASubgroupIsDeletedOnlyWhileNoStockCardUsesIt()
+        Dim b = Basics("AG2")
+        Stock("AG2", b)
+        Exec("insert into sbt_stokgrubu(ust_id,stokgrubkodu,stokgrubu,aciklama) values(" & b(0) & ",'AG2X','AG2 Bos','')")
+        Login().StokAltGrubuToolStripMenuItem.PerformClick()
+        Dim f = Forms.frmsbtstokaltgrubu
+        f.txtara.Text = "AG2"
+        ClickRow(f.dgv_sbt_stokgrubu, "stokgrubu_id", b(1))
+        f.btnsil.PerformClick()
+        Assert.Equal("Stok Kartında İşlem Görmüş", f.lbluyari.Text)
+        Assert.Equal(1, Query("select * from sbt_stokgrubu where stokgrubu_id=" & b(1)).Rows.Count)
+        f.txtara.Text = "AG2X"
+        ClickRow(f.dgv_sbt_stokgrubu, "stokaltgrubu", "AG2 Bos")
+        f.btnsil.PerformClick()
+        Assert.Equal(0, Query("select * from sbt_stokgrubu where stokgrubkodu='AG2X'").Rows.Count)
+    End Sub
+
+    ' ---- Birim, Bölüm, Depo, Kasa ----
+
+    <Fact>
+    Public Sub AUnitIsSavedFoundUpdatedAndOfferedOnTheStockCard()
+        Dim main = Login()
+        main.StokKayıtToolStripMenuItem.PerformClick()
+        main.StokBirimiToolStripMenuItem.PerformClick()
+        Dim f = Forms.frmsbtbirim
+        f.txt_nva_birimkodu.Text = "BR1"
+        f.txt_nva_birim.Text = "BR1 Koli"
+        f.txt_int_katsayi.Text = "12"
+        f.btnkaydet.PerformClick()
+        Assert.Equal("", f.lbluyari.Text)
+        Dim u = Id("select birim_id from sbt_birim where birimkodu='BR1'")
+        Assert.Equal(12, Id("select katsayi from sbt_birim where birim_id=" & u))
+        Assert.True(Lists(Forms.frmtblmalzemekayit.ddl_int_birim_id, "BR1 Koli"))
+
+        f.txtara.Text = "BR1 K"
+        Assert.Equal(1, Count(f.dgv_sbt_malzemegrubu))
+        ClickRow(f.dgv_sbt_malzemegrubu, "birim_id", u)
+        Assert.Equal("12", f.txt_int_katsayi.Text)
+        f.txt_int_katsayi.Text = "24"
+        f.btnduzelt.PerformClick()
+        Assert.Equal(24, Id("select katsayi from sbt_birim where birim_id=" & u))
+        f.txt_nva_birim.Text = "BR1"
+        f.btnara.PerformClick()
+        Assert.True(Has(f.dgv_sbt_malzemegrubu, "birim_id", u))
+    End Sub
+
+    <Fact>
+    Public Sub AUnitIsDeletedOnlyWhileNoStockCardUsesIt()
+        Dim b = Basics("BR2")
+        Stock("BR2", b)
+        Exec("insert into sbt_birim(birimkodu,birim,katsayi) values('BR2X','BR2 Bos',1)")
+        Login().StokBirimiToolStripMenuItem.PerformClick()
+        Dim f = Forms.frmsbtbirim
+        f.txtara.Text = "BR2"
+        ClickRow(f.dgv_sbt_malzemegrubu, "birim_id", b(2))
+        f.btnsil.PerformClick()
+        Assert.Equal("Birim Stok Kartında İşlem Görmüş", f.lbluyari.Text)
+        Assert.Equal(1, Query("select * from sbt_birim where birim_id=" & b(2)).Rows.Count)
+        f.txtara.Text = "BR2 B"
+        ClickRow(f.dgv_sbt_malzemegrubu, "birimkodu", "BR2X")
+        f.btnsil.PerformClick()
+        Assert.Equal(0, Query("select * from sbt_birim where birimkodu='BR2X'").Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub ADepartmentIsSavedFoundUpdatedAndDeletedOnlyWhileNoSlipUsesIt()
+        Login().BölümToolStripMenuItem.PerformClick()
+        Dim f = Forms.frmsbtbolum
+        f.txt_nva_bolum.Text = "BL1 Satış"
+        f.btnkaydet.PerformClick()
+        f.txt_nva_bolum.Text = "BL1 Depo"
+        f.btnkaydet.PerformClick()
+        Assert.Equal("", f.lbluyari.Text)
+        Dim used = Id("select bolum_id from sbt_bolum where bolum='BL1 Satış'")
+        Dim free = Id("select bolum_id from sbt_bolum where bolum='BL1 Depo'")
+        Assert.True(Lists(Forms.frmhrkstokgiris.ddl_int_bolum_id, "BL1 Depo"))
+
+        f.txtara.Text = "BL1"
+        Assert.Equal(2, Count(f.dgv_sbt_bolum))
+        ClickRow(f.dgv_sbt_bolum, "bolum_id", free)
+        Assert.Equal("BL1 Depo", f.txt_nva_bolum.Text)
+        f.txt_nva_bolum.Text = "BL1 Ambar"
+        f.btnduzelt.PerformClick()
+        Assert.Equal("BL1 Ambar", Scalar("select bolum from sbt_bolum where bolum_id=" & free))
+
+        Exec("insert into tbl_fis(fisno,bolum_id,fisislemturu_id) values('BL1'," & used & ",2)")
+        f.txtara.Text = "BL1"
+        ClickRow(f.dgv_sbt_bolum, "bolum_id", used)
+        f.btnsil.PerformClick()
+        Assert.Equal("Bölüm Fiş Kartında İşlem Görmüş", f.lbluyari.Text)
+        Assert.Equal(1, Query("select * from sbt_bolum where bolum_id=" & used).Rows.Count)
+        f.txtara.Text = "BL1"
+        ClickRow(f.dgv_sbt_bolum, "bolum_id", free)
+        f.btnsil.PerformClick()
+        Assert.Equal(0, Query("select * from sbt_bolum where bolum_id=" & free).Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub ADepotIsSavedFoundUpdatedAndOfferedOnTheStockCard()
+        Dim main = Login()
+        main.StokKayıtToolStripMenuItem.PerformClick()
+        main.DepoKartıToolStripMenuItem.PerformClick()
+        Dim f = Forms.frmtbldepo
+        f.txt_nva_depokodu.Text = "DP1"
+        f.txt_nva_depoadi.Text = "DP1 Ankara"
+        f.txt_nva_yetkili.Text = "Ali"
+        f.txt_nva_gsm.Text = "555"
+        f.btnkaydet.PerformClick()
+        Assert.Equal("", f.lbluyari.Text)
+        Dim d = Id("select depo_id from sbt_depo where depokodu='DP1'")
+        Assert.Equal("555", Scalar("select gsm from sbt_depo where depo_id=" & d))
+        Assert.True(Lists(Forms.frmtblmalzemekayit.ddl_int_depo_id, "DP1 Ankara"))
+
+        f.txtara.Text = "DP1 A"
+        Assert.Equal(1, Count(f.dgv_sbt_depo))
+        ClickRow(f.dgv_sbt_depo, "depo_id", d)
+        Assert.Equal("555", f.txt_nva_gsm.Text)
+        f.txt_nva_yetkili.Text = "Veli"
+        f.btnduzelt.PerformClick()
+        Assert.Equal("Veli", Scalar("select yetkili from sbt_depo where depo_id=" & d))
+        Assert.Equal("DP1 Ankara", Scalar("select depoadi from sbt_depo where depo_id=" & d))
+        f.txt_nva_depoadi.Text = "DP1"
+        f.btnara.PerformClick()
+        Assert.True(Has(f.dgv_sbt_depo, "depo_id", d))
+    End Sub
+
+    <Fact>
+    Public Sub ADepotIsDeletedOnlyWhileNoMovementOrDocumentUsesIt()
+        Dim ids As New List(Of Integer)
+        For Each k In {"DP2H", "DP2F", "DP2S", "DP2X"}
+            Exec("insert into sbt_depo(depokodu,depoadi) values('" & k & "','" & k & " Depo')")
+            ids.Add(Id("select depo_id from sbt_depo where depokodu='" & k & "'"))
+        Next
+        Exec("insert into tbl_stokhareket(stok_id,depocikis_id,hareket_id,miktar) values(0," & ids(0) & ",3,1)")
+        Exec("insert into tbl_fatura(faturano,depogiris_id,faturaislemturu_id) values('DP2'," & ids(1) & ",2)")
+        Exec("insert into tbl_siparisdetay(stok_id,depocikis_id,miktar) values(0," & ids(2) & ",1)")
+        Login().DepoKartıToolStripMenuItem.PerformClick()
+        Dim f = Forms.frmtbldepo
+        For Each used In ids.Take(3)
+            f.txtara.Text = "DP2"
+            ClickRow(f.dgv_sbt_depo, "depo_id", used)
+            f.btnsil.PerformClick()
+            Assert.Equal("Depo İşlem Görmüş", f.lbluyari.Text)
+            Assert.Equal(1, Query("select * from sbt_depo where depo_id=" & used).Rows.Count)
+        Next
+        f.txtara.Text = "DP2"
+        ClickRow(f.dgv_sbt_depo, "depo_id", ids(3))
+        f.btnsil.PerformClick()
+        Assert.Equal(0, Query("select * from sbt_depo where depo_id=" & ids(3)).Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub ACashBoxIsSavedFoundUpdatedAndDeletedOnlyWhileNoCashMovementUsesIt()
+        Login().KasaToolStripMenuItem.PerformClick()
+        Dim f = Forms.frmsbtkasa
+        For Each k In {"KS1A", "KS1B"}
+            f.txt_nva_kasakodu.Text = k
+            f.txt_nva_kasaadi.Text = k & " Kasa"
+            f.SaveButton.PerformClick()
+        Next
+        Assert.Equal("", f.lbluyari.Text)
+        Dim used = Id("select kasa_id from sbt_kasa where kasakodu='KS1A'")
+        Dim free = Id("select kasa_id from sbt_kasa where kasakodu='KS1B'")
+        Assert.True(Lists(Forms.frmhrkkasayatahsilat.ddl_int_kasagiris_id, "KS1B Kasa"))
+
+        f.txtara.Text = "KS1"
+        Assert.Equal(2, Count(f.dgv_sbt_kasa))
+        ClickRow(f.dgv_sbt_kasa, "kasa_id", free)
+        Assert.Equal("KS1B Kasa", f.txt_nva_kasaadi.Text)
+        f.txt_nva_kasaadi.Text = "KS1B Şube"
+        f.btnduzelt.PerformClick()
+        Assert.Equal("KS1B Şube", Scalar("select kasaadi from sbt_kasa where kasa_id=" & free))
+        f.txt_nva_kasakodu.Text = "KS1B"
+        f.btnara.PerformClick()
+        Assert.Equal(1, Count(f.dgv_sbt_kasa))
+
+        Exec("insert into tbl_kasahareket(makbuzno,kasaislemturu_id,kasagiris_id,tutar) values('KS1',2," & used & ",5)")
+        f.txtara.Text = "KS"
+        ClickRow(f.dgv_sbt_kasa, "kasa_id", used)
+        f.btnsil.PerformClick()
+        Assert.Equal("Kasa İşlem Görmüş", f.lbluyari.Text)
+        Assert.Equal(1, Query("select * from sbt_kasa where kasa_id=" & used).Rows.Count)
+        f.txtara.Text = "KS1"
+        ClickRow(f.dgv_sbt_kasa, "kasa_id", free)
+        f.btnsil.PerformClick()
+        Assert.Equal(0, Query("select * from sbt_kasa where kasa_id=" & free).Rows.Count)
+    End Sub
 End Class
