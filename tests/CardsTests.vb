@@ -441,4 +441,186 @@ Public Class CardsTests
         f.btnsil.PerformClick()
         Assert.Equal(0, Query("select * from sbt_kasa where kasa_id=" & free).Rows.Count)
     End Sub
+
+    ' ---- Banka Kartı, Cari Kart ----
+
+    <Fact>
+    Public Sub ABankAccountIsSavedFoundUpdatedAndDeletedOnlyWhileNoBankMovementUsesIt()
+        Exec("insert into sbt_banka(banka) values('HS1 Bankası')")
+        Dim bank = Id("select banka_id from sbt_banka where banka='HS1 Bankası'")
+        Login().BankaKartıToolStripMenuItem.PerformClick()
+        Dim f = Forms.frmtblhesapkarti
+        For Each k In {"HS1 Ali", "HS1 Veli"}
+            f.ddl_int_banka_id.SelectedValue = bank
+            f.txt_nva_hesapsahibi.Text = k
+            f.txt_nva_hesapno.Text = "123"
+            f.txt_nva_iban.Text = "TR00"
+            f.txt_nva_sube.Text = "Kızılay"
+            f.SaveButton.PerformClick()
+        Next
+        Assert.Equal("", f.lbluyari.Text)
+        Dim used = Id("select hesap_id from tbl_bankahesap where hesapsahibi='HS1 Ali'")
+        Dim free = Id("select hesap_id from tbl_bankahesap where hesapsahibi='HS1 Veli'")
+        Assert.Equal(bank, Id("select banka_id from tbl_bankahesap where hesap_id=" & free))
+
+        f.txtara.Text = "HS1 Bank"
+        Assert.Equal(2, Count(f.dgv_tbl_bankakarti))
+        ClickRow(f.dgv_tbl_bankakarti, "hesap_id", free)
+        Assert.Equal("Kızılay", f.txt_nva_sube.Text)
+        Assert.Equal(bank, CInt(f.ddl_int_banka_id.SelectedValue))
+        f.txt_nva_hesapno.Text = "456"
+        f.btnguncelle.PerformClick()
+        Assert.Equal("456", Scalar("select hesapno from tbl_bankahesap where hesap_id=" & free))
+        f.txt_nva_hesapsahibi.Text = "HS1 V"
+        f.btnara.PerformClick()
+        Assert.Equal(1, Count(f.dgv_tbl_bankakarti))
+
+        Exec("insert into tbl_bankahesaphareket(makbuzno,bankaislemturu_id,alicihesap_id,tutar) values('HS1',7," & used & ",5)")
+        f.txtara.Text = "HS1"
+        ClickRow(f.dgv_tbl_bankakarti, "hesap_id", used)
+        Assert.Equal({"Banka işlemlerinde işlem görmüş"}, Modal(Sub() f.btnsil.PerformClick()))
+        Assert.Equal(1, Query("select * from tbl_bankahesap where hesap_id=" & used).Rows.Count)
+        ClickRow(f.dgv_tbl_bankakarti, "hesap_id", free)
+        f.btnsil.PerformClick()
+        Assert.Equal(0, Query("select * from tbl_bankahesap where hesap_id=" & free).Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub ACariIsSavedFoundLoadedOnAClickAndUpdated()
+        Exec("insert into sbt_il(il) values('CR1 Ankara')")
+        Dim il = Id("select il_id from sbt_il where il='CR1 Ankara'")
+        Login().CariKartToolStripMenuItem.PerformClick()
+        Dim f = Forms.frmtblcari
+        f.txt_nva_carikodu.Text = "CR1"
+        Assert.Equal({"cari adı giriniz"}, Modal(Sub() f.btnkaydet.PerformClick()))
+        Assert.Equal(0, Query("select * from tbl_carikart where carikodu='CR1'").Rows.Count)
+        f.txt_nva_cariadi.Text = "CR1 Ticaret"
+        f.txt_nva_yetkiliadisoyadi.Text = "Ayşe Kaya"
+        f.txt_nva_tcno.Text = "11111111111"
+        f.txt_nva_vergidairesi.Text = "Çankaya"
+        f.txt_nva_telefon.Text = "0312"
+        Assert.Equal({"İl'i Seçiniz"}, Modal(Sub() f.btnkaydet.PerformClick()))
+        f.ddl_int_il_id.SelectedValue = il
+        f.btnkaydet.PerformClick()
+        Assert.Equal("", f.lbluyari.Text)
+        Dim c = Id("select cari_id from tbl_carikart where carikodu='CR1'")
+        Assert.Equal("Çankaya", Scalar("select vergidairesi from tbl_carikart where cari_id=" & c))
+        Assert.Equal(il, Id("select il_id from tbl_carikart where cari_id=" & c))
+
+        f.btnyeni.PerformClick()
+        f.txtara.Text = "CR1 T"
+        Assert.Equal(1, Count(f.dgv_tbl_carikart))
+        ClickRow(f.dgv_tbl_carikart, "cari_id", c)
+        Assert.Equal("Ayşe Kaya", f.txt_nva_yetkiliadisoyadi.Text)
+        Assert.Equal(c.ToString, f.txt_int_cari_id.Text)
+        Assert.Equal(il, CInt(f.ddl_int_il_id.SelectedValue))
+        f.txt_nva_telefon.Text = "0312 555"
+        f.btnguncelle.PerformClick()
+        Assert.Equal("0312 555", Scalar("select telefon from tbl_carikart where cari_id=" & c))
+        Assert.Equal("CR1 Ticaret", Scalar("select cariadi from tbl_carikart where cari_id=" & c))
+
+        f.txt_nva_cariadi.Text = "CR1"
+        f.btnara.PerformClick()
+        Assert.Equal(1, Count(f.dgv_tbl_carikart))
+        Assert.Equal(c, CInt(f.dgv_tbl_carikart.Rows(0).Cells("cari_id").Value))
+    End Sub
+
+    <Fact>
+    Public Sub ACariIsDeletedOnlyWhileNoDocumentOrMovementUsesIt()
+        Dim ids As New List(Of Integer)
+        For Each k In {"CR2F", "CR2K", "CR2B", "CR2X"}
+            Exec("insert into tbl_carikart(carikodu,cariadi,il_id) values('" & k & "','" & k & " Cari',1)")
+            ids.Add(Id("select cari_id from tbl_carikart where carikodu='" & k & "'"))
+        Next
+        Exec("insert into tbl_fatura(faturano,cari_id,faturaislemturu_id) values('CR2'," & ids(0) & ",3)")
+        Exec("insert into tbl_kasahareket(makbuzno,kasaislemturu_id,cari_id,tutar) values('CR2',2," & ids(1) & ",5)")
+        Exec("insert into tbl_bankahesaphareket(makbuzno,bankaislemturu_id,cari_id,tutar) values('CR2',2," & ids(2) & ",5)")
+        Login().CariKartToolStripMenuItem.PerformClick()
+        Dim f = Forms.frmtblcari
+        For Each used In ids.Take(3)
+            f.txtara.Text = "CR2"
+            ClickRow(f.dgv_tbl_carikart, "cari_id", used)
+            f.btnsil.PerformClick()
+            Assert.Equal("Cari İşlem Görmüş", f.lbluyari.Text)
+            Assert.Equal(1, Query("select * from tbl_carikart where cari_id=" & used).Rows.Count)
+        Next
+        ClickRow(f.dgv_tbl_carikart, "cari_id", ids(3))
+        f.btnsil.PerformClick()
+        Assert.Equal(0, Query("select * from tbl_carikart where cari_id=" & ids(3)).Rows.Count)
+    End Sub
+
+    ' ---- Pickers and the depot list ----
+
+    <Fact>
+    Public Sub TheCariPickerSearchesAndWritesThePickedCariIntoItsCaller()
+        Exec("insert into tbl_carikart(carikodu,cariadi,il_id) values('CP1','CP1 Gıda',1)")
+        Dim c = Id("select cari_id from tbl_carikart where carikodu='CP1'")
+        Login().CariBorçToolStripMenuItem.PerformClick()
+        Forms.frmhrkcariborc.btncarikartac.PerformClick()
+        Dim p = Forms.frmlstcariliste
+        Assert.True(p.Visible)
+        Assert.True(Has(p.dgv_tbl_malzemeliste, "cari_id", c))
+        p.btnyeni.PerformClick()
+        Assert.True(Forms.frmtblcari.Visible)
+        p.txtara.Text = "CP1 G"
+        Assert.Equal(1, Count(p.dgv_tbl_malzemeliste))
+        ClickRow(p.dgv_tbl_malzemeliste, "cari_id", c)
+        Assert.Equal(c.ToString, Forms.frmhrkcariborc.txt_int_cari_id.Text)
+        Assert.False(p.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub TheStockPickerListsTheBalanceSearchesAndWritesThePickedItemIntoItsCaller()
+        Dim b = Basics("SP1")
+        Dim s = Stock("SP1", b)
+        Exec("insert into tbl_stokhareket(stok_id,depocikis_id,hareket_id,miktar) values(" & s & "," & b(3) & ",2,5)")
+        Exec("insert into tbl_stokhareket(stok_id,depocikis_id,hareket_id,miktar) values(" & s & "," & b(3) & ",3,2)")
+        Login().StokAçılışFişiToolStripMenuItem.PerformClick()
+        Forms.frmhrkstokacilis.btnmalzemekartiac.PerformClick()
+        Dim p = Forms.frmlststokgirisliste
+        Assert.True(p.Visible)
+        p.NewStockButton.PerformClick()
+        Assert.True(Forms.frmtblmalzemekayit.Visible)
+        p.txtara.Text = "SP1 U"
+        Assert.Equal(1, Count(p.dgv_tbl_malzemeliste))
+        Dim row = p.dgv_tbl_malzemeliste.Rows(0)
+        Assert.Equal({5, 2, 3}, {CInt(row.Cells("giris").Value), CInt(row.Cells("cikis").Value), CInt(row.Cells("Kalan").Value)})
+        ClickRow(p.dgv_tbl_malzemeliste, "stok_id", s)
+        Assert.Equal(s.ToString, Forms.frmhrkstokacilis.txt_int_stok_id.Text)
+        Assert.False(p.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub TheBankAccountPickerSearchesAndWritesThePickedAccountIntoItsCaller()
+        Exec("insert into tbl_bankahesap(banka_id,hesapsahibi,hesapno,iban,sube) values(1,'BP1 Ltd','1','TR','Ulus')")
+        Dim h = Id("select hesap_id from tbl_bankahesap where hesapsahibi='BP1 Ltd'")
+        Login().BankayaTahsilToolStripMenuItem.PerformClick()
+        Forms.frmhrkbankatahsil.btnbankakartiac.PerformClick()
+        Dim p = Forms.frmlstbankahesap
+        Assert.True(p.Visible)
+        Assert.True(Has(p.dgv_tbl_bankahesapliste, "hesap_id", h))
+        p.btnyeni.PerformClick()
+        Assert.True(Forms.frmtblhesapkarti.Visible)
+        p.txtara.Text = "BP1"
+        Assert.Equal(1, Count(p.dgv_tbl_bankahesapliste))
+        ClickRow(p.dgv_tbl_bankahesapliste, "hesap_id", h)
+        Assert.Equal(h.ToString, Forms.frmhrkbankatahsil.txt_int_hesap_id.Text)
+        Assert.False(p.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub TheDepotListOpensFromTheDepotMenuAndSearches()
+        Exec("insert into sbt_depo(depokodu,depoadi) values('DL1','DL1 İzmir')")
+        Dim main = Login()
+        Assert.Contains(main.DepoListeToolStripMenuItem, main.DepoToolStripMenuItem.DropDownItems.Cast(Of ToolStripItem)())
+        Assert.Equal("Depo Listesi", main.DepoListeToolStripMenuItem.Text)
+        main.DepoListeToolStripMenuItem.PerformClick()
+        Dim f = Forms.frmlstdepoliste
+        Assert.True(f.Visible)
+        Assert.Same(main, f.MdiParent)
+        Assert.True(Has(f.dgv_tbl_depoliste, "depokodu", "MERKEZ"))
+        f.txtara.Text = "DL1"
+        Assert.Equal(1, Count(f.dgv_tbl_depoliste))
+        Assert.Equal("DL1 İzmir", f.dgv_tbl_depoliste.Rows(0).Cells("depoadi").Value)
+    End Sub
 End Class
