@@ -124,7 +124,7 @@ Public Class CardsTests
         Assert.Equal("R7", Scalar("select raf from tbl_stok where stok_id=" & s))
 
         f.btnyeni.PerformClick()
-        f.txt_nva_stokkodu.Text = "SK2"
+        f.ddl_int_stokgrubu_id.SelectedValue = b(0)
         f.btnara.PerformClick()
         Assert.Equal(1, Count(f.dgv_tbl_malzeme))
         Assert.Equal(s, CInt(f.dgv_tbl_malzeme.Rows(0).Cells("stok_id").Value))
@@ -246,6 +246,8 @@ Public Class CardsTests
         f.txtara.Text = "AG1"
         ClickRow(f.dgv_sbt_stokgrubu, "stokgrubu_id", a)
         Assert.Equal(g, CInt(f.ddl_int_stokgrubu_id.SelectedValue))
+        f.Button1.PerformClick()
+        Assert.True(Forms.frmsbtstokgrubu.Visible)
         Assert.Equal("AG1 Vida", f.txt_nva_stokgrubu.Text)
         f.txt_nva_stokgrubu.Text = "AG1 Civata"
         f.btnduzelt.PerformClick()
