@@ -1,0 +1,144 @@
+Imports System.Data.SqlClient
+
+Public Class ReportTests
+    Inherits FormTest
+
+    Public Sub New()
+        Seed()
+    End Sub
+
+    ''' <summary>Runs one statement with @p0, @p1, ... as parameters; returns the new identity.</summary>
+    Private Shared Function Exec(sql As String, ParamArray values() As Object) As Integer
+        Using con = New cylevia.veritabani().CreateConnection()
+            con.Open()
+            Using cmd As New SqlCommand(sql, con)
+                For i = 0 To values.Length - 1
+                    cmd.Parameters.AddWithValue("@p" & i, If(values(i), DBNull.Value))
+                Next
+                cmd.ExecuteNonQuery()
+            End Using
+        End Using
+        Dim table = sql.Split(" "c)(2)
+        Dim keys As New Dictionary(Of String, String) From {{"tbl_bankahesap", "hesap"}, {"tbl_carikart", "cari"}, {"tbl_carihareketdetay", "carihareketdetay"}, {"tbl_bankahesaphareket", "bankahareket"}, {"tbl_siparisbaslik", "siparisbaslik"}, {"tbl_teklifbaslik", "teklifbaslik"}}
+        Return CInt(Scalar("select max(" & If(keys.ContainsKey(table), keys(table), table.Substring(4)) & "_id) from " & table))
+    End Function
+
+    Private Shared ids As Dictionary(Of String, Integer)
+
+    ''' <summary>A small set of documents of one cari and one item, made once per run.</summary>
+    Private Shared Function Seed() As Dictionary(Of String, Integer)
+        If ids IsNot Nothing Then Return ids
+        Dim d As New Dictionary(Of String, Integer)
+        d("kasa") = Exec("insert into sbt_kasa (kasakodu, kasaadi) values (@p0, @p1)", "RK", "Rapor Kasası")
+        d("birim") = Exec("insert into sbt_birim (birimkodu, birim, katsayi) values (@p0, @p1, 1)", "RAD", "Rapor Adet")
+        d("grup") = Exec("insert into sbt_stokgrubu (ust_id, stokgrubkodu, stokgrubu, aciklama) values (0, @p0, @p1, '')", "RG", "Rapor Grubu")
+        d("bolum") = Exec("insert into sbt_bolum (bolum) values (@p0)", "Rapor Bölümü")
+        d("banka") = Exec("insert into sbt_banka (banka) values (@p0)", "Rapor Bankası")
+        d("hesap") = Exec("insert into tbl_bankahesap (banka_id, hesapsahibi, hesapno, iban, sube) values (@p0, 'Rapor', '111', 'TR1', 'Merkez')", d("banka"))
+        d("cari") = Exec("insert into tbl_carikart (carikodu, cariadi, vergidairesi, vergino, adres, il_id) values (@p0, @p1, @p2, @p3, @p4, 1)", "RPC1", "Raporcu Ticaret", "Kadıköy", "1234567890", "Rapor Sokak 1")
+        d("stok") = Exec("insert into tbl_stok (barkod, stokkodu, stokadi, birim_id, stokgrubu_id, raf, goz, depo_id, minumumseviye, alisfiyati, satisfiyati, kdv) values (@p0, @p1, @p2, @p3, @p4, 'R1', 'G1', 2, 50, 10, 15, 18)", "8690001", "RPS1", "Raporlu Vida", d("birim"), d("grup"))
+        d("alis") = Exec("insert into tbl_fatura (faturano, faturatarihi, faturasaati, vadetarihi, depogiris_id, cari_id, faturaislemturu_id, odeme_id, odemeturu_id, toplammiktar, toplamtutar, toplamaratoplam, toplamkdvtutari, geneltoplam, aciklama) values ('900001', @p0, @p1, @p0, 2, @p2, 2, 2, 2, 20, 200, 200, 36, 236, 'alış')", New Date(2024, 3, 1), New TimeSpan(10, 0, 0), d("cari"))
+        d("satis") = Exec("insert into tbl_fatura (faturano, faturatarihi, faturasaati, vadetarihi, depocikis_id, cari_id, faturaislemturu_id, odeme_id, odemeturu_id, toplammiktar, toplamtutar, toplamaratoplam, toplamkdvtutari, geneltoplam, aciklama) values ('900002', @p0, @p1, @p0, 2, @p2, 3, 2, 2, 5, 75, 75, 13.5, 88.5, 'satış')", New Date(2024, 3, 5), New TimeSpan(11, 0, 0), d("cari"))
+        Exec("insert into tbl_stokhareket (stok_id, depocikis_id, hareket_id, miktar, birimfiyat, tutar, kdvorani, kdvtutari, aratoplamtutari, geneltutar, fatura_id) values (@p0, 2, 2, 20, 10, 200, 18, 36, 200, 236, @p1)", d("stok"), d("alis"))
+        Exec("insert into tbl_stokhareket (stok_id, depocikis_id, hareket_id, miktar, birimfiyat, tutar, kdvorani, kdvtutari, aratoplamtutari, geneltutar, fatura_id) values (@p0, 2, 3, 5, 15, 75, 18, 13.5, 75, 88.5, @p1)", d("stok"), d("satis"))
+        d("fis") = Exec("insert into tbl_fis (fisno, fistarihi, fissaati, depogiris_id, cari_id, bolum_id, fisislemturu_id, odeme_id, toplammiktar, toplamtutar, toplamaratoplam, geneltoplam, aciklama) values ('800001', @p0, @p1, 2, @p2, @p3, 2, 2, 3, 30, 30, 30, 'giriş fişi')", New Date(2024, 3, 2), New TimeSpan(9, 0, 0), d("cari"), d("bolum"))
+        Exec("insert into tbl_stokhareket (stok_id, depocikis_id, hareket_id, miktar, birimfiyat, tutar, geneltutar, fis_id) values (@p0, 2, 2, 3, 10, 30, 30, @p1)", d("stok"), d("fis"))
+        d("transfer") = Exec("insert into tbl_fis (fisno, fistarihi, fissaati, depocikis_id, depogiris_id, fisislemturu_id, toplammiktar, aciklama) values ('800002', @p0, @p1, 2, 2, 5, 1, 'transfer')", New Date(2024, 3, 3), New TimeSpan(9, 0, 0))
+        Exec("insert into tbl_stokhareket (stok_id, depocikis_id, hareket_id, miktar, fis_id) values (@p0, 2, 3, 1, @p1)", d("stok"), d("transfer"))
+        d("iade") = Exec("insert into tbl_iade (iadeno, iadetarihi, iadesaati, depogiris_id, cari_id, iadeislemturu_id, odeme_id, toplammiktar, toplamtutar, toplamaratoplam, toplamkdvtutari, geneltoplam, aciklama) values ('700001', @p0, @p1, 2, @p2, 3, 2, 1, 15, 15, 2.7, 17.7, 'iade')", New Date(2024, 3, 6), New TimeSpan(12, 0, 0), d("cari"))
+        Exec("insert into tbl_stokhareket (stok_id, depocikis_id, hareket_id, miktar, birimfiyat, tutar, kdvorani, geneltutar, iade_id) values (@p0, 2, 2, 1, 15, 15, 18, 17.7, @p1)", d("stok"), d("iade"))
+        d("irsaliye") = Exec("insert into tbl_irsaliye (irsaliyeno, irsaliyetarihi, irsaliyesaati, depocikis_id, cari_id, irsaliyeislemturu_id, toplammiktar, toplamtutar, geneltoplam, aciklama) values ('600001', @p0, @p1, 2, @p2, 3, 2, 30, 35.4, 'irsaliye')", New Date(2024, 3, 7), New TimeSpan(13, 0, 0), d("cari"))
+        Exec("insert into tbl_stokhareket (stok_id, depocikis_id, hareket_id, miktar, birimfiyat, tutar, geneltutar, irsaliye_id) values (@p0, 2, 3, 2, 15, 30, 35.4, @p1)", d("stok"), d("irsaliye"))
+        d("siparis") = Exec("insert into tbl_siparisbaslik (siparisno, siparistarihi, siparissaati, gecerliliktarihi, cari_id, siparisislemturu_id, toplammiktar, toplamtutar, toplamaratoplam, toplamkdvtutari, geneltoplam, aciklama) values ('500001', @p0, @p1, @p0, @p2, 2, 4, 60, 60, 10.8, 70.8, 'sipariş')", New Date(2024, 3, 8), New TimeSpan(14, 0, 0), d("cari"))
+        Exec("insert into tbl_siparisdetay (siparisbaslik_id, stok_id, depocikis_id, miktar, birimfiyat, tutar, kdvorani, geneltutar) values (@p0, @p1, 2, 4, 15, 60, 18, 70.8)", d("siparis"), d("stok"))
+        d("teklif") = Exec("insert into tbl_teklifbaslik (teklifno, tekliftarihi, teklifsaati, teslimtarihi, cari_id, teklifislemturu_id, toplammiktar, toplamtutar, toplamaratoplam, toplamkdvtutari, geneltoplam, aciklama) values ('400001', @p0, @p1, @p0, @p2, 2, 6, 90, 90, 16.2, 106.2, 'teklif')", New Date(2024, 3, 9), New TimeSpan(15, 0, 0), d("cari"))
+        Exec("insert into tbl_teklifdetay (teklifbaslik_id, stok_id, depocikis_id, miktar, birimfiyat, tutar, kdvorani, geneltutar) values (@p0, @p1, 2, 6, 15, 90, 18, 106.2)", d("teklif"), d("stok"))
+        d("tahsilat") = Exec("insert into tbl_kasahareket (makbuzno, makbuztarihi, makbuzsaati, kasaislemturu_id, kasa_id, kasagiris_id, cari_id, tutar, aciklama) values ('300001', @p0, @p1, 2, @p2, @p2, @p3, 100, 'tahsilat')", New Date(2024, 3, 10), New TimeSpan(9, 30, 0), d("kasa"), d("cari"))
+        d("odeme") = Exec("insert into tbl_kasahareket (makbuzno, makbuztarihi, makbuzsaati, kasaislemturu_id, kasa_id, kasacikis_id, cari_id, tutar, aciklama) values ('300002', @p0, @p1, 3, @p2, @p2, @p3, 40, 'ödeme')", New Date(2024, 3, 11), New TimeSpan(9, 30, 0), d("kasa"), d("cari"))
+        d("havale") = Exec("insert into tbl_bankahesaphareket (makbuzno, makbuztarihi, makbuzsaati, bankaislemturu_id, gonderenhesap_id, cari_id, tutar, aciklama) values ('200001', @p0, @p1, 2, @p2, @p3, 50, 'havale')", New Date(2024, 3, 12), New TimeSpan(10, 30, 0), d("hesap"), d("cari"))
+        d("borc") = Exec("insert into tbl_carihareket (makbuzno, makbuztarihi, makbuzsaati, vadetarihi, cariislemturu_id, cari_id, tutar, odenentutar, taksitsayisi, geneltutar, aciklama) values ('100001', @p0, @p1, @p0, 2, @p2, 30, 0, 0, 30, 'cari borç')", New Date(2024, 3, 13), New TimeSpan(10, 0, 0), d("cari"))
+        d("senet") = Exec("insert into tbl_carihareket (makbuzno, makbuztarihi, makbuzsaati, vadetarihi, cariislemturu_id, cari_id, tutar, odenentutar, taksitsayisi, geneltutar, aciklama) values ('100002', @p0, @p1, @p2, 5, @p3, 120, 0, 2, 120, 'senet')", New Date(2024, 3, 14), New TimeSpan(10, 0, 0), New Date(2024, 4, 14), d("cari"))
+        Exec("insert into tbl_carihareketdetay (carihareket_id, vadetarihi, taksittutari, aciklama) values (@p0, @p1, 60, '1. taksit')", d("senet"), New Date(2024, 4, 14))
+        Exec("insert into tbl_carihareketdetay (carihareket_id, vadetarihi, taksittutari, aciklama) values (@p0, @p1, 60, '2. taksit')", d("senet"), New Date(2024, 5, 14))
+        d("senetgiris") = Exec("insert into tbl_carihareket (makbuzno, makbuztarihi, makbuzsaati, vadetarihi, cariislemturu_id, cari_id, tutar, odenentutar, taksitsayisi, geneltutar, aciklama) values ('100003', @p0, @p1, @p0, 4, @p2, 80, 0, 1, 80, 'alınan senet')", New Date(2024, 3, 15), New TimeSpan(10, 0, 0), d("cari"))
+        Exec("insert into tbl_carihareketdetay (carihareket_id, vadetarihi, taksittutari, aciklama) values (@p0, @p1, 80, 'tek taksit')", d("senetgiris"), New Date(2024, 6, 15))
+        d("cikisfis") = Exec("insert into tbl_fis (fisno, fistarihi, fissaati, depocikis_id, cari_id, bolum_id, fisislemturu_id, odeme_id, toplammiktar, toplamtutar, toplamaratoplam, geneltoplam, aciklama) values ('800003', @p0, @p1, 2, @p2, @p3, 3, 2, 1, 15, 15, 15, 'çıkış fişi')", New Date(2024, 3, 4), New TimeSpan(9, 0, 0), d("cari"), d("bolum"))
+        Exec("insert into tbl_stokhareket (stok_id, depocikis_id, hareket_id, miktar, birimfiyat, tutar, geneltutar, fis_id) values (@p0, 2, 3, 1, 15, 15, 15, @p1)", d("stok"), d("cikisfis"))
+        ids = d
+        Return d
+    End Function
+
+    ''' <summary>Clicks a report button and returns the text of the preview it opens.</summary>
+    Private Shared Function Rapor(button As Button) As String
+        Modal(Sub() button.PerformClick())
+        Dim f = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(x) x.Name = "FastReportPreview")
+        Assert.NotNull(f)
+        Dim text = f.Controls(0).Text
+        Assert.DoesNotContain("[Table", text)
+        Return text
+    End Function
+
+    ''' <summary>Clicks a Tasarla button and returns the text of the designer it opens.</summary>
+    Private Shared Function Tasarla(button As Button) As String
+        Dim text As String = Nothing
+        Modal(Sub() button.PerformClick(), Sub(f) If f.Name = "FastReportDesigner" Then text = f.Controls(0).Text)
+        If text Is Nothing Then text = Application.OpenForms.Cast(Of Form)().Last(Function(x) x.Name = "FastReportDesigner").Controls(0).Text
+        Return text
+    End Function
+
+    ''' <summary>Picks the two dates through frmtarihsaat, as the date buttons open it.</summary>
+    Private Shared Sub Tarihler(ilk As Button, son As Button, ilkTarih As Date, sonTarih As Date)
+        ilk.PerformClick()
+        Forms.frmtarihsaat.dtp_dat_tarih.Value = ilkTarih
+        son.PerformClick()
+        Forms.frmtarihsaat.dtp_dat_tarih.Value = sonTarih
+    End Sub
+
+    ''' <summary>Picks a row in a picker list with a click, as a user does.</summary>
+    Private Shared Sub Sec(picker As Form, grid As DataGridView, column As String, value As Integer)
+        Pick(grid, column, value)
+        Dim handler = picker.GetType().GetMethod("dgv_tbl_malzeme_CellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        handler.Invoke(picker, {grid, New DataGridViewCellEventArgs(grid.CurrentCell.ColumnIndex, grid.CurrentCell.RowIndex)})
+    End Sub
+
+    Private Shared Sub Cari(button As Button)
+        button.PerformClick()
+        Sec(Forms.frmlstcariliste, Forms.frmlstcariliste.dgv_tbl_malzemeliste, "cari_id", Seed()("cari"))
+    End Sub
+
+    Private Shared Sub Stok(button As Button)
+        button.PerformClick()
+        Sec(Forms.frmlststokgirisliste, Forms.frmlststokgirisliste.dgv_tbl_malzemeliste, "stok_id", Seed()("stok"))
+    End Sub
+
+    ''' <summary>The grid's values of the column bound to the field, as text.</summary>
+    Private Shared Function Kolon(grid As DataGridView, field As String) As String()
+        Dim c = grid.Columns.Cast(Of DataGridViewColumn)().First(Function(x) String.Equals(x.DataPropertyName, field, StringComparison.OrdinalIgnoreCase))
+        Return grid.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).Select(Function(r) Convert.ToString(r.Cells(c.Index).FormattedValue)).ToArray()
+    End Function
+
+    Private Shared Sub Pick(grid As DataGridView, column As String, value As Integer)
+        Dim row = grid.Rows.Cast(Of DataGridViewRow)().First(Function(r) Not r.IsNewRow AndAlso CInt(r.Cells(column).Value) = value)
+        grid.CurrentCell = row.Cells.Cast(Of DataGridViewCell)().First(Function(c) c.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub StokHareketRaporuFiltersByCariStockAndDates()
+        Login().ToolStripMenuItem2.PerformClick()
+        Dim f = Forms.rpstokhareket
+        Cari(f.btncarikartac)
+        Stok(f.btnmalzemekartiac)
+        Assert.Equal("RPS1", f.txt_nva_stokkodu.Text)
+        Tarihler(f.btnilktarihsec, f.btnsontarihsec, New Date(2024, 3, 2), New Date(2024, 3, 6))
+        Assert.Equal("02.03.2024", f.msk_dat_ilktarih.Text)
+        f.btnara.PerformClick()
+        Assert.Equal({"700001", "900002", "800003", "800001"}, Kolon(f.dgv_view_stokhareket, "makbuzno"))
+        Dim text = Rapor(f.Button1)
+        Assert.Contains("700001", text)
+        Assert.Contains("Raporlu Vida", text)
+        Assert.DoesNotContain("900001", text)
+        Assert.Contains("Table (4 satır)", Tasarla(f.Button2))
+        f.btnyeni.PerformClick()
+        Assert.Equal({"  .  .", "", ""}, {f.msk_dat_ilktarih.Text, f.txt_nva_cariadi.Text, f.txt_nva_stokadi.Text})
+    End Sub
+End Class
