@@ -141,4 +141,188 @@ Public Class ReportTests
         f.btnyeni.PerformClick()
         Assert.Equal({"  .  .", "", ""}, {f.msk_dat_ilktarih.Text, f.txt_nva_cariadi.Text, f.txt_nva_stokadi.Text})
     End Sub
+    <Fact>
+    Public Sub StokDurumMinimumSayimVeListeRaporlari()
+        Dim main = Login()
+        main.ToolStripMenuItem3.PerformClick()
+        Dim durum = Forms.rpstokdurum
+        durum.ddl_int_depo_id.SelectedValue = 2
+        durum.txt_nva_stokadi.Text = "Raporlu"
+        Tarihler(durum.StartDateButton, durum.btnsontarihsec, New Date(2024, 3, 1), New Date(2024, 3, 31))
+        durum.btnara.PerformClick()
+        Assert.Equal({"24", "9", "15"}, {Kolon(durum.dgv_view_stokhareket, "giris").Single(), Kolon(durum.dgv_view_stokhareket, "cikis").Single(), Kolon(durum.dgv_view_stokhareket, "kalan").Single()})
+        Dim text = Rapor(durum.Button3)
+        Assert.Contains("Tarih: 01.03.2024 - 31.03.2024", text)
+        Assert.Contains("Rapor Grubu", text)
+        Assert.Contains("Table (1 satır)", Tasarla(durum.Button1))
+        durum.NewButton.PerformClick()
+        Assert.Equal({"  .  .", "  .  .", ""}, {durum.msk_dat_ilktarih.Text, durum.msk_dat_sontarih.Text, durum.txt_nva_stokadi.Text})
+
+        main.ToolStripMenuItem4.PerformClick()
+        Dim seviye = Forms.rpminumumstokseviye
+        seviye.txt_nva_stokadi.Text = "Raporlu"
+        seviye.btnara.PerformClick()
+        Assert.Equal("-35", Kolon(seviye.dgv_view_stokhareket, "fark").Single())
+        Assert.Contains("-35", Rapor(seviye.Button3))
+        Assert.Contains("Table (1 satır)", Tasarla(seviye.Button1))
+        seviye.btnyeni.PerformClick()
+        Assert.Equal("", seviye.txt_nva_stokadi.Text)
+
+        main.ToolStripMenuItem5.PerformClick()
+        Dim sayim = Forms.rpstoksayim
+        sayim.ddl_int_depo_id.SelectedValue = 2
+        sayim.txt_nva_stokadi.Text = "Raporlu"
+        sayim.btnara.PerformClick()
+        Assert.Equal("15", Kolon(sayim.dgv_view_stokhareket, "kalan").Single())
+        Assert.Equal(Scalar("select sum(kalan) from view_stokdurumu").ToString(), sayim.lbltopkalan.Text)
+        Assert.Contains("RPS1", Rapor(sayim.Button1))
+        Assert.Contains("Table (1 satır)", Tasarla(sayim.Button2))
+        sayim.btnyeni.PerformClick()
+        Assert.Equal("", sayim.txt_nva_stokadi.Text)
+
+        main.ToolStripMenuItem6.PerformClick()
+        Dim liste = Forms.rpstokliste
+        liste.txt_nva_stokadi.Text = "Raporlu"
+        liste.btnara.PerformClick()
+        Assert.Equal("R1", Kolon(liste.dgv_view_stokhareket, "raf").Single())
+        text = Rapor(liste.Button1)
+        Assert.Contains("RPS1", text)
+        Assert.Contains("15,00", text)
+        Assert.Contains("Table (1 satır)", Tasarla(liste.Button2))
+        liste.btnyeni.PerformClick()
+        Assert.Equal("", liste.txt_nva_stokadi.Text)
+    End Sub
+
+    <Fact>
+    Public Sub StokMaliyetRaporuComputesCostAndProfitOfInvoicedMovements()
+        Login().ToolStripMenuItem15.PerformClick()
+        Dim f = Forms.rpmaliyetlistesi
+        Stok(f.btnmalzemekartiac)
+        Assert.Equal("Raporlu Vida", f.txt_nva_stokadi.Text)
+        Tarihler(f.btnilktarihsec, f.btnsontarihsec, New Date(2024, 3, 1), New Date(2024, 3, 31))
+        f.btnara.PerformClick()
+        Assert.Equal({"20", "5"}, {Kolon(f.dgv_view_stokhareket, "giris").Single(), Kolon(f.dgv_view_stokhareket, "cikis").Single()})
+        Dim text = Rapor(f.Button1)
+        Assert.Contains("11,80", text)
+        Assert.Contains("17,70", text)
+        Assert.Contains("29,50", text)
+        Assert.Contains("Tarih: 01.03.2024 - 31.03.2024", text)
+        Assert.Contains("Table (1 satır)", Tasarla(f.Button2))
+        f.btnyeni.PerformClick()
+        Assert.Equal({"  .  .", ""}, {f.msk_dat_ilktarih.Text, f.txt_nva_stokadi.Text})
+    End Sub
+
+    <Fact>
+    Public Sub CariEkstreListsTheCarisDocumentsBetweenTheDates()
+        Login().ToolStripMenuItem7.PerformClick()
+        Dim f = Forms.rpcariextre
+        Cari(f.btncarikartac)
+        Tarihler(f.btnilktarihsec, f.btnsontarihsec, New Date(2024, 3, 5), New Date(2024, 3, 11))
+        f.btnara.PerformClick()
+        Assert.Equal({"300002", "300001", "700001", "900002"}, Kolon(f.dgv_view_stokhareket, "makbuzno"))
+        Assert.Equal({128.5D, 100D, -28.5D}, {CDec(f.lbltopborc.Text), CDec(f.lbltopalacak.Text), CDec(f.lbltopbakiye.Text)})
+        Dim text = Rapor(f.btnrapor)
+        Assert.Contains("Cari: Raporcu Ticaret", text)
+        Assert.Contains("Satıştan İade", text)
+        Assert.DoesNotContain("900001", text)
+        Assert.Contains("Table (4 satır)", Tasarla(f.btntasarla))
+        f.btnyeni.PerformClick()
+        Assert.Equal({"  .  .", ""}, {f.msk_dat_ilktarih.Text, f.txt_nva_cariadi.Text})
+    End Sub
+
+    <Fact>
+    Public Sub CariDurumAndOzetGiveTheCarisTotals()
+        Dim main = Login()
+        main.ToolStripMenuItem9.PerformClick()
+        Dim durum = Forms.rpcaridurum
+        Cari(durum.btncarikartac)
+        Tarihler(durum.btnilktarihsec, durum.btnsontarihsec, New Date(2024, 3, 1), New Date(2024, 3, 31))
+        durum.btnara.PerformClick()
+        Assert.Equal({128.5D, 403.7D, 275.2D}, {CDec(Kolon(durum.dgv_view_stokhareket, "borc").Single()), CDec(Kolon(durum.dgv_view_stokhareket, "alacak").Single()), CDec(Kolon(durum.dgv_view_stokhareket, "bakiye").Single())})
+        Dim text = Rapor(durum.btnrapor)
+        Assert.Contains("403,70", text)
+        Assert.Contains("Tarih: 01.03.2024 - 31.03.2024", text)
+        Assert.Contains("Table (1 satır)", Tasarla(durum.btntasarla))
+        durum.btnyeni.PerformClick()
+        Assert.Equal({"  .  .", ""}, {durum.msk_dat_ilktarih.Text, durum.txt_nva_cariadi.Text})
+
+        main.ToolStripMenuItem10.PerformClick()
+        Dim ozet = Forms.rpcariozet
+        Tarihler(ozet.btnilktarihsec, ozet.btnsontarihsec, New Date(2024, 3, 1), New Date(2024, 3, 31))
+        ozet.btnara.PerformClick()
+        Assert.Contains("Raporcu Ticaret", Kolon(ozet.dgv_view_stokhareket, "cariadi"))
+        text = Rapor(ozet.btnrapor)
+        Assert.Contains("RPC1", text)
+        Assert.Contains("Table (", Tasarla(ozet.btntasarla))
+        ozet.btnyeni.PerformClick()
+        Assert.Equal("  .  .", ozet.msk_dat_sontarih.Text)
+    End Sub
+
+    <Fact>
+    Public Sub AylikAlisSatisRaporuSumsTheInvoicesOfTheMonth()
+        Login().ToolStripMenuItem11.PerformClick()
+        Dim f = Forms.rpaylikalissatis
+        Cari(f.btncarikartac)
+        Stok(f.btnmalzemekartiac)
+        Tarihler(f.SelectStartDateButton, f.btnsontarihsec, New Date(2024, 3, 1), New Date(2024, 3, 31))
+        f.btnara.PerformClick()
+        Assert.Equal({"Mart", "Mart"}, Kolon(f.dgv_view_stokhareket, "ay"))
+        Assert.Equal({"20", "5"}, Kolon(f.dgv_view_stokhareket, "adet").OrderByDescending(Function(x) CInt(x)).ToArray())
+        Dim text = Rapor(f.btnrapor)
+        Assert.Contains("Alış Faturası", text)
+        Assert.Contains("236,00", text)
+        Assert.Contains("Table (2 satır)", Tasarla(f.btntasarla))
+        f.NewButton.PerformClick()
+        Assert.Equal({"  .  .", "", ""}, {f.msk_dat_ilktarih.Text, f.txt_nva_cariadi.Text, f.txt_nva_stokadi.Text})
+    End Sub
+
+    <Fact>
+    Public Sub FaturaListesiFiltersByCariTypeAndDates()
+        Login().ToolStripMenuItem8.PerformClick()
+        Dim f = Forms.rpfaturaliste
+        Cari(f.btncarikartac)
+        f.ddl_int_faturaislemturu_id.SelectedValue = 3
+        Tarihler(f.StartDateButton, f.btnsontarihsec, New Date(2024, 3, 1), New Date(2024, 3, 31))
+        f.btnara.PerformClick()
+        Assert.Equal({"900002"}, Kolon(f.dgv_view_stokhareket, "faturano"))
+        Assert.Equal(88.5D, CDec(f.lblfaturatoplami.Text))
+        Dim text = Rapor(f.btnrapor)
+        Assert.Contains("900002", text)
+        Assert.DoesNotContain("900001", text)
+        Assert.Contains("Table (1 satır)", Tasarla(f.btntasarla))
+        f.NewButton.PerformClick()
+        Assert.Equal({"  .  .", ""}, {f.msk_dat_ilktarih.Text, f.txt_nva_cariadi.Text})
+    End Sub
+
+    <Fact>
+    Public Sub KasaDurumAndHareketRaporlari()
+        Dim main = Login()
+        main.ToolStripMenuItem13.PerformClick()
+        Dim durum = Forms.rpkasadurum
+        Tarihler(durum.StartDatePickButton, durum.btnsontarihsec, New Date(2024, 3, 1), New Date(2024, 3, 10))
+        durum.btnara.PerformClick()
+        Dim i = Array.IndexOf(Kolon(durum.dgv_view_stokhareket, "kasaadi"), "Rapor Kasası")
+        Assert.Equal(100D, CDec(Kolon(durum.dgv_view_stokhareket, "bakiye")(i)))
+        Dim text = Rapor(durum.Button3)
+        Assert.Contains("Tarih: 01.03.2024 - 10.03.2024", text)
+        Assert.Contains("Rapor Kasası", text)
+        Assert.Contains("Table1 (", Tasarla(durum.Button1))
+        durum.NewButton.PerformClick()
+        Assert.Equal("  .  .", durum.msk_dat_ilktarih.Text)
+
+        main.kasahareket.PerformClick()
+        Dim hareket = Forms.rpkasahareket
+        hareket.ddl_int_kasa_id.SelectedValue = Seed()("kasa")
+        Cari(hareket.btncarikartac)
+        Tarihler(hareket.btnilktarihsec, hareket.btnsontarihsec, New Date(2024, 3, 1), New Date(2024, 3, 31))
+        hareket.btnara.PerformClick()
+        Assert.Equal({"300002", "300001"}, Kolon(hareket.dgv_tbl_kasaislem, "makbuzno"))
+        Assert.Equal({100D, 40D, 60D}, {CDec(hareket.lbltoptahsilat.Text), CDec(hareket.lbltopkasadanodenen.Text), CDec(hareket.lbltopbakiye.Text)})
+        text = Rapor(hareket.Button3)
+        Assert.Contains("Kasa: Rapor Kasası", text)
+        Assert.Contains("tahsilat", text)
+        Assert.Contains("Table (2 satır)", Tasarla(hareket.Button1))
+        hareket.btnyeni.PerformClick()
+        Assert.Equal({"  .  .", ""}, {hareket.msk_dat_ilktarih.Text, hareket.txt_nva_cariadi.Text})
+    End Sub
 End Class
