@@ -94,7 +94,7 @@ Public Class frmhrksenetgirisi
         End Try
 
     End Function
-    Public Sub tasarla()
+    Public Sub tasarla() Handles btntasarla.Click
         Try
             Dim da As New SqlClient.SqlDataAdapter(sorgulasenet(), vtb.CreateConnection())
             Dim ds As New DataSet
