@@ -64,6 +64,8 @@ Public Class ReportTests
         Exec("insert into tbl_carihareketdetay (carihareket_id, vadetarihi, taksittutari, aciklama) values (@p0, @p1, 80, 'tek taksit')", d("senetgiris"), New Date(2024, 6, 15))
         d("cikisfis") = Exec("insert into tbl_fis (fisno, fistarihi, fissaati, depocikis_id, cari_id, bolum_id, fisislemturu_id, odeme_id, toplammiktar, toplamtutar, toplamaratoplam, geneltoplam, aciklama) values ('800003', @p0, @p1, 2, @p2, @p3, 3, 2, 1, 15, 15, 15, 'çıkış fişi')", New Date(2024, 3, 4), New TimeSpan(9, 0, 0), d("cari"), d("bolum"))
         Exec("insert into tbl_stokhareket (stok_id, depocikis_id, hareket_id, miktar, birimfiyat, tutar, geneltutar, fis_id) values (@p0, 2, 3, 1, 15, 15, 15, @p1)", d("stok"), d("cikisfis"))
+        Dim yedek = Exec("insert into sbt_kasa (kasakodu, kasaadi) values (@p0, @p1)", "YK", "Yedek Kasa")
+        Exec("insert into tbl_kasahareket (makbuzno, makbuztarihi, makbuzsaati, kasaislemturu_id, kasa_id, kasagiris_id, tutar, aciklama) values ('300003', @p0, @p1, 2, @p2, @p2, 7, 'başka kasa')", New Date(2024, 3, 12), New TimeSpan(9, 30, 0), yedek)
         ids = d
         Return d
     End Function
@@ -313,11 +315,13 @@ Public Class ReportTests
         main.kasahareket.PerformClick()
         Dim hareket = Forms.rpkasahareket
         hareket.ddl_int_kasa_id.SelectedValue = Seed()("kasa")
-        Cari(hareket.btncarikartac)
         Tarihler(hareket.btnilktarihsec, hareket.btnsontarihsec, New Date(2024, 3, 1), New Date(2024, 3, 31))
         hareket.btnara.PerformClick()
         Assert.Equal({"300002", "300001"}, Kolon(hareket.dgv_tbl_kasaislem, "makbuzno"))
         Assert.Equal({100D, 40D, 60D}, {CDec(hareket.lbltoptahsilat.Text), CDec(hareket.lbltopkasadanodenen.Text), CDec(hareket.lbltopbakiye.Text)})
+        Cari(hareket.btncarikartac)
+        hareket.btnara.PerformClick()
+        Assert.Equal({"300002", "300001"}, Kolon(hareket.dgv_tbl_kasaislem, "makbuzno"))
         text = Rapor(hareket.Button3)
         Assert.Contains("Kasa: Rapor Kasası", text)
         Assert.Contains("tahsilat", text)
