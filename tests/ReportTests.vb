@@ -144,10 +144,10 @@ Public Class ReportTests
         f.btnyeni.PerformClick()
         Assert.Equal({"  .  .", "", ""}, {f.msk_dat_ilktarih.Text, f.txt_nva_cariadi.Text, f.txt_nva_stokadi.Text})
     End Sub
+
     <Fact>
-    Public Sub StokDurumMinimumSayimVeListeRaporlari()
-        Dim main = Login()
-        main.ToolStripMenuItem3.PerformClick()
+    Public Sub StokDurumRaporuShowsTheTotalsOfTheDepotsItems()
+        Login().ToolStripMenuItem3.PerformClick()
         Dim durum = Forms.rpstokdurum
         durum.ddl_int_depo_id.SelectedValue = 2
         durum.txt_nva_stokadi.Text = "Raporlu"
@@ -160,8 +160,11 @@ Public Class ReportTests
         Assert.Contains("Table (1 satır)", Tasarla(durum.Button1))
         durum.NewButton.PerformClick()
         Assert.Equal({"  .  .", "  .  .", ""}, {durum.msk_dat_ilktarih.Text, durum.msk_dat_sontarih.Text, durum.txt_nva_stokadi.Text})
+    End Sub
 
-        main.ToolStripMenuItem4.PerformClick()
+    <Fact>
+    Public Sub MinimumStokRaporuShowsHowFarBelowTheMinimumAnItemIs()
+        Login().ToolStripMenuItem4.PerformClick()
         Dim seviye = Forms.rpminumumstokseviye
         seviye.txt_nva_stokadi.Text = "Raporlu"
         seviye.btnara.PerformClick()
@@ -170,8 +173,11 @@ Public Class ReportTests
         Assert.Contains("Table (1 satır)", Tasarla(seviye.Button1))
         seviye.btnyeni.PerformClick()
         Assert.Equal("", seviye.txt_nva_stokadi.Text)
+    End Sub
 
-        main.ToolStripMenuItem5.PerformClick()
+    <Fact>
+    Public Sub StokSayimRaporuListsTheDepotsItemsAndTheOverallTotals()
+        Login().ToolStripMenuItem5.PerformClick()
         Dim sayim = Forms.rpstoksayim
         sayim.ddl_int_depo_id.SelectedValue = 2
         sayim.txt_nva_stokadi.Text = "Raporlu"
@@ -182,13 +188,16 @@ Public Class ReportTests
         Assert.Contains("Table (1 satır)", Tasarla(sayim.Button2))
         sayim.btnyeni.PerformClick()
         Assert.Equal("", sayim.txt_nva_stokadi.Text)
+    End Sub
 
-        main.ToolStripMenuItem6.PerformClick()
+    <Fact>
+    Public Sub StokListesiListsTheItemsWithTheirShelvesAndPrices()
+        Login().ToolStripMenuItem6.PerformClick()
         Dim liste = Forms.rpstokliste
         liste.txt_nva_stokadi.Text = "Raporlu"
         liste.btnara.PerformClick()
         Assert.Equal("R1", Kolon(liste.dgv_view_stokhareket, "raf").Single())
-        text = Rapor(liste.Button1)
+        Dim text = Rapor(liste.Button1)
         Assert.Contains("RPS1", text)
         Assert.Contains("15,00", text)
         Assert.Contains("Table (1 satır)", Tasarla(liste.Button2))
@@ -234,9 +243,8 @@ Public Class ReportTests
     End Sub
 
     <Fact>
-    Public Sub CariDurumAndOzetGiveTheCarisTotals()
-        Dim main = Login()
-        main.ToolStripMenuItem9.PerformClick()
+    Public Sub CariDurumRaporuGivesTheCarisDebitCreditAndBalance()
+        Login().ToolStripMenuItem9.PerformClick()
         Dim durum = Forms.rpcaridurum
         Cari(durum.btncarikartac)
         Tarihler(durum.btnilktarihsec, durum.btnsontarihsec, New Date(2024, 3, 1), New Date(2024, 3, 31))
@@ -248,13 +256,16 @@ Public Class ReportTests
         Assert.Contains("Table (1 satır)", Tasarla(durum.btntasarla))
         durum.btnyeni.PerformClick()
         Assert.Equal({"  .  .", ""}, {durum.msk_dat_ilktarih.Text, durum.txt_nva_cariadi.Text})
+    End Sub
 
-        main.ToolStripMenuItem10.PerformClick()
+    <Fact>
+    Public Sub CariOzetRaporuListsEveryCariBetweenTheDates()
+        Login().ToolStripMenuItem10.PerformClick()
         Dim ozet = Forms.rpcariozet
         Tarihler(ozet.btnilktarihsec, ozet.btnsontarihsec, New Date(2024, 3, 1), New Date(2024, 3, 31))
         ozet.btnara.PerformClick()
         Assert.Contains("Raporcu Ticaret", Kolon(ozet.dgv_view_stokhareket, "cariadi"))
-        text = Rapor(ozet.btnrapor)
+        Dim text = Rapor(ozet.btnrapor)
         Assert.Contains("RPC1", text)
         Assert.Contains("Table (", Tasarla(ozet.btntasarla))
         ozet.btnyeni.PerformClick()
@@ -298,9 +309,8 @@ Public Class ReportTests
     End Sub
 
     <Fact>
-    Public Sub KasaDurumAndHareketRaporlari()
-        Dim main = Login()
-        main.ToolStripMenuItem13.PerformClick()
+    Public Sub KasaDurumRaporuGivesTheBalanceOfEachCashBox()
+        Login().ToolStripMenuItem13.PerformClick()
         Dim durum = Forms.rpkasadurum
         Tarihler(durum.StartDatePickButton, durum.btnsontarihsec, New Date(2024, 3, 1), New Date(2024, 3, 10))
         durum.btnara.PerformClick()
@@ -312,8 +322,11 @@ Public Class ReportTests
         Assert.Contains("Table1 (", Tasarla(durum.Button1))
         durum.NewButton.PerformClick()
         Assert.Equal("  .  .", durum.msk_dat_ilktarih.Text)
+    End Sub
 
-        main.kasahareket.PerformClick()
+    <Fact>
+    Public Sub KasaHareketRaporuListsTheCashBoxsMovementsWithTheirSums()
+        Login().kasahareket.PerformClick()
         Dim hareket = Forms.rpkasahareket
         hareket.ddl_int_kasa_id.SelectedValue = Seed()("kasa")
         Tarihler(hareket.btnilktarihsec, hareket.btnsontarihsec, New Date(2024, 3, 1), New Date(2024, 3, 31))
@@ -323,13 +336,14 @@ Public Class ReportTests
         Cari(hareket.btncarikartac)
         hareket.btnara.PerformClick()
         Assert.Equal({"300002", "300001"}, Kolon(hareket.dgv_tbl_kasaislem, "makbuzno"))
-        text = Rapor(hareket.Button3)
+        Dim text = Rapor(hareket.Button3)
         Assert.Contains("Kasa: Rapor Kasası", text)
         Assert.Contains("tahsilat", text)
         Assert.Contains("Table (2 satır)", Tasarla(hareket.Button1))
         hareket.btnyeni.PerformClick()
         Assert.Equal({"  .  .", ""}, {hareket.msk_dat_ilktarih.Text, hareket.txt_nva_cariadi.Text})
     End Sub
+
     ''' <summary>Opens a list from the menu, picks the row and returns the report's text and the designer's.</summary>
     Private Shared Function Liste(item As Func(Of cylevia.onmuhasebe, ToolStripMenuItem), form As Func(Of Form), grid As String, column As String, id As Integer) As String()
         Dim main = Login()
