@@ -138,7 +138,7 @@ Public Class ReportTests
         Assert.Equal({"700001", "900002", "800003", "800001"}, Kolon(f.dgv_view_stokhareket, "makbuzno"))
         Dim text = Rapor(f.Button1)
         Assert.Contains("700001", text)
-        Assert.Contains("Raporlu Vida", text)
+        Assert.Matches("Satıştan\s+Merkez.*\n\s+İade", text)
         Assert.DoesNotContain("900001", text)
         Assert.Contains("Table (4 satır)", Tasarla(f.Button2))
         f.btnyeni.PerformClick()
