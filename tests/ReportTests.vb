@@ -344,6 +344,24 @@ Public Class ReportTests
         Assert.Equal({"  .  .", ""}, {hareket.msk_dat_ilktarih.Text, hareket.txt_nva_cariadi.Text})
     End Sub
 
+    <Fact>
+    Public Sub AStartDateAloneGivesThatDayAndAnEndDateAloneEverythingBeforeIt()
+        Login().ToolStripMenuItem8.PerformClick()
+        Dim f = Forms.rpfaturaliste
+        Cari(f.btncarikartac)
+        f.StartDateButton.PerformClick()
+        Forms.frmtarihsaat.dtp_dat_tarih.Value = New Date(2024, 3, 5)
+        f.btnara.PerformClick()
+        Assert.Equal({"900002"}, Kolon(f.dgv_view_stokhareket, "faturano"))
+        f.msk_dat_ilktarih.Text = ""
+        f.btnsontarihsec.PerformClick()
+        Forms.frmtarihsaat.dtp_dat_tarih.Value = New Date(2024, 3, 4)
+        f.btnara.PerformClick()
+        Assert.Equal({"900001"}, Kolon(f.dgv_view_stokhareket, "faturano"))
+        Assert.Equal(236D, CDec(f.lblfaturatoplami.Text))
+        Assert.Contains("900001", Rapor(f.btnrapor))
+    End Sub
+
     ''' <summary>Opens a list from the menu, picks the row and returns the report's text and the designer's.</summary>
     Private Shared Function Liste(item As Func(Of cylevia.onmuhasebe, ToolStripMenuItem), form As Func(Of Form), grid As String, column As String, id As Integer) As String()
         Dim main = Login()
