@@ -37,7 +37,7 @@ Partial Public Class frmhrksiparisverilen
     End Sub
 
     Private Sub btnfiilisevktarih_Click(sender As Object, e As EventArgs) Handles btnfiilisevktarih.Click
-        frmtarihsaat.secim.Text = "verilengecerliliktarihi"
+        frmtarihsaat.secim.Text = "verilensiparissevktarihi"
         frmtarihsaat.Show()
     End Sub
     ''' <summary>

@@ -1,0 +1,110 @@
+Imports System.Reflection
+
+Public Class OrderQuoteTests
+    Inherits FormTest
+
+    ''' <summary>A stock card and a cari card of this test's own, written through the program's veritabani.</summary>
+    Private Shared Function NewStock(code As String, barcode As String, buy As Integer, sell As Integer) As Integer
+        Dim v As New cylevia.veritabani()
+        v.islem("insert into tbl_stok(barkod,stokkodu,stokadi,birim_id,depo_id,alisfiyati,satisfiyati,kdv) values('" & barcode & "','" & code & "','" & code & " adı',1,2," & buy & "," & sell & ",18)")
+        Return CInt(Scalar("select stok_id from tbl_stok where stokkodu='" & code & "'"))
+    End Function
+
+    Private Shared Function NewCari(code As String) As Integer
+        Dim v As New cylevia.veritabani()
+        v.islem("insert into tbl_carikart(carikodu,cariadi,il_id) values('" & code & "','" & code & " Ltd',1)")
+        Return CInt(Scalar("select cari_id from tbl_carikart where carikodu='" & code & "'"))
+    End Function
+
+    ''' <summary>Makes a cell current and raises the grid's click (or double-click) event on it.</summary>
+    Private Shared Sub ClickCell(g As DataGridView, col As String, key As String, value As Object, Optional twice As Boolean = False)
+        Dim row = g.Rows.Cast(Of DataGridViewRow)().First(Function(r) Not r.IsNewRow AndAlso r.Cells(key).Value.ToString() = value.ToString())
+        g.CurrentCell = row.Cells(col)
+        Dim m = GetType(DataGridView).GetMethod(If(twice, "OnCellDoubleClick", "OnCellClick"), BindingFlags.NonPublic Or BindingFlags.Instance)
+        m.Invoke(g, {New DataGridViewCellEventArgs(g.Columns(col).Index, row.Index)})
+    End Sub
+
+    Private Shared Function Lines(g As DataGridView) As Integer
+        Return g.Rows.Cast(Of DataGridViewRow)().Count(Function(r) Not r.IsNewRow)
+    End Function
+
+    Private Shared Sub PickDate(button As Button, d As Date)
+        button.PerformClick()
+        Forms.frmtarihsaat.dtp_dat_tarih.Value = d
+        Forms.frmtarihsaat.Close()
+    End Sub
+
+    Private Shared Sub PickCari(button As Button, id As Integer)
+        button.PerformClick()
+        ClickCell(Forms.frmlstcariliste.dgv_tbl_malzemeliste, "cariadi", "cari_id", id)
+    End Sub
+
+    Private Shared Sub PickStock(button As Button, id As Integer)
+        button.PerformClick()
+        ClickCell(Forms.frmlststokgirisliste.dgv_tbl_malzemeliste, "stokadi", "stok_id", id)
+    End Sub
+
+    <Fact>
+    Public Sub AReceivedOrderIsWrittenWithLinesAndTotalsAndSaved()
+        Dim cari = NewCari("RO-CARI")
+        Dim s1 = NewStock("RO-S1", "8100001", 5, 10)
+        NewStock("RO-S2", "8100002", 20, 40)
+        Dim expectedNo = CStr(CInt(Scalar("select isnull(max(convert(int,siparisno)),0) from tbl_siparisbaslik where siparisislemturu_id=2")) + 1)
+        Login().AlınanSiparişToolStripMenuItem.PerformClick()
+        Dim f = Forms.frmhrksiparisalinan
+        Assert.Equal(expectedNo, f.txt_nva_faturano.Text)
+        Assert.Equal(2, f.ddl_int_faturaislemturu_id.SelectedValue)
+
+        PickDate(f.btnfaturatarihsec, New Date(2024, 3, 5))
+        PickDate(f.btnfiilisevktarih, New Date(2024, 4, 9))
+        Assert.Equal("05.03.2024", f.msk_dat_faturatarihi.Text)
+        Assert.Equal("09.04.2024", f.msk_dat_gecerliliktarihi.Text)
+        PickCari(f.btncarikartac, cari)
+        Assert.Equal("RO-CARI Ltd", f.txt_nva_cariadi.Text)
+        f.ddl_int_depocikis_id.SelectedValue = 2
+
+        ' A line from the stock list: the sale price comes in for a received order.
+        PickStock(f.btnmalzemekartiac, s1)
+        Assert.Equal(10D, CDec(f.txt_mny_birimfiyat.Text))
+        f.txt_int_miktar.Text = "3"
+        f.btnstokekle.PerformClick()
+        ' A line by barcode, with a discount.
+        f.btnyenistok.PerformClick()
+        f.txt_nva_barkod.Text = "8100002"
+        Assert.Equal("RO-S2", f.txt_nva_stokkodu.Text)
+        f.txt_int_miktar.Text = "2"
+        f.txt_int_iskonto.Text = "10"
+        f.btnstokekle.PerformClick()
+        Assert.Equal("", f.lbluyari.Text)
+        Assert.Equal(2, Lines(f.dgv_tbl_stokhareket))
+        ' 3 x 10 + 2 x 40 = 110, discount 8, VAT 18% of 30 and of 80 = 19.8; total 121.8
+        Assert.Equal(110D, CDec(f.txt_mny_toplamtutar.Text))
+        Assert.Equal(121.8D, CDec(f.txt_mny_geneltoplam.Text))
+
+        ' A grid click loads the line; changing it and Stok Ekle updates it.
+        ClickCell(f.dgv_tbl_stokhareket, "stokadi", "stok_id", s1)
+        Assert.Equal("3", f.txt_int_miktar.Text)
+        f.txt_int_miktar.Text = "4"
+        f.btnstokekle.PerformClick()
+        Assert.Equal(120D, CDec(f.txt_mny_toplamtutar.Text))
+        ' Stok Çıkar removes the current line.
+        ClickCell(f.dgv_tbl_stokhareket, "stokadi", "stok_id", s1)
+        f.btnstokcikar.PerformClick()
+        Assert.Equal(1, Lines(f.dgv_tbl_stokhareket))
+        Assert.Equal(80D, CDec(f.txt_mny_toplamtutar.Text))
+
+        f.txt_nva_aciklama.Text = "ilk sipariş"
+        Dim id = CInt(f.txt_int_siparis_id.Text)
+        f.btnfaturaguncelle.PerformClick()
+        Assert.True(Forms.frmlstsiparisliste.Visible)
+        Dim h = Query("select * from tbl_siparisbaslik where siparisbaslik_id=" & id).Rows(0)
+        Assert.Equal(expectedNo, h("siparisno"))
+        Assert.Equal(New Date(2024, 3, 5), CDate(h("siparistarihi")))
+        Assert.Equal(New Date(2024, 4, 9), CDate(h("gecerliliktarihi")))
+        Assert.Equal(cari, CInt(h("cari_id")))
+        Assert.Equal(2, CInt(h("siparisislemturu_id")))
+        Assert.Equal("ilk sipariş", h("aciklama"))
+        Assert.Equal(80D, CDec(h("toplamtutar")))
+        Assert.Equal(1, CInt(Scalar("select count(*) from tbl_siparisdetay where siparisbaslik_id=" & id)))
+    End Sub
+End Class
