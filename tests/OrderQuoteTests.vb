@@ -107,4 +107,86 @@ Public Class OrderQuoteTests
         Assert.Equal(80D, CDec(h("toplamtutar")))
         Assert.Equal(1, CInt(Scalar("select count(*) from tbl_siparisdetay where siparisbaslik_id=" & id)))
     End Sub
+
+    ''' <summary>A saved received (2) or given (3) order with one line, entered through its form; returns its id.</summary>
+    Private Shared Function SavedOrder(given As Boolean, cari As Integer, stock As Integer, qty As Integer) As Integer
+        Dim main = Login()
+        If given Then
+            main.VerilenSiparişToolStripMenuItem.PerformClick()
+            Dim g = Forms.frmhrksiparisverilen
+            PickCari(g.btncarikartac, cari)
+            g.ddl_int_depogiris_id.SelectedValue = 2
+            PickStock(g.btnmalzemekartiac, stock)
+            g.txt_int_miktar.Text = qty.ToString()
+            g.btnstokekle.PerformClick()
+            SavedOrder = CInt(g.txt_int_siparis_id.Text)
+            g.btnfaturaguncelle.PerformClick()
+        Else
+            main.AlınanSiparişToolStripMenuItem.PerformClick()
+            Dim r = Forms.frmhrksiparisalinan
+            PickCari(r.btncarikartac, cari)
+            r.ddl_int_depocikis_id.SelectedValue = 2
+            PickStock(r.btnmalzemekartiac, stock)
+            r.txt_int_miktar.Text = qty.ToString()
+            r.btnstokekle.PerformClick()
+            SavedOrder = CInt(r.txt_int_siparis_id.Text)
+            r.btnfaturaguncelle.PerformClick()
+        End If
+        CloseAll()
+    End Function
+
+    ''' <summary>Opens an order from Sipariş Listesi by a double-click, as a user does.</summary>
+    Private Shared Sub OpenOrder(id As Integer)
+        Login().SiparişListesiToolStripMenuItem.PerformClick()
+        ClickCell(Forms.frmlstsiparisliste.dgv_tbl_faturaliste, "siparisno", "siparisbaslik_id", id, True)
+    End Sub
+
+    <Fact>
+    Public Sub AReceivedOrderIsInvoicedWithItsLines()
+        Dim cari = NewCari("ROF-CARI")
+        Dim stock = NewStock("ROF-S", "8200001", 5, 10)
+        Dim id = SavedOrder(False, cari, stock, 3)
+        OpenOrder(id)
+        Dim f = Forms.frmhrksiparisalinan
+        Assert.Equal(1, Lines(f.dgv_tbl_stokhareket))
+        f.btnfaturalandir.PerformClick()
+        Assert.Equal("", f.lbluyari.Text)
+        Dim m = Query("select * from tbl_stokhareket where siparis_id=" & id)
+        Assert.Equal(1, m.Rows.Count)
+        Assert.Equal(stock, CInt(m.Rows(0)("stok_id")))
+        Assert.Equal(3, CInt(m.Rows(0)("miktar")))
+        Assert.Equal(3, CInt(m.Rows(0)("hareket_id")))
+        Dim fatura = Query("select * from tbl_fatura where fatura_id=" & CInt(m.Rows(0)("fatura_id"))).Rows(0)
+        Assert.Equal(3, CInt(fatura("faturaislemturu_id")))
+        Assert.Equal(cari, CInt(fatura("cari_id")))
+        Assert.Equal(30D, CDec(fatura("toplamtutar")))
+        Assert.Equal("F", Scalar("select durumu from tbl_siparisbaslik where siparisbaslik_id=" & id))
+        Dim inv = Forms.frmhrkfaturasatis
+        Assert.True(inv.Visible)
+        Assert.Equal(fatura("fatura_id").ToString(), inv.txt_int_fatura_id.Text)
+        Assert.Equal(cari.ToString(), inv.txt_int_cari_id.Text)
+    End Sub
+
+    <Fact>
+    Public Sub AReceivedOrderIsTurnedIntoADispatchWaybill()
+        Dim cari = NewCari("ROI-CARI")
+        Dim stock = NewStock("ROI-S", "8200002", 5, 10)
+        Dim id = SavedOrder(False, cari, stock, 2)
+        OpenOrder(id)
+        Dim f = Forms.frmhrksiparisalinan
+        f.btnirsaliye.PerformClick()
+        Assert.Equal("", f.lbluyari.Text)
+        Dim m = Query("select * from tbl_stokhareket where siparis_id=" & id)
+        Assert.Equal(1, m.Rows.Count)
+        Assert.Equal(2, CInt(m.Rows(0)("miktar")))
+        Assert.Equal(3, CInt(m.Rows(0)("hareket_id")))
+        Dim irs = Query("select * from tbl_irsaliye where irsaliye_id=" & CInt(m.Rows(0)("irsaliye_id"))).Rows(0)
+        Assert.Equal(3, CInt(irs("irsaliyeislemturu_id")))
+        Assert.Equal(cari, CInt(irs("cari_id")))
+        Assert.Equal("İrs.", Scalar("select durumu from tbl_siparisbaslik where siparisbaslik_id=" & id))
+        Dim w = Forms.frmhrkirsaliyecikis
+        Assert.True(w.Visible)
+        Assert.Equal(irs("irsaliye_id").ToString(), w.txt_int_irsaliye_id.Text)
+        Assert.Equal(cari.ToString(), w.txt_int_cari_id.Text)
+    End Sub
 End Class
