@@ -189,4 +189,103 @@ Public Class OrderQuoteTests
         Assert.Equal(irs("irsaliye_id").ToString(), w.txt_int_irsaliye_id.Text)
         Assert.Equal(cari.ToString(), w.txt_int_cari_id.Text)
     End Sub
+
+    <Fact>
+    Public Sub AGivenOrderIsWrittenWithItsValidityDateLinesAndTotalsAndSaved()
+        Dim cari = NewCari("GO-CARI")
+        Dim s1 = NewStock("GO-S1", "8300001", 5, 10)
+        Dim s2 = NewStock("GO-S2", "8300002", 20, 40)
+        Dim expectedNo = CStr(CInt(Scalar("select isnull(max(convert(int,siparisno)),0) from tbl_siparisbaslik where siparisislemturu_id=3")) + 1)
+        Login().VerilenSiparişToolStripMenuItem.PerformClick()
+        Dim f = Forms.frmhrksiparisverilen
+        Assert.Equal(expectedNo, f.txt_nva_faturano.Text)
+        Assert.Equal(3, f.ddl_int_faturaislemturu_id.SelectedValue)
+        PickDate(f.btnfaturatarihsec, New Date(2024, 5, 6))
+        PickDate(f.btnfiilisevktarih, New Date(2024, 6, 7))
+        Assert.Equal("06.05.2024", f.msk_dat_faturatarihi.Text)
+        Assert.Equal("07.06.2024", f.msk_dat_gecerliliktarihi.Text)
+        PickCari(f.btncarikartac, cari)
+        Assert.Equal("GO-CARI Ltd", f.txt_nva_cariadi.Text)
+        f.ddl_int_depogiris_id.SelectedValue = 2
+        ' The purchase price comes in for a given order.
+        PickStock(f.btnmalzemekartiac, s1)
+        Assert.Equal(5D, CDec(f.txt_mny_birimfiyat.Text))
+        f.txt_int_miktar.Text = "4"
+        f.btnstokekle.PerformClick()
+        f.btnyenistok.PerformClick()
+        f.txt_nva_barkod.Text = "8300002"
+        Assert.Equal(s2.ToString(), f.txt_int_stok_id.Text)
+        f.txt_int_miktar.Text = "1"
+        f.btnstokekle.PerformClick()
+        Assert.Equal("", f.lbluyari.Text)
+        Assert.Equal(2, Lines(f.dgv_tbl_stokhareket))
+        ' 4 x 5 + 1 x 20 = 40, VAT 18% = 7.2
+        Assert.Equal(40D, CDec(f.txt_mny_toplamtutar.Text))
+        Assert.Equal(47.2D, CDec(f.txt_mny_geneltoplam.Text))
+        ClickCell(f.dgv_tbl_stokhareket, "stokadi", "stok_id", s2)
+        Assert.Equal(s2.ToString(), f.txt_int_stok_id.Text)
+        f.btnstokcikar.PerformClick()
+        Assert.Equal(1, Lines(f.dgv_tbl_stokhareket))
+        Assert.Equal(20D, CDec(f.txt_mny_toplamtutar.Text))
+
+        Dim id = CInt(f.txt_int_siparis_id.Text)
+        f.btnfaturaguncelle.PerformClick()
+        Assert.True(Forms.frmlstsiparisliste.Visible)
+        Dim h = Query("select * from tbl_siparisbaslik where siparisbaslik_id=" & id).Rows(0)
+        Assert.Equal(expectedNo, h("siparisno"))
+        Assert.Equal(New Date(2024, 5, 6), CDate(h("siparistarihi")))
+        Assert.Equal(New Date(2024, 6, 7), CDate(h("gecerliliktarihi")))
+        Assert.Equal(cari, CInt(h("cari_id")))
+        Assert.Equal(2, CInt(h("depogiris_id")))
+        Assert.Equal(3, CInt(h("siparisislemturu_id")))
+        Assert.Equal(20D, CDec(h("toplamtutar")))
+    End Sub
+
+    <Fact>
+    Public Sub AGivenOrderIsInvoicedAsAPurchase()
+        Dim cari = NewCari("GOF-CARI")
+        Dim stock = NewStock("GOF-S", "8400001", 5, 10)
+        Dim id = SavedOrder(True, cari, stock, 6)
+        OpenOrder(id)
+        Dim f = Forms.frmhrksiparisverilen
+        Assert.Equal(1, Lines(f.dgv_tbl_stokhareket))
+        f.btnfaturalandir.PerformClick()
+        Assert.Equal("", f.lbluyari.Text)
+        Dim m = Query("select * from tbl_stokhareket where siparis_id=" & id)
+        Assert.Equal(1, m.Rows.Count)
+        Assert.Equal(6, CInt(m.Rows(0)("miktar")))
+        Assert.Equal(2, CInt(m.Rows(0)("hareket_id")))
+        Dim fatura = Query("select * from tbl_fatura where fatura_id=" & CInt(m.Rows(0)("fatura_id"))).Rows(0)
+        Assert.Equal(2, CInt(fatura("faturaislemturu_id")))
+        Assert.Equal(cari, CInt(fatura("cari_id")))
+        Assert.Equal(30D, CDec(fatura("toplamtutar")))
+        Assert.Equal("F", Scalar("select durumu from tbl_siparisbaslik where siparisbaslik_id=" & id))
+        Dim inv = Forms.frmhrkfaturaalis
+        Assert.True(inv.Visible)
+        Assert.Equal(fatura("fatura_id").ToString(), inv.txt_int_fatura_id.Text)
+        Assert.Equal(cari.ToString(), inv.txt_int_cari_id.Text)
+    End Sub
+
+    <Fact>
+    Public Sub AGivenOrderIsTurnedIntoAPurchaseWaybill()
+        Dim cari = NewCari("GOI-CARI")
+        Dim stock = NewStock("GOI-S", "8400002", 5, 10)
+        Dim id = SavedOrder(True, cari, stock, 7)
+        OpenOrder(id)
+        Dim f = Forms.frmhrksiparisverilen
+        f.btnirsaliye.PerformClick()
+        Assert.Equal("", f.lbluyari.Text)
+        Dim m = Query("select * from tbl_stokhareket where siparis_id=" & id)
+        Assert.Equal(1, m.Rows.Count)
+        Assert.Equal(7, CInt(m.Rows(0)("miktar")))
+        Assert.Equal(2, CInt(m.Rows(0)("hareket_id")))
+        Dim irs = Query("select * from tbl_irsaliye where irsaliye_id=" & CInt(m.Rows(0)("irsaliye_id"))).Rows(0)
+        Assert.Equal(2, CInt(irs("irsaliyeislemturu_id")))
+        Assert.Equal(cari, CInt(irs("cari_id")))
+        Assert.Equal("İrs.", Scalar("select durumu from tbl_siparisbaslik where siparisbaslik_id=" & id))
+        Dim w = Forms.frmhrkirsaliyegiris
+        Assert.True(w.Visible)
+        Assert.Equal(irs("irsaliye_id").ToString(), w.txt_int_irsaliye_id.Text)
+        Assert.Equal(cari.ToString(), w.txt_int_cari_id.Text)
+    End Sub
 End Class
