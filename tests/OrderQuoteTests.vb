@@ -288,4 +288,171 @@ Public Class OrderQuoteTests
         Assert.Equal(irs("irsaliye_id").ToString(), w.txt_int_irsaliye_id.Text)
         Assert.Equal(cari.ToString(), w.txt_int_cari_id.Text)
     End Sub
+
+    <Fact>
+    Public Sub AGivenQuoteIsWrittenWithLinesAndTotalsAndSaved()
+        Dim cari = NewCari("GQ-CARI")
+        Dim s1 = NewStock("GQ-S1", "8500001", 5, 10)
+        Dim s2 = NewStock("GQ-S2", "8500002", 20, 40)
+        Dim expectedNo = CStr(CInt(Scalar("select isnull(max(convert(int,teklifno)),0) from tbl_teklifbaslik where teklifislemturu_id=2")) + 1)
+        Login().VerilenTeklifToolStripMenuItem.PerformClick()
+        Dim f = Forms.frmhrkverilenteklif
+        Assert.Equal(expectedNo, f.txt_nva_faturano.Text)
+        PickDate(f.btnfaturatarihsec, New Date(2024, 7, 1))
+        PickDate(f.btnfiilisevktarih, New Date(2024, 7, 20))
+        Assert.Equal("01.07.2024", f.msk_dat_faturatarihi.Text)
+        Assert.Equal("20.07.2024", f.msk_dat_teslimtarihi.Text)
+        PickCari(f.btncarikartac, cari)
+        Assert.Equal("GQ-CARI Ltd", f.txt_nva_cariadi.Text)
+        f.ddl_int_depocikis_id.SelectedValue = 2
+        ' A given quote offers the sale price.
+        PickStock(f.btnmalzemekartiac, s1)
+        Assert.Equal(10D, CDec(f.txt_mny_birimfiyat.Text))
+        f.txt_int_miktar.Text = "2"
+        f.btnstokekle.PerformClick()
+        f.btnyenistok.PerformClick()
+        f.txt_nva_barkod.Text = "8500002"
+        Assert.Equal(s2.ToString(), f.txt_int_stok_id.Text)
+        f.txt_int_miktar.Text = "1"
+        f.btnstokekle.PerformClick()
+        Assert.Equal("", f.lbluyari.Text)
+        Assert.Equal(2, Lines(f.dgv_tbl_stokhareket))
+        Assert.Equal(60D, CDec(f.txt_mny_toplamtutar.Text))
+        Assert.Equal(70.8D, CDec(f.txt_mny_geneltoplam.Text))
+        ClickCell(f.dgv_tbl_stokhareket, "stokadi", "stok_id", s1)
+        Assert.Equal("2", f.txt_int_miktar.Text)
+        f.txt_int_miktar.Text = "3"
+        f.btnstokekle.PerformClick()
+        Assert.Equal(70D, CDec(f.txt_mny_toplamtutar.Text))
+        ClickCell(f.dgv_tbl_stokhareket, "stokadi", "stok_id", s2)
+        f.btnstokcikar.PerformClick()
+        Assert.Equal(1, Lines(f.dgv_tbl_stokhareket))
+        Assert.Equal(30D, CDec(f.txt_mny_toplamtutar.Text))
+
+        Dim id = CInt(f.txt_int_teklifbaslik_id.Text)
+        f.btnfaturaguncelle.PerformClick()
+        Assert.True(Forms.frmlstteklif.Visible)
+        Dim h = Query("select * from tbl_teklifbaslik where teklifbaslik_id=" & id).Rows(0)
+        Assert.Equal(expectedNo, h("teklifno"))
+        Assert.Equal(New Date(2024, 7, 1), CDate(h("tekliftarihi")))
+        Assert.Equal(New Date(2024, 7, 20), CDate(h("teslimtarihi")))
+        Assert.Equal(cari, CInt(h("cari_id")))
+        Assert.Equal(2, CInt(h("depocikis_id")))
+        Assert.Equal(2, CInt(h("teklifislemturu_id")))
+        Assert.Equal(30D, CDec(h("toplamtutar")))
+    End Sub
+
+    ''' <summary>A saved given (2) or received (3) quote with one line, entered through its form; returns its id.</summary>
+    Private Shared Function SavedQuote(given As Boolean, cari As Integer, stock As Integer, qty As Integer) As Integer
+        Dim main = Login()
+        If given Then
+            main.VerilenTeklifToolStripMenuItem.PerformClick()
+            Dim g = Forms.frmhrkverilenteklif
+            PickCari(g.btncarikartac, cari)
+            g.ddl_int_depocikis_id.SelectedValue = 2
+            PickStock(g.btnmalzemekartiac, stock)
+            g.txt_int_miktar.Text = qty.ToString()
+            g.btnstokekle.PerformClick()
+            SavedQuote = CInt(g.txt_int_teklifbaslik_id.Text)
+            g.btnfaturaguncelle.PerformClick()
+        Else
+            main.AlınanTeklifToolStripMenuItem.PerformClick()
+            Dim r = Forms.frmhrkteklifalinan
+            PickCari(r.btncarikartac, cari)
+            r.ddl_int_depogiris_id.SelectedValue = 2
+            PickStock(r.btnmalzemekartiac, stock)
+            r.txt_int_miktar.Text = qty.ToString()
+            r.btnstokekle.PerformClick()
+            SavedQuote = CInt(r.txt_int_teklifbaslik_id.Text)
+            r.btnfaturaguncelle.PerformClick()
+        End If
+        CloseAll()
+    End Function
+
+    Private Shared Sub OpenQuote(id As Integer)
+        Login().TeklifListesiToolStripMenuItem.PerformClick()
+        ClickCell(Forms.frmlstteklif.dgv_tbl_faturaliste, "teklifno", "teklifbaslik_id", id, True)
+    End Sub
+
+    <Fact>
+    Public Sub AGivenQuoteBecomesAReceivedOrderWithItsLines()
+        Dim cari = NewCari("GQS-CARI")
+        Dim stock = NewStock("GQS-S", "8600001", 5, 10)
+        Dim id = SavedQuote(True, cari, stock, 4)
+        OpenQuote(id)
+        Dim f = Forms.frmhrkverilenteklif
+        Assert.Equal(1, Lines(f.dgv_tbl_stokhareket))
+        f.btnfaturalandir.PerformClick()
+        Assert.Equal("", f.lbluyari.Text)
+        Dim d = Query("select * from tbl_siparisdetay where teklifbaslik_id=" & id)
+        Assert.Equal(1, d.Rows.Count)
+        Assert.Equal(stock, CInt(d.Rows(0)("stok_id")))
+        Assert.Equal(4, CInt(d.Rows(0)("miktar")))
+        Dim order = Query("select * from tbl_siparisbaslik where siparisbaslik_id=" & CInt(d.Rows(0)("siparisbaslik_id"))).Rows(0)
+        Assert.Equal(2, CInt(order("siparisislemturu_id")))
+        Assert.Equal(cari, CInt(order("cari_id")))
+        Assert.Equal("Tek.", order("durumu"))
+        Assert.Equal("Sip.", Scalar("select durumu from tbl_teklifbaslik where teklifbaslik_id=" & id))
+        Dim o = Forms.frmhrksiparisalinan
+        Assert.True(o.Visible)
+        Assert.Equal(order("siparisbaslik_id").ToString(), o.txt_int_siparis_id.Text)
+        Assert.Equal(cari.ToString(), o.txt_int_cari_id.Text)
+        Assert.Equal(1, Lines(o.dgv_tbl_stokhareket))
+    End Sub
+
+    <Fact>
+    Public Sub AReceivedQuoteIsWrittenAndBecomesAGivenOrder()
+        Dim cari = NewCari("RQ-CARI")
+        Dim s1 = NewStock("RQ-S1", "8700001", 5, 10)
+        Dim s2 = NewStock("RQ-S2", "8700002", 20, 40)
+        Dim expectedNo = CStr(CInt(Scalar("select isnull(max(convert(int,teklifno)),0) from tbl_teklifbaslik where teklifislemturu_id=3")) + 1)
+        Login().AlınanTeklifToolStripMenuItem.PerformClick()
+        Dim f = Forms.frmhrkteklifalinan
+        Assert.Equal(expectedNo, f.txt_nva_faturano.Text)
+        PickDate(f.btnfaturatarihsec, New Date(2024, 8, 2))
+        PickDate(f.btnfiilisevktarih, New Date(2024, 8, 30))
+        Assert.Equal("02.08.2024", f.msk_dat_faturatarihi.Text)
+        Assert.Equal("30.08.2024", f.msk_dat_teslimtarihi.Text)
+        PickCari(f.btncarikartac, cari)
+        f.ddl_int_depogiris_id.SelectedValue = 2
+        ' A received quote is priced at the purchase price.
+        PickStock(f.btnmalzemekartiac, s1)
+        Assert.Equal(5D, CDec(f.txt_mny_birimfiyat.Text))
+        f.txt_int_miktar.Text = "2"
+        f.btnstokekle.PerformClick()
+        f.btnyenistok.PerformClick()
+        f.txt_nva_barkod.Text = "8700002"
+        f.txt_int_miktar.Text = "1"
+        f.btnstokekle.PerformClick()
+        Assert.Equal("", f.lbluyari.Text)
+        Assert.Equal(30D, CDec(f.txt_mny_toplamtutar.Text))
+        ClickCell(f.dgv_tbl_stokhareket, "stokadi", "stok_id", s2)
+        f.btnstokcikar.PerformClick()
+        Assert.Equal(1, Lines(f.dgv_tbl_stokhareket))
+        Assert.Equal(10D, CDec(f.txt_mny_toplamtutar.Text))
+        Dim id = CInt(f.txt_int_teklifbaslik_id.Text)
+        f.btnfaturaguncelle.PerformClick()
+        Dim h = Query("select * from tbl_teklifbaslik where teklifbaslik_id=" & id).Rows(0)
+        Assert.Equal(expectedNo, h("teklifno"))
+        Assert.Equal(New Date(2024, 8, 30), CDate(h("teslimtarihi")))
+        Assert.Equal(3, CInt(h("teklifislemturu_id")))
+        Assert.Equal(10D, CDec(h("toplamtutar")))
+        CloseAll()
+
+        ' Siparişlendir from the list: the quote's line goes into a new given order.
+        OpenQuote(id)
+        f = Forms.frmhrkteklifalinan
+        f.btnfaturalandir.PerformClick()
+        Assert.Equal("", f.lbluyari.Text)
+        Dim d = Query("select * from tbl_siparisdetay where teklifbaslik_id=" & id)
+        Assert.Equal(1, d.Rows.Count)
+        Assert.Equal(s1, CInt(d.Rows(0)("stok_id")))
+        Dim order = Query("select * from tbl_siparisbaslik where siparisbaslik_id=" & CInt(d.Rows(0)("siparisbaslik_id"))).Rows(0)
+        Assert.Equal(3, CInt(order("siparisislemturu_id")))
+        Assert.Equal(cari, CInt(order("cari_id")))
+        Assert.Equal("Sip.", Scalar("select durumu from tbl_teklifbaslik where teklifbaslik_id=" & id))
+        Dim o = Forms.frmhrksiparisverilen
+        Assert.True(o.Visible)
+        Assert.Equal(order("siparisbaslik_id").ToString(), o.txt_int_siparis_id.Text)
+    End Sub
 End Class
