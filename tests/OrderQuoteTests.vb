@@ -455,4 +455,110 @@ Public Class OrderQuoteTests
         Assert.True(o.Visible)
         Assert.Equal(order("siparisbaslik_id").ToString(), o.txt_int_siparis_id.Text)
     End Sub
+
+    Private Shared Function Ids(g As DataGridView, key As String) As List(Of Integer)
+        Return g.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).Select(Function(r) CInt(r.Cells(key).Value)).ToList()
+    End Function
+
+    Private Shared Sub ListDate(button As Button, d As Date)
+        Modal(Sub() button.PerformClick(), Sub(w) CType(w, cylevia.frmtarihsaat).dtp_dat_tarih.Value = d)
+    End Sub
+
+    <Fact>
+    Public Sub TheOrderListFiltersByCustomerItemNumberTypeDepotAndDates()
+        Dim a = SavedOrder(False, NewCari("OLA-CARI"), NewStock("OLA-S", "8800001", 5, 10), 1)
+        Dim b = SavedOrder(True, NewCari("OLB-CARI"), NewStock("OLB-S", "8800002", 5, 10), 1)
+        Login().SiparişListesiToolStripMenuItem.PerformClick()
+        Dim l = Forms.frmlstsiparisliste
+        Dim g = l.dgv_tbl_faturaliste
+        Assert.Contains(a, Ids(g, "siparisbaslik_id"))
+        Assert.Contains(b, Ids(g, "siparisbaslik_id"))
+        l.txt_nva_firmaadi.Text = "OLA-CARI"
+        Assert.Equal({a}, Ids(g, "siparisbaslik_id"))
+        l.txt_nva_firmaadi.Text = "OLB"
+        Assert.Equal({b}, Ids(g, "siparisbaslik_id"))
+        l.txt_nva_malzemeadi.Text = "OLA-S"
+        Assert.Equal({a}, Ids(g, "siparisbaslik_id"))
+        l.txt_nva_siparisno.Text = CStr(Scalar("select siparisno from tbl_siparisbaslik where siparisbaslik_id=" & b))
+        Assert.Contains(b, Ids(g, "siparisbaslik_id"))
+        Assert.DoesNotContain(a, Ids(g, "siparisbaslik_id"))
+        l.ddl_int_siparisislemturu_id.SelectedValue = 3
+        Assert.Contains(b, Ids(g, "siparisbaslik_id"))
+        Assert.DoesNotContain(a, Ids(g, "siparisbaslik_id"))
+        l.ddl_int_depo_id.SelectedValue = 2
+        Assert.Contains(a, Ids(g, "siparisbaslik_id"))
+        Assert.Contains(b, Ids(g, "siparisbaslik_id"))
+        ' One day alone, then a range up to an end date.
+        ListDate(l.btnfaturatarihsec, New Date(2000, 1, 1))
+        Assert.Equal("01.01.2000", l.msk_dat_faturatarihi.Text)
+        Assert.Empty(Ids(g, "siparisbaslik_id"))
+        ListDate(l.btnsontarihsec, Today)
+        Assert.Contains(a, Ids(g, "siparisbaslik_id"))
+        Assert.Contains(b, Ids(g, "siparisbaslik_id"))
+        ListDate(l.btnsontarihsec, New Date(2000, 1, 2))
+        Assert.Empty(Ids(g, "siparisbaslik_id"))
+        ' Temizle empties the boxes. (Under Mono the combos then show their "Seçiniz" row, whose text
+        ' the depot filter matches, so the grid is not checked here.)
+        l.btntemizle.PerformClick()
+        Assert.Equal("", l.txt_nva_firmaadi.Text & l.txt_nva_malzemeadi.Text & l.txt_nva_siparisno.Text)
+        Assert.Equal("  .  .", l.msk_dat_faturatarihi.Text)
+        Assert.Equal("  .  .", l.msk_dat_faturatarihi1.Text)
+    End Sub
+
+    <Fact>
+    Public Sub TheOrderListOpensNewAndExistingOrders()
+        Dim cari = NewCari("OLN-CARI")
+        Dim a = SavedOrder(False, cari, NewStock("OLN-S", "8800003", 5, 10), 1)
+        Dim main = Login()
+        main.SiparişListesiToolStripMenuItem.PerformClick()
+        Forms.frmlstsiparisliste.btnalisfaturasi.PerformClick()
+        Assert.True(Forms.frmhrksiparisverilen.Visible)
+        Assert.Equal(3, Forms.frmhrksiparisverilen.ddl_int_faturaislemturu_id.SelectedValue)
+        Assert.Equal(CStr(CInt(Scalar("select isnull(max(convert(int,siparisno)),0) from tbl_siparisbaslik where siparisislemturu_id=3")) + 1), Forms.frmhrksiparisverilen.txt_nva_faturano.Text)
+        CloseAll()
+        Login().SiparişListesiToolStripMenuItem.PerformClick()
+        Forms.frmlstsiparisliste.btnsatisfaturasi.PerformClick()
+        Assert.True(Forms.frmhrksiparisalinan.Visible)
+        Assert.Equal(2, Forms.frmhrksiparisalinan.ddl_int_faturaislemturu_id.SelectedValue)
+        Assert.Equal(CStr(CInt(Scalar("select isnull(max(convert(int,siparisno)),0) from tbl_siparisbaslik where siparisislemturu_id=2")) + 1), Forms.frmhrksiparisalinan.txt_nva_faturano.Text)
+        CloseAll()
+        ' Değiştir opens the selected order with its lines.
+        Login().SiparişListesiToolStripMenuItem.PerformClick()
+        Dim g = Forms.frmlstsiparisliste.dgv_tbl_faturaliste
+        g.CurrentCell = g.Rows(Ids(g, "siparisbaslik_id").IndexOf(a)).Cells("siparisno")
+        Forms.frmlstsiparisliste.btnduzelt.PerformClick()
+        Dim f = Forms.frmhrksiparisalinan
+        Assert.True(f.Visible)
+        Assert.Equal(a.ToString(), f.txt_int_siparis_id.Text)
+        Assert.Equal("OLN-CARI Ltd", f.txt_nva_cariadi.Text)
+        Assert.Equal(1, Lines(f.dgv_tbl_stokhareket))
+    End Sub
+
+    <Fact>
+    Public Sub TheOrderListDeletesOnlyAnOrderWithoutLines()
+        Dim cari = NewCari("OLD-CARI")
+        Dim stock = NewStock("OLD-S", "8800004", 5, 10)
+        Dim full = SavedOrder(False, cari, stock, 1)
+        ' An order whose only line was taken out again.
+        Login().AlınanSiparişToolStripMenuItem.PerformClick()
+        Dim f = Forms.frmhrksiparisalinan
+        PickCari(f.btncarikartac, cari)
+        f.ddl_int_depocikis_id.SelectedValue = 2
+        PickStock(f.btnmalzemekartiac, stock)
+        f.btnstokekle.PerformClick()
+        ClickCell(f.dgv_tbl_stokhareket, "stokadi", "stok_id", stock)
+        f.btnstokcikar.PerformClick()
+        Dim empty = CInt(f.txt_int_siparis_id.Text)
+        f.btnfaturaguncelle.PerformClick()
+        Dim l = Forms.frmlstsiparisliste
+        Dim g = l.dgv_tbl_faturaliste
+        g.CurrentCell = g.Rows(Ids(g, "siparisbaslik_id").IndexOf(full)).Cells("siparisno")
+        l.btnsil.PerformClick()
+        Assert.Equal("Fiş satırında İşlem Görmüş", l.lbluyari.Text)
+        Assert.Equal(1, CInt(Scalar("select count(*) from tbl_siparisbaslik where siparisbaslik_id=" & full)))
+        g.CurrentCell = g.Rows(Ids(g, "siparisbaslik_id").IndexOf(empty)).Cells("siparisno")
+        l.btnsil.PerformClick()
+        Assert.Equal(0, CInt(Scalar("select count(*) from tbl_siparisbaslik where siparisbaslik_id=" & empty)))
+        Assert.DoesNotContain(empty, Ids(g, "siparisbaslik_id"))
+    End Sub
 End Class
