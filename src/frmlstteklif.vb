@@ -192,7 +192,7 @@ Public Class frmlstteklif
                     If teklifislemturu_id = 2 Then
                         frmhrkverilenteklif.txt_int_teklifbaslik_id.Text = teklifbaslik_id
                         frmhrkverilenteklif.txt_int_siparis_id.Text = dr1("siparisbaslik_id").ToString
-                        frmhrkverilenteklif.txt_nva_faturano.Text = dr.Item("siparisno")
+                        frmhrkverilenteklif.txt_nva_faturano.Text = dr.Item("teklifno")
                         If dr("durumu") = "Sip." Then
                             frmhrkverilenteklif.btnstokekle.Enabled = False
                         End If

@@ -561,4 +561,104 @@ Public Class OrderQuoteTests
         Assert.Equal(0, CInt(Scalar("select count(*) from tbl_siparisbaslik where siparisbaslik_id=" & empty)))
         Assert.DoesNotContain(empty, Ids(g, "siparisbaslik_id"))
     End Sub
+
+    <Fact>
+    Public Sub TheQuoteListFiltersByCustomerItemNumberTypeDepotAndDates()
+        Dim a = SavedQuote(True, NewCari("QLA-CARI"), NewStock("QLA-S", "8900001", 5, 10), 1)
+        Dim b = SavedQuote(False, NewCari("QLB-CARI"), NewStock("QLB-S", "8900002", 5, 10), 1)
+        Login().TeklifListesiToolStripMenuItem.PerformClick()
+        Dim l = Forms.frmlstteklif
+        Dim g = l.dgv_tbl_faturaliste
+        Assert.Contains(a, Ids(g, "teklifbaslik_id"))
+        Assert.Contains(b, Ids(g, "teklifbaslik_id"))
+        l.txt_nva_firmaadi.Text = "QLA-CARI"
+        Assert.Equal({a}, Ids(g, "teklifbaslik_id"))
+        l.txt_nva_firmaadi.Text = "QLB"
+        Assert.Equal({b}, Ids(g, "teklifbaslik_id"))
+        l.txt_nva_malzemeadi.Text = "QLA-S"
+        Assert.Equal({a}, Ids(g, "teklifbaslik_id"))
+        l.txt_nva_siparisno.Text = CStr(Scalar("select teklifno from tbl_teklifbaslik where teklifbaslik_id=" & b))
+        Assert.Contains(b, Ids(g, "teklifbaslik_id"))
+        Assert.DoesNotContain(a, Ids(g, "teklifbaslik_id"))
+        l.ddl_int_siparisislemturu_id.SelectedValue = 2
+        Assert.Contains(a, Ids(g, "teklifbaslik_id"))
+        Assert.DoesNotContain(b, Ids(g, "teklifbaslik_id"))
+        l.ddl_int_depo_id.SelectedValue = 2
+        Assert.Contains(a, Ids(g, "teklifbaslik_id"))
+        Assert.Contains(b, Ids(g, "teklifbaslik_id"))
+        ListDate(l.btnfaturatarihsec, New Date(2000, 1, 1))
+        Assert.Equal("01.01.2000", l.msk_dat_faturatarihi.Text)
+        Assert.Empty(Ids(g, "teklifbaslik_id"))
+        ListDate(l.btnsontarihsec, Today)
+        Assert.Contains(a, Ids(g, "teklifbaslik_id"))
+        Assert.Contains(b, Ids(g, "teklifbaslik_id"))
+        l.btntemizle.PerformClick()
+        Assert.Equal("", l.txt_nva_firmaadi.Text & l.txt_nva_malzemeadi.Text & l.txt_nva_siparisno.Text)
+        Assert.Equal("  .  .", l.msk_dat_faturatarihi1.Text)
+    End Sub
+
+    <Fact>
+    Public Sub TheQuoteListOpensNewAndExistingQuotes()
+        Dim a = SavedQuote(False, NewCari("QLN-CARI"), NewStock("QLN-S", "8900003", 5, 10), 1)
+        Login().TeklifListesiToolStripMenuItem.PerformClick()
+        Forms.frmlstteklif.btnverilenteklif.PerformClick()
+        Assert.True(Forms.frmhrkverilenteklif.Visible)
+        Assert.Equal(2, Forms.frmhrkverilenteklif.ddl_int_faturaislemturu_id.SelectedValue)
+        Assert.Equal(CStr(CInt(Scalar("select isnull(max(convert(int,teklifno)),0) from tbl_teklifbaslik where teklifislemturu_id=2")) + 1), Forms.frmhrkverilenteklif.txt_nva_faturano.Text)
+        CloseAll()
+        Login().TeklifListesiToolStripMenuItem.PerformClick()
+        Forms.frmlstteklif.btnalinanteklif.PerformClick()
+        Assert.True(Forms.frmhrkteklifalinan.Visible)
+        Assert.Equal(3, Forms.frmhrkteklifalinan.ddl_int_faturaislemturu_id.SelectedValue)
+        Assert.Equal(CStr(CInt(Scalar("select isnull(max(convert(int,teklifno)),0) from tbl_teklifbaslik where teklifislemturu_id=3")) + 1), Forms.frmhrkteklifalinan.txt_nva_faturano.Text)
+        CloseAll()
+        Login().TeklifListesiToolStripMenuItem.PerformClick()
+        Dim g = Forms.frmlstteklif.dgv_tbl_faturaliste
+        g.CurrentCell = g.Rows(Ids(g, "teklifbaslik_id").IndexOf(a)).Cells("teklifno")
+        Forms.frmlstteklif.btnduzelt.PerformClick()
+        Dim f = Forms.frmhrkteklifalinan
+        Assert.True(f.Visible)
+        Assert.Equal(a.ToString(), f.txt_int_teklifbaslik_id.Text)
+        Assert.Equal("QLN-CARI Ltd", f.txt_nva_cariadi.Text)
+        Assert.Equal(1, Lines(f.dgv_tbl_stokhareket))
+    End Sub
+
+    <Fact>
+    Public Sub AGivenQuoteWithOrderLinesNotYetInAnOrderOpensFromTheList()
+        Dim stock = NewStock("QLO-S", "8900004", 5, 10)
+        Dim a = SavedQuote(True, NewCari("QLO-CARI"), stock, 1)
+        Dim v As New cylevia.veritabani()
+        v.islem("insert into tbl_siparisdetay(teklifbaslik_id,stok_id,depocikis_id,miktar) values(" & a & "," & stock & ",2,1)")
+        OpenQuote(a)
+        Assert.Equal("", Forms.frmlstteklif.lbluyari.Text)
+        Dim f = Forms.frmhrkverilenteklif
+        Assert.True(f.Visible)
+        Assert.Equal(CStr(Scalar("select teklifno from tbl_teklifbaslik where teklifbaslik_id=" & a)), f.txt_nva_faturano.Text)
+    End Sub
+
+    <Fact>
+    Public Sub TheQuoteListDeletesOnlyAQuoteWithoutLines()
+        Dim cari = NewCari("QLD-CARI")
+        Dim stock = NewStock("QLD-S", "8900005", 5, 10)
+        Dim full = SavedQuote(True, cari, stock, 1)
+        Login().VerilenTeklifToolStripMenuItem.PerformClick()
+        Dim f = Forms.frmhrkverilenteklif
+        PickCari(f.btncarikartac, cari)
+        f.ddl_int_depocikis_id.SelectedValue = 2
+        PickStock(f.btnmalzemekartiac, stock)
+        f.btnstokekle.PerformClick()
+        ClickCell(f.dgv_tbl_stokhareket, "stokadi", "stok_id", stock)
+        f.btnstokcikar.PerformClick()
+        Dim empty = CInt(f.txt_int_teklifbaslik_id.Text)
+        f.btnfaturaguncelle.PerformClick()
+        Dim l = Forms.frmlstteklif
+        Dim g = l.dgv_tbl_faturaliste
+        g.CurrentCell = g.Rows(Ids(g, "teklifbaslik_id").IndexOf(full)).Cells("teklifno")
+        l.btnsil.PerformClick()
+        Assert.Equal("Fiş satırında İşlem Görmüş", l.lbluyari.Text)
+        Assert.Equal(1, CInt(Scalar("select count(*) from tbl_teklifbaslik where teklifbaslik_id=" & full)))
+        g.CurrentCell = g.Rows(Ids(g, "teklifbaslik_id").IndexOf(empty)).Cells("teklifno")
+        l.btnsil.PerformClick()
+        Assert.Equal(0, CInt(Scalar("select count(*) from tbl_teklifbaslik where teklifbaslik_id=" & empty)))
+    End Sub
 End Class
