@@ -76,6 +76,7 @@ Partial Public Class frmhrksiparisverilen
     End Sub
     Sub temizle()
         txt_int_fatura_id.Text = -1
+        txt_int_siparis_id.Text = -1
         txt_int_stokhareket_id.Text = -1
         ' Runs the max-number query again, so each cleared form gets a fresh number.
         txt_nva_faturano.Text = faturanoolustur()

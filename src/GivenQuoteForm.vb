@@ -129,6 +129,7 @@ Public Class frmhrkverilenteklif
     End Sub
     Sub temizle()
         txt_int_teklifdetay_id.Text = -1
+        txt_int_teklifbaslik_id.Text = -1
         ' Opening a new quote takes the next number from faturanoolustur.
         txt_nva_faturano.Text = faturanoolustur()
         msk_dat_faturatarihi.Text = Now.ToShortDateString

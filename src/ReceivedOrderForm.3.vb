@@ -75,6 +75,7 @@ Partial Public Class frmhrksiparisalinan
     ''' </summary>
     Public Sub temizle()
         txt_int_fatura_id.Text = -1
+        txt_int_siparis_id.Text = -1
         txt_int_stokhareket_id.Text = -1
         txt_nva_faturano.Text = faturanoolustur()
         msk_dat_faturatarihi.Text = Now.ToShortDateString

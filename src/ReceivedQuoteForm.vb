@@ -84,6 +84,7 @@ Public Class frmhrkteklifalinan
     End Sub
     Sub temizle()
         txt_int_teklifdetay_id.Text = -1
+        txt_int_teklifbaslik_id.Text = -1
         ' A fresh number is generated for every cleared quote.
         txt_nva_faturano.Text = faturanoolustur()
         msk_dat_faturatarihi.Text = Now.ToShortDateString

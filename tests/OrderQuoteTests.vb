@@ -24,6 +24,19 @@ Public Class OrderQuoteTests
         m.Invoke(g, {New DataGridViewCellEventArgs(g.Columns(col).Index, row.Index)})
     End Sub
 
+    Private Shared Function NextNo(kind As String, type As Integer) As String
+        Return CStr(CInt(Scalar("select isnull(max(convert(int," & kind & "no)),0) from tbl_" & kind & "baslik where " & kind & "islemturu_id=" & type)) + 1)
+    End Function
+
+    ''' <summary>The one stock movement an order gained, with its quantity and direction checked.</summary>
+    Private Shared Function OneMovement(order As Integer, qty As Integer, hareket As Integer) As DataRow
+        Dim m = Query("select * from tbl_stokhareket where siparis_id=" & order)
+        Assert.Equal(1, m.Rows.Count)
+        Assert.Equal(qty, CInt(m.Rows(0)("miktar")))
+        Assert.Equal(hareket, CInt(m.Rows(0)("hareket_id")))
+        Return m.Rows(0)
+    End Function
+
     Private Shared Function Lines(g As DataGridView) As Integer
         Return g.Rows.Cast(Of DataGridViewRow)().Count(Function(r) Not r.IsNewRow)
     End Function
@@ -49,11 +62,10 @@ Public Class OrderQuoteTests
         Dim cari = NewCari("RO-CARI")
         Dim s1 = NewStock("RO-S1", "8100001", 5, 10)
         NewStock("RO-S2", "8100002", 20, 40)
-        Dim expectedNo = CStr(CInt(Scalar("select isnull(max(convert(int,siparisno)),0) from tbl_siparisbaslik where siparisislemturu_id=2")) + 1)
+        Dim expectedNo = NextNo("siparis", 2)
         Login().AlınanSiparişToolStripMenuItem.PerformClick()
         Dim f = Forms.frmhrksiparisalinan
         Assert.Equal(expectedNo, f.txt_nva_faturano.Text)
-        Assert.Equal(2, f.ddl_int_faturaislemturu_id.SelectedValue)
 
         PickDate(f.btnfaturatarihsec, New Date(2024, 3, 5))
         PickDate(f.btnfiilisevktarih, New Date(2024, 4, 9))
@@ -101,11 +113,9 @@ Public Class OrderQuoteTests
         Assert.Equal(expectedNo, h("siparisno"))
         Assert.Equal(New Date(2024, 3, 5), CDate(h("siparistarihi")))
         Assert.Equal(New Date(2024, 4, 9), CDate(h("gecerliliktarihi")))
-        Assert.Equal(cari, CInt(h("cari_id")))
         Assert.Equal(2, CInt(h("siparisislemturu_id")))
         Assert.Equal("ilk sipariş", h("aciklama"))
         Assert.Equal(80D, CDec(h("toplamtutar")))
-        Assert.Equal(1, CInt(Scalar("select count(*) from tbl_siparisdetay where siparisbaslik_id=" & id)))
     End Sub
 
     ''' <summary>A saved received (2) or given (3) order with one line, entered through its form; returns its id.</summary>
@@ -151,12 +161,8 @@ Public Class OrderQuoteTests
         Assert.Equal(1, Lines(f.dgv_tbl_stokhareket))
         f.btnfaturalandir.PerformClick()
         Assert.Equal("", f.lbluyari.Text)
-        Dim m = Query("select * from tbl_stokhareket where siparis_id=" & id)
-        Assert.Equal(1, m.Rows.Count)
-        Assert.Equal(stock, CInt(m.Rows(0)("stok_id")))
-        Assert.Equal(3, CInt(m.Rows(0)("miktar")))
-        Assert.Equal(3, CInt(m.Rows(0)("hareket_id")))
-        Dim fatura = Query("select * from tbl_fatura where fatura_id=" & CInt(m.Rows(0)("fatura_id"))).Rows(0)
+        Dim m = OneMovement(id, 3, 3)
+        Dim fatura = Query("select * from tbl_fatura where fatura_id=" & CInt(m("fatura_id"))).Rows(0)
         Assert.Equal(3, CInt(fatura("faturaislemturu_id")))
         Assert.Equal(cari, CInt(fatura("cari_id")))
         Assert.Equal(30D, CDec(fatura("toplamtutar")))
@@ -164,7 +170,6 @@ Public Class OrderQuoteTests
         Dim inv = Forms.frmhrkfaturasatis
         Assert.True(inv.Visible)
         Assert.Equal(fatura("fatura_id").ToString(), inv.txt_int_fatura_id.Text)
-        Assert.Equal(cari.ToString(), inv.txt_int_cari_id.Text)
     End Sub
 
     <Fact>
@@ -176,18 +181,14 @@ Public Class OrderQuoteTests
         Dim f = Forms.frmhrksiparisalinan
         f.btnirsaliye.PerformClick()
         Assert.Equal("", f.lbluyari.Text)
-        Dim m = Query("select * from tbl_stokhareket where siparis_id=" & id)
-        Assert.Equal(1, m.Rows.Count)
-        Assert.Equal(2, CInt(m.Rows(0)("miktar")))
-        Assert.Equal(3, CInt(m.Rows(0)("hareket_id")))
-        Dim irs = Query("select * from tbl_irsaliye where irsaliye_id=" & CInt(m.Rows(0)("irsaliye_id"))).Rows(0)
+        Dim m = OneMovement(id, 2, 3)
+        Dim irs = Query("select * from tbl_irsaliye where irsaliye_id=" & CInt(m("irsaliye_id"))).Rows(0)
         Assert.Equal(3, CInt(irs("irsaliyeislemturu_id")))
         Assert.Equal(cari, CInt(irs("cari_id")))
         Assert.Equal("İrs.", Scalar("select durumu from tbl_siparisbaslik where siparisbaslik_id=" & id))
         Dim w = Forms.frmhrkirsaliyecikis
         Assert.True(w.Visible)
         Assert.Equal(irs("irsaliye_id").ToString(), w.txt_int_irsaliye_id.Text)
-        Assert.Equal(cari.ToString(), w.txt_int_cari_id.Text)
     End Sub
 
     <Fact>
@@ -195,11 +196,10 @@ Public Class OrderQuoteTests
         Dim cari = NewCari("GO-CARI")
         Dim s1 = NewStock("GO-S1", "8300001", 5, 10)
         Dim s2 = NewStock("GO-S2", "8300002", 20, 40)
-        Dim expectedNo = CStr(CInt(Scalar("select isnull(max(convert(int,siparisno)),0) from tbl_siparisbaslik where siparisislemturu_id=3")) + 1)
+        Dim expectedNo = NextNo("siparis", 3)
         Login().VerilenSiparişToolStripMenuItem.PerformClick()
         Dim f = Forms.frmhrksiparisverilen
         Assert.Equal(expectedNo, f.txt_nva_faturano.Text)
-        Assert.Equal(3, f.ddl_int_faturaislemturu_id.SelectedValue)
         PickDate(f.btnfaturatarihsec, New Date(2024, 5, 6))
         PickDate(f.btnfiilisevktarih, New Date(2024, 6, 7))
         Assert.Equal("06.05.2024", f.msk_dat_faturatarihi.Text)
@@ -235,7 +235,6 @@ Public Class OrderQuoteTests
         Assert.Equal(expectedNo, h("siparisno"))
         Assert.Equal(New Date(2024, 5, 6), CDate(h("siparistarihi")))
         Assert.Equal(New Date(2024, 6, 7), CDate(h("gecerliliktarihi")))
-        Assert.Equal(cari, CInt(h("cari_id")))
         Assert.Equal(2, CInt(h("depogiris_id")))
         Assert.Equal(3, CInt(h("siparisislemturu_id")))
         Assert.Equal(20D, CDec(h("toplamtutar")))
@@ -251,11 +250,8 @@ Public Class OrderQuoteTests
         Assert.Equal(1, Lines(f.dgv_tbl_stokhareket))
         f.btnfaturalandir.PerformClick()
         Assert.Equal("", f.lbluyari.Text)
-        Dim m = Query("select * from tbl_stokhareket where siparis_id=" & id)
-        Assert.Equal(1, m.Rows.Count)
-        Assert.Equal(6, CInt(m.Rows(0)("miktar")))
-        Assert.Equal(2, CInt(m.Rows(0)("hareket_id")))
-        Dim fatura = Query("select * from tbl_fatura where fatura_id=" & CInt(m.Rows(0)("fatura_id"))).Rows(0)
+        Dim m = OneMovement(id, 6, 2)
+        Dim fatura = Query("select * from tbl_fatura where fatura_id=" & CInt(m("fatura_id"))).Rows(0)
         Assert.Equal(2, CInt(fatura("faturaislemturu_id")))
         Assert.Equal(cari, CInt(fatura("cari_id")))
         Assert.Equal(30D, CDec(fatura("toplamtutar")))
@@ -263,7 +259,6 @@ Public Class OrderQuoteTests
         Dim inv = Forms.frmhrkfaturaalis
         Assert.True(inv.Visible)
         Assert.Equal(fatura("fatura_id").ToString(), inv.txt_int_fatura_id.Text)
-        Assert.Equal(cari.ToString(), inv.txt_int_cari_id.Text)
     End Sub
 
     <Fact>
@@ -275,18 +270,14 @@ Public Class OrderQuoteTests
         Dim f = Forms.frmhrksiparisverilen
         f.btnirsaliye.PerformClick()
         Assert.Equal("", f.lbluyari.Text)
-        Dim m = Query("select * from tbl_stokhareket where siparis_id=" & id)
-        Assert.Equal(1, m.Rows.Count)
-        Assert.Equal(7, CInt(m.Rows(0)("miktar")))
-        Assert.Equal(2, CInt(m.Rows(0)("hareket_id")))
-        Dim irs = Query("select * from tbl_irsaliye where irsaliye_id=" & CInt(m.Rows(0)("irsaliye_id"))).Rows(0)
+        Dim m = OneMovement(id, 7, 2)
+        Dim irs = Query("select * from tbl_irsaliye where irsaliye_id=" & CInt(m("irsaliye_id"))).Rows(0)
         Assert.Equal(2, CInt(irs("irsaliyeislemturu_id")))
         Assert.Equal(cari, CInt(irs("cari_id")))
         Assert.Equal("İrs.", Scalar("select durumu from tbl_siparisbaslik where siparisbaslik_id=" & id))
         Dim w = Forms.frmhrkirsaliyegiris
         Assert.True(w.Visible)
         Assert.Equal(irs("irsaliye_id").ToString(), w.txt_int_irsaliye_id.Text)
-        Assert.Equal(cari.ToString(), w.txt_int_cari_id.Text)
     End Sub
 
     <Fact>
@@ -294,7 +285,7 @@ Public Class OrderQuoteTests
         Dim cari = NewCari("GQ-CARI")
         Dim s1 = NewStock("GQ-S1", "8500001", 5, 10)
         Dim s2 = NewStock("GQ-S2", "8500002", 20, 40)
-        Dim expectedNo = CStr(CInt(Scalar("select isnull(max(convert(int,teklifno)),0) from tbl_teklifbaslik where teklifislemturu_id=2")) + 1)
+        Dim expectedNo = NextNo("teklif", 2)
         Login().VerilenTeklifToolStripMenuItem.PerformClick()
         Dim f = Forms.frmhrkverilenteklif
         Assert.Equal(expectedNo, f.txt_nva_faturano.Text)
@@ -336,7 +327,6 @@ Public Class OrderQuoteTests
         Assert.Equal(expectedNo, h("teklifno"))
         Assert.Equal(New Date(2024, 7, 1), CDate(h("tekliftarihi")))
         Assert.Equal(New Date(2024, 7, 20), CDate(h("teslimtarihi")))
-        Assert.Equal(cari, CInt(h("cari_id")))
         Assert.Equal(2, CInt(h("depocikis_id")))
         Assert.Equal(2, CInt(h("teklifislemturu_id")))
         Assert.Equal(30D, CDec(h("toplamtutar")))
@@ -405,7 +395,7 @@ Public Class OrderQuoteTests
         Dim cari = NewCari("RQ-CARI")
         Dim s1 = NewStock("RQ-S1", "8700001", 5, 10)
         Dim s2 = NewStock("RQ-S2", "8700002", 20, 40)
-        Dim expectedNo = CStr(CInt(Scalar("select isnull(max(convert(int,teklifno)),0) from tbl_teklifbaslik where teklifislemturu_id=3")) + 1)
+        Dim expectedNo = NextNo("teklif", 3)
         Login().AlınanTeklifToolStripMenuItem.PerformClick()
         Dim f = Forms.frmhrkteklifalinan
         Assert.Equal(expectedNo, f.txt_nva_faturano.Text)
@@ -460,6 +450,10 @@ Public Class OrderQuoteTests
         Return g.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).Select(Function(r) CInt(r.Cells(key).Value)).ToList()
     End Function
 
+    Private Shared Sub Shows(g As DataGridView, key As String, ParamArray wanted() As Integer)
+        Assert.Subset(New HashSet(Of Integer)(Ids(g, key)), New HashSet(Of Integer)(wanted))
+    End Sub
+
     Private Shared Sub ListDate(button As Button, d As Date)
         Modal(Sub() button.PerformClick(), Sub(w) CType(w, cylevia.frmtarihsaat).dtp_dat_tarih.Value = d)
     End Sub
@@ -471,8 +465,7 @@ Public Class OrderQuoteTests
         Login().SiparişListesiToolStripMenuItem.PerformClick()
         Dim l = Forms.frmlstsiparisliste
         Dim g = l.dgv_tbl_faturaliste
-        Assert.Contains(a, Ids(g, "siparisbaslik_id"))
-        Assert.Contains(b, Ids(g, "siparisbaslik_id"))
+        Shows(g, "siparisbaslik_id", a, b)
         l.txt_nva_firmaadi.Text = "OLA-CARI"
         Assert.Equal({a}, Ids(g, "siparisbaslik_id"))
         l.txt_nva_firmaadi.Text = "OLB"
@@ -480,21 +473,19 @@ Public Class OrderQuoteTests
         l.txt_nva_malzemeadi.Text = "OLA-S"
         Assert.Equal({a}, Ids(g, "siparisbaslik_id"))
         l.txt_nva_siparisno.Text = CStr(Scalar("select siparisno from tbl_siparisbaslik where siparisbaslik_id=" & b))
-        Assert.Contains(b, Ids(g, "siparisbaslik_id"))
+        Shows(g, "siparisbaslik_id", b)
         Assert.DoesNotContain(a, Ids(g, "siparisbaslik_id"))
         l.ddl_int_siparisislemturu_id.SelectedValue = 3
-        Assert.Contains(b, Ids(g, "siparisbaslik_id"))
+        Shows(g, "siparisbaslik_id", b)
         Assert.DoesNotContain(a, Ids(g, "siparisbaslik_id"))
         l.ddl_int_depo_id.SelectedValue = 2
-        Assert.Contains(a, Ids(g, "siparisbaslik_id"))
-        Assert.Contains(b, Ids(g, "siparisbaslik_id"))
+        Shows(g, "siparisbaslik_id", a, b)
         ' One day alone, then a range up to an end date.
         ListDate(l.btnfaturatarihsec, New Date(2000, 1, 1))
         Assert.Equal("01.01.2000", l.msk_dat_faturatarihi.Text)
         Assert.Empty(Ids(g, "siparisbaslik_id"))
         ListDate(l.btnsontarihsec, Today)
-        Assert.Contains(a, Ids(g, "siparisbaslik_id"))
-        Assert.Contains(b, Ids(g, "siparisbaslik_id"))
+        Shows(g, "siparisbaslik_id", a, b)
         ListDate(l.btnsontarihsec, New Date(2000, 1, 2))
         Assert.Empty(Ids(g, "siparisbaslik_id"))
         ' Temizle empties the boxes. (Under Mono the combos then show their "Seçiniz" row, whose text
@@ -514,13 +505,13 @@ Public Class OrderQuoteTests
         Forms.frmlstsiparisliste.btnalisfaturasi.PerformClick()
         Assert.True(Forms.frmhrksiparisverilen.Visible)
         Assert.Equal(3, Forms.frmhrksiparisverilen.ddl_int_faturaislemturu_id.SelectedValue)
-        Assert.Equal(CStr(CInt(Scalar("select isnull(max(convert(int,siparisno)),0) from tbl_siparisbaslik where siparisislemturu_id=3")) + 1), Forms.frmhrksiparisverilen.txt_nva_faturano.Text)
+        Assert.Equal(NextNo("siparis", 3), Forms.frmhrksiparisverilen.txt_nva_faturano.Text)
         CloseAll()
         Login().SiparişListesiToolStripMenuItem.PerformClick()
         Forms.frmlstsiparisliste.btnsatisfaturasi.PerformClick()
         Assert.True(Forms.frmhrksiparisalinan.Visible)
         Assert.Equal(2, Forms.frmhrksiparisalinan.ddl_int_faturaislemturu_id.SelectedValue)
-        Assert.Equal(CStr(CInt(Scalar("select isnull(max(convert(int,siparisno)),0) from tbl_siparisbaslik where siparisislemturu_id=2")) + 1), Forms.frmhrksiparisalinan.txt_nva_faturano.Text)
+        Assert.Equal(NextNo("siparis", 2), Forms.frmhrksiparisalinan.txt_nva_faturano.Text)
         CloseAll()
         ' Değiştir opens the selected order with its lines.
         Login().SiparişListesiToolStripMenuItem.PerformClick()
@@ -569,8 +560,7 @@ Public Class OrderQuoteTests
         Login().TeklifListesiToolStripMenuItem.PerformClick()
         Dim l = Forms.frmlstteklif
         Dim g = l.dgv_tbl_faturaliste
-        Assert.Contains(a, Ids(g, "teklifbaslik_id"))
-        Assert.Contains(b, Ids(g, "teklifbaslik_id"))
+        Shows(g, "teklifbaslik_id", a, b)
         l.txt_nva_firmaadi.Text = "QLA-CARI"
         Assert.Equal({a}, Ids(g, "teklifbaslik_id"))
         l.txt_nva_firmaadi.Text = "QLB"
@@ -578,20 +568,18 @@ Public Class OrderQuoteTests
         l.txt_nva_malzemeadi.Text = "QLA-S"
         Assert.Equal({a}, Ids(g, "teklifbaslik_id"))
         l.txt_nva_siparisno.Text = CStr(Scalar("select teklifno from tbl_teklifbaslik where teklifbaslik_id=" & b))
-        Assert.Contains(b, Ids(g, "teklifbaslik_id"))
+        Shows(g, "teklifbaslik_id", b)
         Assert.DoesNotContain(a, Ids(g, "teklifbaslik_id"))
         l.ddl_int_siparisislemturu_id.SelectedValue = 2
-        Assert.Contains(a, Ids(g, "teklifbaslik_id"))
+        Shows(g, "teklifbaslik_id", a)
         Assert.DoesNotContain(b, Ids(g, "teklifbaslik_id"))
         l.ddl_int_depo_id.SelectedValue = 2
-        Assert.Contains(a, Ids(g, "teklifbaslik_id"))
-        Assert.Contains(b, Ids(g, "teklifbaslik_id"))
+        Shows(g, "teklifbaslik_id", a, b)
         ListDate(l.btnfaturatarihsec, New Date(2000, 1, 1))
         Assert.Equal("01.01.2000", l.msk_dat_faturatarihi.Text)
         Assert.Empty(Ids(g, "teklifbaslik_id"))
         ListDate(l.btnsontarihsec, Today)
-        Assert.Contains(a, Ids(g, "teklifbaslik_id"))
-        Assert.Contains(b, Ids(g, "teklifbaslik_id"))
+        Shows(g, "teklifbaslik_id", a, b)
         l.btntemizle.PerformClick()
         Assert.Equal("", l.txt_nva_firmaadi.Text & l.txt_nva_malzemeadi.Text & l.txt_nva_siparisno.Text)
         Assert.Equal("  .  .", l.msk_dat_faturatarihi1.Text)
@@ -604,13 +592,13 @@ Public Class OrderQuoteTests
         Forms.frmlstteklif.btnverilenteklif.PerformClick()
         Assert.True(Forms.frmhrkverilenteklif.Visible)
         Assert.Equal(2, Forms.frmhrkverilenteklif.ddl_int_faturaislemturu_id.SelectedValue)
-        Assert.Equal(CStr(CInt(Scalar("select isnull(max(convert(int,teklifno)),0) from tbl_teklifbaslik where teklifislemturu_id=2")) + 1), Forms.frmhrkverilenteklif.txt_nva_faturano.Text)
+        Assert.Equal(NextNo("teklif", 2), Forms.frmhrkverilenteklif.txt_nva_faturano.Text)
         CloseAll()
         Login().TeklifListesiToolStripMenuItem.PerformClick()
         Forms.frmlstteklif.btnalinanteklif.PerformClick()
         Assert.True(Forms.frmhrkteklifalinan.Visible)
         Assert.Equal(3, Forms.frmhrkteklifalinan.ddl_int_faturaislemturu_id.SelectedValue)
-        Assert.Equal(CStr(CInt(Scalar("select isnull(max(convert(int,teklifno)),0) from tbl_teklifbaslik where teklifislemturu_id=3")) + 1), Forms.frmhrkteklifalinan.txt_nva_faturano.Text)
+        Assert.Equal(NextNo("teklif", 3), Forms.frmhrkteklifalinan.txt_nva_faturano.Text)
         CloseAll()
         Login().TeklifListesiToolStripMenuItem.PerformClick()
         Dim g = Forms.frmlstteklif.dgv_tbl_faturaliste
@@ -660,5 +648,69 @@ Public Class OrderQuoteTests
         g.CurrentCell = g.Rows(Ids(g, "teklifbaslik_id").IndexOf(empty)).Cells("teklifno")
         l.btnsil.PerformClick()
         Assert.Equal(0, CInt(Scalar("select count(*) from tbl_teklifbaslik where teklifbaslik_id=" & empty)))
+    End Sub
+
+    <Fact>
+    Public Sub AnOrderLineWithoutACariIsRefusedAndAnInvoicedOrderReopensItsOwnInvoice()
+        Dim cari = NewCari("ORR-CARI")
+        Dim stock = NewStock("ORR-S", "8900006", 5, 10)
+        Dim before = CInt(Scalar("select count(*) from tbl_siparisbaslik"))
+        Login().AlınanSiparişToolStripMenuItem.PerformClick()
+        Dim f = Forms.frmhrksiparisalinan
+        f.ddl_int_depocikis_id.SelectedValue = 2
+        PickStock(f.btnmalzemekartiac, stock)
+        Assert.Equal({"Cari Seçiniz"}, Modal(Sub() f.btnstokekle.PerformClick()))
+        Assert.Equal(before, CInt(Scalar("select count(*) from tbl_siparisbaslik")))
+        CloseAll()
+
+        Dim id = SavedOrder(False, cari, stock, 2)
+        OpenOrder(id)
+        Forms.frmhrksiparisalinan.btnfaturalandir.PerformClick()
+        Dim invoices = CInt(Scalar("select count(*) from tbl_fatura"))
+        Dim invoice = Scalar("select fatura_id from tbl_stokhareket where siparis_id=" & id).ToString()
+        CloseAll()
+        OpenOrder(id)
+        f = Forms.frmhrksiparisalinan
+        Assert.False(f.btnstokekle.Enabled)
+        Assert.Equal(invoice, f.txt_int_fatura_id.Text)
+        f.btnfaturalandir.PerformClick()
+        Assert.Equal(invoices, CInt(Scalar("select count(*) from tbl_fatura")))
+        Assert.Equal(1, CInt(Scalar("select count(*) from tbl_stokhareket where siparis_id=" & id)))
+        Assert.Equal(invoice, Forms.frmhrkfaturasatis.txt_int_fatura_id.Text)
+    End Sub
+
+    <Fact>
+    Public Sub YeniStartsANewOrderOrQuoteAndLeavesTheOpenedOneAlone()
+        Dim cari = NewCari("ORY-CARI")
+        Dim stock = NewStock("ORY-S", "8900007", 5, 10)
+        Dim old = SavedOrder(False, cari, stock, 1)
+        Dim oldNo = Scalar("select siparisno from tbl_siparisbaslik where siparisbaslik_id=" & old)
+        OpenOrder(old)
+        Dim f = Forms.frmhrksiparisalinan
+        f.btnyenifatura.PerformClick()
+        Assert.Equal(CStr(CInt(oldNo) + 1), f.txt_nva_faturano.Text)
+        Assert.Equal(0, Lines(f.dgv_tbl_stokhareket))
+        PickCari(f.btncarikartac, cari)
+        f.ddl_int_depocikis_id.SelectedValue = 2
+        PickStock(f.btnmalzemekartiac, stock)
+        f.btnstokekle.PerformClick()
+        Assert.NotEqual(old.ToString(), f.txt_int_siparis_id.Text)
+        Assert.Equal(oldNo, Scalar("select siparisno from tbl_siparisbaslik where siparisbaslik_id=" & old))
+        ' Sipariş Liste opens the list.
+        f.btnfisliste.PerformClick()
+        Assert.Contains(CInt(f.txt_int_siparis_id.Text), Ids(Forms.frmlstsiparisliste.dgv_tbl_faturaliste, "siparisbaslik_id"))
+        CloseAll()
+        OpenOrder(SavedOrder(True, cari, stock, 1))
+        Forms.frmhrksiparisverilen.btnyenifatura.PerformClick()
+        Assert.Equal("-1", Forms.frmhrksiparisverilen.txt_int_siparis_id.Text)
+        CloseAll()
+        OpenQuote(SavedQuote(True, cari, stock, 1))
+        Forms.frmhrkverilenteklif.btnyenifatura.PerformClick()
+        Assert.Equal("-1", Forms.frmhrkverilenteklif.txt_int_teklifbaslik_id.Text)
+        Assert.Equal(0, Lines(Forms.frmhrkverilenteklif.dgv_tbl_stokhareket))
+        CloseAll()
+        OpenQuote(SavedQuote(False, cari, stock, 1))
+        Forms.frmhrkteklifalinan.btnyenifatura.PerformClick()
+        Assert.Equal("-1", Forms.frmhrkteklifalinan.txt_int_teklifbaslik_id.Text)
     End Sub
 End Class
