@@ -388,6 +388,13 @@ Public Class OrderQuoteTests
         Assert.Equal(order("siparisbaslik_id").ToString(), o.txt_int_siparis_id.Text)
         Assert.Equal(cari.ToString(), o.txt_int_cari_id.Text)
         Assert.Equal(1, Lines(o.dgv_tbl_stokhareket))
+        ' Opened again, the quote takes no new lines and Siparişlendir reopens the same order.
+        CloseAll()
+        OpenQuote(id)
+        Assert.False(Forms.frmhrkverilenteklif.btnstokekle.Enabled)
+        Forms.frmhrkverilenteklif.btnfaturalandir.PerformClick()
+        Assert.Equal(1, CInt(Scalar("select count(*) from tbl_siparisdetay where teklifbaslik_id=" & id)))
+        Assert.Equal(order("siparisbaslik_id").ToString(), Forms.frmhrksiparisalinan.txt_int_siparis_id.Text)
     End Sub
 
     <Fact>
