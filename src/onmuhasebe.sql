@@ -506,21 +506,23 @@ GO
 -------------------------------------------------------------------------------
 -- Fixed rows
 -------------------------------------------------------------------------------
+-- Row 1 of every lookup is the blank "no choice" row: combo_doldur lists it first, and a combo
+-- set back to a value that no row has shows no text.
 
 SET IDENTITY_INSERT sbt_hareket ON
-INSERT INTO sbt_hareket (hareket_id, hareket) VALUES (1, N'Seçiniz')
+INSERT INTO sbt_hareket (hareket_id, hareket) VALUES (1, N'')
 INSERT INTO sbt_hareket (hareket_id, hareket) VALUES (2, N'Giriş')
 INSERT INTO sbt_hareket (hareket_id, hareket) VALUES (3, N'Çıkış')
 SET IDENTITY_INSERT sbt_hareket OFF
 GO
 SET IDENTITY_INSERT sbt_faturaislemturu ON
-INSERT INTO sbt_faturaislemturu (faturaislemturu_id, faturaislemturu) VALUES (1, N'Seçiniz')
+INSERT INTO sbt_faturaislemturu (faturaislemturu_id, faturaislemturu) VALUES (1, N'')
 INSERT INTO sbt_faturaislemturu (faturaislemturu_id, faturaislemturu) VALUES (2, N'Alış Faturası')
 INSERT INTO sbt_faturaislemturu (faturaislemturu_id, faturaislemturu) VALUES (3, N'Satış Faturası')
 SET IDENTITY_INSERT sbt_faturaislemturu OFF
 GO
 SET IDENTITY_INSERT sbt_fisislemturu ON
-INSERT INTO sbt_fisislemturu (fisislemturu_id, fisislemturu) VALUES (1, N'Seçiniz')
+INSERT INTO sbt_fisislemturu (fisislemturu_id, fisislemturu) VALUES (1, N'')
 INSERT INTO sbt_fisislemturu (fisislemturu_id, fisislemturu) VALUES (2, N'Stok Girişi')
 INSERT INTO sbt_fisislemturu (fisislemturu_id, fisislemturu) VALUES (3, N'Stok Çıkışı')
 INSERT INTO sbt_fisislemturu (fisislemturu_id, fisislemturu) VALUES (4, N'Stok Açılış')
@@ -528,38 +530,38 @@ INSERT INTO sbt_fisislemturu (fisislemturu_id, fisislemturu) VALUES (5, N'Depo T
 SET IDENTITY_INSERT sbt_fisislemturu OFF
 GO
 SET IDENTITY_INSERT sbt_irsaliyeislemturu ON
-INSERT INTO sbt_irsaliyeislemturu (irsaliyeislemturu_id, irsaliyeislemturu) VALUES (1, N'Seçiniz')
+INSERT INTO sbt_irsaliyeislemturu (irsaliyeislemturu_id, irsaliyeislemturu) VALUES (1, N'')
 INSERT INTO sbt_irsaliyeislemturu (irsaliyeislemturu_id, irsaliyeislemturu) VALUES (2, N'Giriş İrsaliyesi')
 INSERT INTO sbt_irsaliyeislemturu (irsaliyeislemturu_id, irsaliyeislemturu) VALUES (3, N'Çıkış İrsaliyesi')
 SET IDENTITY_INSERT sbt_irsaliyeislemturu OFF
 GO
 SET IDENTITY_INSERT sbt_iadeislemturu ON
-INSERT INTO sbt_iadeislemturu (iadeislemturu_id, iadeislemturu) VALUES (1, N'Seçiniz')
+INSERT INTO sbt_iadeislemturu (iadeislemturu_id, iadeislemturu) VALUES (1, N'')
 INSERT INTO sbt_iadeislemturu (iadeislemturu_id, iadeislemturu) VALUES (2, N'Alıştan İade')
 INSERT INTO sbt_iadeislemturu (iadeislemturu_id, iadeislemturu) VALUES (3, N'Satıştan İade')
 SET IDENTITY_INSERT sbt_iadeislemturu OFF
 GO
 SET IDENTITY_INSERT sbt_siparisislemturu ON
-INSERT INTO sbt_siparisislemturu (siparisislemturu_id, siparisislemturu) VALUES (1, N'Seçiniz')
+INSERT INTO sbt_siparisislemturu (siparisislemturu_id, siparisislemturu) VALUES (1, N'')
 INSERT INTO sbt_siparisislemturu (siparisislemturu_id, siparisislemturu) VALUES (2, N'Alınan Sipariş')
 INSERT INTO sbt_siparisislemturu (siparisislemturu_id, siparisislemturu) VALUES (3, N'Verilen Sipariş')
 SET IDENTITY_INSERT sbt_siparisislemturu OFF
 GO
 SET IDENTITY_INSERT sbt_teklifislemturu ON
-INSERT INTO sbt_teklifislemturu (teklifislemturu_id, teklifislemturu) VALUES (1, N'Seçiniz')
+INSERT INTO sbt_teklifislemturu (teklifislemturu_id, teklifislemturu) VALUES (1, N'')
 INSERT INTO sbt_teklifislemturu (teklifislemturu_id, teklifislemturu) VALUES (2, N'Verilen Teklif')
 INSERT INTO sbt_teklifislemturu (teklifislemturu_id, teklifislemturu) VALUES (3, N'Alınan Teklif')
 SET IDENTITY_INSERT sbt_teklifislemturu OFF
 GO
 SET IDENTITY_INSERT sbt_kasaislemturu ON
-INSERT INTO sbt_kasaislemturu (kasaislemturu_id, kasaislemturu) VALUES (1, N'Seçiniz')
+INSERT INTO sbt_kasaislemturu (kasaislemturu_id, kasaislemturu) VALUES (1, N'')
 INSERT INTO sbt_kasaislemturu (kasaislemturu_id, kasaislemturu) VALUES (2, N'Kasa Tahsilat')
 INSERT INTO sbt_kasaislemturu (kasaislemturu_id, kasaislemturu) VALUES (3, N'Kasadan Ödeme')
 INSERT INTO sbt_kasaislemturu (kasaislemturu_id, kasaislemturu) VALUES (4, N'Kasalar Arası Virman')
 SET IDENTITY_INSERT sbt_kasaislemturu OFF
 GO
 SET IDENTITY_INSERT sbt_bankaislemturu ON
-INSERT INTO sbt_bankaislemturu (bankaislemturu_id, bankaislemturu) VALUES (1, N'Seçiniz')
+INSERT INTO sbt_bankaislemturu (bankaislemturu_id, bankaislemturu) VALUES (1, N'')
 INSERT INTO sbt_bankaislemturu (bankaislemturu_id, bankaislemturu) VALUES (2, N'Gelen Havale')
 INSERT INTO sbt_bankaislemturu (bankaislemturu_id, bankaislemturu) VALUES (3, N'Giden Havale')
 INSERT INTO sbt_bankaislemturu (bankaislemturu_id, bankaislemturu) VALUES (4, N'Bankalar Arası Transfer')
@@ -570,7 +572,7 @@ INSERT INTO sbt_bankaislemturu (bankaislemturu_id, bankaislemturu) VALUES (8, N'
 SET IDENTITY_INSERT sbt_bankaislemturu OFF
 GO
 SET IDENTITY_INSERT sbt_cariislemturu ON
-INSERT INTO sbt_cariislemturu (cariislemturu_id, cariislemturu) VALUES (1, N'Seçiniz')
+INSERT INTO sbt_cariislemturu (cariislemturu_id, cariislemturu) VALUES (1, N'')
 INSERT INTO sbt_cariislemturu (cariislemturu_id, cariislemturu) VALUES (2, N'Cari Borç')
 INSERT INTO sbt_cariislemturu (cariislemturu_id, cariislemturu) VALUES (3, N'Cari Alacak')
 INSERT INTO sbt_cariislemturu (cariislemturu_id, cariislemturu) VALUES (4, N'Senet Girişi')
@@ -579,65 +581,65 @@ SET IDENTITY_INSERT sbt_cariislemturu OFF
 GO
 -- 2 adds the VAT on top of the amount, 3 stores zero VAT.
 SET IDENTITY_INSERT sbt_kdvdahilharic ON
-INSERT INTO sbt_kdvdahilharic (kdvdahilharic_id, kdvdahilharic) VALUES (1, N'Seçiniz')
+INSERT INTO sbt_kdvdahilharic (kdvdahilharic_id, kdvdahilharic) VALUES (1, N'')
 INSERT INTO sbt_kdvdahilharic (kdvdahilharic_id, kdvdahilharic) VALUES (2, N'KDV Hariç')
 INSERT INTO sbt_kdvdahilharic (kdvdahilharic_id, kdvdahilharic) VALUES (3, N'KDV Dahil')
 SET IDENTITY_INSERT sbt_kdvdahilharic OFF
 GO
 -- 2 is every document's default, 3 the quick (retail) sale.
 SET IDENTITY_INSERT sbt_odeme ON
-INSERT INTO sbt_odeme (odeme_id, odeme) VALUES (1, N'Seçiniz')
+INSERT INTO sbt_odeme (odeme_id, odeme) VALUES (1, N'')
 INSERT INTO sbt_odeme (odeme_id, odeme) VALUES (2, N'Vadeli')
 INSERT INTO sbt_odeme (odeme_id, odeme) VALUES (3, N'Peşin')
 SET IDENTITY_INSERT sbt_odeme OFF
 GO
 SET IDENTITY_INSERT sbt_odemeturu ON
-INSERT INTO sbt_odemeturu (odemeturu_id, odemeturu) VALUES (1, N'Seçiniz')
+INSERT INTO sbt_odemeturu (odemeturu_id, odemeturu) VALUES (1, N'')
 INSERT INTO sbt_odemeturu (odemeturu_id, odemeturu) VALUES (2, N'Nakit')
 INSERT INTO sbt_odemeturu (odemeturu_id, odemeturu) VALUES (3, N'Kredi Kartı')
 SET IDENTITY_INSERT sbt_odemeturu OFF
 GO
 -- 3 = administrator (shows the user menu).
 SET IDENTITY_INSERT sbt_yetki ON
-INSERT INTO sbt_yetki (yetki_id, yetki) VALUES (1, N'Seçiniz')
+INSERT INTO sbt_yetki (yetki_id, yetki) VALUES (1, N'')
 INSERT INTO sbt_yetki (yetki_id, yetki) VALUES (2, N'Kullanıcı')
 INSERT INTO sbt_yetki (yetki_id, yetki) VALUES (3, N'Yönetici')
 SET IDENTITY_INSERT sbt_yetki OFF
 GO
 SET IDENTITY_INSERT sbt_il ON
-INSERT INTO sbt_il (il_id, il) VALUES (1, N'Seçiniz')
+INSERT INTO sbt_il (il_id, il) VALUES (1, N'')
 SET IDENTITY_INSERT sbt_il OFF
 GO
 SET IDENTITY_INSERT sbt_banka ON
-INSERT INTO sbt_banka (banka_id, banka) VALUES (1, N'Seçiniz')
+INSERT INTO sbt_banka (banka_id, banka) VALUES (1, N'')
 SET IDENTITY_INSERT sbt_banka OFF
 GO
 SET IDENTITY_INSERT sbt_carigrubu ON
-INSERT INTO sbt_carigrubu (carigrubu_id, carigrubu) VALUES (1, N'Seçiniz')
+INSERT INTO sbt_carigrubu (carigrubu_id, carigrubu) VALUES (1, N'')
 SET IDENTITY_INSERT sbt_carigrubu OFF
 GO
 SET IDENTITY_INSERT sbt_kasa ON
-INSERT INTO sbt_kasa (kasa_id, kasakodu, kasaadi) VALUES (1, N'', N'Seçiniz')
+INSERT INTO sbt_kasa (kasa_id, kasakodu, kasaadi) VALUES (1, N'', N'')
 SET IDENTITY_INSERT sbt_kasa OFF
 GO
 -- Depot 2 is the retail sale's default depot.
 SET IDENTITY_INSERT sbt_depo ON
 INSERT INTO sbt_depo (depo_id, depokodu, depoadi, yetkili, telefon, gsm, fax, email, web, adres)
-    VALUES (1, N'', N'Seçiniz', N'', N'', N'', N'', N'', N'', N'')
+    VALUES (1, N'', N'', N'', N'', N'', N'', N'', N'', N'')
 INSERT INTO sbt_depo (depo_id, depokodu, depoadi, yetkili, telefon, gsm, fax, email, web, adres)
     VALUES (2, N'MERKEZ', N'Merkez Depo', N'', N'', N'', N'', N'', N'', N'')
 SET IDENTITY_INSERT sbt_depo OFF
 GO
 SET IDENTITY_INSERT sbt_birim ON
-INSERT INTO sbt_birim (birim_id, birimkodu, birim, katsayi) VALUES (1, N'', N'Seçiniz', 0)
+INSERT INTO sbt_birim (birim_id, birimkodu, birim, katsayi) VALUES (1, N'', N'', 0)
 SET IDENTITY_INSERT sbt_birim OFF
 GO
 SET IDENTITY_INSERT sbt_bolum ON
-INSERT INTO sbt_bolum (bolum_id, bolum) VALUES (1, N'Seçiniz')
+INSERT INTO sbt_bolum (bolum_id, bolum) VALUES (1, N'')
 SET IDENTITY_INSERT sbt_bolum OFF
 GO
 SET IDENTITY_INSERT sbt_stokgrubu ON
-INSERT INTO sbt_stokgrubu (stokgrubu_id, ust_id, stokgrubkodu, stokgrubu, aciklama) VALUES (1, 0, N'', N'Seçiniz', N'')
+INSERT INTO sbt_stokgrubu (stokgrubu_id, ust_id, stokgrubkodu, stokgrubu, aciklama) VALUES (1, 0, N'', N'', N'')
 SET IDENTITY_INSERT sbt_stokgrubu OFF
 GO
 -- The customer list screen shows the province name through this relation.

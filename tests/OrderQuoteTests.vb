@@ -495,12 +495,12 @@ Public Class OrderQuoteTests
         Shows(g, "siparisbaslik_id", a, b)
         ListDate(l.btnsontarihsec, New Date(2000, 1, 2))
         Assert.Empty(Ids(g, "siparisbaslik_id"))
-        ' Temizle empties the boxes. (Under Mono the combos then show their "Seçiniz" row, whose text
-        ' the depot filter matches, so the grid is not checked here.)
+        ' Temizle empties the boxes and the combos, and the grid shows every order again.
         l.btntemizle.PerformClick()
-        Assert.Equal("", l.txt_nva_firmaadi.Text & l.txt_nva_malzemeadi.Text & l.txt_nva_siparisno.Text)
+        Assert.Equal("", l.txt_nva_firmaadi.Text & l.txt_nva_malzemeadi.Text & l.txt_nva_siparisno.Text & l.ddl_int_depo_id.Text)
         Assert.Equal("  .  .", l.msk_dat_faturatarihi.Text)
         Assert.Equal("  .  .", l.msk_dat_faturatarihi1.Text)
+        Shows(g, "siparisbaslik_id", a, b)
     End Sub
 
     <Fact>
