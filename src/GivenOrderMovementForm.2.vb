@@ -37,7 +37,7 @@ Partial Public Class frmhrksiparisverilen
     End Sub
 
     Private Sub btnfiilisevktarih_Click(sender As Object, e As EventArgs) Handles btnfiilisevktarih.Click
-        frmtarihsaat.secim.Text = "verilengecerliliktarihi"
+        frmtarihsaat.secim.Text = "verilensiparissevktarihi"
         frmtarihsaat.Show()
     End Sub
     ''' <summary>
@@ -76,6 +76,7 @@ Partial Public Class frmhrksiparisverilen
     End Sub
     Sub temizle()
         txt_int_fatura_id.Text = -1
+        txt_int_siparis_id.Text = -1
         txt_int_stokhareket_id.Text = -1
         ' Runs the max-number query again, so each cleared form gets a fresh number.
         txt_nva_faturano.Text = faturanoolustur()
