@@ -26,9 +26,9 @@ Public Class frmsbtstokaltgrubu
             sql = ""
             Dim perce As Char = "%"
 
-            ' A SelectedValue of 0 means no parent group is chosen, and then no parent filter is
-            ' applied.
-            If ddl_int_stokgrubu_id.SelectedValue <> 0 Then
+            ' Index 0 (the blank row) or -1 means no parent group is chosen, and then no parent
+            ' filter is applied.
+            If ddl_int_stokgrubu_id.SelectedIndex > 0 Then
                 sql = sql + " and ust_id = '" & ddl_int_stokgrubu_id.SelectedValue & "'"
             End If
             If txt_nva_stokgrubkodu.Text <> "" Then

@@ -238,6 +238,7 @@ Public Class CardsTests
         Dim a = Id("select stokgrubu_id from sbt_stokgrubu where stokgrubkodu='AG1A'")
         Assert.Equal(g, Id("select ust_id from sbt_stokgrubu where stokgrubu_id=" & a))
         Assert.True(Lists(Forms.frmtblmalzemekayit.ddl_int_stokaltgrubu_id, "AG1 Vida"))
+        Assert.True(Has(f.dgv_sbt_stokgrubu, "stokgrubu_id", a))
 
         f.ddl_int_stokgrubu_id.SelectedValue = g
         f.btnara.PerformClick()
