@@ -56,9 +56,13 @@ Public Class CardsTests
                 Id("select birim_id from sbt_birim where birimkodu='" & tag & "B'"), Id("select depo_id from sbt_depo where depokodu='" & tag & "D'")}
     End Function
 
+    Private Shared stocks As Integer
+
+    ' An item with a numeric barcode of its own (the next-barcode query reads barcodes as numbers).
     Private Shared Function Stock(tag As String, b As Integer()) As Integer
+        stocks += 1
         Exec("insert into tbl_stok(barkod,stokkodu,stokadi,birim_id,ozelkod,stokgrubu_id,stokaltgrubu_id,raf,goz,depo_id,minumumseviye,alisfiyati,satisfiyati,kdv,ozellikler) values('" &
-             tag & "','" & tag & "K','" & tag & " Urun'," & b(2) & ",''," & b(0) & "," & b(1) & ",'','', " & b(3) & ",1,10,20,18,'')")
+             (5000 + stocks) & "','" & tag & "K','" & tag & " Urun'," & b(2) & ",''," & b(0) & "," & b(1) & ",'','', " & b(3) & ",1,10,20,18,'')")
         Return Id("select stok_id from tbl_stok where stokkodu='" & tag & "K'")
     End Function
 
