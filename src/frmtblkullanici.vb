@@ -167,7 +167,7 @@ Public Class frmtblkullanici
                 Me.txt_nva_sifre.Text = satir("sifre").ToString
                 Me.txt_nva_adres.Text = satir("adres").ToString
                 Me.txt_nva_email.Text = satir("email").ToString
-                ddl_int_yetki_id.SelectedValue = satir("yetki_id").ToString
+                ddl_int_yetki_id.SelectedValue = satir("yetki_id")
             Next
         Catch ex As Exception
 

@@ -68,6 +68,13 @@ Friend Module Harness
         Return Forms.onmuhasebe
     End Function
 
+    ''' <summary>A user's click on a grid cell: the cell becomes current and the grid raises CellClick (or CellDoubleClick).</summary>
+    Public Sub ClickCell(grid As DataGridView, row As Integer, column As String, Optional twice As Boolean = False)
+        grid.CurrentCell = grid.Rows(row).Cells(column)
+        Dim args As New DataGridViewCellEventArgs(grid.CurrentCell.ColumnIndex, row)
+        GetType(DataGridView).GetMethod(If(twice, "OnCellDoubleClick", "OnCellClick"), Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, {args})
+    End Sub
+
     ''' <summary>Closes every open window, so the next test gets new default instances.</summary>
     Public Sub CloseAll()
         For Each f In Application.OpenForms.Cast(Of Form)().ToList()

@@ -34,12 +34,10 @@ Public Class LoginTests
 
         f.txtara.Text = "ay"
         Assert.Equal("ayse", f.dgv_tbl_carikart.Rows(0).Cells("kod").Value)
-        f.dgv_tbl_carikart.CurrentCell = f.dgv_tbl_carikart.Rows(0).Cells("kod")
-        f.txt_nva_kod.Text = "ayse"
-        f.txt_nva_ad.Text = "Ayşe"
+        ClickCell(f.dgv_tbl_carikart, 0, "kod")
+        Assert.Equal("Yılmaz", f.txt_nva_soyad.Text)
+        Assert.Equal(2, f.ddl_int_yetki_id.SelectedValue)
         f.txt_nva_soyad.Text = "Demir"
-        f.txt_nva_sifre.Text = "1234"
-        f.ddl_int_yetki_id.SelectedValue = 2
         f.btnguncelle.PerformClick()
         Assert.Equal("Demir", Scalar("select soyad from tbl_kullanici where kod='ayse'"))
 
