@@ -335,7 +335,7 @@ Public Class frmtblmalzemekayit
     Private Sub txt_nva_minumumseviye_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txt_int_minumumseviye.KeyPress
         vtb.altagecir(Me.txt_mny_alisfiyati, e)
     End Sub
-    Private Sub txt_mny_alisfiyati_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txt_mny_alisfiyati_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txt_mny_alisfiyati.KeyPress
         vtb.altagecir(Me.txt_mny_satisfiyati, e)
         If Asc(e.KeyChar) < 48 Or Asc(e.KeyChar) > 57 Then
             e.Handled = True
@@ -345,7 +345,7 @@ Public Class frmtblmalzemekayit
         End If
     End Sub
 
-    Private Sub txt_mny_satisfiyati_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txt_mny_satisfiyati_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txt_mny_satisfiyati.KeyPress
         vtb.altagecir(Me.txt_int_kdv, e)
         If Asc(e.KeyChar) < 48 Or Asc(e.KeyChar) > 57 Then
             e.Handled = True
@@ -355,7 +355,7 @@ Public Class frmtblmalzemekayit
         End If
     End Sub
 
-    Private Sub txt_int_kdv_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txt_int_kdv_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txt_int_kdv.KeyPress
         vtb.altagecir(Me.txt_nva_barkod, e)
         If Asc(e.KeyChar) < 48 Or Asc(e.KeyChar) > 57 Then
             e.Handled = True
@@ -412,13 +412,13 @@ Public Class frmtblmalzemekayit
                 txt_nva_stokkodu.Text = r("stokkodu").ToString
                 txt_nva_stokadi.Text = r("stokadi").ToString
                 txt_nva_ozelkod.Text = r("ozelkod").ToString
-                ddl_int_stokgrubu_id.SelectedValue = r("stokgrubu_id").ToString
+                ddl_int_stokgrubu_id.SelectedValue = r("stokgrubu_id")
                 ' The subgroup list was refilled by the group's SelectedIndexChanged on the line
                 ' above. The subgroup value must be set after the group, or it may not be in the
                 ' list.
-                ddl_int_stokaltgrubu_id.SelectedValue = r("stokaltgrubu_id").ToString
-                ddl_int_birim_id.SelectedValue = r("birim_id").ToString
-                ddl_int_depo_id.SelectedValue = r("depo_id").ToString
+                ddl_int_stokaltgrubu_id.SelectedValue = r("stokaltgrubu_id")
+                ddl_int_birim_id.SelectedValue = r("birim_id")
+                ddl_int_depo_id.SelectedValue = r("depo_id")
                 txt_nva_raf.Text = r("raf").ToString
                 txt_nva_goz.Text = r("goz").ToString
                 txt_int_minumumseviye.Text = r("minumumseviye").ToString
