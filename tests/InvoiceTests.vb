@@ -397,10 +397,11 @@ Public Class InvoiceTests
     Public Sub AStockSlipIsInvoicedInThePurchaseInvoiceScreen()
         Dim cari = NewCari("FF-C1")
         Dim stok = NewStock("FF-1", "8800051")
+        If Query("select bolum_id from sbt_bolum where bolum='FF-B'").Rows.Count = 0 Then Query("insert into sbt_bolum (bolum) values ('FF-B')")
         Login().ToolStripMenuItem17.PerformClick()
         Dim s = Forms.frmhrkstokgiris
         s.ddl_int_depogiris_id.SelectedValue = 2
-        s.ddl_int_bolum_id.SelectedValue = 1
+        s.ddl_int_bolum_id.SelectedValue = CInt(Scalar("select bolum_id from sbt_bolum where bolum='FF-B'"))
         s.txt_int_cari_id.Text = CStr(cari)
         s.txt_nva_barkod.Text = "8800051"
         s.txt_int_miktar.Text = "3"
