@@ -24,17 +24,17 @@ Friend Module Harness
                 root = Path.GetDirectoryName(root.TrimEnd("/"c, "\"c))
             Loop
             Dim dll = Path.Combine(root, "stubs", "SqlServer", "bin", "Debug", "net10.0", "SqlServer.dll")
-            Dim db = Path.Combine(Path.GetTempPath(), "cylevia-test-" & Guid.NewGuid().ToString("N") & ".db")
             ' CYLEVIA_TEST_PORT lets two test runs on one machine use servers of their own.
             Dim port = If(Environment.GetEnvironmentVariable("CYLEVIA_TEST_PORT"), "1433")
+            ' A new database file for each run; the server of the last run has ended with its test process (--parent).
+            Dim db = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "test-" & port & ".db")
+            For Each f In {db, db & "-wal", db & "-shm"}
+                File.Delete(f)
+            Next
             cylevia.My.MySettings.Default("baglanti") = "server=127.0.0.1," & port & ";database=ornek_onmuhasebe;uid=ornek_kullanici;pwd=ornek_sifre"
             Dim info As New ProcessStartInfo("dotnet", """" & dll & """ --db """ & db & """ --schema """ & Path.Combine(root, "src", "onmuhasebe.sql") & """ --port " & port & " --parent " & Process.GetCurrentProcess().Id)
             info.UseShellExecute = False
             server = Process.Start(info)
-            AddHandler AppDomain.CurrentDomain.ProcessExit, Sub()
-                                                                 If Not server.HasExited Then server.Kill()
-                                                                 File.Delete(db)
-                                                             End Sub
             Dim until = Now.AddSeconds(60)
             Do
                 Try
