@@ -217,7 +217,7 @@ Public Class CashBankTests
         Login().kasaislem.PerformClick()
         Dim l = Forms.frmlstkasaislemleri
         Dim g = l.dgv_tbl_kasaislem
-        Dim shown = Function() String.Join(",", g.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow AndAlso CStr(r.Cells("aciklama").Value).StartsWith("liste ")).Select(Function(r) CStr(r.Cells("aciklama").Value).Substring(6)).OrderBy(Function(x) x))
+        Dim shown = Function() String.Join(",", g.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow AndAlso r.Cells("aciklama").Value.ToString().StartsWith("liste ")).Select(Function(r) CStr(r.Cells("aciklama").Value).Substring(6)).OrderBy(Function(x) x))
         Assert.Equal("A,B,C", shown())
         l.txt_nva_makbuzno.Text = "7002"
         Assert.Equal("B", shown())
@@ -418,7 +418,7 @@ Public Class CashBankTests
         Login().BankaİşlemleriToolStripMenuItem.PerformClick()
         Dim l = Forms.frmlstbankahesapislemleri
         Dim g = l.dgv_tbl_bankaislem
-        Dim shown = Function() String.Join(",", g.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow AndAlso CStr(r.Cells("aciklama").Value).StartsWith("bliste ")).Select(Function(r) CStr(r.Cells("makbuzno").Value)).OrderBy(Function(x) x))
+        Dim shown = Function() String.Join(",", g.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow AndAlso r.Cells("aciklama").Value.ToString().StartsWith("bliste ")).Select(Function(r) CStr(r.Cells("makbuzno").Value)).OrderBy(Function(x) x))
         Assert.Equal("8001,8002,8003,8004,8005,8006,8007", shown())
         l.txt_nva_makbuzno.Text = "8002"
         Assert.Equal("8002", shown())
