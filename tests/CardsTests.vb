@@ -5,28 +5,6 @@ Imports System.Reflection
 Public Class CardsTests
     Inherits FormTest
 
-    ' Rows that a job only reads (a using movement, a lookup) are set up directly.
-    Private Shared Sub Exec(sql As String)
-        Call New cylevia.veritabani().islem(sql)
-    End Sub
-
-    Private Shared Function Id(sql As String) As Integer
-        Return CInt(Scalar(sql))
-    End Function
-
-    ' A user's click on a grid cell: the cell becomes current and the grid raises CellClick.
-    Private Shared Sub ClickRow(dgv As DataGridView, column As String, value As Object)
-        For Each r As DataGridViewRow In dgv.Rows
-            If Not r.IsNewRow AndAlso CStr(r.Cells(column).Value.ToString) = CStr(value.ToString) Then
-                dgv.CurrentCell = r.Cells(column)
-                GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.NonPublic Or BindingFlags.Instance).
-                    Invoke(dgv, {New DataGridViewCellEventArgs(r.Cells(column).ColumnIndex, r.Index)})
-                Return
-            End If
-        Next
-        Throw New InvalidOperationException(value.ToString & " is not in " & dgv.Name)
-    End Sub
-
     Private Shared Function Has(dgv As DataGridView, column As String, value As Object) As Boolean
         Return dgv.Rows.Cast(Of DataGridViewRow)().Any(Function(r) Not r.IsNewRow AndAlso r.Cells(column).Value IsNot Nothing AndAlso r.Cells(column).Value.ToString = value.ToString)
     End Function
@@ -116,7 +94,7 @@ Public Class CardsTests
         Dim f = Forms.frmtblmalzemekayit
         f.txtara.Text = "SK2 Ur"
         Assert.Equal(1, Count(f.dgv_tbl_malzeme))
-        ClickRow(f.dgv_tbl_malzeme, "stok_id", s)
+        ClickCell(f.dgv_tbl_malzeme, RowOf(f.dgv_tbl_malzeme, "stok_id", s), "stok_id")
         Assert.Equal("SK2 Urun", f.txt_nva_stokadi.Text)
         Assert.Equal(b(1), CInt(f.ddl_int_stokaltgrubu_id.SelectedValue))
         Assert.Equal(b(3), CInt(f.ddl_int_depo_id.SelectedValue))
@@ -144,13 +122,13 @@ Public Class CardsTests
         Dim f = Forms.frmtblmalzemekayit
         For Each used In {moved, ordered}
             f.txtara.Text = "SK3"
-            ClickRow(f.dgv_tbl_malzeme, "stok_id", used)
+            ClickCell(f.dgv_tbl_malzeme, RowOf(f.dgv_tbl_malzeme, "stok_id", used), "stok_id")
             f.btnsil.PerformClick()
             Assert.Equal("Stok İşlem Görmüş", f.lbluyari.Text)
             Assert.Equal(1, Query("select * from tbl_stok where stok_id=" & used).Rows.Count)
         Next
         f.txtara.Text = "SK3"
-        ClickRow(f.dgv_tbl_malzeme, "stok_id", free)
+        ClickCell(f.dgv_tbl_malzeme, RowOf(f.dgv_tbl_malzeme, "stok_id", free), "stok_id")
         f.btnsil.PerformClick()
         Assert.Equal(0, Query("select * from tbl_stok where stok_id=" & free).Rows.Count)
         Assert.False(Has(f.dgv_tbl_malzeme, "stok_id", free))
@@ -200,7 +178,7 @@ Public Class CardsTests
 
         f.txtara.Text = "GR1"
         Assert.Equal(1, Count(f.dgv_sbt_stokgrubu))
-        ClickRow(f.dgv_sbt_stokgrubu, "stokgrubu_id", g)
+        ClickCell(f.dgv_sbt_stokgrubu, RowOf(f.dgv_sbt_stokgrubu, "stokgrubu_id", g), "stokgrubu_id")
         Assert.Equal("el aletleri", f.txt_nva_aciklama.Text)
         f.txt_nva_stokgrubu.Text = "GR1 Nalbur"
         f.btnduzelt.PerformClick()
@@ -216,12 +194,12 @@ Public Class CardsTests
         Login().StokGrubuToolStripMenuItem.PerformClick()
         Dim f = Forms.frmsbtstokgrubu
         f.txtara.Text = "GR2"
-        ClickRow(f.dgv_sbt_stokgrubu, "stokgrubu_id", b(0))
+        ClickCell(f.dgv_sbt_stokgrubu, RowOf(f.dgv_sbt_stokgrubu, "stokgrubu_id", b(0)), "stokgrubu_id")
         f.btnsil.PerformClick()
         Assert.Equal("Stok Kartında İşlem Görmüş", f.lbluyari.Text)
         Assert.Equal(1, Query("select * from sbt_stokgrubu where stokgrubu_id=" & b(0)).Rows.Count)
         f.txtara.Text = "GR2X"
-        ClickRow(f.dgv_sbt_stokgrubu, "stokgrubkodu", "GR2X")
+        ClickCell(f.dgv_sbt_stokgrubu, RowOf(f.dgv_sbt_stokgrubu, "stokgrubkodu", "GR2X"), "stokgrubkodu")
         f.btnsil.PerformClick()
         Assert.Equal(0, Query("select * from sbt_stokgrubu where stokgrubkodu='GR2X'").Rows.Count)
     End Sub
@@ -249,7 +227,7 @@ Public Class CardsTests
         Assert.Equal("", f.lbluyari.Text)
         Assert.Equal(1, Count(f.dgv_sbt_stokgrubu))
         f.txtara.Text = "AG1"
-        ClickRow(f.dgv_sbt_stokgrubu, "stokgrubu_id", a)
+        ClickCell(f.dgv_sbt_stokgrubu, RowOf(f.dgv_sbt_stokgrubu, "stokgrubu_id", a), "stokgrubu_id")
         Assert.Equal(g, CInt(f.ddl_int_stokgrubu_id.SelectedValue))
         f.Button1.PerformClick()
         Assert.True(Forms.frmsbtstokgrubu.Visible)
@@ -268,12 +246,12 @@ Public Class CardsTests
         Login().StokAltGrubuToolStripMenuItem.PerformClick()
         Dim f = Forms.frmsbtstokaltgrubu
         f.txtara.Text = "AG2"
-        ClickRow(f.dgv_sbt_stokgrubu, "stokgrubu_id", b(1))
+        ClickCell(f.dgv_sbt_stokgrubu, RowOf(f.dgv_sbt_stokgrubu, "stokgrubu_id", b(1)), "stokgrubu_id")
         f.btnsil.PerformClick()
         Assert.Equal("Stok Kartında İşlem Görmüş", f.lbluyari.Text)
         Assert.Equal(1, Query("select * from sbt_stokgrubu where stokgrubu_id=" & b(1)).Rows.Count)
         f.txtara.Text = "AG2X"
-        ClickRow(f.dgv_sbt_stokgrubu, "stokaltgrubu", "AG2 Bos")
+        ClickCell(f.dgv_sbt_stokgrubu, RowOf(f.dgv_sbt_stokgrubu, "stokaltgrubu", "AG2 Bos"), "stokaltgrubu")
         f.btnsil.PerformClick()
         Assert.Equal(0, Query("select * from sbt_stokgrubu where stokgrubkodu='AG2X'").Rows.Count)
     End Sub
@@ -297,7 +275,7 @@ Public Class CardsTests
 
         f.txtara.Text = "BR1 K"
         Assert.Equal(1, Count(f.dgv_sbt_malzemegrubu))
-        ClickRow(f.dgv_sbt_malzemegrubu, "birim_id", u)
+        ClickCell(f.dgv_sbt_malzemegrubu, RowOf(f.dgv_sbt_malzemegrubu, "birim_id", u), "birim_id")
         Assert.Equal("12", f.txt_int_katsayi.Text)
         f.txt_int_katsayi.Text = "24"
         f.btnduzelt.PerformClick()
@@ -315,12 +293,12 @@ Public Class CardsTests
         Login().StokBirimiToolStripMenuItem.PerformClick()
         Dim f = Forms.frmsbtbirim
         f.txtara.Text = "BR2"
-        ClickRow(f.dgv_sbt_malzemegrubu, "birim_id", b(2))
+        ClickCell(f.dgv_sbt_malzemegrubu, RowOf(f.dgv_sbt_malzemegrubu, "birim_id", b(2)), "birim_id")
         f.btnsil.PerformClick()
         Assert.Equal("Birim Stok Kartında İşlem Görmüş", f.lbluyari.Text)
         Assert.Equal(1, Query("select * from sbt_birim where birim_id=" & b(2)).Rows.Count)
         f.txtara.Text = "BR2 B"
-        ClickRow(f.dgv_sbt_malzemegrubu, "birimkodu", "BR2X")
+        ClickCell(f.dgv_sbt_malzemegrubu, RowOf(f.dgv_sbt_malzemegrubu, "birimkodu", "BR2X"), "birimkodu")
         f.btnsil.PerformClick()
         Assert.Equal(0, Query("select * from sbt_birim where birimkodu='BR2X'").Rows.Count)
     End Sub
@@ -340,7 +318,7 @@ Public Class CardsTests
 
         f.txtara.Text = "BL1"
         Assert.Equal(2, Count(f.dgv_sbt_bolum))
-        ClickRow(f.dgv_sbt_bolum, "bolum_id", free)
+        ClickCell(f.dgv_sbt_bolum, RowOf(f.dgv_sbt_bolum, "bolum_id", free), "bolum_id")
         Assert.Equal("BL1 Depo", f.txt_nva_bolum.Text)
         f.txt_nva_bolum.Text = "BL1 Ambar"
         f.btnduzelt.PerformClick()
@@ -348,12 +326,12 @@ Public Class CardsTests
 
         Exec("insert into tbl_fis(fisno,bolum_id,fisislemturu_id) values('BL1'," & used & ",2)")
         f.txtara.Text = "BL1"
-        ClickRow(f.dgv_sbt_bolum, "bolum_id", used)
+        ClickCell(f.dgv_sbt_bolum, RowOf(f.dgv_sbt_bolum, "bolum_id", used), "bolum_id")
         f.btnsil.PerformClick()
         Assert.Equal("Bölüm Fiş Kartında İşlem Görmüş", f.lbluyari.Text)
         Assert.Equal(1, Query("select * from sbt_bolum where bolum_id=" & used).Rows.Count)
         f.txtara.Text = "BL1"
-        ClickRow(f.dgv_sbt_bolum, "bolum_id", free)
+        ClickCell(f.dgv_sbt_bolum, RowOf(f.dgv_sbt_bolum, "bolum_id", free), "bolum_id")
         f.btnsil.PerformClick()
         Assert.Equal(0, Query("select * from sbt_bolum where bolum_id=" & free).Rows.Count)
     End Sub
@@ -376,7 +354,7 @@ Public Class CardsTests
 
         f.txtara.Text = "DP1 A"
         Assert.Equal(1, Count(f.dgv_sbt_depo))
-        ClickRow(f.dgv_sbt_depo, "depo_id", d)
+        ClickCell(f.dgv_sbt_depo, RowOf(f.dgv_sbt_depo, "depo_id", d), "depo_id")
         Assert.Equal("555", f.txt_nva_gsm.Text)
         f.txt_nva_yetkili.Text = "Veli"
         f.btnduzelt.PerformClick()
@@ -401,13 +379,13 @@ Public Class CardsTests
         Dim f = Forms.frmtbldepo
         For Each used In ids.Take(3)
             f.txtara.Text = "DP2"
-            ClickRow(f.dgv_sbt_depo, "depo_id", used)
+            ClickCell(f.dgv_sbt_depo, RowOf(f.dgv_sbt_depo, "depo_id", used), "depo_id")
             f.btnsil.PerformClick()
             Assert.Equal("Depo İşlem Görmüş", f.lbluyari.Text)
             Assert.Equal(1, Query("select * from sbt_depo where depo_id=" & used).Rows.Count)
         Next
         f.txtara.Text = "DP2"
-        ClickRow(f.dgv_sbt_depo, "depo_id", ids(3))
+        ClickCell(f.dgv_sbt_depo, RowOf(f.dgv_sbt_depo, "depo_id", ids(3)), "depo_id")
         f.btnsil.PerformClick()
         Assert.Equal(0, Query("select * from sbt_depo where depo_id=" & ids(3)).Rows.Count)
     End Sub
@@ -428,7 +406,7 @@ Public Class CardsTests
 
         f.txtara.Text = "KS1"
         Assert.Equal(2, Count(f.dgv_sbt_kasa))
-        ClickRow(f.dgv_sbt_kasa, "kasa_id", free)
+        ClickCell(f.dgv_sbt_kasa, RowOf(f.dgv_sbt_kasa, "kasa_id", free), "kasa_id")
         Assert.Equal("KS1B Kasa", f.txt_nva_kasaadi.Text)
         f.txt_nva_kasaadi.Text = "KS1B Şube"
         f.btnduzelt.PerformClick()
@@ -439,12 +417,12 @@ Public Class CardsTests
 
         Exec("insert into tbl_kasahareket(makbuzno,kasaislemturu_id,kasagiris_id,tutar) values('KS1',2," & used & ",5)")
         f.txtara.Text = "KS"
-        ClickRow(f.dgv_sbt_kasa, "kasa_id", used)
+        ClickCell(f.dgv_sbt_kasa, RowOf(f.dgv_sbt_kasa, "kasa_id", used), "kasa_id")
         f.btnsil.PerformClick()
         Assert.Equal("Kasa İşlem Görmüş", f.lbluyari.Text)
         Assert.Equal(1, Query("select * from sbt_kasa where kasa_id=" & used).Rows.Count)
         f.txtara.Text = "KS1"
-        ClickRow(f.dgv_sbt_kasa, "kasa_id", free)
+        ClickCell(f.dgv_sbt_kasa, RowOf(f.dgv_sbt_kasa, "kasa_id", free), "kasa_id")
         f.btnsil.PerformClick()
         Assert.Equal(0, Query("select * from sbt_kasa where kasa_id=" & free).Rows.Count)
     End Sub
@@ -472,7 +450,7 @@ Public Class CardsTests
 
         f.txtara.Text = "HS1 Bank"
         Assert.Equal(2, Count(f.dgv_tbl_bankakarti))
-        ClickRow(f.dgv_tbl_bankakarti, "hesap_id", free)
+        ClickCell(f.dgv_tbl_bankakarti, RowOf(f.dgv_tbl_bankakarti, "hesap_id", free), "hesap_id")
         Assert.Equal("Kızılay", f.txt_nva_sube.Text)
         Assert.Equal(bank, CInt(f.ddl_int_banka_id.SelectedValue))
         f.txt_nva_hesapno.Text = "456"
@@ -484,10 +462,10 @@ Public Class CardsTests
 
         Exec("insert into tbl_bankahesaphareket(makbuzno,bankaislemturu_id,alicihesap_id,tutar) values('HS1',7," & used & ",5)")
         f.txtara.Text = "HS1"
-        ClickRow(f.dgv_tbl_bankakarti, "hesap_id", used)
+        ClickCell(f.dgv_tbl_bankakarti, RowOf(f.dgv_tbl_bankakarti, "hesap_id", used), "hesap_id")
         Assert.Equal({"Banka işlemlerinde işlem görmüş"}, Modal(Sub() f.btnsil.PerformClick()))
         Assert.Equal(1, Query("select * from tbl_bankahesap where hesap_id=" & used).Rows.Count)
-        ClickRow(f.dgv_tbl_bankakarti, "hesap_id", free)
+        ClickCell(f.dgv_tbl_bankakarti, RowOf(f.dgv_tbl_bankakarti, "hesap_id", free), "hesap_id")
         f.btnsil.PerformClick()
         Assert.Equal(0, Query("select * from tbl_bankahesap where hesap_id=" & free).Rows.Count)
     End Sub
@@ -517,7 +495,7 @@ Public Class CardsTests
         f.btnyeni.PerformClick()
         f.txtara.Text = "CR1 T"
         Assert.Equal(1, Count(f.dgv_tbl_carikart))
-        ClickRow(f.dgv_tbl_carikart, "cari_id", c)
+        ClickCell(f.dgv_tbl_carikart, RowOf(f.dgv_tbl_carikart, "cari_id", c), "cari_id")
         Assert.Equal("Ayşe Kaya", f.txt_nva_yetkiliadisoyadi.Text)
         Assert.Equal(c.ToString, f.txt_int_cari_id.Text)
         Assert.Equal(il, CInt(f.ddl_int_il_id.SelectedValue))
@@ -546,12 +524,12 @@ Public Class CardsTests
         Dim f = Forms.frmtblcari
         For Each used In ids.Take(3)
             f.txtara.Text = "CR2"
-            ClickRow(f.dgv_tbl_carikart, "cari_id", used)
+            ClickCell(f.dgv_tbl_carikart, RowOf(f.dgv_tbl_carikart, "cari_id", used), "cari_id")
             f.btnsil.PerformClick()
             Assert.Equal("Cari İşlem Görmüş", f.lbluyari.Text)
             Assert.Equal(1, Query("select * from tbl_carikart where cari_id=" & used).Rows.Count)
         Next
-        ClickRow(f.dgv_tbl_carikart, "cari_id", ids(3))
+        ClickCell(f.dgv_tbl_carikart, RowOf(f.dgv_tbl_carikart, "cari_id", ids(3)), "cari_id")
         f.btnsil.PerformClick()
         Assert.Equal(0, Query("select * from tbl_carikart where cari_id=" & ids(3)).Rows.Count)
     End Sub
@@ -571,7 +549,7 @@ Public Class CardsTests
         Assert.True(Forms.frmtblcari.Visible)
         p.txtara.Text = "CP1 G"
         Assert.Equal(1, Count(p.dgv_tbl_malzemeliste))
-        ClickRow(p.dgv_tbl_malzemeliste, "cari_id", c)
+        ClickCell(p.dgv_tbl_malzemeliste, RowOf(p.dgv_tbl_malzemeliste, "cari_id", c), "cari_id")
         Assert.Equal(c.ToString, Forms.frmhrkcariborc.txt_int_cari_id.Text)
         Assert.False(p.Visible)
     End Sub
@@ -592,7 +570,7 @@ Public Class CardsTests
         Assert.Equal(1, Count(p.dgv_tbl_malzemeliste))
         Dim row = p.dgv_tbl_malzemeliste.Rows(0)
         Assert.Equal({5, 2, 3}, {CInt(row.Cells("giris").Value), CInt(row.Cells("cikis").Value), CInt(row.Cells("Kalan").Value)})
-        ClickRow(p.dgv_tbl_malzemeliste, "stok_id", s)
+        ClickCell(p.dgv_tbl_malzemeliste, RowOf(p.dgv_tbl_malzemeliste, "stok_id", s), "stok_id")
         Assert.Equal(s.ToString, Forms.frmhrkstokacilis.txt_int_stok_id.Text)
         Assert.False(p.Visible)
     End Sub
@@ -610,7 +588,7 @@ Public Class CardsTests
         Assert.True(Forms.frmtblhesapkarti.Visible)
         p.txtara.Text = "BP1"
         Assert.Equal(1, Count(p.dgv_tbl_bankahesapliste))
-        ClickRow(p.dgv_tbl_bankahesapliste, "hesap_id", h)
+        ClickCell(p.dgv_tbl_bankahesapliste, RowOf(p.dgv_tbl_bankahesapliste, "hesap_id", h), "hesap_id")
         Assert.Equal(h.ToString, Forms.frmhrkbankatahsil.txt_int_hesap_id.Text)
         Assert.False(p.Visible)
     End Sub

@@ -1,17 +1,5 @@
-Imports System.Reflection
-
 Public Class CariSenetTests
     Inherits FormTest
-
-    ' A cari of this test's own, added as data (the cari card screen belongs to another issue).
-    Private Shared Function NewCari(name As String) As Integer
-        Using con = New cylevia.veritabani().CreateConnection(), cmd As New SqlClient.SqlCommand("insert into tbl_carikart(carikodu,cariadi) values(@kod,@ad) select SCOPE_IDENTITY()", con)
-            cmd.Parameters.AddWithValue("@kod", name)
-            cmd.Parameters.AddWithValue("@ad", name)
-            con.Open()
-            Return CInt(cmd.ExecuteScalar())
-        End Using
-    End Function
 
     ' A movement row as data, for the list screens.
     Private Shared Function NewMovement(cari As Integer, tur As Integer, no As String, makbuz As Date, vade As Date, Optional taksit As Boolean = False) As Integer
@@ -32,33 +20,6 @@ Public Class CariSenetTests
         End Using
     End Function
 
-    ' Picks a date in the frmtarihsaat dialog that the button opens.
-    Private Shared Sub PickDate(button As Button, d As Date)
-        Modal(Sub() button.PerformClick(), Sub(f) CType(f, cylevia.frmtarihsaat).dtp_dat_tarih.Value = d)
-    End Sub
-
-    ' Makes the row whose column col holds value current, then raises the grid's click (or double-click).
-    Private Shared Sub ClickRow(dgv As DataGridView, col As String, value As Object, Optional doubleClick As Boolean = False)
-        Dim row = dgv.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(col).Value) = CStr(value))
-        dgv.CurrentCell = row.Cells.Cast(Of DataGridViewCell)().First(Function(c) c.Visible)
-        Dim args As New DataGridViewCellEventArgs(dgv.CurrentCell.ColumnIndex, row.Index)
-        GetType(DataGridView).GetMethod(If(doubleClick, "OnCellDoubleClick", "OnCellClick"), BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(dgv, {args})
-    End Sub
-
-    Private Shared Sub PickCari(button As Button, cari As Integer)
-        button.PerformClick()
-        ClickRow(Forms.frmlstcariliste.dgv_tbl_malzemeliste, "cari_id", cari)
-    End Sub
-
-    Private Shared Function Ids(dgv As DataGridView) As List(Of Integer)
-        Return dgv.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).Select(Function(r) CInt(r.Cells("carihareket_id").Value)).ToList()
-    End Function
-
-    Private Shared Function NextNo(tur As Integer) As Integer
-        Dim max = Scalar("select max(convert(int,makbuzno)) from tbl_carihareket where cariislemturu_id=" & tur)
-        Return If(IsDBNull(max), 0, CInt(max)) + 1
-    End Function
-
     ' The row's values, dates as dd.MM.yyyy and amounts without decimals, separated by spaces.
     Private Shared Function Fields(r As DataRow, names As String) As String
         Return String.Join(" ", names.Split(" "c).Select(Function(n) If(TypeOf r(n) Is Date, CDate(r(n)).ToString("dd.MM.yyyy"), If(TypeOf r(n) Is Decimal OrElse TypeOf r(n) Is Double, CDec(r(n)).ToString("0.##"), CStr(r(n))))))
@@ -70,8 +31,8 @@ Public Class CariSenetTests
 
     <Fact>
     Public Sub ACariDebitIsEnteredFromTheMenuThenLoadedFromItsGridAndUpdated()
-        Dim cari = NewCari("Borçlu Ltd")
-        Dim no = NextNo(2)
+        Dim cari = NewCari("Borçlu Ltd", "Borçlu Ltd")
+        Dim no = NextNo("tbl_carihareket", "cariislemturu_id", 2)
         Login().CariBorçToolStripMenuItem.PerformClick()
         Dim f = Forms.frmhrkcariborc
         Assert.Equal(CStr(no), f.txt_nva_makbuzno.Text)
@@ -89,12 +50,12 @@ Public Class CariSenetTests
         Assert.Equal(no & " 05.03.2024 05.04.2024 2 2 500 500", Fields(r, "makbuzno makbuztarihi vadetarihi cariislemturu_id hareket_id tutar geneltutar"))
         Dim list = Forms.frmlstcariislem
         Assert.True(list.Visible)
-        Assert.Contains(CInt(r("carihareket_id")), Ids(list.dgv_tbl_cariislem))
+        Assert.Contains(CInt(r("carihareket_id")), Ids(list.dgv_tbl_cariislem, "carihareket_id"))
 
         ' Double-click opens it again; a click on its grid row loads it; a payment is saved.
-        ClickRow(list.dgv_tbl_cariislem, "carihareket_id", r("carihareket_id"), True)
+        ClickRow(list.dgv_tbl_cariislem, RowOf(list.dgv_tbl_cariislem, "carihareket_id", r("carihareket_id")), True)
         f = Forms.frmhrkcariborc
-        ClickRow(f.dgv_tbl_kasaislem, "carihareket_id", r("carihareket_id"))
+        ClickRow(f.dgv_tbl_kasaislem, RowOf(f.dgv_tbl_kasaislem, "carihareket_id", r("carihareket_id")))
         Assert.Equal("Borçlu Ltd", f.txt_nva_cariadi.Text)
         Assert.Equal("05.03.2024", f.msk_dat_makbuztarihi.Text)
         f.txt_mny_odenentutar.Text = "200"
@@ -110,8 +71,8 @@ Public Class CariSenetTests
 
     <Fact>
     Public Sub ACariCreditIsEnteredFromTheMenuAndItsGridRowLoadsBack()
-        Dim cari = NewCari("Alacaklı AŞ")
-        Dim no = NextNo(3)
+        Dim cari = NewCari("Alacaklı AŞ", "Alacaklı AŞ")
+        Dim no = NextNo("tbl_carihareket", "cariislemturu_id", 3)
         Login().CariAlacakToolStripMenuItem.PerformClick()
         Dim f = Forms.frmhrkcarialacak
         Assert.Equal(CStr(no), f.txt_nva_makbuzno.Text)
@@ -123,11 +84,11 @@ Public Class CariSenetTests
         f.btnkaydet.PerformClick()
         Dim r = Query("select * from tbl_carihareket where cari_id=" & cari).Rows.Cast(Of DataRow)().Single()
         Assert.Equal(no & " 07.06.2024 08.07.2024 3 3 750 700", Fields(r, "makbuzno makbuztarihi vadetarihi cariislemturu_id hareket_id tutar geneltutar"))
-        Assert.Contains(CInt(r("carihareket_id")), Ids(Forms.frmlstcariislem.dgv_tbl_cariislem))
+        Assert.Contains(CInt(r("carihareket_id")), Ids(Forms.frmlstcariislem.dgv_tbl_cariislem, "carihareket_id"))
 
-        ClickRow(Forms.frmlstcariislem.dgv_tbl_cariislem, "carihareket_id", r("carihareket_id"), True)
+        ClickRow(Forms.frmlstcariislem.dgv_tbl_cariislem, RowOf(Forms.frmlstcariislem.dgv_tbl_cariislem, "carihareket_id", r("carihareket_id")), True)
         f = Forms.frmhrkcarialacak
-        ClickRow(f.dgv_tbl_kasaislem, "carihareket_id", r("carihareket_id"))
+        ClickRow(f.dgv_tbl_kasaislem, RowOf(f.dgv_tbl_kasaislem, "carihareket_id", r("carihareket_id")))
         Assert.Equal("Alacaklı AŞ 08.07.2024 700,0000", f.txt_nva_cariadi.Text & " " & f.msk_dat_vadetarihi.Text & " " & f.txt_mny_geneltutar.Text)
         f.btnyeni.PerformClick()
         Assert.Equal("", f.txt_nva_makbuzno.Text & f.txt_nva_cariadi.Text)
@@ -135,7 +96,7 @@ Public Class CariSenetTests
 
     <Fact>
     Public Sub TheCariListFiltersByNameNumberTypeAndBothDateRanges()
-        Dim cari = NewCari("Süzgeç Cari")
+        Dim cari = NewCari("Süzgeç Cari", "Süzgeç Cari")
         Dim borc = NewMovement(cari, 2, "501", New Date(2021, 1, 10), New Date(2021, 2, 10))
         Dim alacak = NewMovement(cari, 3, "502", New Date(2021, 1, 20), New Date(2021, 3, 20))
         Dim borc2 = NewMovement(cari, 2, "503", New Date(2021, 1, 15), New Date(2021, 2, 15))
@@ -143,26 +104,26 @@ Public Class CariSenetTests
         Dim l = Forms.frmlstcariislem
         Dim g = l.dgv_tbl_cariislem
         l.txt_nva_cariadi.Text = "Süzgeç"
-        Assert.Equal({alacak, borc2, borc}, Ids(g))
+        Assert.Equal({alacak, borc2, borc}, Ids(g, "carihareket_id"))
         l.txt_nva_makbuzno.Text = "502"
-        Assert.Equal({alacak}, Ids(g))
+        Assert.Equal({alacak}, Ids(g, "carihareket_id"))
         PickDate(l.btnkasatarihsec, New Date(2021, 1, 12))
         PickDate(l.btnsontarihsec, New Date(2021, 1, 31))
-        Assert.Equal({alacak, borc2}, Ids(g).Intersect({borc, alacak, borc2}))
+        Assert.Equal({alacak, borc2}, Ids(g, "carihareket_id").Intersect({borc, alacak, borc2}))
         PickDate(l.Button1, New Date(2021, 2, 1))
         PickDate(l.Button2, New Date(2021, 2, 28))
-        Assert.Equal({borc2, borc}, Ids(g).Intersect({borc, alacak, borc2}))
+        Assert.Equal({borc2, borc}, Ids(g, "carihareket_id").Intersect({borc, alacak, borc2}))
         l.ddl_int_cariislemturu_id.SelectedValue = 3
-        Assert.Equal({alacak}, Ids(g).Intersect({borc, alacak, borc2}))
+        Assert.Equal({alacak}, Ids(g, "carihareket_id").Intersect({borc, alacak, borc2}))
         Assert.All(g.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow), Sub(r) Assert.Equal(3, CInt(r.Cells("cariislemturu_id").Value)))
         l.btntemizle.PerformClick()
-        Assert.Equal({alacak, borc2, borc}, Ids(g).Intersect({borc, alacak, borc2}))
+        Assert.Equal({alacak, borc2, borc}, Ids(g, "carihareket_id").Intersect({borc, alacak, borc2}))
         Assert.Equal("  .  .", l.msk_dat_vadetarihi1.Text)
     End Sub
 
     <Fact>
     Public Sub TheCariListOpensEachMovementInItsOwnScreenAndRefusesToDeleteOneWithInstallments()
-        Dim cari = NewCari("Yönlendirme Cari")
+        Dim cari = NewCari("Yönlendirme Cari", "Yönlendirme Cari")
         Dim borc = NewMovement(cari, 2, "511", New Date(2020, 1, 10), New Date(2020, 2, 10))
         Dim alacak = NewMovement(cari, 3, "512", New Date(2020, 1, 11), New Date(2020, 2, 11))
         Dim taksitli = NewMovement(cari, 2, "513", New Date(2020, 1, 12), New Date(2020, 2, 12), taksit:=True)
@@ -171,9 +132,9 @@ Public Class CariSenetTests
         Dim opened = Function(id As Integer, doubleClick As Boolean) As String
                          main.cariislemmenualt.PerformClick()
                          If doubleClick Then
-                             ClickRow(Forms.frmlstcariislem.dgv_tbl_cariislem, "carihareket_id", id, True)
+                             ClickRow(Forms.frmlstcariislem.dgv_tbl_cariislem, RowOf(Forms.frmlstcariislem.dgv_tbl_cariislem, "carihareket_id", id), True)
                          Else
-                             ClickRow(Forms.frmlstcariislem.dgv_tbl_cariislem, "carihareket_id", id)
+                             ClickRow(Forms.frmlstcariislem.dgv_tbl_cariislem, RowOf(Forms.frmlstcariislem.dgv_tbl_cariislem, "carihareket_id", id))
                              Forms.frmlstcariislem.btnduzelt.PerformClick()
                          End If
                          Dim f = Application.OpenForms.Cast(Of Form)().Single(Function(x) x.Visible AndAlso x.GetType().Name.StartsWith("frmhrk"))
@@ -189,7 +150,7 @@ Public Class CariSenetTests
         ' A note entry shows in this list when its type is chosen in the filter, and opens in the note screen.
         main.cariislemmenualt.PerformClick()
         Forms.frmlstcariislem.ddl_int_cariislemturu_id.SelectedValue = 4
-        ClickRow(Forms.frmlstcariislem.dgv_tbl_cariislem, "carihareket_id", senet)
+        ClickRow(Forms.frmlstcariislem.dgv_tbl_cariislem, RowOf(Forms.frmlstcariislem.dgv_tbl_cariislem, "carihareket_id", senet))
         Forms.frmlstcariislem.btnduzelt.PerformClick()
         Assert.True(Forms.frmhrksenetgirisi.Visible)
         Assert.Equal(CStr(senet), Forms.frmhrksenetgirisi.txt_int_carihareket_id.Text)
@@ -197,31 +158,31 @@ Public Class CariSenetTests
 
         main.cariislemmenualt.PerformClick()
         Dim l = Forms.frmlstcariislem
-        ClickRow(l.dgv_tbl_cariislem, "carihareket_id", taksitli)
+        ClickRow(l.dgv_tbl_cariislem, RowOf(l.dgv_tbl_cariislem, "carihareket_id", taksitli))
         l.btnsil.PerformClick()
         Assert.Equal("Fiş satırında İşlem Görmüş", l.lbluyari.Text)
-        ClickRow(l.dgv_tbl_cariislem, "carihareket_id", borc)
+        ClickRow(l.dgv_tbl_cariislem, RowOf(l.dgv_tbl_cariislem, "carihareket_id", borc))
         l.btnsil.PerformClick()
         Assert.Equal(0, Query("select * from tbl_carihareket where carihareket_id=" & borc).Rows.Count)
         Assert.Equal(1, Query("select * from tbl_carihareket where carihareket_id=" & taksitli).Rows.Count)
-        Assert.DoesNotContain(borc, Ids(l.dgv_tbl_cariislem))
+        Assert.DoesNotContain(borc, Ids(l.dgv_tbl_cariislem, "carihareket_id"))
     End Sub
 
     <Fact>
     Public Sub TheCariListStartsNewMovementsAndPrintsAndDesignsTheSelectedOne()
-        Dim cari = NewCari("Rapor Cari")
+        Dim cari = NewCari("Rapor Cari", "Rapor Cari")
         Dim id = NewMovement(cari, 3, "521", New Date(2019, 5, 5), New Date(2019, 6, 5))
         Dim main = Login()
         main.cariislemmenualt.PerformClick()
         Forms.frmlstcariislem.btncariborc.PerformClick()
-        Assert.Equal(NextNo(2) & " 2", Forms.frmhrkcariborc.txt_nva_makbuzno.Text & " " & Forms.frmhrkcariborc.ddl_int_cariislemturu_id.SelectedValue)
+        Assert.Equal(NextNo("tbl_carihareket", "cariislemturu_id", 2) & " 2", Forms.frmhrkcariborc.txt_nva_makbuzno.Text & " " & Forms.frmhrkcariborc.ddl_int_cariislemturu_id.SelectedValue)
         main.cariislemmenualt.PerformClick()
         Forms.frmlstcariislem.btncarialacak.PerformClick()
-        Assert.Equal(NextNo(3) & " 3", Forms.frmhrkcarialacak.txt_nva_makbuzno.Text & " " & Forms.frmhrkcarialacak.ddl_int_cariislemturu_id.SelectedValue)
+        Assert.Equal(NextNo("tbl_carihareket", "cariislemturu_id", 3) & " 3", Forms.frmhrkcarialacak.txt_nva_makbuzno.Text & " " & Forms.frmhrkcarialacak.ddl_int_cariislemturu_id.SelectedValue)
 
         main.cariislemmenualt.PerformClick()
         Dim l = Forms.frmlstcariislem
-        ClickRow(l.dgv_tbl_cariislem, "carihareket_id", id)
+        ClickRow(l.dgv_tbl_cariislem, RowOf(l.dgv_tbl_cariislem, "carihareket_id", id))
         l.btnrapor.PerformClick()
         Assert.True(IsOpen("FastReportPreview"))
         Assert.Equal({"FastReportDesigner"}, Modal(Sub() l.btntasarla.PerformClick()))
@@ -229,8 +190,8 @@ Public Class CariSenetTests
 
     <Fact>
     Public Sub ANoteEntryIsSplitIntoMonthlyInstallmentsOneIsTakenOutAndTheNoteIsSavedPrintedAndDesigned()
-        Dim cari = NewCari("Senet Veren")
-        Dim no = NextNo(4)
+        Dim cari = NewCari("Senet Veren", "Senet Veren")
+        Dim no = NextNo("tbl_carihareket", "cariislemturu_id", 4)
         Login().ToolStripMenuItem12.PerformClick()
         Dim f = Forms.frmhrksenetgirisi
         Assert.Equal(no & " 4 3", f.txt_nva_makbuzno.Text & " " & f.ddl_int_cariislemturu_id.SelectedValue & " " & f.ddl_int_hareket_id.SelectedValue)
@@ -250,7 +211,7 @@ Public Class CariSenetTests
         Assert.Equal(3, f.dgv_tbl_kasaislem.Rows.Cast(Of DataGridViewRow)().Count(Function(r) Not r.IsNewRow))
 
         Dim ikinci = Scalar("select carihareketdetay_id from tbl_carihareketdetay where carihareket_id=" & id & " and vadetarihi='2022-02-28'")
-        ClickRow(f.dgv_tbl_kasaislem, "carihareketdetay_id", ikinci)
+        ClickRow(f.dgv_tbl_kasaislem, RowOf(f.dgv_tbl_kasaislem, "carihareketdetay_id", ikinci))
         f.btntaksitsil.PerformClick()
         Assert.Equal({"31.01.2022 300", "28.03.2022 300"}, taksitler())
         Assert.Equal(600D, CDec(Scalar("select geneltutar from tbl_carihareket where carihareket_id=" & id)))
@@ -262,13 +223,13 @@ Public Class CariSenetTests
         f.txt_nva_aciklama.Text = "ilk senet"
         f.btnkaydet.PerformClick()
         Assert.Equal("ilk senet", Scalar("select aciklama from tbl_carihareket where carihareket_id=" & id))
-        Assert.Contains(id, Ids(Forms.frmlstcariislemtaksit.dgv_tbl_cariislem))
+        Assert.Contains(id, Ids(Forms.frmlstcariislemtaksit.dgv_tbl_cariislem, "carihareket_id"))
     End Sub
 
     <Fact>
     Public Sub ANoteExitIsSplitIntoInstallmentsOfTheUnpaidAmountAndSaved()
-        Dim cari = NewCari("Senet Alan")
-        Dim no = NextNo(5)
+        Dim cari = NewCari("Senet Alan", "Senet Alan")
+        Dim no = NextNo("tbl_carihareket", "cariislemturu_id", 5)
         Login().ToolStripMenuItem14.PerformClick()
         Dim f = Forms.frmhrksenetcikis
         Assert.Equal(no & " 5 2", f.txt_nva_makbuzno.Text & " " & f.ddl_int_cariislemturu_id.SelectedValue & " " & f.ddl_int_hareket_id.SelectedValue)
@@ -282,7 +243,7 @@ Public Class CariSenetTests
         Dim id = CInt(f.txt_int_carihareket_id.Text)
         Dim taksitler = Function() Query("select * from tbl_carihareketdetay where carihareket_id=" & id & " order by vadetarihi").Rows.Cast(Of DataRow)().Select(Function(r) Fields(r, "vadetarihi taksittutari")).ToArray()
         Assert.Equal({"15.06.2022 400", "15.07.2022 400"}, taksitler())
-        ClickRow(f.dgv_tbl_kasaislem, "carihareketdetay_id", Scalar("select min(carihareketdetay_id) from tbl_carihareketdetay where carihareket_id=" & id))
+        ClickRow(f.dgv_tbl_kasaislem, RowOf(f.dgv_tbl_kasaislem, "carihareketdetay_id", Scalar("select min(carihareketdetay_id) from tbl_carihareketdetay where carihareket_id=" & id)))
         f.btntaksitsil.PerformClick()
         Assert.Equal({"15.07.2022 400"}, taksitler())
         Assert.Equal(400D, CDec(Scalar("select geneltutar from tbl_carihareket where carihareket_id=" & id)))
@@ -290,12 +251,12 @@ Public Class CariSenetTests
         Assert.True(IsOpen("FastReportPreview"))
         f.btnkaydet.PerformClick()
         Assert.Equal(no & " 02.05.2022 5 2 1000", Fields(Query("select * from tbl_carihareket where carihareket_id=" & id).Rows(0), "makbuzno makbuztarihi cariislemturu_id hareket_id tutar"))
-        Assert.Contains(id, Ids(Forms.frmlstcariislemtaksit.dgv_tbl_cariislem))
+        Assert.Contains(id, Ids(Forms.frmlstcariislemtaksit.dgv_tbl_cariislem, "carihareket_id"))
     End Sub
 
     <Fact>
     Public Sub TheNoteListFiltersOpensByTypeDeletesAndPrints()
-        Dim cari = NewCari("Senet Listesi Cari")
+        Dim cari = NewCari("Senet Listesi Cari", "Senet Listesi Cari")
         Dim giris = NewMovement(cari, 4, "7", New Date(2018, 1, 10), New Date(2018, 2, 10), taksit:=True)
         Dim cikis = NewMovement(cari, 5, "8", New Date(2018, 1, 20), New Date(2018, 3, 20), taksit:=True)
         Dim bos = NewMovement(cari, 5, "9", New Date(2018, 1, 15), New Date(2018, 2, 15))
@@ -305,46 +266,46 @@ Public Class CariSenetTests
         Dim g = l.dgv_tbl_cariislem
         Dim ours = {giris, cikis, bos}
         l.txt_nva_cariadi.Text = "Senet Listesi"
-        Assert.Equal({cikis, bos, giris}, Ids(g))
+        Assert.Equal({cikis, bos, giris}, Ids(g, "carihareket_id"))
         l.txt_nva_makbuzno.Text = "9"
-        Assert.Equal({bos}, Ids(g))
+        Assert.Equal({bos}, Ids(g, "carihareket_id"))
         PickDate(l.btnkasatarihsec, New Date(2018, 1, 12))
         PickDate(l.btnsontarihsec, New Date(2018, 1, 31))
-        Assert.Equal({cikis, bos}, Ids(g).Intersect(ours))
+        Assert.Equal({cikis, bos}, Ids(g, "carihareket_id").Intersect(ours))
         PickDate(l.Button1, New Date(2018, 2, 1))
         PickDate(l.Button2, New Date(2018, 2, 28))
-        Assert.Equal({bos, giris}, Ids(g).Intersect(ours))
+        Assert.Equal({bos, giris}, Ids(g, "carihareket_id").Intersect(ours))
         l.ddl_int_cariislemturu_id.SelectedValue = 5
-        Assert.Equal({cikis, bos}, Ids(g).Intersect(ours))
+        Assert.Equal({cikis, bos}, Ids(g, "carihareket_id").Intersect(ours))
         Assert.All(g.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow), Sub(r) Assert.Equal(5, CInt(r.Cells("cariislemturu_id").Value)))
         l.btntemizle.PerformClick()
-        Assert.Equal({cikis, bos, giris}, Ids(g).Intersect(ours))
+        Assert.Equal({cikis, bos, giris}, Ids(g, "carihareket_id").Intersect(ours))
 
-        ClickRow(g, "carihareket_id", cikis)
+        ClickRow(g, RowOf(g, "carihareket_id", cikis))
         l.btnrapor.PerformClick()
         Assert.True(IsOpen("FastReportPreview"))
         Assert.Equal({"FastReportDesigner"}, Modal(Sub() l.btntasarla.PerformClick()))
         l.btnsil.PerformClick()
         Assert.Equal("Fiş satırında İşlem Görmüş", l.lbluyari.Text)
-        ClickRow(g, "carihareket_id", bos)
+        ClickRow(g, RowOf(g, "carihareket_id", bos))
         l.btnsil.PerformClick()
-        Assert.Equal({cikis, giris}, Ids(g).Intersect(ours))
+        Assert.Equal({cikis, giris}, Ids(g, "carihareket_id").Intersect(ours))
 
         l.btnsenetgiris.PerformClick()
-        Assert.Equal(NextNo(4) & " 4", Forms.frmhrksenetgirisi.txt_nva_makbuzno.Text & " " & Forms.frmhrksenetgirisi.ddl_int_cariislemturu_id.SelectedValue)
+        Assert.Equal(NextNo("tbl_carihareket", "cariislemturu_id", 4) & " 4", Forms.frmhrksenetgirisi.txt_nva_makbuzno.Text & " " & Forms.frmhrksenetgirisi.ddl_int_cariislemturu_id.SelectedValue)
         main.ToolStripMenuItem16.PerformClick()
         Forms.frmlstcariislemtaksit.btnsenetcikis.PerformClick()
-        Assert.Equal(NextNo(5) & " 5", Forms.frmhrksenetcikis.txt_nva_makbuzno.Text & " " & Forms.frmhrksenetcikis.ddl_int_cariislemturu_id.SelectedValue)
+        Assert.Equal(NextNo("tbl_carihareket", "cariislemturu_id", 5) & " 5", Forms.frmhrksenetcikis.txt_nva_makbuzno.Text & " " & Forms.frmhrksenetcikis.ddl_int_cariislemturu_id.SelectedValue)
         CloseAll()
 
         main = Login()
         main.ToolStripMenuItem16.PerformClick()
-        ClickRow(Forms.frmlstcariislemtaksit.dgv_tbl_cariislem, "carihareket_id", giris)
+        ClickRow(Forms.frmlstcariislemtaksit.dgv_tbl_cariislem, RowOf(Forms.frmlstcariislemtaksit.dgv_tbl_cariislem, "carihareket_id", giris))
         Forms.frmlstcariislemtaksit.btnduzelt.PerformClick()
         Assert.Equal(CStr(giris), Forms.frmhrksenetgirisi.txt_int_carihareket_id.Text)
         Assert.Equal(1, Forms.frmhrksenetgirisi.dgv_tbl_kasaislem.Rows.Cast(Of DataGridViewRow)().Count(Function(r) Not r.IsNewRow))
         main.ToolStripMenuItem16.PerformClick()
-        ClickRow(Forms.frmlstcariislemtaksit.dgv_tbl_cariislem, "carihareket_id", cikis, True)
+        ClickRow(Forms.frmlstcariislemtaksit.dgv_tbl_cariislem, RowOf(Forms.frmlstcariislemtaksit.dgv_tbl_cariislem, "carihareket_id", cikis), True)
         Assert.Equal(CStr(cikis), Forms.frmhrksenetcikis.txt_int_carihareket_id.Text)
         Assert.True(Forms.frmhrksenetcikis.Visible)
     End Sub

@@ -5,24 +5,13 @@ Imports System.Reflection
 Public Class CashBankTests
     Inherits FormTest
 
-    ' ---- fixtures: a cash box, a cari, a bank and accounts of this test class's own ----
-
-    Private Shared Sub Exec(sql As String)
-        Call New cylevia.veritabani().islem(sql)
-    End Sub
+    ' ---- fixtures: a cash box, a bank and accounts of this test class's own (caris come from Harness.NewCari) ----
 
     Private Shared Function Kasa(name As String) As Integer
         If CInt(Scalar("select count(*) from sbt_kasa where kasaadi='" & name & "'")) = 0 Then
             Exec("insert into sbt_kasa(kasakodu,kasaadi) values('" & name & "','" & name & "')")
         End If
         Return CInt(Scalar("select kasa_id from sbt_kasa where kasaadi='" & name & "'"))
-    End Function
-
-    Private Shared Function Cari(kod As String) As Integer
-        If CInt(Scalar("select count(*) from tbl_carikart where carikodu='" & kod & "'")) = 0 Then
-            Exec("insert into tbl_carikart(carikodu,cariadi,il_id) values('" & kod & "','" & kod & " Ltd',1)")
-        End If
-        Return CInt(Scalar("select cari_id from tbl_carikart where carikodu='" & kod & "'"))
     End Function
 
     ''' <summary>An account of bank "banka" owned by "sahibi" (unique per test).</summary>
@@ -38,48 +27,18 @@ Public Class CashBankTests
 
     ' ---- the user's gestures ----
 
-    ''' <summary>Makes the row current and raises the grid's own CellClick (or CellDoubleClick).</summary>
-    Private Shared Sub ClickRow(grid As DataGridView, row As Integer, Optional twice As Boolean = False)
-        Dim cell = grid.Rows(row).Cells.Cast(Of DataGridViewCell)().First(Function(c) c.Visible)
-        grid.CurrentCell = cell
-        Dim args As New DataGridViewCellEventArgs(cell.ColumnIndex, row)
-        GetType(DataGridView).GetMethod(If(twice, "OnCellDoubleClick", "OnCellClick"), BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {args})
-    End Sub
-
-    Private Shared Function RowOf(grid As DataGridView, column As String, value As Object) As Integer
-        For Each r As DataGridViewRow In grid.Rows
-            If Not r.IsNewRow AndAlso r.Cells(column).Value.ToString() = CStr(value) Then Return r.Index
-        Next
-        Return -1
-    End Function
-
-    Private Shared Sub PickDate(button As Button, d As Date)
-        Modal(Sub() button.PerformClick(), Sub(f) CType(f, cylevia.frmtarihsaat).dtp_dat_tarih.Value = d)
-    End Sub
-
-    Private Shared Sub PickCari(button As Button, kod As String)
-        button.PerformClick()
-        Forms.frmlstcariliste.txtara.Text = kod
-        ClickRow(Forms.frmlstcariliste.dgv_tbl_malzemeliste, 0)
-    End Sub
-
     Private Shared Sub PickHesap(button As Button, sahibi As String)
         button.PerformClick()
         Forms.frmlstbankahesap.txtara.Text = sahibi
         ClickRow(Forms.frmlstbankahesap.dgv_tbl_bankahesapliste, 0)
     End Sub
 
-    Private Shared Function NextNo(table As String, typeColumn As String, type As Integer) As String
-        Dim max = Scalar("select max(convert(int,makbuzno)) from " & table & " where " & typeColumn & "=" & type)
-        Return (If(IsDBNull(max), 0, CInt(max)) + 1).ToString()
-    End Function
-
     ' ---- cash ----
 
     <Fact>
     Public Sub ACashCollectionIsSavedFromTheMenuThenOpenedFromTheListAndUpdated()
         Dim kasaId = Kasa("Kasa T1")
-        Dim cariId = Cari("CB-T1")
+        Dim cariId = NewCari("CB-T1")
         Dim no = NextNo("tbl_kasahareket", "kasaislemturu_id", 2)
         Login().KasaTahsilatToolStripMenuItem.PerformClick()
         Dim f = Forms.frmhrkkasayatahsilat
@@ -133,7 +92,7 @@ Public Class CashBankTests
     <Fact>
     Public Sub ACashPaymentIsSavedFromTheMenuThenOpenedWithDegistirAndUpdated()
         Dim kasaId = Kasa("Kasa O1")
-        Dim cariId = Cari("CB-O1")
+        Dim cariId = NewCari("CB-O1")
         Dim no = NextNo("tbl_kasahareket", "kasaislemturu_id", 3)
         Login().KasadanÖdemeToolStripMenuItem.PerformClick()
         Dim f = Forms.frmhrkkasadanodeme
@@ -209,8 +168,8 @@ Public Class CashBankTests
     Public Sub TheCashListFiltersOpensNewMovementsByTypeAndDeletes()
         Dim k1 = Kasa("Kasa L1")
         Dim k2 = Kasa("Kasa L2")
-        Dim c1 = Cari("CB-L1")
-        Dim c2 = Cari("CB-L2")
+        Dim c1 = NewCari("CB-L1")
+        Dim c2 = NewCari("CB-L2")
         Exec("insert into tbl_kasahareket(makbuzno,makbuztarihi,makbuzsaati,kasaislemturu_id,kasa_id,kasagiris_id,hareket_id,cari_id,tutar,aciklama) values('7001','2031-02-01','10:00:00',2," & k1 & "," & k1 & ",2," & c1 & ",10,'liste A')")
         Exec("insert into tbl_kasahareket(makbuzno,makbuztarihi,makbuzsaati,kasaislemturu_id,kasa_id,kasacikis_id,hareket_id,cari_id,tutar,aciklama) values('7002','2031-02-15','10:00:00',3," & k2 & "," & k2 & ",3," & c2 & ",20,'liste B')")
         Exec("insert into tbl_kasahareket(makbuzno,makbuztarihi,makbuzsaati,kasaislemturu_id,kasacikis_id,kasagiris_id,tutar,aciklama) values('7003','2031-03-01','10:00:00',4," & k1 & "," & k2 & ",30,'liste C')")
@@ -321,7 +280,7 @@ Public Class CashBankTests
     <Fact>
     Public Sub AnIncomingTransferIsSavedWithItsAccountAndCari()
         Dim h = Hesap("Banka CB", "Sahibi GH")
-        Dim c = Cari("CB-GH")
+        Dim c = NewCari("CB-GH")
         Dim r = BankMovement(Function(m) m.BankadanTahsilatToolStripMenuItem, Function() Forms.frmhrkbankagelenhavale, 2, 2, "btnmakbuznoolustur", "btnmakbuztarihsec", "btnkaydet", "btnyeni",
                              Sub()
                                  PickHesap(Forms.frmhrkbankagelenhavale.btnbankakartiac, "Sahibi GH")
@@ -335,7 +294,7 @@ Public Class CashBankTests
     <Fact>
     Public Sub AnOutgoingTransferIsSavedWithItsAccountAndCari()
         Dim h = Hesap("Banka CB", "Sahibi GD")
-        Dim c = Cari("CB-GD")
+        Dim c = NewCari("CB-GD")
         Dim r = BankMovement(Function(m) m.BankayaÖdemeToolStripMenuItem, Function() Forms.frmhrkbankagidenhavale, 3, 3, "btnmakbuznoolustur", "btnmakbuztarihsec", "btnkaydet", "btnyeni",
                              Sub()
                                  PickHesap(Forms.frmhrkbankagidenhavale.btnbankakartiac, "Sahibi GD")
@@ -404,7 +363,7 @@ Public Class CashBankTests
         Dim h1 = Hesap("Banka LST", "Sahibi L1")
         Dim h2 = Hesap("Banka LST2", "Sahibi L2")
         Dim k = Kasa("Kasa BL")
-        Dim c = Cari("CB-BL1")
+        Dim c = NewCari("CB-BL1")
         Dim ins = Sub(no As String, d As String, type As Integer, cols As String, vals As String)
                       Exec("insert into tbl_bankahesaphareket(makbuzno,makbuztarihi,makbuzsaati,bankaislemturu_id,tutar,aciklama" & cols & ") values('" & no & "','" & d & "','10:00:00'," & type & ",5,'bliste " & no & "'" & vals & ")")
                   End Sub

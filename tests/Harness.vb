@@ -75,6 +75,73 @@ Friend Module Harness
         GetType(DataGridView).GetMethod(If(twice, "OnCellDoubleClick", "OnCellClick"), Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, {args})
     End Sub
 
+    ''' <summary>A user's click on a row: its first visible cell becomes current and the grid raises CellClick (or CellDoubleClick).</summary>
+    Public Sub ClickRow(grid As DataGridView, row As Integer, Optional twice As Boolean = False)
+        ClickCell(grid, row, grid.Rows(row).Cells.Cast(Of DataGridViewCell)().First(Function(c) c.Visible).OwningColumn.Name, twice)
+    End Sub
+
+    ''' <summary>The index of the first row whose column holds value (compared as text), or -1.</summary>
+    Public Function RowOf(grid As DataGridView, column As String, value As Object) As Integer
+        For Each r As DataGridViewRow In grid.Rows
+            If Not r.IsNewRow AndAlso Convert.ToString(r.Cells(column).Value) = Convert.ToString(value) Then Return r.Index
+        Next
+        Return -1
+    End Function
+
+    ''' <summary>The values of the column in the grid's rows, as numbers (the new row left out).</summary>
+    Public Function Ids(grid As DataGridView, column As String) As List(Of Integer)
+        Return grid.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).Select(Function(r) CInt(r.Cells(column).Value)).ToList()
+    End Function
+
+    ''' <summary>Picks a date in the frmtarihsaat dialog that the button opens; returns the texts of the modal windows.</summary>
+    Public Function PickDate(button As Button, d As Date) As List(Of String)
+        Return Modal(Sub() button.PerformClick(), Sub(f) CType(f, cylevia.frmtarihsaat).dtp_dat_tarih.Value = d)
+    End Function
+
+    ''' <summary>Opens the cari picker with the button and clicks the cari's row.</summary>
+    Public Sub PickCari(button As Button, cari As Integer)
+        button.PerformClick()
+        Dim g = Forms.frmlstcariliste.dgv_tbl_malzemeliste
+        ClickRow(g, RowOf(g, "cari_id", cari))
+    End Sub
+
+    ''' <summary>Opens the cari picker with the button, searches for the code and clicks the cari's row.</summary>
+    Public Sub PickCari(button As Button, code As String)
+        button.PerformClick()
+        Dim p = Forms.frmlstcariliste
+        p.txtara.Text = code
+        ClickCell(p.dgv_tbl_malzemeliste, RowOf(p.dgv_tbl_malzemeliste, "carikodu", code), "carikodu")
+    End Sub
+
+    ''' <summary>A cari of the test's own (il 1, named code Ltd unless named), added as data unless its code is there; returns its id.</summary>
+    Public Function NewCari(code As String, Optional name As String = Nothing) As Integer
+        If Scalar("select cari_id from tbl_carikart where carikodu=N'" & code & "'") Is Nothing Then
+            Using con = New cylevia.veritabani().CreateConnection(), cmd As New SqlClient.SqlCommand("insert into tbl_carikart(carikodu,cariadi,il_id) values(@kod,@ad,1)", con)
+                cmd.Parameters.AddWithValue("@kod", code)
+                cmd.Parameters.AddWithValue("@ad", If(name, code & " Ltd"))
+                con.Open()
+                cmd.ExecuteNonQuery()
+            End Using
+        End If
+        Return CInt(Scalar("select cari_id from tbl_carikart where carikodu=N'" & code & "'"))
+    End Function
+
+    ''' <summary>The next document number: one more than the highest numeric number among the table's rows of the type.</summary>
+    Public Function NextNo(table As String, typeColumn As String, type As Integer, Optional numberColumn As String = "makbuzno") As String
+        Dim max = Scalar("select max(convert(int," & numberColumn & ")) from " & table & " where " & typeColumn & "=" & type)
+        Return (If(IsDBNull(max), 0, CInt(max)) + 1).ToString()
+    End Function
+
+    ''' <summary>Runs a statement through the program's own veritabani.</summary>
+    Public Sub Exec(sql As String)
+        Call New cylevia.veritabani().islem(sql)
+    End Sub
+
+    ''' <summary>The number the query reads (an id).</summary>
+    Public Function Id(sql As String) As Integer
+        Return CInt(Scalar(sql))
+    End Function
+
     ''' <summary>Closes every open window, so the next test gets new default instances.</summary>
     Public Sub CloseAll()
         For Each f In Application.OpenForms.Cast(Of Form)().ToList()

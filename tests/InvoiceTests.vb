@@ -9,28 +9,6 @@ Public Class InvoiceTests
         Return CInt(Scalar("select stok_id from tbl_stok where stokkodu='" & code & "'"))
     End Function
 
-    Private Shared Function NewCari(code As String) As Integer
-        If Query("select cari_id from tbl_carikart where carikodu='" & code & "'").Rows.Count = 0 Then
-            Query("insert into tbl_carikart (carikodu,cariadi,il_id) values ('" & code & "','Firma " & code & "',1)")
-        End If
-        Return CInt(Scalar("select cari_id from tbl_carikart where carikodu='" & code & "'"))
-    End Function
-
-    ' Clicks a grid cell as a user does: the cell becomes current and the grid raises CellClick.
-    Private Shared Sub ClickCell(dgv As DataGridView, row As Integer, col As String, Optional twice As Boolean = False)
-        dgv.CurrentCell = dgv.Rows(row).Cells(col)
-        Dim args As New DataGridViewCellEventArgs(dgv.Columns(col).Index, row)
-        GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(dgv, {args})
-        If twice Then GetType(DataGridView).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(dgv, {args})
-    End Sub
-
-    Private Shared Function RowOf(dgv As DataGridView, col As String, value As Object) As Integer
-        For Each r As DataGridViewRow In dgv.Rows
-            If Not r.IsNewRow AndAlso CStr(r.Cells(col).Value) = CStr(value) Then Return r.Index
-        Next
-        Throw New InvalidOperationException(col & "=" & CStr(value) & " is not in the grid")
-    End Function
-
     ' Writes an invoice through its own screen from the menu (a purchase, or a sales invoice when
     ' sales is set) with one line by barcode, keeping the line or taking it out again, and saves it.
     Private Shared Function MakeInvoice(sales As Boolean, cari As Integer, barkod As String, tarih As String, keepLine As Boolean) As Integer
@@ -60,14 +38,10 @@ Public Class InvoiceTests
         Return id
     End Function
 
-    Private Shared Function Ids(dgv As DataGridView) As List(Of Integer)
-        Return dgv.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).Select(Function(r) CInt(r.Cells("fatura_id").Value)).ToList()
-    End Function
-
     <Fact>
     Public Sub APurchaseInvoiceIsWrittenFromTheMenu()
         Dim stok = NewStock("FA-1", "8800001")
-        Dim cari = NewCari("FA-C1")
+        Dim cari = NewCari("FA-C1", "Firma " & "FA-C1")
         Dim next2 = CInt(Scalar("select isnull(max(convert(int,faturano)),0) from tbl_fatura where faturaislemturu_id=2")) + 1
         Login().AlışFaturasıToolStripMenuItem1.PerformClick()
         Dim f = Forms.frmhrkfaturaalis
@@ -157,13 +131,13 @@ Public Class InvoiceTests
         Assert.Equal(2, CInt(h("odeme_id")))
         Assert.Equal(2, CInt(h("odemeturu_id")))
         Assert.Equal(4, CInt(h("toplammiktar")))
-        RowOf(Forms.frmlstfaturaliste.dgv_tbl_faturaliste, "fatura_id", id)
+        Assert.NotEqual(-1, RowOf(Forms.frmlstfaturaliste.dgv_tbl_faturaliste, "fatura_id", id))
     End Sub
     <Fact>
     Public Sub ASalesInvoiceIsWrittenFromTheMenu()
         Dim stok = NewStock("FS-1", "8800011")
         NewStock("FS-2", "8800012")
-        Dim cari = NewCari("FS-C1")
+        Dim cari = NewCari("FS-C1", "Firma " & "FS-C1")
         Dim next3 = CInt(Scalar("select isnull(max(convert(int,faturano)),0) from tbl_fatura where faturaislemturu_id=3")) + 1
         Login().SatışFaturasıToolStripMenuItem.PerformClick()
         Dim f = Forms.frmhrkfaturasatis
@@ -284,8 +258,8 @@ Public Class InvoiceTests
     End Sub
     <Fact>
     Public Sub TheInvoiceListFiltersAndDeletesOnlyAnInvoiceWithoutLines()
-        Dim c1 = NewCari("FL-C1")
-        Dim c2 = NewCari("FL-C2")
+        Dim c1 = NewCari("FL-C1", "Firma " & "FL-C1")
+        Dim c2 = NewCari("FL-C2", "Firma " & "FL-C2")
         NewStock("FL-1", "8800031")
         NewStock("FL-2", "8800032")
         Dim a = MakeInvoice(False, c1, "8800031", "15.03.2023", True)
@@ -293,45 +267,45 @@ Public Class InvoiceTests
         Login().AlışFaturasıToolStripMenuItem.PerformClick()
         Dim l = Forms.frmlstfaturaliste
         Dim g = l.dgv_tbl_faturaliste
-        Assert.Subset(New HashSet(Of Integer)(Ids(g)), New HashSet(Of Integer)({a, b}))
+        Assert.Subset(New HashSet(Of Integer)(Ids(g, "fatura_id")), New HashSet(Of Integer)({a, b}))
 
         l.txt_nva_firmaadi.Text = "Firma FL-"
-        Assert.Equal({b, a}, Ids(g))
+        Assert.Equal({b, a}, Ids(g, "fatura_id"))
         l.txt_nva_malzemeadi.Text = "Kalem FL-1"
-        Assert.Equal({a}, Ids(g))
+        Assert.Equal({a}, Ids(g, "fatura_id"))
         l.ddl_int_faturaislemturu_id.SelectedValue = 3
-        Assert.Contains(b, Ids(g))
-        Assert.DoesNotContain(a, Ids(g))
+        Assert.Contains(b, Ids(g, "fatura_id"))
+        Assert.DoesNotContain(a, Ids(g, "fatura_id"))
         l.ddl_int_depo_id.SelectedValue = 2
-        Assert.Subset(New HashSet(Of Integer)(Ids(g)), New HashSet(Of Integer)({a, b}))
+        Assert.Subset(New HashSet(Of Integer)(Ids(g, "fatura_id")), New HashSet(Of Integer)({a, b}))
         l.ddl_int_odeme_id.SelectedValue = 3
-        Assert.DoesNotContain(a, Ids(g))
+        Assert.DoesNotContain(a, Ids(g, "fatura_id"))
         l.ddl_int_odemeturu_id.SelectedValue = 2
-        Assert.Contains(a, Ids(g))
+        Assert.Contains(a, Ids(g, "fatura_id"))
         ' The start date alone picks that day; with the end date it is a range.
         Modal(Sub() l.btnfaturatarihsec.PerformClick(), Sub(d) CType(d, cylevia.frmtarihsaat).dtp_dat_tarih.Value = New Date(2023, 3, 20))
-        Assert.Equal({b}, Ids(g))
+        Assert.Equal({b}, Ids(g, "fatura_id"))
         Modal(Sub() l.btnfaturatarihsec.PerformClick(), Sub(d) CType(d, cylevia.frmtarihsaat).dtp_dat_tarih.Value = New Date(2023, 3, 14))
         Modal(Sub() l.btnsontarihsec.PerformClick(), Sub(d) CType(d, cylevia.frmtarihsaat).dtp_dat_tarih.Value = New Date(2023, 3, 16))
         Assert.Equal("14.03.2023", l.msk_dat_faturatarihi.Text)
-        Assert.Equal({a}, Ids(g))
+        Assert.Equal({a}, Ids(g, "fatura_id"))
         l.btntemizle.PerformClick()
-        Assert.Subset(New HashSet(Of Integer)(Ids(g)), New HashSet(Of Integer)({a, b}))
+        Assert.Subset(New HashSet(Of Integer)(Ids(g, "fatura_id")), New HashSet(Of Integer)({a, b}))
 
         ' Sil is refused while the invoice has lines, and deletes one without.
-        g.CurrentCell = g.Rows(Ids(g).IndexOf(a)).Cells("faturano")
+        g.CurrentCell = g.Rows(Ids(g, "fatura_id").IndexOf(a)).Cells("faturano")
         l.btnsil.PerformClick()
         Assert.Equal("Fatura satırında İşlem Görmüş", l.lbluyari.Text)
         Assert.Equal(1, Query("select * from tbl_fatura where fatura_id=" & a).Rows.Count)
-        g.CurrentCell = g.Rows(Ids(g).IndexOf(b)).Cells("faturano")
+        g.CurrentCell = g.Rows(Ids(g, "fatura_id").IndexOf(b)).Cells("faturano")
         l.btnsil.PerformClick()
         Assert.Equal(0, Query("select * from tbl_fatura where fatura_id=" & b).Rows.Count)
-        Assert.DoesNotContain(b, Ids(g))
+        Assert.DoesNotContain(b, Ids(g, "fatura_id"))
     End Sub
 
     <Fact>
     Public Sub ChangeAndADoubleClickOpenTheInvoiceInItsScreenWithItsLines()
-        Dim c = NewCari("FD-C1")
+        Dim c = NewCari("FD-C1", "Firma " & "FD-C1")
         NewStock("FD-1", "8800041")
         NewStock("FD-2", "8800042")
         Dim a = MakeInvoice(False, c, "8800041", "05.04.2023", True)
@@ -339,7 +313,7 @@ Public Class InvoiceTests
 
         Login().AlışFaturasıToolStripMenuItem.PerformClick()
         Dim g = Forms.frmlstfaturaliste.dgv_tbl_faturaliste
-        g.CurrentCell = g.Rows(Ids(g).IndexOf(a)).Cells("faturano")
+        g.CurrentCell = g.Rows(Ids(g, "fatura_id").IndexOf(a)).Cells("faturano")
         Forms.frmlstfaturaliste.btnduzelt.PerformClick()
         Dim f = Forms.frmhrkfaturaalis
         Assert.True(f.Visible)
@@ -357,7 +331,9 @@ Public Class InvoiceTests
 
         Login().AlışFaturasıToolStripMenuItem.PerformClick()
         g = Forms.frmlstfaturaliste.dgv_tbl_faturaliste
-        ClickCell(g, Ids(g).IndexOf(b), "faturano", twice:=True)
+        Dim row = Ids(g, "fatura_id").IndexOf(b)
+        ClickCell(g, row, "faturano")
+        ClickCell(g, row, "faturano", twice:=True)
         Dim s = Forms.frmhrkfaturasatis
         Assert.True(s.Visible)
         Assert.Equal("06.04.2023", s.msk_dat_faturatarihi.Text)
@@ -395,7 +371,7 @@ Public Class InvoiceTests
     End Sub
     <Fact>
     Public Sub AStockSlipIsInvoicedInThePurchaseInvoiceScreen()
-        Dim cari = NewCari("FF-C1")
+        Dim cari = NewCari("FF-C1", "Firma " & "FF-C1")
         Dim stok = NewStock("FF-1", "8800051")
         If Query("select bolum_id from sbt_bolum where bolum='FF-B'").Rows.Count = 0 Then Query("insert into sbt_bolum (bolum) values ('FF-B')")
         Login().ToolStripMenuItem17.PerformClick()
@@ -427,14 +403,14 @@ Public Class InvoiceTests
 
         ' Opened again from the list, an invoice made from a slip takes no new lines.
         Dim g = Forms.frmlstfaturaliste.dgv_tbl_faturaliste
-        g.CurrentCell = g.Rows(Ids(g).IndexOf(id)).Cells("faturano")
+        g.CurrentCell = g.Rows(Ids(g, "fatura_id").IndexOf(id)).Cells("faturano")
         Forms.frmlstfaturaliste.btnduzelt.PerformClick()
         Assert.False(Forms.frmhrkfaturaalis.btnstokekle.Enabled)
         Assert.Equal("FF-1", Forms.frmhrkfaturaalis.dgv_tbl_stokhareket.Rows(0).Cells("stokkodu").Value)
     End Sub
     <Fact>
     Public Sub AReceivedOrderIsInvoicedInTheSalesInvoiceScreen()
-        Dim cari = NewCari("FO-C1")
+        Dim cari = NewCari("FO-C1", "Firma " & "FO-C1")
         NewStock("FO-1", "8800061")
         Login().AlınanSiparişToolStripMenuItem.PerformClick()
         Dim o = Forms.frmhrksiparisalinan
@@ -463,7 +439,7 @@ Public Class InvoiceTests
     End Sub
     <Fact>
     Public Sub ADispatchWaybillIsInvoicedInTheSalesInvoiceScreen()
-        Dim cari = NewCari("FI-C1")
+        Dim cari = NewCari("FI-C1", "Firma " & "FI-C1")
         NewStock("FI-1", "8800071")
         Login().SevkİrsaliyesiToolStripMenuItem.PerformClick()
         Dim w = Forms.frmhrkirsaliyecikis
@@ -493,7 +469,7 @@ Public Class InvoiceTests
     End Sub
     <Fact>
     Public Sub StokEkleAsksForTheDepotCariAndStockBeforeWritingAnything()
-        Dim cari = NewCari("FV-C1")
+        Dim cari = NewCari("FV-C1", "Firma " & "FV-C1")
         NewStock("FV-1", "8800081")
         Dim count = CInt(Scalar("select count(*) from tbl_fatura"))
         Login().SatışFaturasıToolStripMenuItem.PerformClick()
@@ -511,7 +487,7 @@ Public Class InvoiceTests
     End Sub
     <Fact>
     Public Sub YeniFaturaStartsTheNextInvoiceAndItsFirstLineIsWrittenOnIt()
-        Dim cari = NewCari("FY-C1")
+        Dim cari = NewCari("FY-C1", "Firma " & "FY-C1")
         NewStock("FY-1", "8800091")
         For Each sales In {False, True}
             Dim a = MakeInvoice(sales, cari, "8800091", "01.02.2023", True)

@@ -1,31 +1,10 @@
-Imports System.Reflection
-
 Public Class OrderQuoteTests
     Inherits FormTest
 
-    ''' <summary>A stock card and a cari card of this test's own, written through the program's veritabani.</summary>
+    ''' <summary>A stock card of this test's own, written through the program's veritabani.</summary>
     Private Shared Function NewStock(code As String, barcode As String, buy As Integer, sell As Integer) As Integer
-        Dim v As New cylevia.veritabani()
-        v.islem("insert into tbl_stok(barkod,stokkodu,stokadi,birim_id,depo_id,alisfiyati,satisfiyati,kdv) values('" & barcode & "','" & code & "','" & code & " adı',1,2," & buy & "," & sell & ",18)")
+        Exec("insert into tbl_stok(barkod,stokkodu,stokadi,birim_id,depo_id,alisfiyati,satisfiyati,kdv) values('" & barcode & "','" & code & "','" & code & " adı',1,2," & buy & "," & sell & ",18)")
         Return CInt(Scalar("select stok_id from tbl_stok where stokkodu='" & code & "'"))
-    End Function
-
-    Private Shared Function NewCari(code As String) As Integer
-        Dim v As New cylevia.veritabani()
-        v.islem("insert into tbl_carikart(carikodu,cariadi,il_id) values('" & code & "','" & code & " Ltd',1)")
-        Return CInt(Scalar("select cari_id from tbl_carikart where carikodu='" & code & "'"))
-    End Function
-
-    ''' <summary>Makes a cell current and raises the grid's click (or double-click) event on it.</summary>
-    Private Shared Sub ClickCell(g As DataGridView, col As String, key As String, value As Object, Optional twice As Boolean = False)
-        Dim row = g.Rows.Cast(Of DataGridViewRow)().First(Function(r) Not r.IsNewRow AndAlso r.Cells(key).Value.ToString() = value.ToString())
-        g.CurrentCell = row.Cells(col)
-        Dim m = GetType(DataGridView).GetMethod(If(twice, "OnCellDoubleClick", "OnCellClick"), BindingFlags.NonPublic Or BindingFlags.Instance)
-        m.Invoke(g, {New DataGridViewCellEventArgs(g.Columns(col).Index, row.Index)})
-    End Sub
-
-    Private Shared Function NextNo(kind As String, type As Integer) As String
-        Return CStr(CInt(Scalar("select isnull(max(convert(int," & kind & "no)),0) from tbl_" & kind & "baslik where " & kind & "islemturu_id=" & type)) + 1)
     End Function
 
     ''' <summary>The one stock movement an order gained, with its quantity and direction checked.</summary>
@@ -41,20 +20,16 @@ Public Class OrderQuoteTests
         Return g.Rows.Cast(Of DataGridViewRow)().Count(Function(r) Not r.IsNewRow)
     End Function
 
+    ' The order and quote screens open frmtarihsaat with Show, not as a dialog, so Harness.PickDate (modal) does not serve them.
     Private Shared Sub PickDate(button As Button, d As Date)
         button.PerformClick()
         Forms.frmtarihsaat.dtp_dat_tarih.Value = d
         Forms.frmtarihsaat.Close()
     End Sub
 
-    Private Shared Sub PickCari(button As Button, id As Integer)
-        button.PerformClick()
-        ClickCell(Forms.frmlstcariliste.dgv_tbl_malzemeliste, "cariadi", "cari_id", id)
-    End Sub
-
     Private Shared Sub PickStock(button As Button, id As Integer)
         button.PerformClick()
-        ClickCell(Forms.frmlststokgirisliste.dgv_tbl_malzemeliste, "stokadi", "stok_id", id)
+        ClickCell(Forms.frmlststokgirisliste.dgv_tbl_malzemeliste, RowOf(Forms.frmlststokgirisliste.dgv_tbl_malzemeliste, "stok_id", id), "stokadi")
     End Sub
 
     <Fact>
@@ -62,7 +37,7 @@ Public Class OrderQuoteTests
         Dim cari = NewCari("RO-CARI")
         Dim s1 = NewStock("RO-S1", "8100001", 5, 10)
         NewStock("RO-S2", "8100002", 20, 40)
-        Dim expectedNo = NextNo("siparis", 2)
+        Dim expectedNo = NextNo("tbl_siparisbaslik", "siparisislemturu_id", 2, "siparisno")
         Login().AlınanSiparişToolStripMenuItem.PerformClick()
         Dim f = Forms.frmhrksiparisalinan
         Assert.Equal(expectedNo, f.txt_nva_faturano.Text)
@@ -94,13 +69,13 @@ Public Class OrderQuoteTests
         Assert.Equal(121.8D, CDec(f.txt_mny_geneltoplam.Text))
 
         ' A grid click loads the line; changing it and Stok Ekle updates it.
-        ClickCell(f.dgv_tbl_stokhareket, "stokadi", "stok_id", s1)
+        ClickCell(f.dgv_tbl_stokhareket, RowOf(f.dgv_tbl_stokhareket, "stok_id", s1), "stokadi")
         Assert.Equal("3", f.txt_int_miktar.Text)
         f.txt_int_miktar.Text = "4"
         f.btnstokekle.PerformClick()
         Assert.Equal(120D, CDec(f.txt_mny_toplamtutar.Text))
         ' Stok Çıkar removes the current line.
-        ClickCell(f.dgv_tbl_stokhareket, "stokadi", "stok_id", s1)
+        ClickCell(f.dgv_tbl_stokhareket, RowOf(f.dgv_tbl_stokhareket, "stok_id", s1), "stokadi")
         f.btnstokcikar.PerformClick()
         Assert.Equal(1, Lines(f.dgv_tbl_stokhareket))
         Assert.Equal(80D, CDec(f.txt_mny_toplamtutar.Text))
@@ -148,7 +123,7 @@ Public Class OrderQuoteTests
     ''' <summary>Opens an order from Sipariş Listesi by a double-click, as a user does.</summary>
     Private Shared Sub OpenOrder(id As Integer)
         Login().SiparişListesiToolStripMenuItem.PerformClick()
-        ClickCell(Forms.frmlstsiparisliste.dgv_tbl_faturaliste, "siparisno", "siparisbaslik_id", id, True)
+        ClickCell(Forms.frmlstsiparisliste.dgv_tbl_faturaliste, RowOf(Forms.frmlstsiparisliste.dgv_tbl_faturaliste, "siparisbaslik_id", id), "siparisno", True)
     End Sub
 
     <Fact>
@@ -196,7 +171,7 @@ Public Class OrderQuoteTests
         Dim cari = NewCari("GO-CARI")
         Dim s1 = NewStock("GO-S1", "8300001", 5, 10)
         Dim s2 = NewStock("GO-S2", "8300002", 20, 40)
-        Dim expectedNo = NextNo("siparis", 3)
+        Dim expectedNo = NextNo("tbl_siparisbaslik", "siparisislemturu_id", 3, "siparisno")
         Login().VerilenSiparişToolStripMenuItem.PerformClick()
         Dim f = Forms.frmhrksiparisverilen
         Assert.Equal(expectedNo, f.txt_nva_faturano.Text)
@@ -222,7 +197,7 @@ Public Class OrderQuoteTests
         ' 4 x 5 + 1 x 20 = 40, VAT 18% = 7.2
         Assert.Equal(40D, CDec(f.txt_mny_toplamtutar.Text))
         Assert.Equal(47.2D, CDec(f.txt_mny_geneltoplam.Text))
-        ClickCell(f.dgv_tbl_stokhareket, "stokadi", "stok_id", s2)
+        ClickCell(f.dgv_tbl_stokhareket, RowOf(f.dgv_tbl_stokhareket, "stok_id", s2), "stokadi")
         Assert.Equal(s2.ToString(), f.txt_int_stok_id.Text)
         f.btnstokcikar.PerformClick()
         Assert.Equal(1, Lines(f.dgv_tbl_stokhareket))
@@ -285,7 +260,7 @@ Public Class OrderQuoteTests
         Dim cari = NewCari("GQ-CARI")
         Dim s1 = NewStock("GQ-S1", "8500001", 5, 10)
         Dim s2 = NewStock("GQ-S2", "8500002", 20, 40)
-        Dim expectedNo = NextNo("teklif", 2)
+        Dim expectedNo = NextNo("tbl_teklifbaslik", "teklifislemturu_id", 2, "teklifno")
         Login().VerilenTeklifToolStripMenuItem.PerformClick()
         Dim f = Forms.frmhrkverilenteklif
         Assert.Equal(expectedNo, f.txt_nva_faturano.Text)
@@ -310,12 +285,12 @@ Public Class OrderQuoteTests
         Assert.Equal(2, Lines(f.dgv_tbl_stokhareket))
         Assert.Equal(60D, CDec(f.txt_mny_toplamtutar.Text))
         Assert.Equal(70.8D, CDec(f.txt_mny_geneltoplam.Text))
-        ClickCell(f.dgv_tbl_stokhareket, "stokadi", "stok_id", s1)
+        ClickCell(f.dgv_tbl_stokhareket, RowOf(f.dgv_tbl_stokhareket, "stok_id", s1), "stokadi")
         Assert.Equal("2", f.txt_int_miktar.Text)
         f.txt_int_miktar.Text = "3"
         f.btnstokekle.PerformClick()
         Assert.Equal(70D, CDec(f.txt_mny_toplamtutar.Text))
-        ClickCell(f.dgv_tbl_stokhareket, "stokadi", "stok_id", s2)
+        ClickCell(f.dgv_tbl_stokhareket, RowOf(f.dgv_tbl_stokhareket, "stok_id", s2), "stokadi")
         f.btnstokcikar.PerformClick()
         Assert.Equal(1, Lines(f.dgv_tbl_stokhareket))
         Assert.Equal(30D, CDec(f.txt_mny_toplamtutar.Text))
@@ -361,7 +336,7 @@ Public Class OrderQuoteTests
 
     Private Shared Sub OpenQuote(id As Integer)
         Login().TeklifListesiToolStripMenuItem.PerformClick()
-        ClickCell(Forms.frmlstteklif.dgv_tbl_faturaliste, "teklifno", "teklifbaslik_id", id, True)
+        ClickCell(Forms.frmlstteklif.dgv_tbl_faturaliste, RowOf(Forms.frmlstteklif.dgv_tbl_faturaliste, "teklifbaslik_id", id), "teklifno", True)
     End Sub
 
     <Fact>
@@ -402,7 +377,7 @@ Public Class OrderQuoteTests
         Dim cari = NewCari("RQ-CARI")
         Dim s1 = NewStock("RQ-S1", "8700001", 5, 10)
         Dim s2 = NewStock("RQ-S2", "8700002", 20, 40)
-        Dim expectedNo = NextNo("teklif", 3)
+        Dim expectedNo = NextNo("tbl_teklifbaslik", "teklifislemturu_id", 3, "teklifno")
         Login().AlınanTeklifToolStripMenuItem.PerformClick()
         Dim f = Forms.frmhrkteklifalinan
         Assert.Equal(expectedNo, f.txt_nva_faturano.Text)
@@ -423,7 +398,7 @@ Public Class OrderQuoteTests
         f.btnstokekle.PerformClick()
         Assert.Equal("", f.lbluyari.Text)
         Assert.Equal(30D, CDec(f.txt_mny_toplamtutar.Text))
-        ClickCell(f.dgv_tbl_stokhareket, "stokadi", "stok_id", s2)
+        ClickCell(f.dgv_tbl_stokhareket, RowOf(f.dgv_tbl_stokhareket, "stok_id", s2), "stokadi")
         f.btnstokcikar.PerformClick()
         Assert.Equal(1, Lines(f.dgv_tbl_stokhareket))
         Assert.Equal(10D, CDec(f.txt_mny_toplamtutar.Text))
@@ -453,16 +428,8 @@ Public Class OrderQuoteTests
         Assert.Equal(order("siparisbaslik_id").ToString(), o.txt_int_siparis_id.Text)
     End Sub
 
-    Private Shared Function Ids(g As DataGridView, key As String) As List(Of Integer)
-        Return g.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).Select(Function(r) CInt(r.Cells(key).Value)).ToList()
-    End Function
-
     Private Shared Sub Shows(g As DataGridView, key As String, ParamArray wanted() As Integer)
         Assert.Subset(New HashSet(Of Integer)(Ids(g, key)), New HashSet(Of Integer)(wanted))
-    End Sub
-
-    Private Shared Sub ListDate(button As Button, d As Date)
-        Modal(Sub() button.PerformClick(), Sub(w) CType(w, cylevia.frmtarihsaat).dtp_dat_tarih.Value = d)
     End Sub
 
     <Fact>
@@ -488,12 +455,12 @@ Public Class OrderQuoteTests
         l.ddl_int_depo_id.SelectedValue = 2
         Shows(g, "siparisbaslik_id", a, b)
         ' One day alone, then a range up to an end date.
-        ListDate(l.btnfaturatarihsec, New Date(2000, 1, 1))
+        Harness.PickDate(l.btnfaturatarihsec, New Date(2000, 1, 1))
         Assert.Equal("01.01.2000", l.msk_dat_faturatarihi.Text)
         Assert.Empty(Ids(g, "siparisbaslik_id"))
-        ListDate(l.btnsontarihsec, Today)
+        Harness.PickDate(l.btnsontarihsec, Today)
         Shows(g, "siparisbaslik_id", a, b)
-        ListDate(l.btnsontarihsec, New Date(2000, 1, 2))
+        Harness.PickDate(l.btnsontarihsec, New Date(2000, 1, 2))
         Assert.Empty(Ids(g, "siparisbaslik_id"))
         ' Temizle empties the boxes and the combos, and the grid shows every order again.
         l.btntemizle.PerformClick()
@@ -512,13 +479,13 @@ Public Class OrderQuoteTests
         Forms.frmlstsiparisliste.btnalisfaturasi.PerformClick()
         Assert.True(Forms.frmhrksiparisverilen.Visible)
         Assert.Equal(3, Forms.frmhrksiparisverilen.ddl_int_faturaislemturu_id.SelectedValue)
-        Assert.Equal(NextNo("siparis", 3), Forms.frmhrksiparisverilen.txt_nva_faturano.Text)
+        Assert.Equal(NextNo("tbl_siparisbaslik", "siparisislemturu_id", 3, "siparisno"), Forms.frmhrksiparisverilen.txt_nva_faturano.Text)
         CloseAll()
         Login().SiparişListesiToolStripMenuItem.PerformClick()
         Forms.frmlstsiparisliste.btnsatisfaturasi.PerformClick()
         Assert.True(Forms.frmhrksiparisalinan.Visible)
         Assert.Equal(2, Forms.frmhrksiparisalinan.ddl_int_faturaislemturu_id.SelectedValue)
-        Assert.Equal(NextNo("siparis", 2), Forms.frmhrksiparisalinan.txt_nva_faturano.Text)
+        Assert.Equal(NextNo("tbl_siparisbaslik", "siparisislemturu_id", 2, "siparisno"), Forms.frmhrksiparisalinan.txt_nva_faturano.Text)
         CloseAll()
         ' Değiştir opens the selected order with its lines.
         Login().SiparişListesiToolStripMenuItem.PerformClick()
@@ -544,7 +511,7 @@ Public Class OrderQuoteTests
         f.ddl_int_depocikis_id.SelectedValue = 2
         PickStock(f.btnmalzemekartiac, stock)
         f.btnstokekle.PerformClick()
-        ClickCell(f.dgv_tbl_stokhareket, "stokadi", "stok_id", stock)
+        ClickCell(f.dgv_tbl_stokhareket, RowOf(f.dgv_tbl_stokhareket, "stok_id", stock), "stokadi")
         f.btnstokcikar.PerformClick()
         Dim empty = CInt(f.txt_int_siparis_id.Text)
         f.btnfaturaguncelle.PerformClick()
@@ -582,10 +549,10 @@ Public Class OrderQuoteTests
         Assert.DoesNotContain(b, Ids(g, "teklifbaslik_id"))
         l.ddl_int_depo_id.SelectedValue = 2
         Shows(g, "teklifbaslik_id", a, b)
-        ListDate(l.btnfaturatarihsec, New Date(2000, 1, 1))
+        Harness.PickDate(l.btnfaturatarihsec, New Date(2000, 1, 1))
         Assert.Equal("01.01.2000", l.msk_dat_faturatarihi.Text)
         Assert.Empty(Ids(g, "teklifbaslik_id"))
-        ListDate(l.btnsontarihsec, Today)
+        Harness.PickDate(l.btnsontarihsec, Today)
         Shows(g, "teklifbaslik_id", a, b)
         l.btntemizle.PerformClick()
         Assert.Equal("", l.txt_nva_firmaadi.Text & l.txt_nva_malzemeadi.Text & l.txt_nva_siparisno.Text)
@@ -599,13 +566,13 @@ Public Class OrderQuoteTests
         Forms.frmlstteklif.btnverilenteklif.PerformClick()
         Assert.True(Forms.frmhrkverilenteklif.Visible)
         Assert.Equal(2, Forms.frmhrkverilenteklif.ddl_int_faturaislemturu_id.SelectedValue)
-        Assert.Equal(NextNo("teklif", 2), Forms.frmhrkverilenteklif.txt_nva_faturano.Text)
+        Assert.Equal(NextNo("tbl_teklifbaslik", "teklifislemturu_id", 2, "teklifno"), Forms.frmhrkverilenteklif.txt_nva_faturano.Text)
         CloseAll()
         Login().TeklifListesiToolStripMenuItem.PerformClick()
         Forms.frmlstteklif.btnalinanteklif.PerformClick()
         Assert.True(Forms.frmhrkteklifalinan.Visible)
         Assert.Equal(3, Forms.frmhrkteklifalinan.ddl_int_faturaislemturu_id.SelectedValue)
-        Assert.Equal(NextNo("teklif", 3), Forms.frmhrkteklifalinan.txt_nva_faturano.Text)
+        Assert.Equal(NextNo("tbl_teklifbaslik", "teklifislemturu_id", 3, "teklifno"), Forms.frmhrkteklifalinan.txt_nva_faturano.Text)
         CloseAll()
         Login().TeklifListesiToolStripMenuItem.PerformClick()
         Dim g = Forms.frmlstteklif.dgv_tbl_faturaliste
@@ -642,7 +609,7 @@ Public Class OrderQuoteTests
         f.ddl_int_depocikis_id.SelectedValue = 2
         PickStock(f.btnmalzemekartiac, stock)
         f.btnstokekle.PerformClick()
-        ClickCell(f.dgv_tbl_stokhareket, "stokadi", "stok_id", stock)
+        ClickCell(f.dgv_tbl_stokhareket, RowOf(f.dgv_tbl_stokhareket, "stok_id", stock), "stokadi")
         f.btnstokcikar.PerformClick()
         Dim empty = CInt(f.txt_int_teklifbaslik_id.Text)
         f.btnfaturaguncelle.PerformClick()

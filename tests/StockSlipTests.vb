@@ -2,47 +2,21 @@ Public Class StockSlipTests
     Inherits FormTest
 
     ' Cards the slips use; each test makes its own with unique codes.
-    Private Shared ReadOnly vtb As New cylevia.veritabani()
-
-    Private Shared Function Id(sql As String) As Integer
-        Return CInt(Scalar(sql))
-    End Function
-
     Private Shared Function NewDepot(name As String) As Integer
-        vtb.islem("insert into sbt_depo(depokodu,depoadi) values(N'" & name & "',N'" & name & "')")
+        Exec("insert into sbt_depo(depokodu,depoadi) values(N'" & name & "',N'" & name & "')")
         Return Id("select max(depo_id) from sbt_depo")
     End Function
 
     Private Shared Function NewBolum(name As String) As Integer
-        vtb.islem("insert into sbt_bolum(bolum) values(N'" & name & "')")
+        Exec("insert into sbt_bolum(bolum) values(N'" & name & "')")
         Return Id("select max(bolum_id) from sbt_bolum")
     End Function
 
-    Private Shared Function NewCari(code As String) As Integer
-        vtb.islem("insert into tbl_carikart(carikodu,cariadi) values(N'" & code & "',N'" & code & " Ltd')")
-        Return Id("select max(cari_id) from tbl_carikart")
-    End Function
-
     Private Shared Function NewStock(code As String, alis As Decimal, satis As Decimal, kdv As Integer) As Integer
-        vtb.islem("insert into sbt_birim(birimkodu,birim,katsayi) values(N'AD',N'Adet',1)")
+        Exec("insert into sbt_birim(birimkodu,birim,katsayi) values(N'AD',N'Adet',1)")
         Dim birim = Id("select max(birim_id) from sbt_birim")
-        vtb.islem("insert into tbl_stok(barkod,stokkodu,stokadi,birim_id,alisfiyati,satisfiyati,kdv,minumumseviye) values(N'B" & code & "',N'" & code & "',N'" & code & " Vida'," & birim & "," & alis.ToString(Globalization.CultureInfo.InvariantCulture) & "," & satis.ToString(Globalization.CultureInfo.InvariantCulture) & "," & kdv & ",0)")
+        Exec("insert into tbl_stok(barkod,stokkodu,stokadi,birim_id,alisfiyati,satisfiyati,kdv,minumumseviye) values(N'B" & code & "',N'" & code & "',N'" & code & " Vida'," & birim & "," & alis.ToString(Globalization.CultureInfo.InvariantCulture) & "," & satis.ToString(Globalization.CultureInfo.InvariantCulture) & "," & kdv & ",0)")
         Return Id("select max(stok_id) from tbl_stok")
-    End Function
-
-    ''' <summary>Raises a grid's CellClick (or CellDoubleClick) for a row as the user's click does.</summary>
-    Private Shared Sub ClickCell(dgv As DataGridView, row As Integer, col As String, Optional twice As Boolean = False)
-        dgv.CurrentCell = dgv.Rows(row).Cells(col)
-        Dim args As New DataGridViewCellEventArgs(dgv.Columns(col).Index, row)
-        Dim m = GetType(DataGridView).GetMethod(If(twice, "OnCellDoubleClick", "OnCellClick"), Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-        m.Invoke(dgv, New Object() {args})
-    End Sub
-
-    Private Shared Function RowOf(dgv As DataGridView, col As String, value As Object) As Integer
-        For Each r As DataGridViewRow In dgv.Rows
-            If Not r.IsNewRow AndAlso Object.Equals(CStr(r.Cells(col).Value), CStr(value)) Then Return r.Index
-        Next
-        Return -1
     End Function
 
     ''' <summary>Opens the stock picker with the form's button and picks the item by its code.</summary>
@@ -104,13 +78,6 @@ Public Class StockSlipTests
         Dim l = Forms.frmlststokfisleri
         Assert.True(l.Visible)
         Assert.True(RowOf(l.dgv_tbl_stokfisliste, "fis_id", fis) >= 0)
-    End Sub
-
-    Private Shared Sub PickCari(button As Button, code As String)
-        button.PerformClick()
-        Dim p = Forms.frmlstcariliste
-        p.txtara.Text = code
-        ClickCell(p.dgv_tbl_malzemeliste, RowOf(p.dgv_tbl_malzemeliste, "carikodu", code), "carikodu")
     End Sub
 
     <Fact>
@@ -219,10 +186,6 @@ Public Class StockSlipTests
 
     Private Shared Function Rows(dgv As DataGridView, col As String) As List(Of String)
         Return dgv.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) CStr(r.Cells(col).Value)).ToList()
-    End Function
-
-    Private Shared Function PickDate(button As Button, d As Date) As List(Of String)
-        Return Modal(Sub() button.PerformClick(), Sub(w) CType(w, cylevia.frmtarihsaat).dtp_dat_tarih.Value = d)
     End Function
 
     <Fact>

@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 Public Class WaybillReturnTests
     Inherits FormTest
 
@@ -8,31 +6,13 @@ Public Class WaybillReturnTests
     ''' <summary>A cari and a stock card of this test's own (rows the forms pick from).</summary>
     Private Shared Function NewCari() As Integer
         seq += 1
-        Return CInt(Scalar("insert into tbl_carikart(carikodu,cariadi,il_id) values('WR" & seq & "','Cari WR" & seq & "',1) select SCOPE_IDENTITY()"))
+        Return Harness.NewCari("WR" & seq, "Cari WR" & seq)
     End Function
 
     Private Shared Function NewStok(alis As Decimal, satis As Decimal, kdv As Integer) As Integer
         seq += 1
         Return CInt(Scalar("insert into tbl_stok(barkod,stokkodu,stokadi,birim_id,alisfiyati,satisfiyati,kdv) values('86" & seq & "','S" & seq & "','Stok WR" & seq & "',1," &
                            alis.ToString(Globalization.CultureInfo.InvariantCulture) & "," & satis.ToString(Globalization.CultureInfo.InvariantCulture) & "," & kdv & ") select SCOPE_IDENTITY()"))
-    End Function
-
-    ''' <summary>Raises a grid's cell event (CellClick, CellDoubleClick) on a row, as a user's click does.</summary>
-    Private Shared Sub ClickCell(dgv As DataGridView, row As Integer, col As String, Optional handler As String = "OnCellClick")
-        dgv.CurrentCell = dgv.Rows(row).Cells(col)
-        GetType(DataGridView).GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {GetType(DataGridViewCellEventArgs)}, Nothing).
-            Invoke(dgv, {New DataGridViewCellEventArgs(dgv.Columns(col).Index, row)})
-    End Sub
-
-    Private Shared Function RowOf(dgv As DataGridView, col As String, value As Object) As Integer
-        For Each r As DataGridViewRow In dgv.Rows
-            If Not r.IsNewRow AndAlso Convert.ToString(r.Cells(col).Value) = Convert.ToString(value) Then Return r.Index
-        Next
-        Return -1
-    End Function
-
-    Private Shared Function PickDate(d As Date) As Action(Of Form)
-        Return Sub(f) CType(f, cylevia.frmtarihsaat).dtp_dat_tarih.Value = d
     End Function
 
     <Fact>
@@ -47,8 +27,8 @@ Public Class WaybillReturnTests
         Assert.Equal(CInt(Scalar("select ISNULL(MAX(CONVERT(int,irsaliyeno)),0) from tbl_irsaliye where irsaliyeislemturu_id=2")) + 1, no)
         Assert.Equal(2, f.ddl_int_fisislemturu_id.SelectedValue)
 
-        Modal(Sub() f.btnfaturatarihsec.PerformClick(), PickDate(New Date(2024, 3, 5)))
-        Modal(Sub() f.btnvadetarihi.PerformClick(), PickDate(New Date(2024, 4, 6)))
+        PickDate(f.btnfaturatarihsec, New Date(2024, 3, 5))
+        PickDate(f.btnvadetarihi, New Date(2024, 4, 6))
         Assert.Equal("05.03.2024", f.msk_dat_fistarihi.Text)
         Assert.Equal("06.04.2024", f.msk_dat_vadetarihi.Text)
 
@@ -121,8 +101,8 @@ Public Class WaybillReturnTests
         Assert.Equal(3, f.ddl_int_fisislemturu_id.SelectedValue)
         Assert.Equal(3, f.ddl_int_hareket_id.SelectedValue)
 
-        Modal(Sub() f.btnfaturatarihsec.PerformClick(), PickDate(New Date(2024, 5, 7)))
-        Modal(Sub() f.btnvadetarihi.PerformClick(), PickDate(New Date(2024, 6, 8)))
+        PickDate(f.btnfaturatarihsec, New Date(2024, 5, 7))
+        PickDate(f.btnvadetarihi, New Date(2024, 6, 8))
         f.btncarikartac.PerformClick()
         Dim cl = Forms.frmlstcariliste
         ClickCell(cl.dgv_tbl_malzemeliste, RowOf(cl.dgv_tbl_malzemeliste, "cari_id", cari), "cariadi")
@@ -165,7 +145,7 @@ Public Class WaybillReturnTests
         ' İrsaliye Kaydet on the saved waybill (opened again from the list) stores the header.
         f.btnfisliste.PerformClick()
         Dim lst = Forms.frmlstirsaliye
-        ClickCell(lst.dgv_tbl_stokfisliste, RowOf(lst.dgv_tbl_stokfisliste, "irsaliye_id", id), "irsaliyeno", "OnCellDoubleClick")
+        ClickCell(lst.dgv_tbl_stokfisliste, RowOf(lst.dgv_tbl_stokfisliste, "irsaliye_id", id), "irsaliyeno", twice:=True)
         f = Forms.frmhrkirsaliyecikis
         Assert.Equal(CStr(no), f.txt_nva_fisno.Text)
         Assert.Equal("07.05.2024", f.msk_dat_fistarihi.Text)
@@ -268,7 +248,7 @@ Public Class WaybillReturnTests
     End Sub
 
     Private Shared Function Ids(dgv As DataGridView, col As String, mine As IEnumerable(Of Integer)) As Integer()
-        Return dgv.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) CInt(r.Cells(col).Value)).Where(Function(v) mine.Contains(v)).OrderBy(Function(v) v).ToArray()
+        Return Harness.Ids(dgv, col).Where(Function(v) mine.Contains(v)).OrderBy(Function(v) v).ToArray()
     End Function
 
     <Fact>
@@ -288,9 +268,9 @@ Public Class WaybillReturnTests
         Dim l = Forms.frmlstirsaliye
         Dim g = l.dgv_tbl_stokfisliste
         Assert.Equal(mine, Ids(g, "irsaliye_id", mine))
-        Modal(Sub() l.btnfaturatarihsec.PerformClick(), PickDate(New Date(2019, 1, 10)))
+        PickDate(l.btnfaturatarihsec, New Date(2019, 1, 10))
         Assert.Equal({a}, Ids(g, "irsaliye_id", mine))
-        Modal(Sub() l.btnsontarihsec.PerformClick(), PickDate(New Date(2019, 1, 31)))
+        PickDate(l.btnsontarihsec, New Date(2019, 1, 31))
         Assert.Equal({a, b}, Ids(g, "irsaliye_id", mine))
         l.btntemizle.PerformClick()
         Assert.Equal(mine, Ids(g, "irsaliye_id", mine))
@@ -426,7 +406,7 @@ Public Class WaybillReturnTests
         ' İade Kaydet on the saved return, opened again from the return list.
         f.btnfisliste.PerformClick()
         Dim lst = Forms.frmlstiade
-        ClickCell(lst.dgv_tbl_faturaliste, RowOf(lst.dgv_tbl_faturaliste, "iade_id", id), "iadeno", "OnCellDoubleClick")
+        ClickCell(lst.dgv_tbl_faturaliste, RowOf(lst.dgv_tbl_faturaliste, "iade_id", id), "iadeno", twice:=True)
         f = Forms.frmhrkiadesatistan
         Assert.Equal({CStr(no), "09.07.2024", CStr(cari)}, {f.txt_nva_faturano.Text, f.msk_dat_faturatarihi.Text, f.txt_int_cari_id.Text})
         f.txt_nva_aciklama.Text = "satıştan iade testi"
@@ -455,9 +435,9 @@ Public Class WaybillReturnTests
         Assert.Equal("İade Liste", l.Text)
         Dim g = l.dgv_tbl_faturaliste
         Assert.Equal(mine, Ids(g, "iade_id", mine))
-        Modal(Sub() l.btnfaturatarihsec.PerformClick(), PickDate(New Date(2018, 1, 11)))
+        PickDate(l.btnfaturatarihsec, New Date(2018, 1, 11))
         Assert.Equal({a}, Ids(g, "iade_id", mine))
-        Modal(Sub() l.btnsontarihsec.PerformClick(), PickDate(New Date(2018, 1, 31)))
+        PickDate(l.btnsontarihsec, New Date(2018, 1, 31))
         Assert.Equal({a, b}, Ids(g, "iade_id", mine))
         l.btntemizle.PerformClick()
         Assert.Equal(mine, Ids(g, "iade_id", mine))
@@ -489,7 +469,7 @@ Public Class WaybillReturnTests
         Assert.Equal(2, Forms.frmhrkiadesatistan.ddl_int_depogiris_id.SelectedValue)
         Forms.onmuhasebe.İadeListesiToolStripMenuItem.PerformClick()
         l = Forms.frmlstiade
-        ClickCell(l.dgv_tbl_faturaliste, RowOf(l.dgv_tbl_faturaliste, "iade_id", a), "iadeno", "OnCellDoubleClick")
+        ClickCell(l.dgv_tbl_faturaliste, RowOf(l.dgv_tbl_faturaliste, "iade_id", a), "iadeno", twice:=True)
         Assert.Equal({CStr(a), CStr(c1)}, {Forms.frmhrkiadealistan.txt_int_iade_id.Text, Forms.frmhrkiadealistan.txt_int_cari_id.Text})
         Assert.Equal(2, Forms.frmhrkiadealistan.ddl_int_depocikis_id.SelectedValue)
         Forms.frmhrkiadealistan.btnyenifatura.PerformClick()
