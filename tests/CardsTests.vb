@@ -9,10 +9,6 @@ Public Class CardsTests
         Return dgv.Rows.Cast(Of DataGridViewRow)().Any(Function(r) Not r.IsNewRow AndAlso r.Cells(column).Value IsNot Nothing AndAlso r.Cells(column).Value.ToString = value.ToString)
     End Function
 
-    Private Shared Function Count(dgv As DataGridView) As Integer
-        Return dgv.Rows.Cast(Of DataGridViewRow)().Count(Function(r) Not r.IsNewRow)
-    End Function
-
     Private Shared Function Lists(ddl As ComboBox, text As String) As Boolean
         Return CType(ddl.DataSource, DataTable).Rows.Cast(Of DataRow)().Any(Function(r) r(ddl.DisplayMember).ToString = text)
     End Function

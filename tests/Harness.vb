@@ -88,6 +88,11 @@ Friend Module Harness
         Return -1
     End Function
 
+    ''' <summary>The number of the grid's rows, the new row left out.</summary>
+    Public Function Count(grid As DataGridView) As Integer
+        Return grid.Rows.Cast(Of DataGridViewRow)().Count(Function(r) Not r.IsNewRow)
+    End Function
+
     ''' <summary>The values of the column in the grid's rows, as numbers (the new row left out).</summary>
     Public Function Ids(grid As DataGridView, column As String) As List(Of Integer)
         Return grid.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).Select(Function(r) CInt(r.Cells(column).Value)).ToList()

@@ -16,10 +16,6 @@ Public Class OrderQuoteTests
         Return m.Rows(0)
     End Function
 
-    Private Shared Function Lines(g As DataGridView) As Integer
-        Return g.Rows.Cast(Of DataGridViewRow)().Count(Function(r) Not r.IsNewRow)
-    End Function
-
     ' The order and quote screens open frmtarihsaat with Show, not as a dialog, so Harness.PickDate (modal) does not serve them.
     Private Shared Sub PickDate(button As Button, d As Date)
         button.PerformClick()
@@ -63,7 +59,7 @@ Public Class OrderQuoteTests
         f.txt_int_iskonto.Text = "10"
         f.btnstokekle.PerformClick()
         Assert.Equal("", f.lbluyari.Text)
-        Assert.Equal(2, Lines(f.dgv_tbl_stokhareket))
+        Assert.Equal(2, Count(f.dgv_tbl_stokhareket))
         ' 3 x 10 + 2 x 40 = 110, discount 8, VAT 18% of 30 and of 80 = 19.8; total 121.8
         Assert.Equal(110D, CDec(f.txt_mny_toplamtutar.Text))
         Assert.Equal(121.8D, CDec(f.txt_mny_geneltoplam.Text))
@@ -77,7 +73,7 @@ Public Class OrderQuoteTests
         ' Stok Çıkar removes the current line.
         ClickCell(f.dgv_tbl_stokhareket, RowOf(f.dgv_tbl_stokhareket, "stok_id", s1), "stokadi")
         f.btnstokcikar.PerformClick()
-        Assert.Equal(1, Lines(f.dgv_tbl_stokhareket))
+        Assert.Equal(1, Count(f.dgv_tbl_stokhareket))
         Assert.Equal(80D, CDec(f.txt_mny_toplamtutar.Text))
 
         f.txt_nva_aciklama.Text = "ilk sipariş"
@@ -133,7 +129,7 @@ Public Class OrderQuoteTests
         Dim id = SavedOrder(False, cari, stock, 3)
         OpenOrder(id)
         Dim f = Forms.frmhrksiparisalinan
-        Assert.Equal(1, Lines(f.dgv_tbl_stokhareket))
+        Assert.Equal(1, Count(f.dgv_tbl_stokhareket))
         f.btnfaturalandir.PerformClick()
         Assert.Equal("", f.lbluyari.Text)
         Dim m = OneMovement(id, 3, 3)
@@ -193,14 +189,14 @@ Public Class OrderQuoteTests
         f.txt_int_miktar.Text = "1"
         f.btnstokekle.PerformClick()
         Assert.Equal("", f.lbluyari.Text)
-        Assert.Equal(2, Lines(f.dgv_tbl_stokhareket))
+        Assert.Equal(2, Count(f.dgv_tbl_stokhareket))
         ' 4 x 5 + 1 x 20 = 40, VAT 18% = 7.2
         Assert.Equal(40D, CDec(f.txt_mny_toplamtutar.Text))
         Assert.Equal(47.2D, CDec(f.txt_mny_geneltoplam.Text))
         ClickCell(f.dgv_tbl_stokhareket, RowOf(f.dgv_tbl_stokhareket, "stok_id", s2), "stokadi")
         Assert.Equal(s2.ToString(), f.txt_int_stok_id.Text)
         f.btnstokcikar.PerformClick()
-        Assert.Equal(1, Lines(f.dgv_tbl_stokhareket))
+        Assert.Equal(1, Count(f.dgv_tbl_stokhareket))
         Assert.Equal(20D, CDec(f.txt_mny_toplamtutar.Text))
 
         Dim id = CInt(f.txt_int_siparis_id.Text)
@@ -222,7 +218,7 @@ Public Class OrderQuoteTests
         Dim id = SavedOrder(True, cari, stock, 6)
         OpenOrder(id)
         Dim f = Forms.frmhrksiparisverilen
-        Assert.Equal(1, Lines(f.dgv_tbl_stokhareket))
+        Assert.Equal(1, Count(f.dgv_tbl_stokhareket))
         f.btnfaturalandir.PerformClick()
         Assert.Equal("", f.lbluyari.Text)
         Dim m = OneMovement(id, 6, 2)
@@ -282,7 +278,7 @@ Public Class OrderQuoteTests
         f.txt_int_miktar.Text = "1"
         f.btnstokekle.PerformClick()
         Assert.Equal("", f.lbluyari.Text)
-        Assert.Equal(2, Lines(f.dgv_tbl_stokhareket))
+        Assert.Equal(2, Count(f.dgv_tbl_stokhareket))
         Assert.Equal(60D, CDec(f.txt_mny_toplamtutar.Text))
         Assert.Equal(70.8D, CDec(f.txt_mny_geneltoplam.Text))
         ClickCell(f.dgv_tbl_stokhareket, RowOf(f.dgv_tbl_stokhareket, "stok_id", s1), "stokadi")
@@ -292,7 +288,7 @@ Public Class OrderQuoteTests
         Assert.Equal(70D, CDec(f.txt_mny_toplamtutar.Text))
         ClickCell(f.dgv_tbl_stokhareket, RowOf(f.dgv_tbl_stokhareket, "stok_id", s2), "stokadi")
         f.btnstokcikar.PerformClick()
-        Assert.Equal(1, Lines(f.dgv_tbl_stokhareket))
+        Assert.Equal(1, Count(f.dgv_tbl_stokhareket))
         Assert.Equal(30D, CDec(f.txt_mny_toplamtutar.Text))
 
         Dim id = CInt(f.txt_int_teklifbaslik_id.Text)
@@ -346,7 +342,7 @@ Public Class OrderQuoteTests
         Dim id = SavedQuote(True, cari, stock, 4)
         OpenQuote(id)
         Dim f = Forms.frmhrkverilenteklif
-        Assert.Equal(1, Lines(f.dgv_tbl_stokhareket))
+        Assert.Equal(1, Count(f.dgv_tbl_stokhareket))
         f.btnfaturalandir.PerformClick()
         Assert.Equal("", f.lbluyari.Text)
         Dim d = Query("select * from tbl_siparisdetay where teklifbaslik_id=" & id)
@@ -362,7 +358,7 @@ Public Class OrderQuoteTests
         Assert.True(o.Visible)
         Assert.Equal(order("siparisbaslik_id").ToString(), o.txt_int_siparis_id.Text)
         Assert.Equal(cari.ToString(), o.txt_int_cari_id.Text)
-        Assert.Equal(1, Lines(o.dgv_tbl_stokhareket))
+        Assert.Equal(1, Count(o.dgv_tbl_stokhareket))
         ' Opened again, the quote takes no new lines and Siparişlendir reopens the same order.
         CloseAll()
         OpenQuote(id)
@@ -400,7 +396,7 @@ Public Class OrderQuoteTests
         Assert.Equal(30D, CDec(f.txt_mny_toplamtutar.Text))
         ClickCell(f.dgv_tbl_stokhareket, RowOf(f.dgv_tbl_stokhareket, "stok_id", s2), "stokadi")
         f.btnstokcikar.PerformClick()
-        Assert.Equal(1, Lines(f.dgv_tbl_stokhareket))
+        Assert.Equal(1, Count(f.dgv_tbl_stokhareket))
         Assert.Equal(10D, CDec(f.txt_mny_toplamtutar.Text))
         Dim id = CInt(f.txt_int_teklifbaslik_id.Text)
         f.btnfaturaguncelle.PerformClick()
@@ -496,7 +492,7 @@ Public Class OrderQuoteTests
         Assert.True(f.Visible)
         Assert.Equal(a.ToString(), f.txt_int_siparis_id.Text)
         Assert.Equal("OLN-CARI Ltd", f.txt_nva_cariadi.Text)
-        Assert.Equal(1, Lines(f.dgv_tbl_stokhareket))
+        Assert.Equal(1, Count(f.dgv_tbl_stokhareket))
     End Sub
 
     <Fact>
@@ -582,7 +578,7 @@ Public Class OrderQuoteTests
         Assert.True(f.Visible)
         Assert.Equal(a.ToString(), f.txt_int_teklifbaslik_id.Text)
         Assert.Equal("QLN-CARI Ltd", f.txt_nva_cariadi.Text)
-        Assert.Equal(1, Lines(f.dgv_tbl_stokhareket))
+        Assert.Equal(1, Count(f.dgv_tbl_stokhareket))
     End Sub
 
     <Fact>
@@ -663,7 +659,7 @@ Public Class OrderQuoteTests
         Dim f = Forms.frmhrksiparisalinan
         f.btnyenifatura.PerformClick()
         Assert.Equal(CStr(CInt(oldNo) + 1), f.txt_nva_faturano.Text)
-        Assert.Equal(0, Lines(f.dgv_tbl_stokhareket))
+        Assert.Equal(0, Count(f.dgv_tbl_stokhareket))
         PickCari(f.btncarikartac, cari)
         f.ddl_int_depocikis_id.SelectedValue = 2
         PickStock(f.btnmalzemekartiac, stock)
@@ -681,7 +677,7 @@ Public Class OrderQuoteTests
         OpenQuote(SavedQuote(True, cari, stock, 1))
         Forms.frmhrkverilenteklif.btnyenifatura.PerformClick()
         Assert.Equal("-1", Forms.frmhrkverilenteklif.txt_int_teklifbaslik_id.Text)
-        Assert.Equal(0, Lines(Forms.frmhrkverilenteklif.dgv_tbl_stokhareket))
+        Assert.Equal(0, Count(Forms.frmhrkverilenteklif.dgv_tbl_stokhareket))
         CloseAll()
         OpenQuote(SavedQuote(False, cari, stock, 1))
         Forms.frmhrkteklifalinan.btnyenifatura.PerformClick()
