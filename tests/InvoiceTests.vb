@@ -1,7 +1,7 @@
 Public Class InvoiceTests
     Inherits FormTest
 
-    ' A stock item and a cari of this test's own, made once per run and found by their codes.
+    ' A stock item of this test's own, made once per run and found by its code (caris: Harness.NewCari).
     Private Shared Function NewStock(code As String, barkod As String) As Integer
         If Query("select stok_id from tbl_stok where stokkodu='" & code & "'").Rows.Count = 0 Then
             Query("insert into tbl_stok (barkod,stokkodu,stokadi,birim_id,depo_id,alisfiyati,satisfiyati,kdv,minumumseviye,stokgrubu_id,stokaltgrubu_id) values ('" & barkod & "','" & code & "','Kalem " & code & "',1,2,10,15,18,0,1,1)")
