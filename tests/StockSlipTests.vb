@@ -185,7 +185,7 @@ Public Class StockSlipTests
     End Sub
 
     Private Shared Function Rows(dgv As DataGridView, col As String) As List(Of String)
-        Return dgv.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) CStr(r.Cells(col).Value)).ToList()
+        Return dgv.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) Convert.ToString(r.Cells(col).Value)).ToList()
     End Function
 
     <Fact>
