@@ -1046,48 +1046,7 @@ FROM tbl_bankahesaphareket h
 WHERE h.cari_id IS NOT NULL
 GO
 
--- Account statement rows: invoices, returns, cash and bank movements of each cari.
--- faturaislemturu holds the type name of each row's own document.
-CREATE VIEW view_carifaturaiadekasabankahareket AS
-SELECT f.cari_id, c.carikodu, c.cariadi, f.faturatarihi AS makbuztarihi, f.faturasaati AS makbuzsaati,
-       f.faturano AS makbuzno, t.faturaislemturu, f.aciklama,
-       CASE WHEN f.faturaislemturu_id = 3 THEN f.geneltoplam ELSE 0 END AS borc,
-       CASE WHEN f.faturaislemturu_id = 2 THEN f.geneltoplam ELSE 0 END AS alacak,
-       CASE WHEN f.faturaislemturu_id = 2 THEN f.geneltoplam ELSE 0 END
-         - CASE WHEN f.faturaislemturu_id = 3 THEN f.geneltoplam ELSE 0 END AS bakiye
-FROM tbl_fatura f
-INNER JOIN tbl_carikart c ON c.cari_id = f.cari_id
-LEFT OUTER JOIN sbt_faturaislemturu t ON t.faturaislemturu_id = f.faturaislemturu_id
-UNION ALL
-SELECT r.cari_id, c.carikodu, c.cariadi, r.iadetarihi, r.iadesaati, r.iadeno, t.iadeislemturu, r.aciklama,
-       CASE WHEN r.iadeislemturu_id = 2 THEN r.geneltoplam ELSE 0 END,
-       CASE WHEN r.iadeislemturu_id = 3 THEN r.geneltoplam ELSE 0 END,
-       CASE WHEN r.iadeislemturu_id = 3 THEN r.geneltoplam ELSE 0 END
-         - CASE WHEN r.iadeislemturu_id = 2 THEN r.geneltoplam ELSE 0 END
-FROM tbl_iade r
-INNER JOIN tbl_carikart c ON c.cari_id = r.cari_id
-LEFT OUTER JOIN sbt_iadeislemturu t ON t.iadeislemturu_id = r.iadeislemturu_id
-UNION ALL
-SELECT h.cari_id, c.carikodu, c.cariadi, h.makbuztarihi, h.makbuzsaati, h.makbuzno, t.kasaislemturu, h.aciklama,
-       CASE WHEN h.kasaislemturu_id = 3 THEN h.tutar ELSE 0 END,
-       CASE WHEN h.kasaislemturu_id = 2 THEN h.tutar ELSE 0 END,
-       CASE WHEN h.kasaislemturu_id = 2 THEN h.tutar ELSE 0 END
-         - CASE WHEN h.kasaislemturu_id = 3 THEN h.tutar ELSE 0 END
-FROM tbl_kasahareket h
-INNER JOIN tbl_carikart c ON c.cari_id = h.cari_id
-LEFT OUTER JOIN sbt_kasaislemturu t ON t.kasaislemturu_id = h.kasaislemturu_id
-UNION ALL
-SELECT b.cari_id, c.carikodu, c.cariadi, b.makbuztarihi, b.makbuzsaati, b.makbuzno, t.bankaislemturu, b.aciklama,
-       CASE WHEN b.bankaislemturu_id = 3 THEN b.tutar ELSE 0 END,
-       CASE WHEN b.bankaislemturu_id = 2 THEN b.tutar ELSE 0 END,
-       CASE WHEN b.bankaislemturu_id = 2 THEN b.tutar ELSE 0 END
-         - CASE WHEN b.bankaislemturu_id = 3 THEN b.tutar ELSE 0 END
-FROM tbl_bankahesaphareket b
-INNER JOIN tbl_carikart c ON c.cari_id = b.cari_id
-LEFT OUTER JOIN sbt_bankaislemturu t ON t.bankaislemturu_id = b.bankaislemturu_id
-GO
-
--- The invoice and cash rows of view_carifaturaiadekasabankahareket.
+-- Invoice and cash rows of each cari (the account statement below adds returns and bank rows).
 CREATE VIEW view_carifaturakasahareket AS
 SELECT f.cari_id, c.carikodu, c.cariadi, f.faturatarihi AS makbuztarihi, f.faturasaati AS makbuzsaati,
        f.faturano AS makbuzno, t.faturaislemturu, f.aciklama,
@@ -1107,6 +1066,30 @@ SELECT h.cari_id, c.carikodu, c.cariadi, h.makbuztarihi, h.makbuzsaati, h.makbuz
 FROM tbl_kasahareket h
 INNER JOIN tbl_carikart c ON c.cari_id = h.cari_id
 LEFT OUTER JOIN sbt_kasaislemturu t ON t.kasaislemturu_id = h.kasaislemturu_id
+GO
+
+-- Account statement rows: invoices, returns, cash and bank movements of each cari.
+-- faturaislemturu holds the type name of each row's own document.
+CREATE VIEW view_carifaturaiadekasabankahareket AS
+SELECT * FROM view_carifaturakasahareket
+UNION ALL
+SELECT r.cari_id, c.carikodu, c.cariadi, r.iadetarihi, r.iadesaati, r.iadeno, t.iadeislemturu, r.aciklama,
+       CASE WHEN r.iadeislemturu_id = 2 THEN r.geneltoplam ELSE 0 END,
+       CASE WHEN r.iadeislemturu_id = 3 THEN r.geneltoplam ELSE 0 END,
+       CASE WHEN r.iadeislemturu_id = 3 THEN r.geneltoplam ELSE 0 END
+         - CASE WHEN r.iadeislemturu_id = 2 THEN r.geneltoplam ELSE 0 END
+FROM tbl_iade r
+INNER JOIN tbl_carikart c ON c.cari_id = r.cari_id
+LEFT OUTER JOIN sbt_iadeislemturu t ON t.iadeislemturu_id = r.iadeislemturu_id
+UNION ALL
+SELECT b.cari_id, c.carikodu, c.cariadi, b.makbuztarihi, b.makbuzsaati, b.makbuzno, t.bankaislemturu, b.aciklama,
+       CASE WHEN b.bankaislemturu_id = 3 THEN b.tutar ELSE 0 END,
+       CASE WHEN b.bankaislemturu_id = 2 THEN b.tutar ELSE 0 END,
+       CASE WHEN b.bankaislemturu_id = 2 THEN b.tutar ELSE 0 END
+         - CASE WHEN b.bankaislemturu_id = 3 THEN b.tutar ELSE 0 END
+FROM tbl_bankahesaphareket b
+INNER JOIN tbl_carikart c ON c.cari_id = b.cari_id
+LEFT OUTER JOIN sbt_bankaislemturu t ON t.bankaislemturu_id = b.bankaislemturu_id
 GO
 
 -- Signed cash amounts per box: + into kasagiris_id, - out of kasacikis_id (transfers give both),
