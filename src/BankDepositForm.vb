@@ -168,6 +168,7 @@ Public Class frmhrkbankayaparayatirma
         vtb.tarihduzelt(msk_dat_makbuztarihi)
         Me.msk_dat_makbuzsaati.Text = Now.ToLongTimeString
         Me.ddl_int_kasa_id.SelectedValue = 0
+        Me.txt_int_bankahesaphareket_id.Text = ""
         Me.txt_nva_makbuzno.Text = ""
         txt_int_hesap_id.Text = ""
         Me.txt_nva_bankaadi.Text = ""

@@ -176,6 +176,7 @@ Public Class frmhrkbankatediye
         ' Under a 24-hour culture, a time such as 14:05:09 fills the 00:00:00 mask exactly.
         msk_dat_makbuzsaati.Text = Now.ToLongTimeString()
 
+        txt_int_bankahesaphareket_id.Text = ""
         txt_nva_makbuzno.Text = ""
         ' This fires txt_int_hesap_id_TextChanged. CInt("") throws there and the error is
         ' swallowed, so the cleared fields stay empty.

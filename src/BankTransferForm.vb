@@ -124,6 +124,7 @@ Public Class frmhrkbankavirman
         ' The 00:00:00 mask takes this text only when the culture writes two-digit hours, minutes
         ' and seconds.
         msk_dat_makbuzsaati.Text = Now.ToLongTimeString
+        txt_int_bankahesaphareket_id.Text = ""
         txt_nva_makbuzno.Text = ""
         txt_int_gonderenhesap_id.Text = ""
         txt_nva_gonderenbankaadi.Text = ""

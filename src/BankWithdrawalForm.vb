@@ -161,6 +161,7 @@ Public Class frmhrkbankadanparacekme
         vtb.tarihduzelt(msk_dat_makbuztarihi)
         msk_dat_makbuzsaati.Text = Now.ToLongTimeString
         ddl_int_kasa_id.SelectedValue = 0
+        txt_int_bankahesaphareket_id.Text = ""
         txt_nva_makbuzno.Text = ""
         txt_int_hesap_id.Text = ""
         txt_nva_bankaadi.Text = ""

@@ -81,15 +81,12 @@ Public Class frmhrkkasayatahsilat
         frmlstkasaislemleri.Show()
     End Sub
 
-    ''' <summary>
-    ''' txt_int_kasahareket_id is not cleared here. After an existing row has been opened, a later
-    ''' save still updates that row.
-    ''' </summary>
     Private Sub btnyeni_Click(sender As Object, e As EventArgs) Handles NewButton.Click
         msk_dat_makbuztarihi.Text = Now.ToShortDateString()
         vtb.tarihduzelt(msk_dat_makbuztarihi)
         msk_dat_makbuzsaati.Text = Now.ToLongTimeString()
         ddl_int_kasagiris_id.SelectedValue = 0
+        txt_int_kasahareket_id.Text = ""
         txt_nva_makbuzno.Text = ""
         txt_int_cari_id.Text = ""
         txt_nva_cariadi.Text = ""

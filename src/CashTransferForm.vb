@@ -84,6 +84,8 @@ Public Class frmhrkkasaralasivirman
         msk_dat_makbuztarihi.Text = Now.ToShortDateString
         msk_dat_makbuzsaati.Text = Now.ToLongTimeString
         vtb.tarihduzelt(msk_dat_makbuztarihi)
+        txt_int_kasahareket_id.Text = ""
+        txt_flt_tutar.Text = ""
         txt_nva_makbuzno.Text = ""
         ddl_int_cikiskasa_id.SelectedValue = 0
         ddl_int_giriskasa_id.SelectedValue = 0

@@ -23,6 +23,7 @@ Public Class frmhrkcariborc
         msk_dat_makbuzsaati.Text = Now.ToLongTimeString
         msk_dat_vadetarihi.Text = Now.ToShortDateString
         vtb.tarihduzelt(msk_dat_vadetarihi)
+        txt_int_carihareket_id.Text = ""
         txt_nva_makbuzno.Text = ""
         txt_int_cari_id.Text = ""
         txt_nva_cariadi.Text = ""

@@ -46,6 +46,7 @@ Public Class frmhrkcarialacak
 
         ' The time mask expects two-digit hour, minute and second.
         msk_dat_makbuzsaati.Text = Now.ToLongTimeString()
+        txt_int_carihareket_id.Text = ""
         txt_nva_makbuzno.Text = ""
         txt_int_cari_id.Text = ""
         txt_nva_cariadi.Text = ""

@@ -48,6 +48,8 @@ Public Class frmtbldepo
         opr1.combo_doldur(frmhrkiadealistan.ddl_int_depocikis_id, operator1.combotip.Warehouse, 0, 0)
         opr1.combo_doldur(frmhrkiadesatistan.ddl_int_depogiris_id, operator1.combotip.Warehouse, 0, 0)
         opr1.combo_doldur(frmhrkverilenteklif.ddl_int_depocikis_id, operator1.combotip.Warehouse, 0, 0)
+        opr1.combo_doldur(frmhrkfaturaperakendesatis.ddl_int_depocikis_id, operator1.combotip.Warehouse, 0, 0)
+        opr1.combo_doldur(frmhrkteklifalinan.ddl_int_depogiris_id, operator1.combotip.Warehouse, 0, 0)
     End Sub
     ''' <summary>
     ''' Passing id 0 with "ekle" adds a new record from the panel's fields. Any error stops the

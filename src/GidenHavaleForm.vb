@@ -161,6 +161,7 @@ Public Class frmhrkbankagidenhavale
         msk_dat_makbuztarihi.Text = Now.ToShortDateString
         vtb.tarihduzelt(msk_dat_makbuztarihi)
         msk_dat_makbuzsaati.Text = Now.ToLongTimeString
+        txt_int_bankahesaphareket_id.Text = ""
         txt_nva_makbuzno.Text = ""
         txt_int_hesap_id.Text = ""
         txt_int_cari_id.Text = ""

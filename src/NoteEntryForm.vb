@@ -19,6 +19,8 @@ Public Class frmhrksenetgirisi
         msk_dat_makbuzsaati.Text = Now.ToLongTimeString
         msk_dat_vadetarihi.Text = Now.ToShortDateString  'vadetarihiyeri
         vtb.tarihduzelt(msk_dat_vadetarihi)
+        txt_int_carihareket_id.Text = -1
+        txt_int_carihareketdetay_id.Text = -1
         txt_nva_makbuzno.Text = "" 'makbuzno
         txt_int_cari_id.Text = ""
         txt_nva_cariadi.Text = ""

@@ -317,7 +317,7 @@ Partial Public Class frmhrkfaturaalis
         Dim toplamtutari As Decimal
 
         If IsDBNull(dr("ToplamTutar")) = True Then
-            toplamtutari = txt_mny_toplamtutar.Text
+            toplamtutari = 0
         Else
 
             For Each drowoo As DataRow In dt.Rows
@@ -347,7 +347,7 @@ Partial Public Class frmhrkfaturaalis
         Dim toplammiktar As Decimal
 
         If IsDBNull(dr("ToplamMiktar")) = True Then
-            toplammiktar = txt_int_toplammiktar.Text
+            toplammiktar = 0
         Else
 
             For Each drowoo As DataRow In dt.Rows
@@ -381,7 +381,7 @@ Partial Public Class frmhrkfaturaalis
         Dim toplamiskonto As Decimal
 
         If IsDBNull(dr("Toplamİndirim")) = True Then
-            toplamiskonto = txt_mny_toplamiskonto.Text
+            toplamiskonto = 0
         Else
 
             For Each drowoo As DataRow In dt.Rows
@@ -406,7 +406,7 @@ Partial Public Class frmhrkfaturaalis
         Dim toplamkdvtutari As Decimal
 
         If IsDBNull(dr("ToplamKdv")) = True Then
-            toplamkdvtutari = txt_mny_toplamkdvtutari.Text
+            toplamkdvtutari = 0
         Else
 
             For Each drowoo As DataRow In dt.Rows
@@ -526,7 +526,7 @@ Partial Public Class frmhrkfaturaalis
         Dim toplamgeneltutari As Decimal
 
         If IsDBNull(dr("ToplamGeneltutar")) = True Then
-            toplamgeneltutari = txt_mny_geneltoplam.Text
+            toplamgeneltutari = 0
         Else
 
             For Each drowoo As DataRow In dt.Rows

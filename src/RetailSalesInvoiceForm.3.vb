@@ -36,7 +36,7 @@ Partial Public Class frmhrkfaturaperakendesatis
 
     ''' <summary>
     ''' SUM without GROUP BY always returns exactly one row, so the loop below assigns once. With no
-    ''' lines SUM is NULL and the figure already in the textbox is kept.
+    ''' lines SUM is NULL and the total is 0.
     ''' </summary>
     Function toplamtutarhesapla()
         ' sql, _dataTable and _dataRow are shared fields, so each total function overwrites what
@@ -46,7 +46,7 @@ Partial Public Class frmhrkfaturaperakendesatis
         _dataRow = _dataTable.Rows.Item(0)
         Dim tutar As Decimal
         If (IsDBNull(_dataRow("ToplamTutar"))) Then
-            tutar = txt_mny_toplamtutar.Text
+            tutar = 0
         Else
             For Each _dataRow In _dataTable.Rows
                 tutar = _dataRow("ToplamTutar")
@@ -75,7 +75,7 @@ Partial Public Class frmhrkfaturaperakendesatis
         _dataRow = _dataTable.Rows.Item(0)
         Dim miktar As Decimal
         If (IsDBNull(_dataRow("ToplamMiktar"))) Then
-            miktar = txt_int_toplammiktar.Text
+            miktar = 0
         Else
             For Each _dataRow In _dataTable.Rows
                 miktar = _dataRow("ToplamMiktar")
@@ -90,7 +90,7 @@ Partial Public Class frmhrkfaturaperakendesatis
         _dataRow = _dataTable.Rows.Item(0)
         Dim indirim As Decimal
         If (IsDBNull(_dataRow("Toplamİndirim"))) Then
-            indirim = txt_mny_toplamiskonto.Text
+            indirim = 0
         Else
             For Each _dataRow In _dataTable.Rows
                 indirim = _dataRow("Toplamİndirim")
@@ -121,8 +121,6 @@ Partial Public Class frmhrkfaturaperakendesatis
                 Dim barkod As New SqlParameter("@barkod", SqlDbType.NVarChar)
                 barkod.Value = txt_nva_barkod.Text
                 dtmalzeme = okuparametreli(sqlmalzeme, barkod)
-                ' An unknown barcode throws here. The add sequence below still runs, using
-                ' whatever stok_id the box already held.
                 drmalzeme = dtmalzeme.Rows.Item(0)
                 If Not IsNothing(drmalzeme("stok_id")) Then
                     ' If several stocks share the barcode, the last row's stok_id is the one kept.
@@ -132,6 +130,7 @@ Partial Public Class frmhrkfaturaperakendesatis
                 End If
             Catch ex As Exception
                 lbluyari.Text = ex.Message.ToString
+                txt_int_stok_id.Text = ""
             End Try
 
             Try
@@ -163,7 +162,7 @@ Partial Public Class frmhrkfaturaperakendesatis
         _dataRow = _dataTable.Rows.Item(0)
         Dim kdv As Decimal
         If (IsDBNull(_dataRow("ToplamKdv"))) Then
-            kdv = txt_mny_toplamkdvtutari.Text
+            kdv = 0
         Else
             For Each _dataRow In _dataTable.Rows
                 kdv = _dataRow("ToplamKdv")
@@ -266,7 +265,7 @@ Partial Public Class frmhrkfaturaperakendesatis
         _dataRow = _dataTable.Rows.Item(0)
         Dim geneltutar As Decimal
         If (IsDBNull(_dataRow("ToplamGeneltutar"))) Then
-            geneltutar = txt_mny_geneltoplam.Text
+            geneltutar = 0
         Else
             For Each _dataRow In _dataTable.Rows
                 geneltutar = _dataRow("ToplamGeneltutar")

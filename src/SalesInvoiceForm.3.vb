@@ -57,9 +57,7 @@ Partial Public Class frmhrkfaturasatis
         _dataRow = _dataTable.Rows(0)
         Dim toplam As Decimal
         If IsDBNull(_dataRow("ToplamTutar")) Then
-            ' With no lines, the displayed total is kept; the text box must then hold a number
-            ' or the conversion to Decimal throws.
-            toplam = txt_mny_toplamtutar.Text
+            toplam = 0
         Else
             ' The loop reuses the class field _dataRow and runs once, since SUM returns a
             ' single row.
@@ -102,9 +100,8 @@ Partial Public Class frmhrkfaturasatis
         _dataTable = tabloyaoku(com)
         _dataRow = _dataTable.Rows(0)
         Dim toplam As Decimal
-        ' With no lines, the quantity already shown is kept.
         If IsDBNull(_dataRow("ToplamMiktar")) Then
-            toplam = txt_int_toplammiktar.Text
+            toplam = 0
         Else
             For Each _dataRow In _dataTable.Rows
                 toplam = _dataRow("ToplamMiktar")
@@ -120,9 +117,8 @@ Partial Public Class frmhrkfaturasatis
         _dataTable = tabloyaoku(com)
         _dataRow = _dataTable.Rows(0)
         Dim toplam As Decimal
-        ' With no lines, the discount already shown is kept.
         If IsDBNull(_dataRow("Toplamİndirim")) Then
-            toplam = txt_mny_toplamiskonto.Text
+            toplam = 0
         Else
             For Each _dataRow In _dataTable.Rows
                 toplam = _dataRow("Toplamİndirim")
@@ -145,9 +141,8 @@ Partial Public Class frmhrkfaturasatis
         _dataTable = tabloyaoku(com)
         _dataRow = _dataTable.Rows(0)
         Dim toplam As Decimal
-        ' With no lines, the VAT total already shown is kept.
         If IsDBNull(_dataRow("ToplamKdv")) Then
-            toplam = txt_mny_toplamkdvtutari.Text
+            toplam = 0
         Else
             For Each _dataRow In _dataTable.Rows
                 toplam = _dataRow("ToplamKdv")
@@ -284,9 +279,8 @@ Partial Public Class frmhrkfaturasatis
         _dataTable = tabloyaoku(com)
         _dataRow = _dataTable.Rows(0)
         Dim toplam As Decimal
-        ' With no lines, the grand total already shown is kept.
         If IsDBNull(_dataRow("ToplamGeneltutar")) Then
-            toplam = txt_mny_geneltoplam.Text
+            toplam = 0
         Else
             For Each _dataRow In _dataTable.Rows
                 toplam = _dataRow("ToplamGeneltutar")

@@ -43,13 +43,13 @@ Public Class frmhrkstokgiris
         txt_int_kdv.Text = ""
         txt_int_iskonto.Text = 0
         txt_mny_tutar.Text = ""
-        txt_mny_toplamtutar.Text = ""
+        txt_mny_toplamtutar.Text = 0
         txt_mny_birimfiyat.Text = ""
-        txt_int_toplammiktar.Text = ""
-        txt_mny_toplamiskonto.Text = ""
-        txt_mny_toplamaratoplam.Text = ""
-        txt_mny_toplamkdvtutari.Text = ""
-        txt_mny_geneltoplam.Text = ""
+        txt_int_toplammiktar.Text = 0
+        txt_mny_toplamiskonto.Text = 0
+        txt_mny_toplamaratoplam.Text = 0
+        txt_mny_toplamkdvtutari.Text = 0
+        txt_mny_geneltoplam.Text = 0
         ddl_int_birim_id.SelectedValue = 0
         ddl_int_depogiris_id.SelectedValue = 0
         ddl_int_odeme.SelectedValue = 0
@@ -595,9 +595,13 @@ Public Class frmhrkstokgiris
             frmhrkfaturaalis.ddl_int_faturaislemturu_id.SelectedValue = 2
             frmhrkfaturaalis.ddl_int_hareket_id.SelectedValue = 2
 
-            If dr("faturalanmadurumu") = "F" Then
+            Dim durum As New SqlClient.SqlCommand("select faturalanmadurumu from tbl_fis where fis_id=@fis_id", vtb.CreateConnection())
+            durum.Parameters.Add("@fis_id", SqlDbType.Int).Value = fis_id
+            durum.Connection.Open()
+            If durum.ExecuteScalar() = "F" Then
                 frmhrkfaturaalis.btnstokekle.Enabled = False
             End If
+            durum.Connection.Close()
             lbluyari.Text = ""
             Dim cmd As New SqlClient.SqlCommand
             cmd.Connection = vtb.CreateConnection()

@@ -67,13 +67,13 @@ Public Class frmhrkstokcikis
         txt_int_kdv.Text = ""
         txt_int_iskonto.Text = 0
         txt_mny_tutar.Text = ""
-        txt_mny_toplamtutar.Text = ""
+        txt_mny_toplamtutar.Text = 0
         txt_mny_birimfiyat.Text = ""
-        txt_int_toplammiktar.Text = ""
-        txt_mny_toplamiskonto.Text = ""
-        txt_mny_toplamaratoplam.Text = ""
-        txt_mny_toplamkdvtutari.Text = ""
-        txt_mny_geneltoplam.Text = ""
+        txt_int_toplammiktar.Text = 0
+        txt_mny_toplamiskonto.Text = 0
+        txt_mny_toplamaratoplam.Text = 0
+        txt_mny_toplamkdvtutari.Text = 0
+        txt_mny_geneltoplam.Text = 0
 
         ' 0 is the value verikontrol treats as no choice made.
         ddl_int_birim_id.SelectedValue = 0
@@ -689,8 +689,7 @@ Public Class frmhrkstokcikis
             End If
             frmhrkfaturasatis.ddl_int_faturaislemturu_id.SelectedValue = 3
             frmhrkfaturasatis.ddl_int_hareket_id.SelectedValue = 3
-            ' dr is the tbl_fis row or the tbl_fatura row, depending on the branch taken above.
-            If dr("faturalanmadurumu") = "F" Then
+            If oku_parametreli("select faturalanmadurumu from tbl_fis where fis_id=@fis_id", New SqlParameter("@fis_id", fis_id)).Rows(0)(0) = "F" Then
                 frmhrkfaturasatis.btnstokekle.Enabled = False
             End If
 

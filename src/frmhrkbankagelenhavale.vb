@@ -152,6 +152,7 @@ Public Class frmhrkbankagelenhavale
         msk_dat_makbuzsaati.Text = Now.ToLongTimeString
         txt_int_cari_id.Text = ""
         txt_nva_cariadi.Text = ""
+        txt_int_bankahesaphareket_id.Text = ""
         txt_nva_makbuzno.Text = ""
 
         txt_int_hesap_id.Text = ""

@@ -38,13 +38,13 @@ Partial Public Class frmhrkirsaliyecikis
         txt_int_kdv.Text = ""
         txt_int_iskonto.Text = 0
         txt_mny_tutar.Text = ""
-        txt_mny_toplamtutar.Text = ""
+        txt_mny_toplamtutar.Text = 0
         txt_mny_birimfiyat.Text = ""
-        txt_int_toplammiktar.Text = ""
-        txt_mny_toplamiskonto.Text = ""
-        txt_mny_toplamaratoplam.Text = ""
-        txt_mny_toplamkdvtutari.Text = ""
-        txt_mny_geneltoplam.Text = ""
+        txt_int_toplammiktar.Text = 0
+        txt_mny_toplamiskonto.Text = 0
+        txt_mny_toplamaratoplam.Text = 0
+        txt_mny_toplamkdvtutari.Text = 0
+        txt_mny_geneltoplam.Text = 0
         ddl_int_depocikis_id.SelectedValue = 0
 
 

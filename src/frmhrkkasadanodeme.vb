@@ -24,6 +24,7 @@ Public Class frmhrkkasadanodeme
         msk_dat_makbuztarihi.Text = Now.ToShortDateString
         vtb.tarihduzelt(msk_dat_makbuztarihi)
         msk_dat_makbuzsaati.Text = Now.ToLongTimeString
+        txt_int_kasahareket_id.Text = ""
         txt_nva_makbuzno.Text = ""
         txt_int_cari_id.Text = ""
         txt_nva_cariadi.Text = ""

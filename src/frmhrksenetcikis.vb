@@ -20,6 +20,8 @@ Public Class frmhrksenetcikis
         msk_dat_makbuztarihi.Text = "  .  ."
         vtb.tarihduzelt(msk_dat_makbuztarihi)
         msk_dat_makbuzsaati.Text = Now.ToLongTimeString
+        txt_int_carihareket_id.Text = -1
+        txt_int_carihareketdetay_id.Text = -1
         txt_nva_makbuzno.Text = ""
         txt_int_cari_id.Text = ""
         txt_nva_cariadi.Text = ""

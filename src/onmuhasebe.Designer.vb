@@ -25,6 +25,7 @@ Partial Class onmuhasebe
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(onmuhasebe))
         Me.StokİşlemleriToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.StokKayıtToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.StokListeToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripMenuItem2 = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripMenuItem3 = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripMenuItem4 = New System.Windows.Forms.ToolStripMenuItem()
@@ -34,6 +35,7 @@ Partial Class onmuhasebe
         Me.ÇıkışToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.CariİşlemleriToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.CariKartToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.CariListeToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.CariBorçToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.CariAlacakToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.cariislemmenualt = New System.Windows.Forms.ToolStripMenuItem()
@@ -108,7 +110,7 @@ Partial Class onmuhasebe
         '
         'StokİşlemleriToolStripMenuItem
         '
-        Me.StokİşlemleriToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.StokKayıtToolStripMenuItem, Me.ToolStripMenuItem2, Me.ToolStripMenuItem3, Me.ToolStripMenuItem4, Me.ToolStripMenuItem5, Me.ToolStripMenuItem6, Me.ToolStripMenuItem15, Me.ÇıkışToolStripMenuItem})
+        Me.StokİşlemleriToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.StokKayıtToolStripMenuItem, Me.StokListeToolStripMenuItem, Me.ToolStripMenuItem2, Me.ToolStripMenuItem3, Me.ToolStripMenuItem4, Me.ToolStripMenuItem5, Me.ToolStripMenuItem6, Me.ToolStripMenuItem15, Me.ÇıkışToolStripMenuItem})
         Me.StokİşlemleriToolStripMenuItem.Name = "StokİşlemleriToolStripMenuItem"
         resources.ApplyResources(Me.StokİşlemleriToolStripMenuItem, "StokİşlemleriToolStripMenuItem")
         '
@@ -116,6 +118,11 @@ Partial Class onmuhasebe
         '
         resources.ApplyResources(Me.StokKayıtToolStripMenuItem, "StokKayıtToolStripMenuItem")
         Me.StokKayıtToolStripMenuItem.Name = "StokKayıtToolStripMenuItem"
+        '
+        'StokListeToolStripMenuItem
+        '
+        resources.ApplyResources(Me.StokListeToolStripMenuItem, "StokListeToolStripMenuItem")
+        Me.StokListeToolStripMenuItem.Name = "StokListeToolStripMenuItem"
         '
         'ToolStripMenuItem2
         '
@@ -154,7 +161,7 @@ Partial Class onmuhasebe
         '
         'CariİşlemleriToolStripMenuItem
         '
-        Me.CariİşlemleriToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.CariKartToolStripMenuItem, Me.CariBorçToolStripMenuItem, Me.CariAlacakToolStripMenuItem, Me.cariislemmenualt, Me.ToolStripMenuItem7, Me.ToolStripMenuItem9, Me.ToolStripMenuItem10, Me.ToolStripMenuItem11})
+        Me.CariİşlemleriToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.CariKartToolStripMenuItem, Me.CariListeToolStripMenuItem, Me.CariBorçToolStripMenuItem, Me.CariAlacakToolStripMenuItem, Me.cariislemmenualt, Me.ToolStripMenuItem7, Me.ToolStripMenuItem9, Me.ToolStripMenuItem10, Me.ToolStripMenuItem11})
         Me.CariİşlemleriToolStripMenuItem.Name = "CariİşlemleriToolStripMenuItem"
         resources.ApplyResources(Me.CariİşlemleriToolStripMenuItem, "CariİşlemleriToolStripMenuItem")
         '
@@ -162,6 +169,11 @@ Partial Class onmuhasebe
         '
         resources.ApplyResources(Me.CariKartToolStripMenuItem, "CariKartToolStripMenuItem")
         Me.CariKartToolStripMenuItem.Name = "CariKartToolStripMenuItem"
+        '
+        'CariListeToolStripMenuItem
+        '
+        resources.ApplyResources(Me.CariListeToolStripMenuItem, "CariListeToolStripMenuItem")
+        Me.CariListeToolStripMenuItem.Name = "CariListeToolStripMenuItem"
         '
         'CariBorçToolStripMenuItem
         '
@@ -541,8 +553,10 @@ Partial Class onmuhasebe
 
     Friend WithEvents StokİşlemleriToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents StokKayıtToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents StokListeToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents CariİşlemleriToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents CariKartToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents CariListeToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents cariislemmenualt As ToolStripMenuItem
     Friend WithEvents MenuStrip1 As MenuStrip
     Friend WithEvents SabitlerToolStripMenuItem As ToolStripMenuItem

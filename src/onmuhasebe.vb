@@ -149,7 +149,7 @@ Public Class onmuhasebe
 
     End Sub
 
-    Private Sub StokListeToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub StokListeToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles StokListeToolStripMenuItem.Click
 
         frmlststokgirisliste.MdiParent = Me
         frmlststokgirisliste.secim.Text = "menu"
@@ -157,8 +157,8 @@ Public Class onmuhasebe
 
     End Sub
 
-    Private Sub CariListeToolStripMenuItem_Click(sender As Object, e As EventArgs)
-        frmlststokgirisliste.MdiParent = Me
+    Private Sub CariListeToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CariListeToolStripMenuItem.Click
+        frmlstcariliste.MdiParent = Me
         frmlstcariliste.secim.Text = "menu"
         frmlstcariliste.Show()
     End Sub

@@ -336,6 +336,8 @@ Public Class CardsTests
     Public Sub ADepotIsSavedFoundUpdatedAndOfferedOnTheStockCard()
         Dim main = Login()
         main.StokKayıtToolStripMenuItem.PerformClick()
+        main.HızlıSatışFaturasıToolStripMenuItem.PerformClick()
+        main.AlınanTeklifToolStripMenuItem.PerformClick()
         main.DepoKartıToolStripMenuItem.PerformClick()
         Dim f = Forms.frmtbldepo
         f.txt_nva_depokodu.Text = "DP1"
@@ -347,6 +349,8 @@ Public Class CardsTests
         Dim d = Id("select depo_id from sbt_depo where depokodu='DP1'")
         Assert.Equal("555", Scalar("select gsm from sbt_depo where depo_id=" & d))
         Assert.True(Lists(Forms.frmtblmalzemekayit.ddl_int_depo_id, "DP1 Ankara"))
+        Assert.True(Lists(Forms.frmhrkfaturaperakendesatis.ddl_int_depocikis_id, "DP1 Ankara"))
+        Assert.True(Lists(Forms.frmhrkteklifalinan.ddl_int_depogiris_id, "DP1 Ankara"))
 
         f.txtara.Text = "DP1 A"
         Assert.Equal(1, Count(f.dgv_sbt_depo))
@@ -603,5 +607,32 @@ Public Class CardsTests
         f.txtara.Text = "DL1"
         Assert.Equal(1, Count(f.dgv_tbl_depoliste))
         Assert.Equal("DL1 İzmir", f.dgv_tbl_depoliste.Rows(0).Cells("depoadi").Value)
+    End Sub
+
+    <Fact>
+    Public Sub TheStockAndCariListsOpenFromTheirMenusWithTheirSums()
+        Dim b = Basics("ML1")
+        Dim s = Stock("ML1", b)
+        Exec("insert into tbl_stokhareket(stok_id,depocikis_id,hareket_id,miktar) values(" & s & "," & b(3) & ",2,7)")
+        Exec("insert into tbl_stokhareket(stok_id,depocikis_id,hareket_id,miktar) values(" & s & "," & b(3) & ",3,4)")
+        Dim c = NewCari("ML1C")
+        Exec("insert into tbl_iade(iadeno,cari_id,iadeislemturu_id,geneltoplam) values('ML1'," & c & ",2,15)")
+        Exec("insert into tbl_iade(iadeno,cari_id,iadeislemturu_id,geneltoplam) values('ML2'," & c & ",3,40)")
+        Dim main = Login()
+        Assert.Equal({"Stok Listesi", "Cari Listesi"}, {main.StokListeToolStripMenuItem.Text, main.CariListeToolStripMenuItem.Text})
+        Assert.Same(main.StokİşlemleriToolStripMenuItem, main.StokListeToolStripMenuItem.OwnerItem)
+        Assert.Same(main.CariİşlemleriToolStripMenuItem, main.CariListeToolStripMenuItem.OwnerItem)
+        main.StokListeToolStripMenuItem.PerformClick()
+        Dim p = Forms.frmlststokgirisliste
+        Assert.Same(main, p.MdiParent)
+        p.txtara.Text = "ML1 U"
+        Dim r = p.dgv_tbl_malzemeliste.Rows(RowOf(p.dgv_tbl_malzemeliste, "stok_id", s))
+        Assert.Equal({7, 4, 3}, {CInt(r.Cells("giris").Value), CInt(r.Cells("cikis").Value), CInt(r.Cells("kalan").Value)})
+        main.CariListeToolStripMenuItem.PerformClick()
+        Dim l = Forms.frmlstcariliste
+        Assert.Same(main, l.MdiParent)
+        l.txtara.Text = "ML1C"
+        r = l.dgv_tbl_malzemeliste.Rows(RowOf(l.dgv_tbl_malzemeliste, "cari_id", c))
+        Assert.Equal({15D, 40D, 25D}, {CDec(r.Cells("borc").Value), CDec(r.Cells("alacak").Value), CDec(r.Cells("bakiye").Value)})
     End Sub
 End Class

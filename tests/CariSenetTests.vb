@@ -63,10 +63,19 @@ Public Class CariSenetTests
         Assert.Equal(300D, CDec(Scalar("select geneltutar from tbl_carihareket where cari_id=" & cari)))
         Assert.Equal(1, Query("select * from tbl_carihareket where cari_id=" & cari).Rows.Count)
 
-        Forms.frmhrkcariborc.Show()
-        Forms.frmhrkcariborc.NewButton.PerformClick()
-        Assert.Equal("", Forms.frmhrkcariborc.txt_nva_cariadi.Text)
-        Assert.Equal(Today.ToString("dd.MM.yyyy"), Forms.frmhrkcariborc.msk_dat_vadetarihi.Text)
+        ' Opened again, Yeni starts a new receipt: Kaydet adds it and leaves the opened one as it was.
+        ClickRow(Forms.frmlstcariislem.dgv_tbl_cariislem, RowOf(Forms.frmlstcariislem.dgv_tbl_cariislem, "carihareket_id", r("carihareket_id")), True)
+        f = Forms.frmhrkcariborc
+        ClickRow(f.dgv_tbl_kasaislem, RowOf(f.dgv_tbl_kasaislem, "carihareket_id", r("carihareket_id")))
+        f.NewButton.PerformClick()
+        Assert.Equal("", f.txt_nva_cariadi.Text)
+        Assert.Equal(Today.ToString("dd.MM.yyyy"), f.msk_dat_vadetarihi.Text)
+        Dim cari2 = NewCari("Borçlu İki", "Borçlu İki")
+        PickCari(f.btncarikartac, cari2)
+        f.txt_mny_tutar.Text = "80"
+        f.SaveButton.PerformClick()
+        Assert.Equal(300D, CDec(Scalar("select geneltutar from tbl_carihareket where cari_id=" & cari)))
+        Assert.Equal(80D, CDec(Scalar("select geneltutar from tbl_carihareket where cari_id=" & cari2)))
     End Sub
 
     <Fact>
@@ -92,6 +101,15 @@ Public Class CariSenetTests
         Assert.Equal("Alacaklı AŞ 08.07.2024 700,0000", f.txt_nva_cariadi.Text & " " & f.msk_dat_vadetarihi.Text & " " & f.txt_mny_geneltutar.Text)
         f.btnyeni.PerformClick()
         Assert.Equal("", f.txt_nva_makbuzno.Text & f.txt_nva_cariadi.Text)
+        ' Kaydet adds the new receipt and leaves the opened one as it was.
+        Dim cari2 = NewCari("Alacaklı İki", "Alacaklı İki")
+        PickCari(f.btncarikartac, cari2)
+        PickDate(f.btnmakbuztarihsec, New Date(2024, 6, 9))
+        PickDate(f.btnodemetarsec, New Date(2024, 7, 9))
+        f.txt_mny_tutar.Text = "90"
+        f.btnkaydet.PerformClick()
+        Assert.Equal(700D, CDec(Scalar("select geneltutar from tbl_carihareket where cari_id=" & cari)))
+        Assert.Equal(90D, CDec(Scalar("select geneltutar from tbl_carihareket where cari_id=" & cari2)))
     End Sub
 
     <Fact>
@@ -252,6 +270,31 @@ Public Class CariSenetTests
         f.btnkaydet.PerformClick()
         Assert.Equal(no & " 02.05.2022 5 2 1000", Fields(Query("select * from tbl_carihareket where carihareket_id=" & id).Rows(0), "makbuzno makbuztarihi cariislemturu_id hareket_id tutar"))
         Assert.Contains(id, Ids(Forms.frmlstcariislemtaksit.dgv_tbl_cariislem, "carihareket_id"))
+    End Sub
+
+    <Fact>
+    Public Sub YeniOnTheNoteScreensStartsANewNoteInsteadOfChangingTheSavedOne()
+        Dim a = NewCari("Senet Yeni A", "Senet Yeni A"), b = NewCari("Senet Yeni B", "Senet Yeni B")
+        For Each entry In {True, False}
+            If entry Then Login().ToolStripMenuItem12.PerformClick() Else Login().ToolStripMenuItem14.PerformClick()
+            Dim f As Form = If(entry, CType(Forms.frmhrksenetgirisi, Form), Forms.frmhrksenetcikis)
+            Dim c = Function(name As String) f.Controls.Find(name, True)(0)
+            Dim ids As New List(Of Integer)
+            For Each cari In {a, b}
+                If cari = b Then CType(c("btnyeni"), Button).PerformClick()
+                PickDate(CType(c("btnmakbuztarihsec"), Button), New Date(2023, 3, 1))
+                PickDate(CType(c("btnodemetarsec"), Button), New Date(2023, 4, 1))
+                PickCari(CType(c("btncarikartac"), Button), cari)
+                c("txt_mny_tutar").Text = "600"
+                c("txt_int_taksitsayisi").Text = "2"
+                Assert.Empty(Modal(Sub() CType(c("btnstokekle"), Button).PerformClick()))
+                ids.Add(CInt(c("txt_int_carihareket_id").Text))
+            Next
+            Assert.NotEqual(ids(0), ids(1))
+            Assert.Equal({a, b}, ids.Select(Function(i) CInt(Scalar("select cari_id from tbl_carihareket where carihareket_id=" & i))))
+            Assert.Equal({2, 2}, ids.Select(Function(i) CInt(Scalar("select count(*) from tbl_carihareketdetay where carihareket_id=" & i))))
+            CloseAll()
+        Next
     End Sub
 
     <Fact>

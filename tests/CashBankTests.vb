@@ -81,12 +81,22 @@ Public Class CashBankTests
         Assert.Equal(175D, CDec(Scalar("select tutar from tbl_kasahareket where aciklama='tahsilat T1'")))
         Assert.Equal(1, CInt(Scalar("select count(*) from tbl_kasahareket where aciklama='tahsilat T1'")))
 
-        Login().KasaTahsilatToolStripMenuItem.PerformClick()
+        ' Opened again, Yeni starts a new receipt: Kaydet adds it and leaves the opened one as it was.
+        ClickRow(Forms.frmlstkasaislemleri.dgv_tbl_kasaislem, RowOf(Forms.frmlstkasaislemleri.dgv_tbl_kasaislem, "aciklama", "tahsilat T1"), twice:=True)
         f = Forms.frmhrkkasayatahsilat
-        PickCari(f.btncarikartac, "CB-T1")
+        ClickRow(f.dgv_tbl_kasaislem, 0)
         f.NewButton.PerformClick()
         Assert.Equal({"", "", "", Today.ToString("dd.MM.yyyy")}, {f.txt_nva_makbuzno.Text, f.txt_int_cari_id.Text, f.txt_nva_cariadi.Text, f.msk_dat_makbuztarihi.Text})
-        f.btnkasaliste.PerformClick()
+        PickCari(f.btncarikartac, "CB-T1")
+        f.ddl_int_kasagiris_id.SelectedValue = kasaId
+        f.txt_mny_tutar.Text = "60"
+        f.txt_nva_aciklama.Text = "tahsilat T2"
+        f.SaveButton.PerformClick()
+        Assert.Equal(175D, CDec(Scalar("select tutar from tbl_kasahareket where aciklama='tahsilat T1'")))
+        Assert.Equal(60D, CDec(Scalar("select tutar from tbl_kasahareket where aciklama='tahsilat T2'")))
+
+        Login().KasaTahsilatToolStripMenuItem.PerformClick()
+        Forms.frmhrkkasayatahsilat.btnkasaliste.PerformClick()
         Assert.True(Forms.frmlstkasaislemleri.Visible)
     End Sub
     <Fact>
@@ -123,6 +133,20 @@ Public Class CashBankTests
         f.txt_nva_aciklama.Text = "odeme O1 duzeltildi"
         f.btnkaydet.PerformClick()
         Assert.Equal(1, CInt(Scalar("select count(*) from tbl_kasahareket where aciklama='odeme O1 duzeltildi' and tutar=80")))
+
+        l = Forms.frmlstkasaislemleri
+        l.dgv_tbl_kasaislem.CurrentCell = l.dgv_tbl_kasaislem.Rows(RowOf(l.dgv_tbl_kasaislem, "aciklama", "odeme O1 duzeltildi")).Cells("makbuzno")
+        l.btnduzelt.PerformClick()
+        f = Forms.frmhrkkasadanodeme
+        ClickRow(f.dgv_tbl_kasaislem, 0)
+        f.btnyeni.PerformClick()
+        PickCari(f.btncarikartac, "CB-O1")
+        f.ddl_int_kasacikis_id.SelectedValue = kasaId
+        f.txt_mny_tutar.Text = "20"
+        f.txt_nva_aciklama.Text = "odeme O2"
+        f.btnkaydet.PerformClick()
+        Assert.Equal(80D, CDec(Scalar("select tutar from tbl_kasahareket where aciklama='odeme O1 duzeltildi'")))
+        Assert.Equal(20D, CDec(Scalar("select tutar from tbl_kasahareket where aciklama='odeme O2'")))
     End Sub
 
     <Fact>
@@ -158,11 +182,19 @@ Public Class CashBankTests
         f.txt_flt_tutar.Text = "325"
         f.btnkaydet.PerformClick()
         Assert.Equal(325D, CDec(Scalar("select tutar from tbl_kasahareket where aciklama='virman V1'")))
-        Login().KasalarArasıVirmanToolStripMenuItem.PerformClick()
+        ' Opened again, Yeni clears the transfer, its amount too; Kaydet adds a new one.
+        ClickRow(Forms.frmlstkasaislemleri.dgv_tbl_kasaislem, RowOf(Forms.frmlstkasaislemleri.dgv_tbl_kasaislem, "aciklama", "virman V1"), twice:=True)
         f = Forms.frmhrkkasaralasivirman
-        f.txt_nva_aciklama.Text = "x"
+        ClickRow(f.dgv_tbl_kasaislem, 0)
         f.btnyeni.PerformClick()
-        Assert.Equal({"", ""}, {f.txt_nva_makbuzno.Text, f.txt_nva_aciklama.Text})
+        Assert.Equal({"", "", ""}, {f.txt_nva_makbuzno.Text, f.txt_nva_aciklama.Text, f.txt_flt_tutar.Text})
+        f.ddl_int_cikiskasa_id.SelectedValue = k2
+        f.ddl_int_giriskasa_id.SelectedValue = k1
+        f.txt_flt_tutar.Text = "40"
+        f.txt_nva_aciklama.Text = "virman V2"
+        f.btnkaydet.PerformClick()
+        Assert.Equal(325D, CDec(Scalar("select tutar from tbl_kasahareket where aciklama='virman V1'")))
+        Assert.Equal(40D, CDec(Scalar("select tutar from tbl_kasahareket where aciklama='virman V2'")))
     End Sub
     <Fact>
     Public Sub TheCashListFiltersOpensNewMovementsByTypeAndDeletes()
@@ -266,6 +298,18 @@ Public Class CashBankTests
         rows = Query("select * from tbl_bankahesaphareket where aciklama='" & text & "'")
         Assert.Equal(1, rows.Rows.Count)
         Assert.Equal(1100D, CDec(rows.Rows(0)("tutar")))
+
+        ' Opened again, Yeni starts a new movement: Kaydet adds it and leaves the opened one as it was.
+        ClickRow(Forms.frmlstbankahesapislemleri.dgv_tbl_bankaislem, RowOf(Forms.frmlstbankahesapislemleri.dgv_tbl_bankaislem, "aciklama", text), twice:=True)
+        f = form()
+        ClickRow(Ctl(Of DataGridView)(f, "dgv_tbl_bankaislem"), 0)
+        Ctl(Of Button)(f, newButton).PerformClick()
+        fill()
+        Ctl(Of TextBox)(f, "txt_mny_tutar").Text = "30"
+        Ctl(Of TextBox)(f, "txt_nva_aciklama").Text = text & " 2"
+        Ctl(Of Button)(f, saveButton).PerformClick()
+        Assert.Equal(1100D, CDec(Scalar("select tutar from tbl_bankahesaphareket where aciklama='" & text & "'")))
+        Assert.Equal(30D, CDec(Scalar("select tutar from tbl_bankahesaphareket where aciklama='" & text & " 2'")))
 
         menu(Login()).PerformClick()
         f = form()

@@ -239,6 +239,10 @@ Public Class InvoiceTests
         Dim id = CInt(f.txt_int_fatura_id.Text)
         Assert.Equal(2, Query("select * from tbl_stokhareket where fatura_id=" & id).Rows.Count)
         Assert.Equal(35.4D, CDec(Scalar("select geneltoplam from tbl_fatura where fatura_id=" & id)))
+        ' An unknown barcode adds nothing: the screen asks for a stock item.
+        f.txt_nva_barkod.Text = "12345"
+        Assert.Equal({"Stok Seçiniz"}, Modal(Sub() GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.txt_nva_barkod, {New KeyEventArgs(Keys.Enter)})))
+        Assert.Equal(2, Query("select * from tbl_stokhareket where fatura_id=" & id).Rows.Count)
 
         Dim g = f.dgv_tbl_stokhareket
         ClickCell(g, RowOf(g, "stokkodu", "FH-2"), "stokkodu")
@@ -525,6 +529,23 @@ Public Class InvoiceTests
         Dim q = CInt(h.txt_int_fatura_id.Text)
         Assert.Equal(2, CInt(Scalar("select cari_id from tbl_fatura where fatura_id=" & q)))
         Assert.Equal(1, Query("select * from tbl_stokhareket where fatura_id=" & q).Rows.Count)
+    End Sub
+    <Fact>
+    Public Sub AnInvoiceWhoseLastLineIsTakenOutHasTotalsOfZero()
+        Dim cari = NewCari("FZ-C1", "Firma " & "FZ-C1")
+        NewStock("FZ-1", "8800111")
+        Dim ids As New List(Of Integer) From {MakeInvoice(False, cari, "8800111", "02.03.2023", False), MakeInvoice(True, cari, "8800111", "02.03.2023", False)}
+        Login().HızlıSatışFaturasıToolStripMenuItem.PerformClick()
+        Dim h = Forms.frmhrkfaturaperakendesatis
+        h.txt_nva_barkod.Text = "8800111"
+        Modal(Sub() GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(h.txt_nva_barkod, {New KeyEventArgs(Keys.Enter)}))
+        ClickCell(h.dgv_tbl_stokhareket, 0, "stokkodu")
+        h.btnstokcikar.PerformClick()
+        Assert.Equal(0D, CDec(h.txt_mny_geneltoplam.Text))
+        ids.Add(CInt(h.txt_int_fatura_id.Text))
+        For Each fatura In ids
+            Assert.Equal({0D, 0D, 0D, 0D, 0D, 0D}, Query("select toplammiktar,toplamtutar,toplamiskonto,toplamaratoplam,toplamkdvtutari,geneltoplam from tbl_fatura where fatura_id=" & fatura).Rows(0).ItemArray.Select(Function(v) CDec(v)))
+        Next
     End Sub
     <Fact>
     Public Sub TheInvoiceScreensButtonsOpenTheDepotAndUnitCardsRenumberAndOpenTheList()

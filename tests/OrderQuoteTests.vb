@@ -663,24 +663,55 @@ Public Class OrderQuoteTests
         PickCari(f.btncarikartac, cari)
         f.ddl_int_depocikis_id.SelectedValue = 2
         PickStock(f.btnmalzemekartiac, stock)
+        f.txt_int_miktar.Text = "2"
         f.btnstokekle.PerformClick()
-        Assert.NotEqual(old.ToString(), f.txt_int_siparis_id.Text)
+        Dim id = CInt(f.txt_int_siparis_id.Text)
+        Assert.True(id > old)
+        Assert.Equal(1, Count(f.dgv_tbl_stokhareket))
+        Assert.Equal(23.6D, CDec(Scalar("select geneltoplam from tbl_siparisbaslik where siparisbaslik_id=" & id)))
         Assert.Equal(oldNo, Scalar("select siparisno from tbl_siparisbaslik where siparisbaslik_id=" & old))
         ' Sipariş Liste opens the list.
         f.btnfisliste.PerformClick()
         Assert.Contains(CInt(f.txt_int_siparis_id.Text), Ids(Forms.frmlstsiparisliste.dgv_tbl_faturaliste, "siparisbaslik_id"))
         CloseAll()
         OpenOrder(SavedOrder(True, cari, stock, 1))
-        Forms.frmhrksiparisverilen.btnyenifatura.PerformClick()
-        Assert.Equal("-1", Forms.frmhrksiparisverilen.txt_int_siparis_id.Text)
+        Dim g = Forms.frmhrksiparisverilen
+        g.btnyenifatura.PerformClick()
+        Assert.Equal("-1", g.txt_int_siparis_id.Text)
+        PickCari(g.btncarikartac, cari)
+        g.ddl_int_depogiris_id.SelectedValue = 2
+        PickStock(g.btnmalzemekartiac, stock)
+        g.txt_int_miktar.Text = "2"
+        g.btnstokekle.PerformClick()
+        id = CInt(g.txt_int_siparis_id.Text)
+        Assert.Equal(1, Count(g.dgv_tbl_stokhareket))
+        Assert.Equal(11.8D, CDec(Scalar("select geneltoplam from tbl_siparisbaslik where siparisbaslik_id=" & id)))
         CloseAll()
         OpenQuote(SavedQuote(True, cari, stock, 1))
-        Forms.frmhrkverilenteklif.btnyenifatura.PerformClick()
-        Assert.Equal("-1", Forms.frmhrkverilenteklif.txt_int_teklifbaslik_id.Text)
-        Assert.Equal(0, Count(Forms.frmhrkverilenteklif.dgv_tbl_stokhareket))
+        Dim q = Forms.frmhrkverilenteklif
+        q.btnyenifatura.PerformClick()
+        Assert.Equal("-1", q.txt_int_teklifbaslik_id.Text)
+        Assert.Equal(0, Count(q.dgv_tbl_stokhareket))
+        PickCari(q.btncarikartac, cari)
+        q.ddl_int_depocikis_id.SelectedValue = 2
+        PickStock(q.btnmalzemekartiac, stock)
+        q.txt_int_miktar.Text = "2"
+        q.btnstokekle.PerformClick()
+        id = CInt(q.txt_int_teklifbaslik_id.Text)
+        Assert.Equal(1, Count(q.dgv_tbl_stokhareket))
+        Assert.Equal(23.6D, CDec(Scalar("select geneltoplam from tbl_teklifbaslik where teklifbaslik_id=" & id)))
         CloseAll()
         OpenQuote(SavedQuote(False, cari, stock, 1))
-        Forms.frmhrkteklifalinan.btnyenifatura.PerformClick()
-        Assert.Equal("-1", Forms.frmhrkteklifalinan.txt_int_teklifbaslik_id.Text)
+        Dim r = Forms.frmhrkteklifalinan
+        r.btnyenifatura.PerformClick()
+        Assert.Equal("-1", r.txt_int_teklifbaslik_id.Text)
+        PickCari(r.btncarikartac, cari)
+        r.ddl_int_depogiris_id.SelectedValue = 2
+        PickStock(r.btnmalzemekartiac, stock)
+        r.txt_int_miktar.Text = "2"
+        r.btnstokekle.PerformClick()
+        id = CInt(r.txt_int_teklifbaslik_id.Text)
+        Assert.Equal(1, Count(r.dgv_tbl_stokhareket))
+        Assert.Equal(11.8D, CDec(Scalar("select geneltoplam from tbl_teklifbaslik where teklifbaslik_id=" & id)))
     End Sub
 End Class

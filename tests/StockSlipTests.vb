@@ -140,6 +140,47 @@ Public Class StockSlipTests
         Dim fatura = Scalar("select fatura_id from tbl_stokhareket where fis_id=" & fis)
         Assert.IsNotType(Of DBNull)(fatura)
         Assert.Equal(cari, CInt(Scalar("select cari_id from tbl_fatura where fatura_id=" & CInt(fatura))))
+
+        ' Faturalandır again on the invoiced slip, opened from the slip list: its invoice opens
+        ' without Stok Ekle and the slip closes.
+        Forms.onmuhasebe.ToolStripMenuItem19.PerformClick()
+        l = Forms.frmlststokfisleri
+        l.dgv_tbl_stokfisliste.CurrentCell = l.dgv_tbl_stokfisliste.Rows(RowOf(l.dgv_tbl_stokfisliste, "fis_id", fis)).Cells("fisno")
+        l.btnguncelle.PerformClick()
+        f = Forms.frmhrkstokgiris
+        ClickCell(f.dgv_tbl_stokhareket, 0, "stokkodu")
+        f.btnfaturalandir.PerformClick()
+        Assert.Equal(CStr(fatura), Forms.frmhrkfaturaalis.txt_int_fatura_id.Text)
+        Assert.False(Forms.frmhrkfaturaalis.btnstokekle.Enabled)
+        Assert.False(f.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub YeniOnTheEntrySlipPutsTheNextLineIntoANewSlip()
+        Dim depo = NewDepot("SS-YNI"), bolum = NewBolum("SS-YNI")
+        NewCari("SSYNIC")
+        NewStock("SSYNI1", 4D, 6D, 18)
+        Login().ToolStripMenuItem17.PerformClick()
+        Dim f = Forms.frmhrkstokgiris
+        PickCari(f.btncarikartac, "SSYNIC")
+        f.ddl_int_depogiris_id.SelectedValue = depo
+        f.ddl_int_bolum_id.SelectedValue = bolum
+        PickStock(f.btnmalzemekartiac, "SSYNI1")
+        f.txt_int_miktar.Text = "2"
+        Modal(Sub() f.btnstokekle.PerformClick())
+        Dim first = CInt(f.txt_int_fis_id.Text)
+        f.btnyeni.PerformClick()
+        PickCari(f.btncarikartac, "SSYNIC")
+        f.ddl_int_depogiris_id.SelectedValue = depo
+        f.ddl_int_bolum_id.SelectedValue = bolum
+        PickStock(f.btnmalzemekartiac, "SSYNI1")
+        f.txt_int_miktar.Text = "3"
+        Assert.Empty(Modal(Sub() f.btnstokekle.PerformClick()))
+        Dim fis = CInt(f.txt_int_fis_id.Text)
+        Assert.True(fis > first)
+        Assert.Equal(1, Count(f.dgv_tbl_stokhareket))
+        Assert.Equal(14.16D, CDec(Scalar("select geneltoplam from tbl_fis where fis_id=" & fis)))
+        Assert.Equal(14.16D, CDec(Scalar("select geneltutar from tbl_stokhareket where fis_id=" & fis)))
     End Sub
 
     <Fact>
@@ -182,6 +223,18 @@ Public Class StockSlipTests
         Dim fatura = Scalar("select fatura_id from tbl_stokhareket where fis_id=" & fis)
         Assert.IsNotType(Of DBNull)(fatura)
         Assert.Equal(3, CInt(Scalar("select faturaislemturu_id from tbl_fatura where fatura_id=" & CInt(fatura))))
+
+        ' Faturalandır again on the invoiced slip, opened from the slip list.
+        Forms.onmuhasebe.ToolStripMenuItem19.PerformClick()
+        Dim l = Forms.frmlststokfisleri
+        l.dgv_tbl_stokfisliste.CurrentCell = l.dgv_tbl_stokfisliste.Rows(RowOf(l.dgv_tbl_stokfisliste, "fis_id", fis)).Cells("fisno")
+        l.btnguncelle.PerformClick()
+        f = Forms.frmhrkstokcikis
+        ClickCell(f.dgv_tbl_stokhareket, 0, "stokkodu")
+        f.btnfaturalandir.PerformClick()
+        Assert.Equal(CStr(fatura), Forms.frmhrkfaturasatis.txt_int_fatura_id.Text)
+        Assert.False(Forms.frmhrkfaturasatis.btnstokekle.Enabled)
+        Assert.False(f.Visible)
     End Sub
 
     Private Shared Function Rows(dgv As DataGridView, col As String) As List(Of String)
@@ -395,5 +448,18 @@ Public Class StockSlipTests
         f.btnstokcikar.PerformClick()
         Assert.Equal(0, Query("select * from tbl_stokhareket where fis_id=" & fis).Rows.Count)
         Assert.Equal(0, Rows(f.dgv_tbl_stokhareket, "stokkodu").Count)
+
+        ' Yeni Fiş: the next line goes into a new slip of its own.
+        f.NewSlipButton.PerformClick()
+        PickCari(f.btncarikartac, "SSEDTC")
+        f.ddl_int_depocikis_id.SelectedValue = depo
+        f.ddl_int_bolum_id.SelectedValue = bolum
+        f.txt_nva_barkod.Text = "BSSEDT1"
+        Assert.Empty(Modal(Sub() f.btnstokekle.PerformClick()))
+        Dim fis2 = CInt(f.txt_int_fis_id.Text)
+        Assert.True(fis2 > CInt(fis))
+        Assert.Equal({"SSEDT1"}, Rows(f.dgv_tbl_stokhareket, "stokkodu"))
+        Assert.Equal(11.8D, CDec(Scalar("select geneltoplam from tbl_fis where fis_id=" & fis2)))
+        Assert.Equal(11.8D, CDec(Scalar("select geneltutar from tbl_stokhareket where fis_id=" & fis2)))
     End Sub
 End Class

@@ -84,9 +84,24 @@ Public Class WaybillReturnTests
         Assert.True(lst.Visible)
         Assert.NotEqual(-1, RowOf(lst.dgv_tbl_stokfisliste, "irsaliye_id", id))
 
+        ' Opened again from the list, Yeni starts the next waybill, and the next line goes into it.
+        ClickCell(lst.dgv_tbl_stokfisliste, RowOf(lst.dgv_tbl_stokfisliste, "irsaliye_id", id), "irsaliyeno", twice:=True)
+        f = Forms.frmhrkirsaliyegiris
+        f.btnyeni.PerformClick()
+        PickCari(f.btncarikartac, cari)
+        f.ddl_int_depogiris_id.SelectedValue = 2
+        f.ddl_int_kdvdahilharic_id.SelectedValue = 2
+        f.txt_nva_barkod.Text = CStr(Scalar("select barkod from tbl_stok where stok_id=" & stok2))
+        f.txt_int_miktar.Text = "5"
+        f.btnstokekle.PerformClick()
+        Dim id2 = CInt(f.txt_int_irsaliye_id.Text)
+        Assert.True(id2 > id)
+        Assert.Equal(1, Count(f.dgv_tbl_stokhareket))
+        Assert.Equal(21.6D, CDec(Scalar("select geneltoplam from tbl_irsaliye where irsaliye_id=" & id2)))
+
         ' The next waybill from the menu takes the next number of the waybill sequence.
         main.AlımİrsaliyesiToolStripMenuItem.PerformClick()
-        Assert.Equal(CStr(no + 1), Forms.frmhrkirsaliyegiris.txt_nva_fisno.Text)
+        Assert.Equal(CStr(no + 2), Forms.frmhrkirsaliyegiris.txt_nva_fisno.Text)
     End Sub
 
     <Fact>
@@ -141,6 +156,16 @@ Public Class WaybillReturnTests
         Assert.Equal(CStr(no + 1), f.txt_nva_fisno.Text)
         Assert.Equal("-1", f.txt_int_irsaliye_id.Text)
         Assert.Equal("", f.txt_int_cari_id.Text)
+        ' The next line goes into the new waybill: 3 × 8 at 0% VAT.
+        PickCari(f.btncarikartac, cari)
+        f.ddl_int_depocikis_id.SelectedValue = 2
+        f.txt_nva_barkod.Text = CStr(Scalar("select barkod from tbl_stok where stok_id=" & stok2))
+        f.txt_int_miktar.Text = "3"
+        f.btnstokekle.PerformClick()
+        Dim id2 = CInt(f.txt_int_irsaliye_id.Text)
+        Assert.True(id2 > id)
+        Assert.Equal(1, Count(f.dgv_tbl_stokhareket))
+        Assert.Equal(24D, CDec(Scalar("select geneltoplam from tbl_irsaliye where irsaliye_id=" & id2)))
 
         ' İrsaliye Kaydet on the saved waybill (opened again from the list) stores the header.
         f.btnfisliste.PerformClick()
@@ -362,8 +387,22 @@ Public Class WaybillReturnTests
                      {CStr(row(0)), CDate(row(1)).ToString("dd.MM.yyyy"), CDate(row(2)).ToString("dd.MM.yyyy"), CStr(row(3)), CStr(row(4)), CStr(row(5)), CStr(row(6)), CStr(row(7))})
         Assert.True(Forms.frmlstiade.Visible)
         Assert.NotEqual(-1, RowOf(Forms.frmlstiade.dgv_tbl_faturaliste, "iade_id", id))
+
+        ' Opened again from the list, Yeni starts the next return, and the next line goes into it.
+        ClickCell(Forms.frmlstiade.dgv_tbl_faturaliste, RowOf(Forms.frmlstiade.dgv_tbl_faturaliste, "iade_id", id), "iadeno", twice:=True)
+        f = Forms.frmhrkiadealistan
+        f.btnyenifatura.PerformClick()
+        PickCari(f.btncarikartac, cari)
+        f.ddl_int_depocikis_id.SelectedValue = 2
+        f.txt_nva_barkod.Text = CStr(Scalar("select barkod from tbl_stok where stok_id=" & stok2))
+        f.txt_int_miktar.Text = "5"
+        f.btnstokekle.PerformClick()
+        Dim id2 = CInt(f.txt_int_iade_id.Text)
+        Assert.True(id2 > id)
+        Assert.Equal(1, Count(f.dgv_tbl_stokhareket))
+        Assert.Equal(21.6D, CDec(Scalar("select geneltoplam from tbl_iade where iade_id=" & id2)))
         main.AlıştanİadeToolStripMenuItem.PerformClick()
-        Assert.Equal(CStr(no + 1), Forms.frmhrkiadealistan.txt_nva_faturano.Text)
+        Assert.Equal(CStr(no + 2), Forms.frmhrkiadealistan.txt_nva_faturano.Text)
     End Sub
 
     <Fact>
@@ -402,6 +441,16 @@ Public Class WaybillReturnTests
 
         f.btnyenifatura.PerformClick()
         Assert.Equal({CStr(no + 1), "-1", ""}, {f.txt_nva_faturano.Text, f.txt_int_iade_id.Text, f.txt_int_cari_id.Text})
+        ' The next line goes into the new return.
+        PickCari(f.btncarikartac, cari)
+        f.ddl_int_depogiris_id.SelectedValue = 2
+        f.txt_nva_barkod.Text = CStr(Scalar("select barkod from tbl_stok where stok_id=" & stok))
+        f.txt_int_miktar.Text = "2"
+        f.btnstokekle.PerformClick()
+        Dim id2 = CInt(f.txt_int_iade_id.Text)
+        Assert.True(id2 > id)
+        Assert.Equal(1, Count(f.dgv_tbl_stokhareket))
+        Assert.Equal(CDec(Scalar("select geneltutar from tbl_stokhareket where iade_id=" & id2)), CDec(Scalar("select geneltoplam from tbl_iade where iade_id=" & id2)))
 
         ' İade Kaydet on the saved return, opened again from the return list.
         f.btnfisliste.PerformClick()
