@@ -89,6 +89,7 @@ Public Class frmtblhesapkarti
             dt = vtb.oku_tabloya(sql)
             dgv_tbl_bankakarti.DataSource = dt
         Catch ex As Exception
+            lbluyari.Text = ex.Message
         End Try
     End Sub
 
@@ -118,6 +119,7 @@ Public Class frmtblhesapkarti
                 MessageBox.Show("Banka işlemlerinde işlem görmüş")
             End If
         Catch ex As Exception
+            lbluyari.Text = ex.Message
         End Try
     End Sub
 
