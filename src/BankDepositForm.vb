@@ -19,7 +19,7 @@ Public Class frmhrkbankayaparayatirma
             dr = dt.Rows(0)
             For Each satir As DataRow In dt.Rows
                 txt_int_hesap_id.Text = satir.Item("alicihesap_id").ToString
-                txt_nva_makbuzno.Text = satir.Item("makbuzno")
+                txt_nva_makbuzno.Text = satir.Item("makbuzno").ToString
                 msk_dat_makbuztarihi.Text = satir.Item("makbuztarihi")
                 msk_dat_makbuzsaati.Text = satir.Item("makbuzsaati").ToString
                 ' Runs after the loaded date is already in the box, so tarihduzelt sees the stored
@@ -29,7 +29,7 @@ Public Class frmhrkbankayaparayatirma
                 ddl_int_kasa_id.SelectedValue = satir.Item("kasa_id")
                 Me.ddl_int_hareket_id.SelectedValue = satir.Item("hareket_id")
                 txt_mny_tutar.Text = satir.Item("tutar")
-                txt_nva_aciklama.Text = satir.Item("aciklama")
+                txt_nva_aciklama.Text = satir.Item("aciklama").ToString
             Next
 
         Catch ex As Exception
@@ -78,7 +78,7 @@ Public Class frmhrkbankayaparayatirma
             If txt_int_bankahesaphareket_id.Text = "" Then
                 Me.lbluyari.Text = ""
                 Dim cmd As New SqlClient.SqlCommand
-                For i As Integer = 2 To 3
+                For i As Integer = 2 To 2
                     Me.lbluyari.Text = ""
                     cmd.Connection = vtb.CreateConnection()
                     cmd.CommandText = "set dateformat dmy insert into tbl_bankahesaphareket(makbuzno,makbuztarihi,makbuzsaati,bankaislemturu_id,kasa_id,alicihesap_id,hareket_id,tutar,aciklama) values(@makbuzno,@makbuztarihi,@makbuzsaati,@bankaislemturu_id,@kasa_id,@alicihesap_id,@hareket_id,@tutar,@aciklama)"
@@ -96,18 +96,21 @@ Public Class frmhrkbankayaparayatirma
 
                     ' Açtığımız connection'umuzu çalıştıracağımız komutu göndermek üzere açıyoruz...  
                     cmd.Connection.Open()
-                    ' SQL kodlarımızı çalıştırdığımız yer burası...   
-                    cmd.ExecuteNonQuery()
-                    ' SQL kodlarımızı çalıştırdıktan sonra connection'umuzu kapatıyoruz...  
-                    cmd.Connection.Close()
+                    Try
+                        ' SQL kodlarımızı çalıştırdığımız yer burası...   
+                        cmd.ExecuteNonQuery()
+                    Finally
+                        ' SQL kodlarımızı çalıştırdıktan sonra connection'umuzu kapatıyoruz...  
+                        cmd.Connection.Close()
+                    End Try
                 Next
             Else
                 bankatahsilatguncelle()
             End If
 
         Catch ex As Exception
-            ' Errors are shown in lbluyari, not rethrown, so the caller carries on as if the save
-            ' finished.
+            ' Errors are shown in lbluyari, not rethrown; the caller reads lbluyari to learn
+            ' whether the save finished.
             lbluyari.Text = ex.Message
         End Try
     End Sub
@@ -130,20 +133,22 @@ Public Class frmhrkbankayaparayatirma
 
             ' Komutu SQL komutunu yollamak üzere açıyoruz...
             cmd.Connection.Open()
-
-            ' Oluşturduğumuz SQL komutunu çalıştırdığımız yer...
-            cmd.ExecuteNonQuery()
-
-            ' Sorgu gönderimi bittiği için connection'u yeniden kapatıyoruz...
-            cmd.Connection.Close()
+            Try
+                ' Oluşturduğumuz SQL komutunu çalıştırdığımız yer...
+                cmd.ExecuteNonQuery()
+            Finally
+                ' Sorgu gönderimi bittiği için connection'u yeniden kapatıyoruz...
+                cmd.Connection.Close()
+            End Try
 
             cmd.Connection.Open()
-
-            ' Oluşturduğumuz SQL komutunu çalıştırdığımız yer...
-            cmd.ExecuteNonQuery()
-
-            ' Sorgu gönderimi bittiği için connection'u yeniden kapatıyoruz...
-            cmd.Connection.Close()
+            Try
+                ' Oluşturduğumuz SQL komutunu çalıştırdığımız yer...
+                cmd.ExecuteNonQuery()
+            Finally
+                ' Sorgu gönderimi bittiği için connection'u yeniden kapatıyoruz...
+                cmd.Connection.Close()
+            End Try
 
         Catch ex As Exception
             lbluyari.Text = ex.Message
@@ -151,11 +156,12 @@ Public Class frmhrkbankayaparayatirma
     End Sub
 
     ''' <summary>
-    ''' The form closes whether or not the save succeeded. The list is refreshed with
-    ''' bankaislemgoster before it is shown.
+    ''' The form closes only when the save succeeded; otherwise it stays open with the error
+    ''' in lbluyari. The list is refreshed with bankaislemgoster before it is shown.
     ''' </summary>
     Private Sub btnkaydet_Click(sender As Object, e As EventArgs) Handles SaveButton.Click
         bankatahsilatkaydet()
+        If lbluyari.Text <> "" Then Exit Sub
         Me.Close()
         frmlstbankahesapislemleri.bankaislemgoster()
         frmlstbankahesapislemleri.Show()
