@@ -34,7 +34,7 @@ Public Class frmhrkbankatediye
                 txt_mny_tutar.Text = row("tutar")
                 ' If a column holds NULL, its assignment throws and the loop stops there. Fields
                 ' set before it keep their new values, and the error is discarded.
-                txt_nva_aciklama.Text = row("aciklama")
+                txt_nva_aciklama.Text = row("aciklama").ToString
             Next
 
         Catch ex As Exception
@@ -97,7 +97,7 @@ Public Class frmhrkbankatediye
             If txt_int_bankahesaphareket_id.Text = "" Then
                 lbluyari.Text = ""
                 Dim kmt As New SqlClient.SqlCommand
-                For i = 2 To 3
+                For i = 2 To 2
 
                     lbluyari.Text = ""
                     kmt.Connection = vtb.CreateConnection()
@@ -114,8 +114,12 @@ Public Class frmhrkbankatediye
                     kmt.Parameters.Add("@tutar", SqlDbType.Money).Value = txt_mny_tutar.Text
                     kmt.Parameters.Add("@aciklama", SqlDbType.NVarChar).Value = txt_nva_aciklama.Text
                     kmt.Connection.Open()
-                    kmt.ExecuteNonQuery()
-                    kmt.Connection.Close()
+                    Try
+                        kmt.ExecuteNonQuery()
+                    Finally
+                        kmt.Connection.Close()
+                        kmt.Connection.Dispose()
+                    End Try
 
                 Next
             Else
@@ -146,22 +150,28 @@ Public Class frmhrkbankatediye
             kmt.Parameters.Add("@aciklama", SqlDbType.NVarChar).Value = txt_nva_aciklama.Text
             kmt.Parameters.Add("@bankahareket_id", SqlDbType.Int).Value = txt_int_bankahesaphareket_id.Text
             kmt.Connection.Open()
-            kmt.ExecuteNonQuery()
-            kmt.Connection.Close()
-            kmt.Connection.Open()
-            kmt.ExecuteNonQuery()
-            kmt.Connection.Close()
+            Try
+                kmt.ExecuteNonQuery()
+                kmt.Connection.Close()
+                kmt.Connection.Open()
+                kmt.ExecuteNonQuery()
+            Finally
+                kmt.Connection.Close()
+                kmt.Connection.Dispose()
+                kmt.Dispose()
+            End Try
         Catch ex As Exception
             lbluyari.Text = ex.Message
         End Try
     End Sub
 
     ''' <summary>
-    ''' Save errors are written to lbluyari, but the form still closes, so the message is not seen.
+    ''' Save errors are written to lbluyari, and the form then stays open so the message is seen.
     ''' </summary>
     Private Sub btnkaydet_Click(sender As Object, e As EventArgs) Handles SaveButton.Click
 
         bankatediyekaydet()
+        If lbluyari.Text <> "" Then Exit Sub
         Me.Close()
         frmlstbankahesapislemleri.bankaislemgoster()
         frmlstbankahesapislemleri.Show()
