@@ -17,13 +17,13 @@ Public Class frmhrkbankavirman
             For Each row As DataRow In dt.Rows
                 txt_int_gonderenhesap_id.Text = row("gonderenhesap_id").ToString
                 txt_int_alicihesap_id.Text = row("alicihesap_id").ToString
-                txt_nva_makbuzno.Text = row("makbuzno")
+                txt_nva_makbuzno.Text = row("makbuzno").ToString
                 msk_dat_makbuztarihi.Text = row("makbuztarihi")
                 msk_dat_makbuzsaati.Text = row("makbuzsaati").ToString
                 vtb.tarihduzelt(msk_dat_makbuztarihi)
                 ddl_int_bankaislemturu_id.SelectedValue = row("bankaislemturu_id")
                 txt_mny_tutar.Text = row("tutar")
-                txt_nva_aciklama.Text = row("aciklama")
+                txt_nva_aciklama.Text = row("aciklama").ToString
             Next
         Catch ex As Exception
 
@@ -59,8 +59,8 @@ Public Class frmhrkbankavirman
                 Dim cmd2 As SqlCommand
                 cmd2 = New SqlCommand
                 Dim i As Integer = 2
-                ' The body runs for i = 2 and again for i = 3, then stops at i = 4, so it executes
-                ' twice. Each pass opens and closes the connection from vtb.CreateConnection.
+                ' The body runs for i = 2 and stops at i = 3, so it executes once. The pass opens
+                ' and closes the connection from vtb.CreateConnection.
                 Do
                     lbluyari.Text = ""
                     cmd2.Connection = vtb.CreateConnection
@@ -74,10 +74,14 @@ Public Class frmhrkbankavirman
                     cmd2.Parameters.Add("@tutar", SqlDbType.Money).Value = txt_mny_tutar.Text
                     cmd2.Parameters.Add("@aciklama", SqlDbType.NVarChar).Value = txt_nva_aciklama.Text
                     cmd2.Connection.Open()
-                    cmd2.ExecuteNonQuery()
-                    cmd2.Connection.Close()
+                    Try
+                        cmd2.ExecuteNonQuery()
+                    Finally
+                        cmd2.Connection.Close()
+                        cmd2.Dispose()
+                    End Try
                     i += 1
-                Loop While i <= 3
+                Loop While i <= 2
             Else
                 bankaodemeguncelle()
             End If
@@ -103,8 +107,12 @@ Public Class frmhrkbankavirman
             cmd2.Parameters.Add("@aciklama", SqlDbType.NVarChar).Value = txt_nva_aciklama.Text
             cmd2.Parameters.Add("@bankahareket_id", SqlDbType.Int).Value = txt_int_bankahesaphareket_id.Text
             cmd2.Connection.Open()
-            cmd2.ExecuteNonQuery()
-            cmd2.Connection.Close()
+            Try
+                cmd2.ExecuteNonQuery()
+            Finally
+                cmd2.Connection.Close()
+                cmd2.Dispose()
+            End Try
         Catch ex As Exception
             lbluyari.Text = ex.Message
 
@@ -112,8 +120,9 @@ Public Class frmhrkbankavirman
     End Sub
     Private Sub btnkaydet_Click(sender As Object, e As EventArgs) Handles SaveButton.Click
         bankaodemekaydet()
+        If lbluyari.Text <> "" Then Return
         Close()
-        ' The list is refreshed after the save attempt so it shows the new or updated movement.
+        ' The list is refreshed after a successful save so it shows the new or updated movement.
         frmlstbankahesapislemleri.bankaislemgoster()
         frmlstbankahesapislemleri.Show()
     End Sub
