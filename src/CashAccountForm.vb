@@ -81,16 +81,21 @@ Public Class frmsbtkasa
             Else
                 Dim cmd As New SqlCommand
                 cmd.Connection = vtb.CreateConnection()
-                cmd.CommandText = "set dateformat dmy delete from sbt_kasa  where kasa_id=" + kas_id.ToString + ""
-                cmd.Connection.Open()
-                cmd.ExecuteNonQuery()
-                cmd.Connection.Close()
+                Try
+                    cmd.CommandText = "set dateformat dmy delete from sbt_kasa  where kasa_id=" + kas_id.ToString + ""
+                    cmd.Connection.Open()
+                    cmd.ExecuteNonQuery()
+                    cmd.Connection.Close()
+                Finally
+                    cmd.Connection.Dispose()
+                    cmd.Dispose()
+                End Try
                 lbluyari.Text = "Kayıt Silindi"
                 ClearInput()
                 sorgula()
                 fisdoldur()
 
-                lbluyari.Text = ""
+                lbluyari.Text = "Kayıt Silindi"
             End If
         Catch ex As Exception
             lbluyari.Text = ""
@@ -140,7 +145,7 @@ Public Class frmsbtkasa
             dt = vtb.oku_tabloya(sql)
             dgv_sbt_kasa.DataSource = dt
         Catch ex As Exception
-
+            lbluyari.Text = ex.Message.ToString
         End Try
     End Sub
 
