@@ -24,6 +24,7 @@ Public Class frmlstkasaislemleri
             dt = vtb.oku_tabloya(sql)
             dgv_tbl_kasaislem.DataSource = dt
         Catch ex As Exception
+            lbluyari.Text = ex.Message
         End Try
     End Sub
     ''' <summary>
@@ -151,9 +152,9 @@ Public Class frmlstkasaislemleri
     ''' </summary>
     Sub kasahareketsil()
 
+        Dim cmd As SqlCommand = New SqlCommand
         Try
             lbluyari.Text = ""
-            Dim cmd As SqlCommand = New SqlCommand
             cmd.Connection = vtb.CreateConnection()
             cmd.CommandText = "delete from tbl_kasahareket where kasahareket_id=@kasahareket_id"
             cmd.Parameters.Add("@kasahareket_id", SqlDbType.Int).Value = dgv_tbl_kasaislem.CurrentRow.Cells("kasahareket_id").Value
@@ -162,6 +163,9 @@ Public Class frmlstkasaislemleri
             cmd.Connection.Close()
         Catch ex As Exception
             lbluyari.Text = ex.Message
+        Finally
+            If cmd.Connection IsNot Nothing Then cmd.Connection.Dispose()
+            cmd.Dispose()
         End Try
     End Sub
 
@@ -351,6 +355,8 @@ Public Class frmlstkasaislemleri
             dt = vtb.oku_tabloya(sql)
             dgv_tbl_kasaislem.DataSource = dt
         Catch ex As Exception
+            dgv_tbl_kasaislem.DataSource = Nothing
+            lbluyari.Text = ex.Message
         End Try
 
     End Sub
@@ -412,6 +418,8 @@ Public Class frmlstkasaislemleri
             dt = vtb.oku_tabloya(sql)
             dgv_tbl_kasaislem.DataSource = dt
         Catch ex As Exception
+            dgv_tbl_kasaislem.DataSource = Nothing
+            lbluyari.Text = ex.Message
         End Try
 
     End Sub
@@ -456,7 +464,9 @@ Public Class frmlstkasaislemleri
     Private Sub btnrapor_Click(sender As Object, e As EventArgs) Handles btnrapor.Click
         ' SqlDataAdapter.Fill names its first table "Table", so the report template must refer
         ' to that name.
-        Dim adapter As New SqlDataAdapter(sorgula, vtb.CreateConnection())
+        Dim sorgu As String = sorgula()
+        If sorgu Is Nothing Then Exit Sub
+        Dim adapter As New SqlDataAdapter(sorgu, vtb.CreateConnection())
 
         Dim ds As New DataSet
         adapter.Fill(ds)
