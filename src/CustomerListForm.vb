@@ -26,7 +26,7 @@ Public Class frmlstcariliste
             dgv_tbl_malzemeliste.DataSource = dt
 
         Catch ex As Exception
-
+            lbluyari.Text = ex.Message
         End Try
 
     End Sub
@@ -36,6 +36,7 @@ Public Class frmlstcariliste
     End Sub
 
     Private Sub dgv_tbl_malzeme_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgv_tbl_malzemeliste.CellClick
+        If e.RowIndex < 0 Then Exit Sub
         Try
             id = dgv_tbl_malzemeliste.CurrentRow.Cells("cari_id").Value
             Select Case secim.Text
@@ -152,7 +153,7 @@ Public Class frmlstcariliste
             End Select
 
         Catch ex As Exception
-
+            lbluyari.Text = ex.Message
         End Try
     End Sub
 
