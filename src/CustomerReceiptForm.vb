@@ -126,7 +126,7 @@ Public Class frmhrkcarialacak
                 Dim komut As New SqlClient.SqlCommand
                 ' Loop body for a new entry. It runs only when the hidden id box is empty; an id
                 ' there sends the save to odemeguncelle instead.
-                For i = 2 To 3
+                For i = 2 To 2
                     komut.Connection = vtb.CreateConnection()
                     komut.CommandText = "set dateformat dmy insert into tbl_carihareket(makbuzno,makbuztarihi,makbuzsaati,vadetarihi,cariislemturu_id,hareket_id,cari_id,tutar,odenentutar,geneltutar,aciklama) values(@makbuzno,@makbuztarihi,@makbuzsaati,@vadetarihi,@cariislemturu_id,@hareket_id,@cari_id,@tutar,@odenentutar,@geneltutar,@aciklama)"
                     komut.Parameters.Add("@makbuzno", SqlDbType.NVarChar).Value = txt_nva_makbuzno.Text
@@ -148,8 +148,11 @@ Public Class frmhrkcarialacak
                     komut.Parameters.Add("@geneltutar", SqlDbType.Float).Value = txt_mny_geneltutar.Text
                     komut.Parameters.Add("@aciklama", SqlDbType.NVarChar).Value = txt_nva_aciklama.Text
                     komut.Connection.Open()
-                    komut.ExecuteNonQuery()
-                    komut.Connection.Close()
+                    Try
+                        komut.ExecuteNonQuery()
+                    Finally
+                        komut.Connection.Close()
+                    End Try
                 Next
             Else
                 Call odemeguncelle()
@@ -187,8 +190,11 @@ Public Class frmhrkcarialacak
             komut.Parameters.Add("@geneltutar", SqlDbType.Float).Value = txt_mny_geneltutar.Text
             komut.Parameters.Add("@aciklama", SqlDbType.NVarChar).Value = txt_nva_aciklama.Text
             komut.Connection.Open()
-            komut.ExecuteNonQuery()
-            komut.Connection.Close()
+            Try
+                komut.ExecuteNonQuery()
+            Finally
+                komut.Connection.Close()
+            End Try
         Catch ex As Exception
             lbluyari.Text = ex.Message
         End Try
@@ -251,6 +257,7 @@ Public Class frmhrkcarialacak
     Private Sub btnkaydet_Click(sender As Object, e As EventArgs) Handles btnkaydet.Click
 
         Call odemekaydet()
+        If lbluyari.Text <> "" Then Exit Sub
         Me.Close()
         ' Refreshes the list after the save so it shows the new or changed entry.
         frmlstcariislem.kasaislemgoster()
