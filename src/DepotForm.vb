@@ -142,8 +142,11 @@ Public Class frmtbldepo
                 dlt.CommandText = "delete from sbt_depo where depo_id=@depo_id"
                 dlt.Parameters.Add("@depo_id", SqlDbType.Int).Value = dgv_sbt_depo.CurrentRow.Cells("depo_id").Value
                 dlt.Connection.Open()
-                dlt.ExecuteNonQuery()
-                dlt.Connection.Close()
+                Try
+                    dlt.ExecuteNonQuery()
+                Finally
+                    dlt.Connection.Close()
+                End Try
                 ' After a delete the input fields are cleared, the grid is reloaded, and the other
                 ' forms' dropdowns are refilled so the removed warehouse no longer appears in
                 ' them.
@@ -154,9 +157,6 @@ Public Class frmtbldepo
             End If
         Catch ex As Exception
             lbluyari.Text = ex.Message
-            If lbluyari.Text <> "" Then
-                lbluyari.Text = ""
-            End If
 
         End Try
 
