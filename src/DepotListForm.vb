@@ -16,7 +16,7 @@ Public Class frmlstdepoliste
             Dim dt As DataTable = vtb.oku_tabloya(sql)
             dgv_tbl_depoliste.DataSource = dt
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
