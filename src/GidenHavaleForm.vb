@@ -93,7 +93,7 @@ Public Class frmhrkbankagidenhavale
             If txt_int_bankahesaphareket_id.Text = "" Then
                 lbluyari.Text = ""
                 Dim urunsor As SqlCommand = New SqlCommand()
-                Dim i As Integer = 2
+                Dim i As Integer = 3
                 Do
                     lbluyari.Text = ""
                     urunsor.Connection = vtb.CreateConnection()
@@ -111,8 +111,11 @@ Public Class frmhrkbankagidenhavale
                     urunsor.Parameters.Add("@tutar", SqlDbType.Money).Value = txt_mny_tutar.Text
                     urunsor.Parameters.Add("@aciklama", SqlDbType.NVarChar).Value = txt_nva_aciklama.Text
                     urunsor.Connection.Open()
-                    urunsor.ExecuteNonQuery()
-                    urunsor.Connection.Close()
+                    Try
+                        urunsor.ExecuteNonQuery()
+                    Finally
+                        urunsor.Connection.Close()
+                    End Try
                     i = i + 1
                 Loop While i <= 3
             Else
@@ -141,8 +144,11 @@ Public Class frmhrkbankagidenhavale
             urunsor.Parameters.Add("@aciklama", SqlDbType.NVarChar).Value = txt_nva_aciklama.Text
             urunsor.Parameters.Add("@bankahareket_id", SqlDbType.Int).Value = txt_int_bankahesaphareket_id.Text
             urunsor.Connection.Open()
-            urunsor.ExecuteNonQuery()
-            urunsor.Connection.Close()
+            Try
+                urunsor.ExecuteNonQuery()
+            Finally
+                urunsor.Connection.Close()
+            End Try
         Catch ex As Exception
             lbluyari.Text = ex.Message
         End Try
@@ -150,6 +156,7 @@ Public Class frmhrkbankagidenhavale
 
     Private Sub btnkaydet_Click(sender As Object, e As EventArgs) Handles btnkaydet.Click
         Call bankaodemekaydet()
+        If lbluyari.Text <> "" Then Exit Sub
         Me.Close()
         frmlstbankahesapislemleri.bankaislemgoster()
         frmlstbankahesapislemleri.Show()
