@@ -45,15 +45,19 @@ Partial Public Class frmhrksiparisverilen
                 komut.Connection.Open()
                 ' The new id replaces -1 in the box, and komut2 below takes it from there as
                 ' @fatura_id.
-                txt_int_fatura_id.Text = CInt(komut.ExecuteScalar)
-                komut.Connection.Close()
+                Try
+                    txt_int_fatura_id.Text = CInt(komut.ExecuteScalar)
+                Finally
+                    komut.Connection.Close()
+                End Try
 
                 '******************************************************************************************************************************************
             Catch ex As Exception
                 lbluyari.Text = ex.Message
+                Exit Sub
             End Try
-            ' Each Try reports its own failure in lbluyari, so this step runs even after the
-            ' header insert has shown an error.
+            ' A failed header insert shows its message in lbluyari and ends the method, so this
+            ' step runs only after the header has been saved.
             Try
                 ' Rows(0) throws when the order has no detail lines. Nothing is then copied or
                 ' linked, and the order status stays unchanged.
@@ -128,7 +132,7 @@ Partial Public Class frmhrksiparisverilen
         ' order's movement rows, not through txt_int_fatura_id.
         Try
 
-            sql = "select * from tbl_stokhareket where siparis_id=" & CInt(txt_int_siparis_id.Text)
+            sql = "select * from tbl_stokhareket where siparis_id=" & CInt(txt_int_siparis_id.Text) & " order by fatura_id desc"
             _mainTable = _database.oku_tabloya(sql)
             ' If the order has no movement rows, Rows(0) throws, the message goes to lbluyari and
             ' this form stays open.
@@ -221,6 +225,7 @@ Partial Public Class frmhrksiparisverilen
                 '******************************************************************************************************************************************
             Catch ex As Exception
                 lbluyari.Text = ex.Message
+                Exit Sub
             End Try
             Try
                 sql = "select * from tbl_siparisdetay where siparisbaslik_id=" & CInt(txt_int_siparis_id.Text)
