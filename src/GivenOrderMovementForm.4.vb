@@ -56,8 +56,11 @@ Partial Public Class frmhrksiparisverilen
                 .Parameters.Add("@faturalanmadurumu", SqlDbType.NVarChar).Value = txt_nva_durumu.Text
                 .Parameters.Add("@siparisbaslik_id", SqlDbType.Int).Value = txt_int_siparis_id.Text
                 .Connection.Open()
-                .ExecuteNonQuery()
-                .Connection.Close()
+                Try
+                    .ExecuteNonQuery()
+                Finally
+                    .Connection.Close()
+                End Try
                 frmhrkfaturaalis.txt_nva_durumu.Text = "S"
                 ' This form closes before the invoice form is shown. The combo assignments
                 ' after the With block still run, and they fill the invoice form from the _row
@@ -84,10 +87,9 @@ Partial Public Class frmhrksiparisverilen
         _mainTable = _database.oku_tabloya(sql)
         _row = _mainTable.Rows(0)
         Dim toplamtutar As Decimal
-        ' SUM over zero detail lines returns NULL. In that case the value already in the
-        ' textbox is kept, and empty text there throws on the Decimal conversion.
+        ' SUM over zero detail lines returns NULL. In that case the total is zero.
         If IsDBNull(_row("ToplamTutar")) Then
-            toplamtutar = txt_mny_toplamtutar.Text
+            toplamtutar = 0
         Else
             ' An aggregate query returns exactly one row, so this loop assigns once. It also
             ' overwrites the shared _row and _mainTable fields, which later code reads.
@@ -290,8 +292,11 @@ Partial Public Class frmhrksiparisverilen
                         .Parameters.Add("@geneltutar", SqlDbType.Float).Value = tutarihesapla() - indirimhesapla()
                     End If
                     .Connection.Open()
-                    .ExecuteNonQuery()
-                    .Connection.Close()
+                    Try
+                        .ExecuteNonQuery()
+                    Finally
+                        .Connection.Close()
+                    End Try
                     faturaaltbasliklariguncelle()
                 End With
             Else
@@ -310,9 +315,13 @@ Partial Public Class frmhrksiparisverilen
                     .Parameters.Add("@kdvdahilharic_id", SqlDbType.Int).Value = ddl_int_kdvdahilharic_id.SelectedValue
                     .Parameters.Add("@kdvorani", SqlDbType.Float).Value = txt_int_kdv.Text
                     .Parameters.Add("@indirimorani", SqlDbType.Float).Value = txt_int_iskonto.Text
-                    ' Unlike the insert, this stores the computed VAT for both settings; only
-                    ' geneltutar depends on the setting.
-                    .Parameters.Add("@kdvtutari", SqlDbType.Float).Value = kdvhesapla()
+                    ' Like the insert, this stores VAT as 0 for setting 3; geneltutar also
+                    ' depends on the setting.
+                    If ddl_int_kdvdahilharic_id.SelectedValue = 3 Then
+                        .Parameters.Add("@kdvtutari", SqlDbType.Float).Value = 0
+                    Else
+                        .Parameters.Add("@kdvtutari", SqlDbType.Float).Value = kdvhesapla()
+                    End If
                     .Parameters.Add("@indirimtutari", SqlDbType.Float).Value = indirimhesapla()
                     .Parameters.Add("@aratoplamtutari", SqlDbType.Float).Value = tutarihesapla() - indirimhesapla()
                     If ddl_int_kdvdahilharic_id.SelectedValue = 2 Then
@@ -323,8 +332,11 @@ Partial Public Class frmhrksiparisverilen
                     End If
                     .Parameters.Add("@siparisdetay_id", SqlDbType.Int).Value = txt_int_stokhareket_id.Text
                     .Connection.Open()
-                    .ExecuteNonQuery()
-                    .Connection.Close()
+                    Try
+                        .ExecuteNonQuery()
+                    Finally
+                        .Connection.Close()
+                    End Try
                     faturaaltbasliklariguncelle()
                 End With
             End If
