@@ -40,11 +40,13 @@ Partial Public Class frmhrksiparisverilen
                 cmd.Parameters.Add("@toplamaratoplam", SqlDbType.Money).Value = txt_mny_toplamaratoplam.Text
                 cmd.Parameters.Add("@toplamkdvtutari", SqlDbType.Money).Value = txt_mny_toplamkdvtutari.Text
                 cmd.Parameters.Add("@geneltoplam", SqlDbType.Money).Value = txt_mny_geneltoplam.Text
-                cmd.Connection.Open()
-                ' Storing the new id here means any later save of this form updates this row
-                ' instead of inserting another one.
-                txt_int_siparis_id.Text = CInt(cmd.ExecuteScalar)
-                cmd.Connection.Close()
+                Using cmd.Connection
+                    cmd.Connection.Open()
+                    ' Storing the new id here means any later save of this form updates this row
+                    ' instead of inserting another one.
+                    txt_int_siparis_id.Text = CInt(cmd.ExecuteScalar)
+                    cmd.Connection.Close()
+                End Using
             Else
                 lbluyari.Text = ""
                 Dim cmd As New SqlCommand
@@ -68,9 +70,11 @@ Partial Public Class frmhrksiparisverilen
                 cmd.Parameters.Add("@toplamaratoplam", SqlDbType.Money).Value = txt_mny_toplamaratoplam.Text
                 cmd.Parameters.Add("@toplamkdvtutari", SqlDbType.Money).Value = txt_mny_toplamkdvtutari.Text
                 cmd.Parameters.Add("@geneltoplam", SqlDbType.Money).Value = txt_mny_geneltoplam.Text
-                cmd.Connection.Open()
-                cmd.ExecuteNonQuery()
-                cmd.Connection.Close()
+                Using cmd.Connection
+                    cmd.Connection.Open()
+                    cmd.ExecuteNonQuery()
+                    cmd.Connection.Close()
+                End Using
             End If
         Catch ex As Exception
             ' Errors are shown only on the label and are not rethrown, so callers go on with their
@@ -277,9 +281,11 @@ Partial Public Class frmhrksiparisverilen
             cmd.Parameters.Add("@toplamaratoplam", SqlDbType.Money).Value = txt_mny_toplamaratoplam.Text
             cmd.Parameters.Add("@toplamkdvtutari", SqlDbType.Money).Value = txt_mny_toplamkdvtutari.Text
             cmd.Parameters.Add("@geneltoplam", SqlDbType.Money).Value = txt_mny_geneltoplam.Text
-            cmd.Connection.Open()
-            cmd.ExecuteNonQuery()
-            cmd.Connection.Close()
+            Using cmd.Connection
+                cmd.Connection.Open()
+                cmd.ExecuteNonQuery()
+                cmd.Connection.Close()
+            End Using
         Catch ex As Exception
             lbluyari.Text = ex.Message
         End Try
@@ -291,6 +297,7 @@ Partial Public Class frmhrksiparisverilen
     ''' </summary>
     Private Sub btnfaturaguncelle_Click(sender As Object, e As EventArgs) Handles btnfaturaguncelle.Click
         faturakaydet()
+        If lbluyari.Text <> "" Then Exit Sub
         faturaguncelle()
         stokhareketguncelle()
         frmlstsiparisliste.baslikgoster()
