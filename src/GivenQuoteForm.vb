@@ -130,6 +130,8 @@ Public Class frmhrkverilenteklif
     Sub temizle()
         txt_int_teklifdetay_id.Text = -1
         txt_int_teklifbaslik_id.Text = -1
+        txt_nva_durumu.Text = ""
+        txt_int_siparis_id.Text = -1
         ' Opening a new quote takes the next number from faturanoolustur.
         txt_nva_faturano.Text = faturanoolustur()
         msk_dat_faturatarihi.Text = Now.ToShortDateString
@@ -327,6 +329,7 @@ Public Class frmhrkverilenteklif
 
             Catch ex As Exception
                 lbluyari.Text = ex.Message
+                Exit Sub
             Finally
             End Try
 
@@ -485,10 +488,9 @@ Public Class frmhrkverilenteklif
         dr = dt.Rows(0)
         Dim Toplamtutar As Decimal
 
-        ' With no lines on the quote, SUM returns NULL and the box keeps whatever total it already
-        ' shows.
+        ' With no lines on the quote, SUM returns NULL and the total is 0.
         If IsDBNull(dr("ToplamTutar")) Then
-            Toplamtutar = txt_mny_toplamtutar.Text
+            Toplamtutar = 0
         Else
             For Each drow As DataRow In dt.Rows
                 dr = drow
@@ -508,7 +510,7 @@ Public Class frmhrkverilenteklif
         Dim Toplammiktar As Decimal
 
         If IsDBNull(dr("ToplamMiktar")) Then
-            Toplammiktar = txt_int_toplammiktar.Text
+            Toplammiktar = 0
         Else
             For Each drow As DataRow In dt.Rows
                 dr = drow
@@ -526,7 +528,7 @@ Public Class frmhrkverilenteklif
         Dim Toplamgeneltutar As Decimal
 
         If IsDBNull(dr("ToplamGeneltutar")) Then
-            Toplamgeneltutar = txt_mny_geneltoplam.Text
+            Toplamgeneltutar = 0
         Else
             For Each drow As DataRow In dt.Rows
                 dr = drow
@@ -546,7 +548,7 @@ Public Class frmhrkverilenteklif
         Dim Toplamindirim As Decimal
 
         If IsDBNull(dr("Toplamİndirim")) Then
-            Toplamindirim = txt_mny_toplamiskonto.Text
+            Toplamindirim = 0
         Else
             For Each drow As DataRow In dt.Rows
                 dr = drow
@@ -565,7 +567,7 @@ Public Class frmhrkverilenteklif
         Dim Toplamkdv As Decimal
 
         If IsDBNull(dr("ToplamKdv")) Then
-            Toplamkdv = txt_mny_toplamkdvtutari.Text
+            Toplamkdv = 0
         Else
             For Each drow As DataRow In dt.Rows
                 dr = drow
@@ -724,9 +726,12 @@ Public Class frmhrkverilenteklif
 
                 End If
                 komutm.Connection.Open()
-
-                komutm.ExecuteNonQuery()
-                komutm.Connection.Close()
+                Try
+                    komutm.ExecuteNonQuery()
+                Finally
+                    komutm.Connection.Close()
+                    komutm.Connection.Dispose()
+                End Try
                 faturaaltbasliklariguncelle()
             Else
                 lbluyari.Text = ""
@@ -765,9 +770,12 @@ Public Class frmhrkverilenteklif
 
                 End If
                 komutm.Connection.Open()
-
-                komutm.ExecuteNonQuery()
-                komutm.Connection.Close()
+                Try
+                    komutm.ExecuteNonQuery()
+                Finally
+                    komutm.Connection.Close()
+                    komutm.Connection.Dispose()
+                End Try
                 faturaaltbasliklariguncelle()
 
             End If
@@ -784,6 +792,7 @@ Public Class frmhrkverilenteklif
             ' value, which this test treats as failed.
             If verikontrol() = True Then
                 faturakaydet()
+                If txt_int_teklifbaslik_id.Text = -1 Then Exit Sub
                 ' The header is saved first so that a new quote gets its teklifbaslik_id before
                 ' the line insert refers to it.
                 stokhareketekle()
@@ -869,10 +878,14 @@ Public Class frmhrkverilenteklif
 
 
                 komut3.Connection.Open()
-                ' Writing the new id into the box fires its TextChanged, which loads this quote's
-                ' lines into the grid.
-                txt_int_teklifbaslik_id.Text = CInt(komut3.ExecuteScalar())
-                komut3.Connection.Close()
+                Try
+                    ' Writing the new id into the box fires its TextChanged, which loads this quote's
+                    ' lines into the grid.
+                    txt_int_teklifbaslik_id.Text = CInt(komut3.ExecuteScalar())
+                Finally
+                    komut3.Connection.Close()
+                    komut3.Connection.Dispose()
+                End Try
             Else
                 lbluyari.Text = ""
 
