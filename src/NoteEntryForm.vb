@@ -74,7 +74,9 @@ Public Class frmhrksenetgirisi
     ''' odemeguncelle.
     ''' </summary>
     Private Sub btnstokekle_Click(sender As Object, e As EventArgs) Handles btnstokekle.Click
+        lbluyari.Text = ""
         odemekaydet()
+        If lbluyari.Text <> "" Then Exit Sub
         taksitekle()
         odemekaydet()
         sorgula()
@@ -199,8 +201,11 @@ Public Class frmhrksenetgirisi
                 komut.Connection.Open()
                 ' ExecuteScalar returns the SCOPE_IDENTITY of the new header. Setting the textbox
                 ' fires txt_int_kasahareket_id_TextChanged, which reloads the grid for this note.
-                txt_int_carihareket_id.Text = CInt(komut.ExecuteScalar())
-                komut.Connection.Close()
+                Try
+                    txt_int_carihareket_id.Text = CInt(komut.ExecuteScalar())
+                Finally
+                    komut.Connection.Close()
+                End Try
             Else
                 odemeguncelle()
             End If
@@ -251,10 +256,11 @@ Public Class frmhrksenetgirisi
                 Dim komut As New SqlClient.SqlCommand
                 Dim taksitsayisi As Integer
                 Dim organim1, organim2, organim3, organim4, organim5, tercume As String
-                ' These are Integer, so the amounts read from the database are rounded to whole
-                ' units before dividing. For example, tutar 1000.60 and odenentutar 200 give 1001
-                ' - 200 = 801, and 801 / 4 = 200.25 per installment.
-                Dim artar, sayac, toplamtutar, tutar, taksitsayisi2 As Integer
+                ' The amounts are Double, so the values read from the database keep their cents.
+                ' For example, tutar 1000.60 and odenentutar 200 give 800.60, and 800.60 / 4 =
+                ' 200.15 per installment.
+                Dim artar, sayac, taksitsayisi2 As Integer
+                Dim toplamtutar, tutar As Double
                 organim1 = "@carihareket_id"
                 organim2 = "@hareket_id"
                 organim3 = "@vadetarihi"
@@ -280,7 +286,7 @@ Public Class frmhrksenetgirisi
                 ' textbox just before.
                 For artar = 1 To taksitsayisi
                     sql = ""
-                    sql = "set dateformat dmy insert into tbl_carihareketdetay(carihareket_id,hareket_id,vadetarihi,taksittutari,aciklama) values(" & organim1 & "," & organim2 & "," & organim3 & "," & organim4 & "," & organim5 & ")"
+                    sql = "set dateformat dmy insert into tbl_carihareketdetay(carihareket_id,hareket_id,vadetarihi,taksittutari,aciklama) values(" & organim1 & "," & organim2 & "," & organim3 & "," & organim4 & "," & organim5 & ") select SCOPE_IDENTITY()"
                     komut.CommandText = sql
                     sayac = sayac + 1
                     tercume = sayac
@@ -305,8 +311,11 @@ Public Class frmhrksenetgirisi
                     komut.Parameters.Add(organim5, SqlDbType.NVarChar).Value = txt_nva_aciklama.Text
                     organim5 = organim5 & tercume
                     komut.Connection.Open()
-                    komut.ExecuteNonQuery()
-                    komut.Connection.Close()
+                    Try
+                        txt_int_carihareketdetay_id.Text = CInt(komut.ExecuteScalar())
+                    Finally
+                        komut.Connection.Close()
+                    End Try
                 Next
             Else
                 taksitguncelle()
@@ -388,7 +397,8 @@ Public Class frmhrksenetgirisi
             Dim komut As New SqlClient.SqlCommand
             Dim taksitsayisi As Integer
             Dim organim1, organim2, organim3, organim4, organim5, tercume As String
-            Dim artar, sayac, toplamtutar, tutar, taksitsayisi2 As Integer
+            Dim artar, sayac, taksitsayisi2 As Integer
+            Dim toplamtutar, tutar As Double
             organim1 = "@carihareket_id"
             organim2 = "@hareket_id"
             organim3 = "@vadetarihi"
