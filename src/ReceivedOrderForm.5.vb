@@ -95,10 +95,9 @@ Partial Public Class frmhrksiparisalinan
         _orderDetailRow = _orderDetailTable.Rows(0)
 
         ' SUM returns one row even when the order has no detail lines, with NULL in the column.
-        ' The current textbox value is then kept, so it must convert to Decimal. The loop reads
-        ' that same single row.
+        ' The total is then zero. The loop reads that same single row.
         If IsDBNull(_orderDetailRow("ToplamTutar")) Then
-            sonuc = txt_mny_toplamtutar.Text
+            sonuc = 0
         Else
 
             For Each _orderDetailRow In _orderDetailTable.Rows
@@ -115,7 +114,7 @@ Partial Public Class frmhrksiparisalinan
         _orderDetailRow = _orderDetailTable.Rows(0)
 
         If IsDBNull(_orderDetailRow("ToplamMiktar")) Then
-            sonuc = txt_int_toplammiktar.Text
+            sonuc = 0
         Else
 
             For Each _orderDetailRow In _orderDetailTable.Rows
@@ -132,7 +131,7 @@ Partial Public Class frmhrksiparisalinan
         _orderDetailRow = _orderDetailTable.Rows(0)
 
         If IsDBNull(_orderDetailRow("ToplamGeneltutar")) Then
-            sonuc = txt_mny_geneltoplam.Text
+            sonuc = 0
         Else
 
             For Each _orderDetailRow In _orderDetailTable.Rows
@@ -149,7 +148,7 @@ Partial Public Class frmhrksiparisalinan
         _orderDetailRow = _orderDetailTable.Rows(0)
 
         If IsDBNull(_orderDetailRow("Toplamİndirim")) Then
-            sonuc = txt_mny_toplamiskonto.Text
+            sonuc = 0
         Else
 
             For Each _orderDetailRow In _orderDetailTable.Rows
@@ -166,7 +165,7 @@ Partial Public Class frmhrksiparisalinan
         _orderDetailRow = _orderDetailTable.Rows(0)
 
         If IsDBNull(_orderDetailRow("ToplamKdv")) Then
-            sonuc = txt_mny_toplamkdvtutari.Text
+            sonuc = 0
         Else
 
 
@@ -346,8 +345,11 @@ Partial Public Class frmhrksiparisalinan
                     stokhareketekle.Parameters.Add("@geneltutar", SqlDbType.Float).Value = tutarihesapla() - indirimhesapla()
                 End If
                 stokhareketekle.Connection.Open()
-                stokhareketekle.ExecuteNonQuery()
-                stokhareketekle.Connection.Close()
+                Try
+                    stokhareketekle.ExecuteNonQuery()
+                Finally
+                    stokhareketekle.Connection.Close()
+                End Try
                 faturaaltbasliklariguncelle()
             Else
 
@@ -384,8 +386,11 @@ Partial Public Class frmhrksiparisalinan
                 End If
                 stokhareketekle.Parameters.Add("@siparisdetay_id", SqlDbType.Int).Value = txt_int_stokhareket_id.Text
                 stokhareketekle.Connection.Open()
-                stokhareketekle.ExecuteNonQuery()
-                stokhareketekle.Connection.Close()
+                Try
+                    stokhareketekle.ExecuteNonQuery()
+                Finally
+                    stokhareketekle.Connection.Close()
+                End Try
 
                 faturaaltbasliklariguncelle()
             End If
@@ -439,8 +444,7 @@ Partial Public Class frmhrksiparisalinan
 
         stokhareketcikar()
         ' Totals are recalculated after the delete, so they cover only the remaining lines. Once
-        ' the last line is removed, the SUMs are NULL and the totals keep their previous textbox
-        ' values.
+        ' the last line is removed, the SUMs are NULL and the totals become zero.
         faturaaltbasliklariguncelle()
         txt_int_stokhareket_id.Text = -1
         faturakaydet()
