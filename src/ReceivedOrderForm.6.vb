@@ -39,8 +39,11 @@ Partial Public Class frmhrksiparisalinan
                 ' SCOPE_IDENTITY() returns a numeric value, hence CInt. Writing the id back
                 ' sends any later call on this form to the update branch, and faturaguncelle
                 ' then works on the same row.
-                txt_int_siparis_id.Text = CInt(kmt.ExecuteScalar())
-                kmt.Connection.Close()
+                Try
+                    txt_int_siparis_id.Text = CInt(kmt.ExecuteScalar())
+                Finally
+                    kmt.Connection.Close()
+                End Try
             Else
                 lbluyari.Text = ""
                 Dim kmt As New SqlCommand
@@ -66,11 +69,14 @@ Partial Public Class frmhrksiparisalinan
                 kmt.Parameters.Add("@geneltoplam", SqlDbType.Money).Value = txt_mny_geneltoplam.Text
                 kmt.Parameters.Add("@siparisbaslik_id", SqlDbType.Int).Value = txt_int_siparis_id.Text
                 kmt.Connection.Open()
-                kmt.ExecuteNonQuery()
-                kmt.Connection.Close()
+                Try
+                    kmt.ExecuteNonQuery()
+                Finally
+                    kmt.Connection.Close()
+                End Try
             End If
         Catch ex As Exception
-            ' Errors are only shown in lbluyari. Callers carry on and are not told that the
+            ' Errors are only shown in lbluyari. Callers read lbluyari to learn that the
             ' save failed.
             lbluyari.Text = ex.Message
         End Try
@@ -271,8 +277,11 @@ Partial Public Class frmhrksiparisalinan
             kmt.Parameters.Add("@geneltoplam", SqlDbType.Money).Value = txt_mny_geneltoplam.Text
             kmt.Parameters.Add("@siparisbaslik_id", SqlDbType.Int).Value = txt_int_siparis_id.Text
             kmt.Connection.Open()
-            kmt.ExecuteNonQuery()
-            kmt.Connection.Close()
+            Try
+                kmt.ExecuteNonQuery()
+            Finally
+                kmt.Connection.Close()
+            End Try
         Catch ex As Exception
             lbluyari.Text = ex.Message
         End Try
@@ -280,11 +289,13 @@ Partial Public Class frmhrksiparisalinan
 
     ''' <summary>
     ''' faturakaydet runs first, so a new order already holds its header id in
-    ''' txt_int_siparis_id before faturaguncelle and stokhareketguncelle run. After these calls
-    ''' the form closes even if lbluyari holds an error.
+    ''' txt_int_siparis_id before faturaguncelle and stokhareketguncelle run. If faturakaydet
+    ''' leaves an error in lbluyari, the form stays open. Otherwise, after these calls the form
+    ''' closes even if lbluyari holds an error.
     ''' </summary>
     Private Sub btnfaturaguncelle_Click(sender As Object, e As EventArgs) Handles btnfaturaguncelle.Click
         faturakaydet()
+        If lbluyari.Text <> "" Then Exit Sub
         faturaguncelle()
         stokhareketguncelle()
         My.Forms.frmlstsiparisliste.baslikgoster()
