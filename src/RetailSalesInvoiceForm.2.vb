@@ -166,9 +166,10 @@ Partial Public Class frmhrkfaturaperakendesatis
 
     Private Sub txt_int_cari_id_TextChanged(sender As Object, e As EventArgs) Handles txt_int_cari_id.TextChanged
         Try
-            ' Empty or non-numeric text makes CLng throw. No matching customer makes Rows(0)
-            ' throw. Either way the message is shown and the code and name boxes stay as they
-            ' were.
+            ' Empty text means the box was cleared, so there is nothing to look up. Non-numeric
+            ' text makes CLng throw. No matching customer makes Rows(0) throw. Either way the
+            ' message is shown and the code and name boxes stay as they were.
+            If Me.txt_int_cari_id.Text = "" Then Return
             Dim strsorgu As String = "select * from view_cari where cari_id=" & CLng(Me.txt_int_cari_id.Text)
             dtcari = _database.oku_tabloya(strsorgu)
             drcari = dtcari.Rows(0)
