@@ -2,7 +2,10 @@ Imports System.Data.SqlClient
 Partial Public Class frmhrkfaturaperakendesatis
     Inherits Form
 
+    Private faturakaydedildi As Boolean
+
     Sub faturakaydet()
+        faturakaydedildi = False
         Try
 
             ' A value of -1 in txt_int_fatura_id means the invoice has not been stored yet.
@@ -37,11 +40,14 @@ Partial Public Class frmhrkfaturaperakendesatis
                 komut.Parameters.Add("@toplamkdvtutari", SqlDbType.Money).Value = txt_mny_toplamkdvtutari.Text
                 komut.Parameters.Add("@geneltoplam", SqlDbType.Money).Value = txt_mny_geneltoplam.Text
                 komut.Connection.Open()
-                ' Writing the new id back means the next call takes the update branch. It also
-                ' raises txt_int_fatura_id_TextChanged, which reloads the line grid for this
-                ' invoice.
-                txt_int_fatura_id.Text = CInt(komut.ExecuteScalar)
-                komut.Connection.Close()
+                Try
+                    ' Writing the new id back means the next call takes the update branch. It also
+                    ' raises txt_int_fatura_id_TextChanged, which reloads the line grid for this
+                    ' invoice.
+                    txt_int_fatura_id.Text = CInt(komut.ExecuteScalar)
+                Finally
+                    komut.Connection.Close()
+                End Try
             Else
                 lbluyari.Text = ""
                 Dim komut As New SqlClient.SqlCommand
@@ -65,12 +71,16 @@ Partial Public Class frmhrkfaturaperakendesatis
                 komut.Parameters.Add("@geneltoplam", SqlDbType.Money).Value = txt_mny_geneltoplam.Text
                 komut.Parameters.Add("@fatura_id", SqlDbType.Int).Value = txt_int_fatura_id.Text
                 komut.Connection.Open()
-                komut.ExecuteNonQuery()
-                komut.Connection.Close()
+                Try
+                    komut.ExecuteNonQuery()
+                Finally
+                    komut.Connection.Close()
+                End Try
             End If
+            faturakaydedildi = True
         Catch ex As Exception
-            ' Errors only appear in lbluyari and are not passed to the caller.
-            ' btnfaturaguncelle_Click goes on to its next steps either way.
+            ' Errors appear in lbluyari and are not passed to the caller.
+            ' btnfaturaguncelle_Click stops when faturakaydedildi stays False.
             lbluyari.Text = ex.Message
         End Try
     End Sub
@@ -301,8 +311,11 @@ Partial Public Class frmhrkfaturaperakendesatis
             komut.Parameters.Add("@odemeturu_id", SqlDbType.Int).Value = ddl_int_odemeturu.SelectedValue
             komut.Parameters.Add("@fatura_id", SqlDbType.Int).Value = txt_int_fatura_id.Text
             komut.Connection.Open()
-            komut.ExecuteNonQuery()
-            komut.Connection.Close()
+            Try
+                komut.ExecuteNonQuery()
+            Finally
+                komut.Connection.Close()
+            End Try
         Catch ex As Exception
             lbluyari.Text = ex.Message
         End Try
@@ -319,8 +332,11 @@ Partial Public Class frmhrkfaturaperakendesatis
             komut.Parameters.Add("@fatura_id", SqlDbType.Int).Value = txt_int_fatura_id.Text
             komut.Parameters.Add("@irsaliye_id", SqlDbType.Int).Value = txt_int_irsaliye_id.Text
             komut.Connection.Open()
-            komut.ExecuteNonQuery()
-            komut.Connection.Close()
+            Try
+                komut.ExecuteNonQuery()
+            Finally
+                komut.Connection.Close()
+            End Try
             faturaaltbasliklariguncelle()
         Catch ex As Exception
             lbluyari.Text = ex.Message
@@ -330,6 +346,9 @@ Partial Public Class frmhrkfaturaperakendesatis
         ' The order matters. faturakaydet inserts the invoice when needed and sets fatura_id.
         ' faturaguncelle and the movement updates rely on that id, so they must run after it.
         faturakaydet()
+        If Not faturakaydedildi Then
+            Return
+        End If
         faturaguncelle()
         ' -1 means the invoice did not come from a delivery note, so there are no movements to
         ' attach.
@@ -337,7 +356,7 @@ Partial Public Class frmhrkfaturaperakendesatis
             stokhareketirsaliyeguncelle()
         End If
         stokhareketguncelle()
-        ' This message shows even when an earlier step failed, because each step reports
+        ' This message shows even when a later step failed, because those steps report
         ' errors only in lbluyari.
         MessageBox.Show("Fatura Kaydedildi")
         txt_nva_barkod.Focus()
