@@ -110,7 +110,7 @@ Partial Public Class frmhrkfaturasatis
         txt_nva_barkod.Text = ""
         txt_nva_stokkodu.Text = ""
         txt_nva_stokadi.Text = ""
-        txt_int_miktar.Text = ""
+        txt_int_miktar.Text = 1
         ddl_int_birim_id.Text = ""
         txt_int_kdv.Text = ""
         txt_int_iskonto.Text = 0
