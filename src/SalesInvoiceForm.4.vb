@@ -52,11 +52,14 @@ Partial Public Class frmhrkfaturasatis
                 cmd.Parameters.Add("@geneltoplam", SqlDbType.Money).Value = txt_mny_geneltoplam.Text
 
 
-                cmd.Connection.Open()
-                ' Writing the new id fires txt_int_fatura_id_TextChanged, which reloads the line
-                ' grid for this invoice before the connection is closed.
-                txt_int_fatura_id.Text = CInt(cmd.ExecuteScalar)
-                cmd.Connection.Close()
+                Try
+                    cmd.Connection.Open()
+                    ' Writing the new id fires txt_int_fatura_id_TextChanged, which reloads the line
+                    ' grid for this invoice before the connection is closed.
+                    txt_int_fatura_id.Text = CInt(cmd.ExecuteScalar)
+                Finally
+                    cmd.Connection.Close()
+                End Try
             Else
                 lbluyari.Text = ""
                 Dim cmd As New SqlClient.SqlCommand
@@ -85,9 +88,12 @@ Partial Public Class frmhrkfaturasatis
                 cmd.Parameters.Add("@fatura_id", SqlDbType.Int).Value = txt_int_fatura_id.Text
 
 
-                cmd.Connection.Open()
-                cmd.ExecuteNonQuery()
-                cmd.Connection.Close()
+                Try
+                    cmd.Connection.Open()
+                    cmd.ExecuteNonQuery()
+                Finally
+                    cmd.Connection.Close()
+                End Try
             End If
 
         Catch ex As Exception
@@ -335,9 +341,12 @@ Partial Public Class frmhrkfaturasatis
             cmd.Parameters.Add("@fatura_id", SqlDbType.Int).Value = txt_int_fatura_id.Text
 
 
-            cmd.Connection.Open()
-            cmd.ExecuteNonQuery()
-            cmd.Connection.Close()
+            Try
+                cmd.Connection.Open()
+                cmd.ExecuteNonQuery()
+            Finally
+                cmd.Connection.Close()
+            End Try
         Catch ex As Exception
             lbluyari.Text = ex.Message
         End Try
@@ -355,9 +364,12 @@ Partial Public Class frmhrkfaturasatis
             cmd.CommandText = "set dateformat dmy update tbl_stokhareket set fatura_id=@fatura_id where irsaliye_id=@irsaliye_id"
             cmd.Parameters.Add("@fatura_id", SqlDbType.Int).Value = txt_int_fatura_id.Text
             cmd.Parameters.Add("@irsaliye_id", SqlDbType.Int).Value = txt_int_irsaliye_id.Text
-            cmd.Connection.Open()
-            cmd.ExecuteNonQuery()
-            cmd.Connection.Close()
+            Try
+                cmd.Connection.Open()
+                cmd.ExecuteNonQuery()
+            Finally
+                cmd.Connection.Close()
+            End Try
             faturaaltbasliklariguncelle()
         Catch ex As Exception
             lbluyari.Text = ex.Message
