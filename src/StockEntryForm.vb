@@ -73,17 +73,20 @@ Public Class frmhrkstokgiris
                 cmd.Parameters.Add("@bolum_id", SqlDbType.Int).Value = ddl_int_bolum_id.SelectedValue
                 cmd.Parameters.Add("@aciklama", SqlDbType.Text).Value = txt_nva_aciklama.Text
                 cmd.Parameters.Add("@fisislemturu_id", SqlDbType.Int).Value = ddl_int_fisislemturu_id.SelectedValue
-                cmd.Parameters.Add("@toplammiktar", SqlDbType.Int).Value = txt_int_toplammiktar.Text
-                cmd.Parameters.Add("@toplamtutar", SqlDbType.Money).Value = txt_mny_toplamtutar.Text
-                cmd.Parameters.Add("@toplamiskonto", SqlDbType.Money).Value = txt_mny_toplamiskonto.Text
-                cmd.Parameters.Add("@toplamaratoplam", SqlDbType.Money).Value = txt_mny_toplamaratoplam.Text
-                cmd.Parameters.Add("@toplamkdvtutari", SqlDbType.Money).Value = txt_mny_toplamkdvtutari.Text
-                cmd.Parameters.Add("@geneltoplam", SqlDbType.Money).Value = txt_mny_geneltoplam.Text
+                cmd.Parameters.Add("@toplammiktar", SqlDbType.Int).Value = If(txt_int_toplammiktar.Text = "", "0", txt_int_toplammiktar.Text)
+                cmd.Parameters.Add("@toplamtutar", SqlDbType.Money).Value = If(txt_mny_toplamtutar.Text = "", "0", txt_mny_toplamtutar.Text)
+                cmd.Parameters.Add("@toplamiskonto", SqlDbType.Money).Value = If(txt_mny_toplamiskonto.Text = "", "0", txt_mny_toplamiskonto.Text)
+                cmd.Parameters.Add("@toplamaratoplam", SqlDbType.Money).Value = If(txt_mny_toplamaratoplam.Text = "", "0", txt_mny_toplamaratoplam.Text)
+                cmd.Parameters.Add("@toplamkdvtutari", SqlDbType.Money).Value = If(txt_mny_toplamkdvtutari.Text = "", "0", txt_mny_toplamkdvtutari.Text)
+                cmd.Parameters.Add("@geneltoplam", SqlDbType.Money).Value = If(txt_mny_geneltoplam.Text = "", "0", txt_mny_geneltoplam.Text)
                 cmd.Parameters.Add("@odeme_id", SqlDbType.Int).Value = ddl_int_odeme.SelectedValue
                 cmd.Parameters.Add("@odemeturu_id", SqlDbType.Int).Value = ddl_int_odemeturu.SelectedValue
                 cmd.Connection.Open()
-                txt_int_fis_id.Text = CInt(cmd.ExecuteScalar)
-                cmd.Connection.Close()
+                Try
+                    txt_int_fis_id.Text = CInt(cmd.ExecuteScalar)
+                Finally
+                    cmd.Connection.Close()
+                End Try
             Else
                 lbluyari.Text = ""
                 Dim cmd As New SqlClient.SqlCommand
@@ -108,8 +111,11 @@ Public Class frmhrkstokgiris
                 cmd.Parameters.Add("@odemeturu_id", SqlDbType.Int).Value = ddl_int_odemeturu.SelectedValue
                 cmd.Parameters.Add("@fis_id", SqlDbType.Int).Value = txt_int_fis_id.Text
                 cmd.Connection.Open()
-                cmd.ExecuteNonQuery()
-                cmd.Connection.Close()
+                Try
+                    cmd.ExecuteNonQuery()
+                Finally
+                    cmd.Connection.Close()
+                End Try
             End If
         Catch ex As Exception
             lbluyari.Text = ex.Message
@@ -122,7 +128,7 @@ Public Class frmhrkstokgiris
         Dim geneltutartoplam As Decimal
 
         If IsDBNull(dr("ToplamGeneltutar")) Then
-            geneltutartoplam = txt_mny_geneltoplam.Text
+            geneltutartoplam = 0
             Return geneltutartoplam
         Else
             For Each dr In dt.Rows
@@ -174,8 +180,11 @@ Public Class frmhrkstokgiris
                     cmd.Parameters.Add("@geneltutar", SqlDbType.Float).Value = tutarihesapla() - indirimhesapla()
                 End If
                 cmd.Connection.Open()
-                cmd.ExecuteNonQuery()
-                cmd.Connection.Close()
+                Try
+                    cmd.ExecuteNonQuery()
+                Finally
+                    cmd.Connection.Close()
+                End Try
                 fisaltbasliklariguncelle()
             Else
                 lbluyari.Text = ""
@@ -209,8 +218,11 @@ Public Class frmhrkstokgiris
                 End If
                 cmd.Parameters.Add("@stokhareket_id", SqlDbType.Int).Value = txt_int_stokhareket_id.Text
                 cmd.Connection.Open()
-                cmd.ExecuteNonQuery()
-                cmd.Connection.Close()
+                Try
+                    cmd.ExecuteNonQuery()
+                Finally
+                    cmd.Connection.Close()
+                End Try
                 fisaltbasliklariguncelle()
 
 
@@ -228,8 +240,11 @@ Public Class frmhrkstokgiris
             cmd.CommandText = "delete from tbl_stokhareket where stokhareket_id=@stokhareket_id"
             cmd.Parameters.Add("@stokhareket_id", SqlDbType.Int).Value = dgv_tbl_stokhareket.CurrentRow.Cells("stokhareket_id").Value
             cmd.Connection.Open()
-            cmd.ExecuteNonQuery()
-            cmd.Connection.Close()
+            Try
+                cmd.ExecuteNonQuery()
+            Finally
+                cmd.Connection.Close()
+            End Try
         Catch ex As Exception
             lbluyari.Text = ex.Message
         End Try
@@ -239,7 +254,7 @@ Public Class frmhrkstokgiris
             lbluyari.Text = ""
             Dim filtre As String = ""
             filtre = filtre & " or fis_id=" & txt_int_fis_id.Text
-            filtre = "select stokhareket_id,fis_id,fatura_id,stok_id,birim_id,stokkodu,stokadi,miktar,birim,birimfiyat,tutar,indirimorani,indirimtutari,kdvorani,kdvtutari,geneltutar from view_stokhareket where 1=1 and fatura_id=" + txt_int_fatura_id.Text + " " + filtre
+            filtre = "select stokhareket_id,fis_id,fatura_id,stok_id,birim_id,stokkodu,stokadi,miktar,birim,birimfiyat,tutar,indirimorani,indirimtutari,kdvorani,kdvtutari,geneltutar from view_stokhareket where 1=1 and " + If(txt_int_fatura_id.Text = "", "1=0", "fatura_id=" + txt_int_fatura_id.Text) + " " + filtre
             dgv_tbl_stokhareket.DataSource = vtb.oku_tabloya(filtre)
         Catch ex As Exception
             lbluyari.Text = ex.Message
@@ -610,8 +625,11 @@ Public Class frmhrkstokgiris
             cmd.Parameters.Add("@faturalanmadurumu", SqlDbType.NVarChar).Value = txt_nva_durumu.Text
             cmd.Parameters.Add("@fis_id", SqlDbType.Int).Value = txt_int_fis_id.Text
             cmd.Connection.Open()
-            cmd.ExecuteNonQuery()
-            cmd.Connection.Close()
+            Try
+                cmd.ExecuteNonQuery()
+            Finally
+                cmd.Connection.Close()
+            End Try
             frmhrkfaturaalis.txt_nva_durumu.Text = "S"
             Me.Close()
 
@@ -649,8 +667,11 @@ Public Class frmhrkstokgiris
             cmd.Parameters.Add("@odemeturu_id", SqlDbType.Int).Value = ddl_int_odemeturu.SelectedValue
             cmd.Parameters.Add("@fis_id", SqlDbType.Int).Value = txt_int_fis_id.Text
             cmd.Connection.Open()
-            cmd.ExecuteNonQuery()
-            cmd.Connection.Close()
+            Try
+                cmd.ExecuteNonQuery()
+            Finally
+                cmd.Connection.Close()
+            End Try
             fisaltbasliklariguncelle()
         Catch ex As Exception
             lbluyari.Text = ex.Message
@@ -858,7 +879,7 @@ Public Class frmhrkstokgiris
             End If
 
         Catch ex As Exception
-
+            lbluyari.Text = ex.Message.ToString
         End Try
     End Sub
 
