@@ -44,6 +44,7 @@ Public Class frmlststokgirisliste
         Try
 
 
+            If e.RowIndex < 0 Then Exit Sub
             ' Reads the hidden stok_id column by name, so that column must stay in the grid even
             ' while invisible. With no current row this throws, and the catch below ignores the
             ' click.
