@@ -104,17 +104,20 @@ Public Class frmhrkstokcikis
                 kmt.Parameters.Add("@bolum_id", SqlDbType.Int).Value = ddl_int_bolum_id.SelectedValue
                 kmt.Parameters.Add("@aciklama", SqlDbType.Text).Value = txt_nva_aciklama.Text
                 kmt.Parameters.Add("@fisislemturu_id", SqlDbType.Int).Value = ddl_int_fisislemturu_id.SelectedValue
-                kmt.Parameters.Add("@toplammiktar", SqlDbType.Int).Value = txt_int_toplammiktar.Text
-                kmt.Parameters.Add("@toplamtutar", SqlDbType.Money).Value = txt_mny_toplamtutar.Text
-                kmt.Parameters.Add("@toplamiskonto", SqlDbType.Money).Value = txt_mny_toplamiskonto.Text
-                kmt.Parameters.Add("@toplamaratoplam", SqlDbType.Money).Value = txt_mny_toplamaratoplam.Text
-                kmt.Parameters.Add("@toplamkdvtutari", SqlDbType.Money).Value = txt_mny_toplamkdvtutari.Text
-                kmt.Parameters.Add("@geneltoplam", SqlDbType.Money).Value = txt_mny_geneltoplam.Text
+                kmt.Parameters.Add("@toplammiktar", SqlDbType.Int).Value = If(txt_int_toplammiktar.Text = "", "0", txt_int_toplammiktar.Text)
+                kmt.Parameters.Add("@toplamtutar", SqlDbType.Money).Value = If(txt_mny_toplamtutar.Text = "", "0", txt_mny_toplamtutar.Text)
+                kmt.Parameters.Add("@toplamiskonto", SqlDbType.Money).Value = If(txt_mny_toplamiskonto.Text = "", "0", txt_mny_toplamiskonto.Text)
+                kmt.Parameters.Add("@toplamaratoplam", SqlDbType.Money).Value = If(txt_mny_toplamaratoplam.Text = "", "0", txt_mny_toplamaratoplam.Text)
+                kmt.Parameters.Add("@toplamkdvtutari", SqlDbType.Money).Value = If(txt_mny_toplamkdvtutari.Text = "", "0", txt_mny_toplamkdvtutari.Text)
+                kmt.Parameters.Add("@geneltoplam", SqlDbType.Money).Value = If(txt_mny_geneltoplam.Text = "", "0", txt_mny_geneltoplam.Text)
                 kmt.Connection.Open()
                 ' SCOPE_IDENTITY() in the same batch returns the new fis_id. Assigning it fires
                 ' txt_int_fis_id_TextChanged, which reloads the grid for this slip.
-                txt_int_fis_id.Text = CInt(kmt.ExecuteScalar)
-                kmt.Connection.Close()
+                Try
+                    txt_int_fis_id.Text = CInt(kmt.ExecuteScalar)
+                Finally
+                    kmt.Connection.Close()
+                End Try
             Else
                 lbluyari.Text = ""
                 Dim kmt As New SqlCommand
@@ -152,7 +155,7 @@ Public Class frmhrkstokcikis
         dr = dt.Rows(0)
         Dim toplamgeneltutar As Decimal
         If IsDBNull(dr("ToplamGeneltutar")) Then
-            toplamgeneltutar = txt_mny_geneltoplam.Text
+            toplamgeneltutar = 0
         Else
             For Each dr In dt.Rows
                 toplamgeneltutar = dr("ToplamGeneltutar")
@@ -221,8 +224,11 @@ Public Class frmhrkstokcikis
                     kmt.Parameters.Add("@geneltutar", SqlDbType.Float).Value = tutarihesapla() - indirimhesapla()
                 End If
                 kmt.Connection.Open()
-                kmt.ExecuteNonQuery()
-                kmt.Connection.Close()
+                Try
+                    kmt.ExecuteNonQuery()
+                Finally
+                    kmt.Connection.Close()
+                End Try
                 fisaltbasliklariguncelle()
             Else
                 lbluyari.Text = ""
@@ -422,11 +428,11 @@ Public Class frmhrkstokcikis
         dt = oku_parametreli(sql, New SqlParameter("@fis_id", txt_int_fis_id.Text))
         dr = dt.Rows(0)
         Dim toplamtutar As Decimal
-        ' SUM over a slip with no lines still returns one row, holding NULL. In that case the
-        ' value already in the box is returned unchanged instead of zero. The other toplam
+        ' SUM over a slip with no lines still returns one row, holding NULL. In that case
+        ' zero is returned. The other toplam
         ' functions follow the same rule.
         If IsDBNull(dr("ToplamTutar")) Then
-            toplamtutar = txt_mny_toplamtutar.Text
+            toplamtutar = 0
         Else
             For Each dr In dt.Rows
                 toplamtutar = dr("ToplamTutar")
@@ -441,7 +447,7 @@ Public Class frmhrkstokcikis
         dr = dt.Rows(0)
         Dim toplammiktar As Integer
         If IsDBNull(dr("ToplamMiktar")) Then
-            toplammiktar = txt_int_toplammiktar.Text
+            toplammiktar = 0
         Else
             For Each dr In dt.Rows
                 toplammiktar = dr("ToplamMiktar")
@@ -456,7 +462,7 @@ Public Class frmhrkstokcikis
         dr = dt.Rows(0)
         Dim toplamindirim As Decimal
         If IsDBNull(dr("Toplamİndirim")) Then
-            toplamindirim = txt_mny_toplamiskonto.Text
+            toplamindirim = 0
         Else
             For Each dr In dt.Rows
                 toplamindirim = dr("Toplamİndirim")
@@ -472,7 +478,7 @@ Public Class frmhrkstokcikis
         dr = dt.Rows(0)
         Dim toplamkdv As Decimal
         If IsDBNull(dr("ToplamKdv")) Then
-            toplamkdv = txt_mny_toplamkdvtutari.Text
+            toplamkdv = 0
         Else
             For Each dr In dt.Rows
                 toplamkdv = dr("ToplamKdv")
