@@ -98,13 +98,15 @@ Public Class frmhrkstokacilis
                 ' fisislemturu_id comes from a hidden combo. Voucher numbering and the unit-price
                 ' lookup both depend on its value being 4.
                 komut.Parameters.Add("@fisislemturu_id", SqlDbType.Int).Value = ddl_int_fisislemturu_id.SelectedValue
-                komut.Connection.Open()
+                Using komut.Connection
+                    komut.Connection.Open()
 
-                ' Setting this text raises txt_int_fis_id_TextChanged, which reloads the grid for
-                ' the new voucher.
-                txt_int_fis_id.Text = CInt(komut.ExecuteScalar())
+                    ' Setting this text raises txt_int_fis_id_TextChanged, which reloads the grid for
+                    ' the new voucher.
+                    txt_int_fis_id.Text = CInt(komut.ExecuteScalar())
 
-                komut.Connection.Close()
+                    komut.Connection.Close()
+                End Using
             Else
                 lbluyari.Text = ""
                 Dim komut1 As New SqlCommand
@@ -202,9 +204,11 @@ Public Class frmhrkstokacilis
 
             komut.CommandText = "delete from tbl_stokhareket where stokhareket_id=@stokhareket_id"
             komut.Parameters.Add("@stokhareket_id", SqlDbType.Int).Value = dgv_tbl_malzemehareketdetay.CurrentRow.Cells("stokhareket_id").Value
-            komut.Connection.Open()
-            komut.ExecuteNonQuery()
-            komut.Connection.Close()
+            Using komut.Connection
+                komut.Connection.Open()
+                komut.ExecuteNonQuery()
+                komut.Connection.Close()
+            End Using
 
         Catch ex As Exception
             lbluyari.Text = ex.Message
@@ -339,7 +343,7 @@ Public Class frmhrkstokacilis
 
     ''' <summary>
     ''' Sums the line amounts of the current voucher from the database. When the voucher has no
-    ''' lines, SUM is NULL and the total already shown is kept. If that box is empty, CDec throws.
+    ''' lines, SUM is NULL and the total is 0. The box already shown is not read.
     ''' </summary>
     Function toplamtutarhesapla()
 
@@ -348,7 +352,7 @@ Public Class frmhrkstokacilis
         dt = vtb.oku_tabloya(sql)
         dr = dt.Rows(0)
         If IsDBNull(dr("ToplamTutar")) Then
-            toplamtutarhesapla = CDec(txt_mny_toplamtutar.Text)
+            toplamtutarhesapla = 0D
         Else
 
             For Each dr In dt.Rows
@@ -360,15 +364,14 @@ Public Class frmhrkstokacilis
         End If
     End Function
     ''' <summary>
-    ''' Works like toplamtutarhesapla, but sums quantities. With no lines it keeps the current text,
-    ''' and CInt on empty text throws.
+    ''' Works like toplamtutarhesapla, but sums quantities. With no lines it returns 0.
     ''' </summary>
     Function toplammiktarhesapla()
         sql = "SELECT SUM(miktar) AS ToplamMiktar  FROM tbl_stokhareket WHERE fis_id=" & CInt(txt_int_fis_id.Text)
         dt = vtb.oku_tabloya(sql)
         dr = dt.Rows(0)
         If IsDBNull(dr("ToplamMiktar")) Then
-            toplammiktarhesapla = CInt(txt_int_toplammiktar.Text)
+            toplammiktarhesapla = 0
         Else
 
             For Each dr In dt.Rows
@@ -426,6 +429,7 @@ Public Class frmhrkstokacilis
     Private Sub btnstokekle_Click(sender As Object, e As EventArgs) Handles btnstokekle.Click
         If verikontrol() = True Then
             stokfiskaydet()
+            If txt_int_fis_id.Text = -1 Then Exit Sub
             stokfisdetayekle()
             txt_int_stokhareket_id.Text = -1
             stokfiskaydet()
