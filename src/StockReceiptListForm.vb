@@ -77,9 +77,9 @@ Public Class frmlststokfisleri
         ddl_int_fisislemturu_id.ValueMember = "fisislemturu_id"
 
 
-        baslikgoster()
-
         ddl_int_fisislemturu_id.SelectedValue = 0
+
+        baslikgoster()
 
     End Sub
 
@@ -181,16 +181,15 @@ Public Class frmlststokfisleri
                 ' ExecuteNonQuery needs an open connection, unlike the adapter reads in this
                 ' class.
                 cmd.Connection.Open()
-                cmd.ExecuteNonQuery()
-                cmd.Connection.Close()
+                Try
+                    cmd.ExecuteNonQuery()
+                Finally
+                    cmd.Connection.Close()
+                End Try
             End If
 
         Catch ex As Exception
             lbluyari.Text = ex.Message
-            If lbluyari.Text <> "" Then
-                lbluyari.Text = ""
-
-            End If
         End Try
     End Sub
 
@@ -587,7 +586,9 @@ Public Class frmlststokfisleri
     Private Sub btnrapor_Click(sender As Object, e As EventArgs) Handles btnrapor.Click
 
 
-        Dim dap As New SqlDataAdapter(sorgula(), vtb.CreateConnection())
+        Dim sorgu = sorgula()
+        If sorgu Is Nothing Then Return
+        Dim dap As New SqlDataAdapter(sorgu, vtb.CreateConnection())
         Dim ds As New DataSet
         dap.Fill(ds)
         Dim rprt As New FastReport.Report
