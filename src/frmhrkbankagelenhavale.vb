@@ -85,7 +85,7 @@ Public Class frmhrkbankagelenhavale
                 lbluyari.Text = ""
                 Dim cmdbankahesaphareketekle As New SqlCommand
                 Dim i As Integer
-                For i = 2 To 3
+                For i = 2 To 2
                     lbluyari.Text = ""
 
                     cmdbankahesaphareketekle.Connection = vtb.CreateConnection()
@@ -100,9 +100,11 @@ Public Class frmhrkbankagelenhavale
                     cmdbankahesaphareketekle.Parameters.Add("@tutar", SqlDbType.Money).Value = txt_mny_tutar.Text
                     cmdbankahesaphareketekle.Parameters.Add("@aciklama", SqlDbType.NVarChar).Value = txt_nva_aciklama.Text
                     cmdbankahesaphareketekle.Connection.Open()
-
-                    cmdbankahesaphareketekle.ExecuteNonQuery()
-                    cmdbankahesaphareketekle.Connection.Close()
+                    Try
+                        cmdbankahesaphareketekle.ExecuteNonQuery()
+                    Finally
+                        cmdbankahesaphareketekle.Connection.Close()
+                    End Try
                 Next
             Else
                 bankatahsilatguncelle()
@@ -129,17 +131,20 @@ Public Class frmhrkbankagelenhavale
             cmdbankahesaphareketduzelt.Parameters.Add("@aciklama", SqlDbType.NVarChar).Value = txt_nva_aciklama.Text
             cmdbankahesaphareketduzelt.Parameters.Add("@bankahareket_id", SqlDbType.Int).Value = txt_int_bankahesaphareket_id.Text
             cmdbankahesaphareketduzelt.Connection.Open()
-
-            cmdbankahesaphareketduzelt.ExecuteNonQuery()
-            cmdbankahesaphareketduzelt.Connection.Close()
+            Try
+                cmdbankahesaphareketduzelt.ExecuteNonQuery()
+            Finally
+                cmdbankahesaphareketduzelt.Connection.Close()
+            End Try
         Catch ex As Exception
             lbluyari.Text = ex.Message
         End Try
     End Sub
     Private Sub btnkaydet_Click(sender As Object, e As EventArgs) Handles btnkaydet.Click
-        ' bankatahsilatkaydet handles its own errors, so the form closes and the list is refreshed
-        ' whatever the outcome.
+        ' bankatahsilatkaydet handles its own errors and writes them to lbluyari; the form stays
+        ' open while a message is shown there.
         bankatahsilatkaydet()
+        If lbluyari.Text <> "" Then Exit Sub
         Me.Close()
         frmlstbankahesapislemleri.bankaislemgoster()
         frmlstbankahesapislemleri.Show()
