@@ -78,7 +78,7 @@ Public Class frmhrkbankatahsil
             If txt_int_bankahesaphareket_id.Text = "" Then
                 lbluyari.Text = ""
                 Dim komut As New SqlClient.SqlCommand
-                For i As Integer = 2 To 3
+                For i As Integer = 2 To 2
                     lbluyari.Text = ""
                     komut.Connection = vtb.CreateConnection()
                     komut.CommandText = "set dateformat dmy insert into tbl_bankahesaphareket(makbuzno,makbuztarihi,makbuzsaati,bankaislemturu_id,alicihesap_id,hareket_id,tutar,aciklama) values(@makbuzno,@makbuztarihi,@makbuzsaati,@bankaislemturu_id,@alicihesap_id,@hareket_id,@tutar,@aciklama)"
@@ -91,8 +91,12 @@ Public Class frmhrkbankatahsil
                     komut.Parameters.Add("@tutar", SqlDbType.Money).Value = txt_mny_tutar.Text
                     komut.Parameters.Add("@aciklama", SqlDbType.NVarChar).Value = txt_nva_aciklama.Text
                     komut.Connection.Open()
-                    komut.ExecuteNonQuery()
-                    komut.Connection.Close()
+                    Try
+                        komut.ExecuteNonQuery()
+                        komut.Connection.Close()
+                    Finally
+                        komut.Connection.Dispose()
+                    End Try
                 Next
             Else
                 ' Errors from the update are shown by that routine itself.
@@ -119,17 +123,22 @@ Public Class frmhrkbankatahsil
             komut.Parameters.Add("@aciklama", SqlDbType.NVarChar).Value = txt_nva_aciklama.Text
             komut.Parameters.Add("@bankahareket_id", SqlDbType.Int).Value = txt_int_bankahesaphareket_id.Text
             komut.Connection.Open()
-            komut.ExecuteNonQuery()
-            komut.Connection.Close()
-            komut.Connection.Open()
-            komut.ExecuteNonQuery()
-            komut.Connection.Close()
+            Try
+                komut.ExecuteNonQuery()
+                komut.Connection.Close()
+                komut.Connection.Open()
+                komut.ExecuteNonQuery()
+                komut.Connection.Close()
+            Finally
+                komut.Connection.Dispose()
+            End Try
         Catch ex As Exception
             lbluyari.Text = ex.Message
         End Try
     End Sub
     Private Sub btnkaydet_Click(sender As Object, e As EventArgs) Handles btnkaydet.Click
         bankatahsilatkaydet()
+        If lbluyari.Text <> "" Then Exit Sub
         Me.Close()
         ' Refreshes the list so the saved record appears in it before the list is shown.
         frmlstbankahesapislemleri.bankaislemgoster()
