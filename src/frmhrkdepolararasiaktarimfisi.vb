@@ -78,11 +78,13 @@ Public Class frmhrkdepolararasiaktarimfisi
                 komut.Parameters.Add("@depogiris_id", SqlDbType.Int).Value = ddl_int_depogiris_id.SelectedValue
                 komut.Parameters.Add("@aciklama", SqlDbType.Text).Value = txt_nva_aciklama.Text
                 komut.Parameters.Add("@fisislemturu_id", SqlDbType.Int).Value = ddl_int_fisislemturu_id.SelectedValue
-                komut.Connection.Open()
-                ' Assigning the new identity also fires txt_int_fis_id_TextChanged, which reloads
-                ' the grid for this slip.
-                txt_int_fis_id.Text = CInt(komut.ExecuteScalar)
-                komut.Connection.Close()
+                Using komut.Connection
+                    komut.Connection.Open()
+                    ' Assigning the new identity also fires txt_int_fis_id_TextChanged, which reloads
+                    ' the grid for this slip.
+                    txt_int_fis_id.Text = CInt(komut.ExecuteScalar)
+                    komut.Connection.Close()
+                End Using
             Else
                 lbluyari.Text = ""
                 Dim komut As New SqlCommand
@@ -97,9 +99,11 @@ Public Class frmhrkdepolararasiaktarimfisi
                 komut.Parameters.Add("@toplammiktar", SqlDbType.Int).Value = txt_int_toplammiktar.Text
                 komut.Parameters.Add("@fisislemturu_id", SqlDbType.Int).Value = ddl_int_fisislemturu_id.SelectedValue
                 komut.Parameters.Add("@fis_id", SqlDbType.Int).Value = txt_int_fis_id.Text
-                komut.Connection.Open()
-                komut.ExecuteNonQuery()
-                komut.Connection.Close()
+                Using komut.Connection
+                    komut.Connection.Open()
+                    komut.ExecuteNonQuery()
+                    komut.Connection.Close()
+                End Using
             End If
         Catch hata As Exception
             lbluyari.Text = hata.Message()
@@ -117,9 +121,11 @@ Public Class frmhrkdepolararasiaktarimfisi
                 komut.Parameters.Add("@miktar", SqlDbType.Int).Value = txt_int_miktar.Text
                 komut.Parameters.Add("@hareket_id", SqlDbType.Int).Value = 3
                 komut.Parameters.Add("@fis_id", SqlDbType.Int).Value = txt_int_fis_id.Text
-                komut.Connection.Open()
-                komut.ExecuteNonQuery()
-                komut.Connection.Close()
+                Using komut.Connection
+                    komut.Connection.Open()
+                    komut.ExecuteNonQuery()
+                    komut.Connection.Close()
+                End Using
                 txt_int_toplammiktar.Text = toplammiktarhesapla()
 
                 Dim komut2 As New SqlCommand
@@ -130,9 +136,11 @@ Public Class frmhrkdepolararasiaktarimfisi
                 komut2.Parameters.Add("@miktar", SqlDbType.Int).Value = txt_int_miktar.Text
                 komut2.Parameters.Add("@hareket_id", SqlDbType.Int).Value = 2
                 komut2.Parameters.Add("@fis_id", SqlDbType.Int).Value = txt_int_fis_id.Text
-                komut2.Connection.Open()
-                komut2.ExecuteNonQuery()
-                komut2.Connection.Close()
+                Using komut2.Connection
+                    komut2.Connection.Open()
+                    komut2.ExecuteNonQuery()
+                    komut2.Connection.Close()
+                End Using
                 txt_int_toplammiktar.Text = toplammiktarhesapla()
 
             Else
@@ -146,9 +154,11 @@ Public Class frmhrkdepolararasiaktarimfisi
                 komut.CommandText = "set dateformat dmy update tbl_stokhareket set stok_id=@stok_id,miktar=@miktar where stokhareket_id=" + stokhareket_id.ToString
                 komut.Parameters.Add("@stok_id", SqlDbType.Int).Value = txt_int_stok_id.Text
                 komut.Parameters.Add("@miktar", SqlDbType.Int).Value = txt_int_miktar.Text
-                komut.Connection.Open()
-                komut.ExecuteNonQuery()
-                komut.Connection.Close()
+                Using komut.Connection
+                    komut.Connection.Open()
+                    komut.ExecuteNonQuery()
+                    komut.Connection.Close()
+                End Using
                 txt_int_toplammiktar.Text = toplammiktarhesapla()
 
                 Dim komut1 As New SqlCommand
@@ -168,9 +178,11 @@ Public Class frmhrkdepolararasiaktarimfisi
                 komut1.CommandText = "set dateformat dmy update tbl_stokhareket set stok_id=@stok_id,miktar=@miktar where stokhareket_id=" + stokhareket_id.ToString
                 komut1.Parameters.Add("@stok_id", SqlDbType.Int).Value = txt_int_stok_id.Text
                 komut1.Parameters.Add("@miktar", SqlDbType.Int).Value = txt_int_miktar.Text
-                komut1.Connection.Open()
-                komut1.ExecuteNonQuery()
-                komut1.Connection.Close()
+                Using komut1.Connection
+                    komut1.Connection.Open()
+                    komut1.ExecuteNonQuery()
+                    komut1.Connection.Close()
+                End Using
                 txt_int_toplammiktar.Text = toplammiktarhesapla()
 
                 Dim komut2 As New SqlCommand
@@ -181,18 +193,22 @@ Public Class frmhrkdepolararasiaktarimfisi
                 komut2.CommandText = "set dateformat dmy update tbl_stokhareket set depocikis_id=@depocikis_id where hareket_id=3 and fis_id=@fis_id"
                 komut2.Parameters.Add("@depocikis_id", SqlDbType.Int).Value = ddl_int_depocikis_id.SelectedValue
                 komut2.Parameters.Add("@fis_id", SqlDbType.Int).Value = txt_int_fis_id.Text
-                komut2.Connection.Open()
-                komut2.ExecuteNonQuery()
-                komut2.Connection.Close()
+                Using komut2.Connection
+                    komut2.Connection.Open()
+                    komut2.ExecuteNonQuery()
+                    komut2.Connection.Close()
+                End Using
 
                 Dim komut3 As New SqlCommand
                 komut3.Connection = vtb.CreateConnection()
                 komut3.CommandText = "set dateformat dmy update tbl_stokhareket set depocikis_id=@depocikis_id where hareket_id=2 and fis_id=@fis_id"
                 komut3.Parameters.Add("@depocikis_id", SqlDbType.Int).Value = ddl_int_depogiris_id.SelectedValue
                 komut3.Parameters.Add("@fis_id", SqlDbType.Int).Value = txt_int_fis_id.Text
-                komut3.Connection.Open()
-                komut3.ExecuteNonQuery()
-                komut3.Connection.Close()
+                Using komut3.Connection
+                    komut3.Connection.Open()
+                    komut3.ExecuteNonQuery()
+                    komut3.Connection.Close()
+                End Using
 
             End If
         Catch hata As Exception
@@ -210,9 +226,11 @@ Public Class frmhrkdepolararasiaktarimfisi
             komut4.Connection = vtb.CreateConnection()
             komut4.CommandText = "delete from tbl_stokhareket where stokhareket_id=@stokhareket_id"
             komut4.Parameters.Add("@stokhareket_id", SqlDbType.Int).Value = stokhareket_id
-            komut4.Connection.Open()
-            komut4.ExecuteNonQuery()
-            komut4.Connection.Close()
+            Using komut4.Connection
+                komut4.Connection.Open()
+                komut4.ExecuteNonQuery()
+                komut4.Connection.Close()
+            End Using
             If hareket_id = 3 Then
                 ' Same pairing rule as the update path: the second delete removes the partner row
                 ' at id + 1 for hareket 3, or id - 1 for hareket 2.
@@ -225,9 +243,11 @@ Public Class frmhrkdepolararasiaktarimfisi
             komut5.Connection = vtb.CreateConnection()
             komut5.CommandText = "delete from tbl_stokhareket where stokhareket_id=@stokhareket_id"
             komut5.Parameters.Add("@stokhareket_id", SqlDbType.Int).Value = stokhareket_id
-            komut5.Connection.Open()
-            komut5.ExecuteNonQuery()
-            komut5.Connection.Close()
+            Using komut5.Connection
+                komut5.Connection.Open()
+                komut5.ExecuteNonQuery()
+                komut5.Connection.Close()
+            End Using
 
         Catch hata As Exception
             lbluyari.Text = hata.Message
@@ -337,10 +357,9 @@ Public Class frmhrkdepolararasiaktarimfisi
         dt = vtb.oku_tabloya(sql)
         dr = dt.Rows(0)
         Dim toplammiktar As Integer
-        ' When the slip has no rows, SUM returns NULL and the value already in the textbox is
-        ' kept.
+        ' When the slip has no rows, SUM returns NULL and 0 is returned.
         If IsDBNull(dr("ToplamMiktar")) Then
-            toplammiktar = txt_int_toplammiktar.Text
+            toplammiktar = 0
         Else
             For Each dr In dt.Rows
                 toplammiktar = dr("ToplamMiktar")
@@ -394,6 +413,7 @@ Public Class frmhrkdepolararasiaktarimfisi
             ' need. The second save runs after the lines are written, so that the update path
             ' stores the new toplammiktar.
             Call stokfiskaydet()
+            If txt_int_fis_id.Text = -1 Then Exit Sub
             Call stokfisdetayekle()
             ' Resetting to -1 makes the next Stok Ekle insert a new pair instead of updating the
             ' row last picked from the grid.
