@@ -231,7 +231,7 @@ Public Class frmhrkiadealistan
                 toplamtutar = dr("ToplamTutar")
             Next
         Else
-            toplamtutar = txt_mny_toplamtutar.Text
+            toplamtutar = 0
         End If
         Return toplamtutar
     End Function
@@ -258,7 +258,7 @@ Public Class frmhrkiadealistan
                 malzememiktar = dr("ToplamMiktar")
             Next
         Else
-            malzememiktar = txt_int_toplammiktar.Text
+            malzememiktar = 0
         End If
         Return malzememiktar
     End Function
@@ -273,7 +273,7 @@ Public Class frmhrkiadealistan
                 toplamtutar = dr("Toplamİndirim")
             Next
         Else
-            toplamtutar = txt_mny_toplamiskonto.Text
+            toplamtutar = 0
         End If
         Return toplamtutar
     End Function
@@ -288,7 +288,7 @@ Public Class frmhrkiadealistan
                 toplamtutar = dr("ToplamKdv")
             Next
         Else
-            toplamtutar = txt_mny_toplamkdvtutari.Text
+            toplamtutar = 0
         End If
         Return toplamtutar
     End Function
@@ -389,7 +389,7 @@ Public Class frmhrkiadealistan
                 toplamtutar = dr("ToplamGeneltutar")
             Next
         Else
-            toplamtutar = txt_mny_geneltoplam.Text
+            toplamtutar = 0
         End If
         Return toplamtutar
     End Function
@@ -437,8 +437,11 @@ Public Class frmhrkiadealistan
                     kmtekleme.Parameters.Add("@geneltutar", SqlDbType.Float).Value = (tutarihesapla() - indirimhesapla())
                 End If
                 kmtekleme.Connection.Open()
-                kmtekleme.ExecuteNonQuery()
-                kmtekleme.Connection.Close()
+                Try
+                    kmtekleme.ExecuteNonQuery()
+                Finally
+                    kmtekleme.Connection.Close()
+                End Try
 
                 faturaaltbasliklariguncelle()
             Else
@@ -490,6 +493,7 @@ Public Class frmhrkiadealistan
             If (verikontrol() = True) Then
 
                 faturakaydet()
+                If txt_int_iade_id.Text = -1 Then Exit Sub
                 stokhareketekle()
                 txt_int_stokhareket_id.Text = -1
                 faturakaydet()
@@ -569,15 +573,18 @@ Public Class frmhrkiadealistan
                 frtekleme.Parameters.Add("@cari_id", SqlDbType.Int).Value = txt_int_cari_id.Text
                 frtekleme.Parameters.Add("@aciklama", SqlDbType.Text).Value = txt_nva_aciklama.Text
                 frtekleme.Parameters.Add("@iadeislemturu_id", SqlDbType.Int).Value = ddl_int_faturaislemturu_id.SelectedValue
-                frtekleme.Parameters.Add("@toplammiktar", SqlDbType.Int).Value = txt_int_toplammiktar.Text
-                frtekleme.Parameters.Add("@toplamtutar", SqlDbType.Money).Value = txt_mny_toplamtutar.Text
-                frtekleme.Parameters.Add("@toplamiskonto", SqlDbType.Money).Value = txt_mny_toplamiskonto.Text
-                frtekleme.Parameters.Add("@toplamaratoplam", SqlDbType.Money).Value = txt_mny_toplamaratoplam.Text
-                frtekleme.Parameters.Add("@toplamkdvtutari", SqlDbType.Money).Value = txt_mny_toplamkdvtutari.Text
-                frtekleme.Parameters.Add("@geneltoplam", SqlDbType.Money).Value = txt_mny_geneltoplam.Text
+                frtekleme.Parameters.Add("@toplammiktar", SqlDbType.Int).Value = If(txt_int_toplammiktar.Text = "", CObj(0), txt_int_toplammiktar.Text)
+                frtekleme.Parameters.Add("@toplamtutar", SqlDbType.Money).Value = If(txt_mny_toplamtutar.Text = "", CObj(0), txt_mny_toplamtutar.Text)
+                frtekleme.Parameters.Add("@toplamiskonto", SqlDbType.Money).Value = If(txt_mny_toplamiskonto.Text = "", CObj(0), txt_mny_toplamiskonto.Text)
+                frtekleme.Parameters.Add("@toplamaratoplam", SqlDbType.Money).Value = If(txt_mny_toplamaratoplam.Text = "", CObj(0), txt_mny_toplamaratoplam.Text)
+                frtekleme.Parameters.Add("@toplamkdvtutari", SqlDbType.Money).Value = If(txt_mny_toplamkdvtutari.Text = "", CObj(0), txt_mny_toplamkdvtutari.Text)
+                frtekleme.Parameters.Add("@geneltoplam", SqlDbType.Money).Value = If(txt_mny_geneltoplam.Text = "", CObj(0), txt_mny_geneltoplam.Text)
                 frtekleme.Connection.Open()
-                txt_int_iade_id.Text = CInt(frtekleme.ExecuteScalar())
-                frtekleme.Connection.Close()
+                Try
+                    txt_int_iade_id.Text = CInt(frtekleme.ExecuteScalar())
+                Finally
+                    frtekleme.Connection.Close()
+                End Try
 
             Else
 
