@@ -232,7 +232,7 @@ Public Class frmhrkiadesatistan
         dr = dt.Rows(0)
         Dim toplamtutar As Decimal
         If IsDBNull(dr("ToplamTutar")) Then
-            toplamtutar = txt_mny_toplamtutar.Text
+            toplamtutar = 0
         Else
             For Each dr In dt.Rows
                 toplamtutar = dr("ToplamTutar")
@@ -416,8 +416,11 @@ Public Class frmhrkiadesatistan
                     kmt.Parameters.Add("@geneltutar", SqlDbType.Float).Value = tutarihesapla() - indirimhesapla()
                 End If
                 kmt.Connection.Open()
-                kmt.ExecuteNonQuery()
-                kmt.Connection.Close()
+                Try
+                    kmt.ExecuteNonQuery()
+                Finally
+                    kmt.Connection.Close()
+                End Try
                 faturaaltbasliklariguncelle()
             Else
                 lbluyari.Text = ""
@@ -464,6 +467,7 @@ Public Class frmhrkiadesatistan
         Try
             If verikontrol() = True Then
                 faturakaydet()
+                If txt_int_iade_id.Text = -1 Then Exit Sub
                 stokhareketekle()
                 txt_int_stokhareket_id.Text = -1
                 faturakaydet()
@@ -490,12 +494,16 @@ Public Class frmhrkiadesatistan
         End Try
     End Sub
     Private Sub btnstokcikar_Click(sender As Object, e As EventArgs) Handles btnstokcikar.Click
-        stokhareketcikar()
-        faturaaltbasliklariguncelle()
-        txt_int_stokhareket_id.Text = -1
-        faturakaydet()
-        stokhareketgösterkdv()
-        frmlstfaturaliste.baslikgoster()
+        Try
+            stokhareketcikar()
+            faturaaltbasliklariguncelle()
+            txt_int_stokhareket_id.Text = -1
+            faturakaydet()
+            stokhareketgösterkdv()
+            frmlstfaturaliste.baslikgoster()
+        Catch ex As Exception
+            lbluyari.Text = ex.Message
+        End Try
     End Sub
     Public Sub stokhareketguncelle()
         Try
@@ -531,16 +539,19 @@ Public Class frmhrkiadesatistan
                 kmt.Parameters.Add("@cari_id", SqlDbType.Int).Value = txt_int_cari_id.Text
                 kmt.Parameters.Add("@aciklama", SqlDbType.Text).Value = txt_nva_aciklama.Text
                 kmt.Parameters.Add("@iadeislemturu_id", SqlDbType.Int).Value = ddl_int_faturaislemturu_id.SelectedValue
-                kmt.Parameters.Add("@toplammiktar", SqlDbType.Int).Value = txt_int_toplammiktar.Text
-                kmt.Parameters.Add("@toplamtutar", SqlDbType.Money).Value = txt_mny_toplamtutar.Text
-                kmt.Parameters.Add("@toplamiskonto", SqlDbType.Money).Value = txt_mny_toplamiskonto.Text
-                kmt.Parameters.Add("@toplamaratoplam", SqlDbType.Money).Value = txt_mny_toplamaratoplam.Text
-                kmt.Parameters.Add("@toplamkdvtutari", SqlDbType.Money).Value = txt_mny_toplamkdvtutari.Text
-                kmt.Parameters.Add("@geneltoplam", SqlDbType.Money).Value = txt_mny_geneltoplam.Text
+                kmt.Parameters.Add("@toplammiktar", SqlDbType.Int).Value = If(txt_int_toplammiktar.Text = "", "0", txt_int_toplammiktar.Text)
+                kmt.Parameters.Add("@toplamtutar", SqlDbType.Money).Value = If(txt_mny_toplamtutar.Text = "", "0", txt_mny_toplamtutar.Text)
+                kmt.Parameters.Add("@toplamiskonto", SqlDbType.Money).Value = If(txt_mny_toplamiskonto.Text = "", "0", txt_mny_toplamiskonto.Text)
+                kmt.Parameters.Add("@toplamaratoplam", SqlDbType.Money).Value = If(txt_mny_toplamaratoplam.Text = "", "0", txt_mny_toplamaratoplam.Text)
+                kmt.Parameters.Add("@toplamkdvtutari", SqlDbType.Money).Value = If(txt_mny_toplamkdvtutari.Text = "", "0", txt_mny_toplamkdvtutari.Text)
+                kmt.Parameters.Add("@geneltoplam", SqlDbType.Money).Value = If(txt_mny_geneltoplam.Text = "", "0", txt_mny_geneltoplam.Text)
 
                 kmt.Connection.Open()
-                txt_int_iade_id.Text = CInt(kmt.ExecuteScalar())
-                kmt.Connection.Close()
+                Try
+                    txt_int_iade_id.Text = CInt(kmt.ExecuteScalar())
+                Finally
+                    kmt.Connection.Close()
+                End Try
             Else
                 Dim kmt As New SqlClient.SqlCommand
                 kmt.Connection = vtb.CreateConnection()
