@@ -43,8 +43,11 @@ Partial Public Class frmhrkirsaliyecikis
                 If ddl_int_kdvdahilharic_id.SelectedValue = 3 Then komut4.Parameters.Add("@geneltutar", SqlDbType.Float).Value = tutarihesapla() - indirimhesapla()
 
                 komut4.Connection.Open()
-                komut4.ExecuteNonQuery()
-                komut4.Connection.Close()
+                Try
+                    komut4.ExecuteNonQuery()
+                Finally
+                    komut4.Connection.Close()
+                End Try
                 fisaltbasliklariguncelle()
             Else
                 lbluyari.Text = ""
@@ -78,8 +81,11 @@ Partial Public Class frmhrkirsaliyecikis
                 komut3.Parameters.Add("@stokhareket_id", SqlDbType.Int).Value = txt_int_stokhareket_id.Text
 
                 komut3.Connection.Open()
-                komut3.ExecuteNonQuery()
-                komut3.Connection.Close()
+                Try
+                    komut3.ExecuteNonQuery()
+                Finally
+                    komut3.Connection.Close()
+                End Try
                 fisaltbasliklariguncelle()
 
 
@@ -102,8 +108,11 @@ Partial Public Class frmhrkirsaliyecikis
             ' message is shown in MessageLabel.
             komut2.Parameters.Add("@stokhareket_id", SqlDbType.Int).Value = dgv_tbl_stokhareket.CurrentRow.Cells("stokhareket_id").Value
             komut2.Connection.Open()
-            komut2.ExecuteNonQuery()
-            komut2.Connection.Close()
+            Try
+                komut2.ExecuteNonQuery()
+            Finally
+                komut2.Connection.Close()
+            End Try
         Catch ex As Exception
             MessageLabel.Text = ex.Message
         End Try
@@ -143,7 +152,7 @@ Partial Public Class frmhrkirsaliyecikis
             dr = dt.Rows(0)
             For Each row As DataRow In dt.Rows
 
-                txt_int_stokhareket_id.Text = row("siparisdetay_id").ToString
+                txt_int_stokhareket_id.Text = "-1"
                 txt_int_siparis_id.Text = row("siparisbaslik_id")
                 txt_int_stok_id.Text = row("stok_id").ToString
                 txt_nva_stokkodu.Text = row("stokkodu")
