@@ -243,9 +243,11 @@ Partial Public Class frmhrkirsaliyecikis
     End Sub
 
     Private Sub btnfisguncelle_Click(sender As Object, e As EventArgs) Handles btnfisguncelle.Click
-        ' stokfisguncelle catches its own errors, so the list refresh and the close run either
-        ' way.
+        ' stokfisguncelle catches its own errors and puts them on MessageLabel, so the list
+        ' refresh and the close run only when no message is left there.
+        MessageLabel.Text = ""
         stokfisguncelle()
+        If MessageLabel.Text <> "" Then Exit Sub
         frmlstirsaliye.baslikgoster()
         frmlstirsaliye.Show()
         Me.Close()
