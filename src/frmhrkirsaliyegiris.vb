@@ -91,10 +91,13 @@ Public Class frmhrkirsaliyegiris
                 cmd.Parameters.Add("@toplamkdvtutari", SqlDbType.Money).Value = txt_mny_toplamkdvtutari.Text
                 cmd.Parameters.Add("@geneltoplam", SqlDbType.Money).Value = txt_mny_geneltoplam.Text
                 cmd.Connection.Open()
-                ' SCOPE_IDENTITY returns a numeric value, hence the CInt. Writing the id here also
-                ' reloads the grid through the TextChanged handler.
-                txt_int_irsaliye_id.Text = CInt(cmd.ExecuteScalar())
-                cmd.Connection.Close()
+                Try
+                    ' SCOPE_IDENTITY returns a numeric value, hence the CInt. Writing the id here also
+                    ' reloads the grid through the TextChanged handler.
+                    txt_int_irsaliye_id.Text = CInt(cmd.ExecuteScalar())
+                Finally
+                    cmd.Connection.Close()
+                End Try
             Else
                 lbluyari.Text = ""
                 Dim cmd As New SqlCommand
@@ -200,8 +203,11 @@ Public Class frmhrkirsaliyegiris
                     cmd5.Parameters.Add("@geneltutar", SqlDbType.Float).Value = tutarihesapla() - indirimhesapla()
                 End If
                 cmd5.Connection.Open()
-                cmd5.ExecuteNonQuery()
-                cmd5.Connection.Close()
+                Try
+                    cmd5.ExecuteNonQuery()
+                Finally
+                    cmd5.Connection.Close()
+                End Try
                 ' Totals are refreshed after the insert so the new line is included in the sums.
                 fisaltbasliklariguncelle()
             Else
@@ -874,12 +880,16 @@ Public Class frmhrkirsaliyegiris
     ''' previous values.
     ''' </summary>
     Private Sub btnstokcikar_Click(sender As Object, e As EventArgs) Handles btnstokcikar.Click
-        stokfisdetaycikar()
-        fisaltbasliklariguncelle()
-        txt_int_stokhareket_id.Text = -1
-        stokfiskaydet()
-        stokfisdetaygöster()
-        frmlststokfisleri.baslikgoster()
+        Try
+            stokfisdetaycikar()
+            fisaltbasliklariguncelle()
+            txt_int_stokhareket_id.Text = -1
+            stokfiskaydet()
+            stokfisdetaygöster()
+            frmlststokfisleri.baslikgoster()
+        Catch ex As Exception
+            lbluyari.Text = ex.Message
+        End Try
     End Sub
 
     ''' <summary>
