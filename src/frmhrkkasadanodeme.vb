@@ -44,7 +44,7 @@ Public Class frmhrkkasadanodeme
             If txt_int_kasahareket_id.Text = "" Then
                 lbluyari.Text = ""
                 Dim cmd2 As New SqlCommand
-                Dim sayac As Integer = 2
+                Dim sayac As Integer = 3
                 Do
                     cmd2.Connection = vtb.CreateConnection
                     ' The parameters are given as text. They are converted to Date, Time, Int and
@@ -66,15 +66,18 @@ Public Class frmhrkkasadanodeme
                     cmd2.Parameters.Add("@tutar", SqlDbType.Float).Value = txt_mny_tutar.Text
                     cmd2.Parameters.Add("@aciklama", SqlDbType.NVarChar).Value = txt_nva_aciklama.Text
                     cmd2.Connection.Open()
-                    cmd2.ExecuteNonQuery()
-                    cmd2.Connection.Close()
+                    Try
+                        cmd2.ExecuteNonQuery()
+                    Finally
+                        cmd2.Connection.Close()
+                    End Try
                     sayac = sayac + 1
                 Loop While sayac <= 3
             Else
                 odemeguncelle()
             End If
         Catch ex As Exception
-            ' Errors are only shown, never rethrown. btnkaydet_Click still closes the form after a
+            ' Errors are only shown, never rethrown. btnkaydet_Click keeps the form open after a
             ' failed save.
             lbluyari.Text = ex.Message
         End Try
@@ -100,8 +103,11 @@ Public Class frmhrkkasadanodeme
             cmd2.Parameters.Add("@aciklama", SqlDbType.NVarChar).Value = txt_nva_aciklama.Text
             cmd2.Parameters.Add("@kasahareket_id", SqlDbType.Int).Value = txt_int_kasahareket_id.Text
             cmd2.Connection.Open()
-            cmd2.ExecuteNonQuery()
-            cmd2.Connection.Close()
+            Try
+                cmd2.ExecuteNonQuery()
+            Finally
+                cmd2.Connection.Close()
+            End Try
 
         Catch ex As Exception
             lbluyari.Text = ex.Message
@@ -206,6 +212,7 @@ Public Class frmhrkkasadanodeme
     ''' </summary>
     Private Sub btnkaydet_Click(sender As Object, e As EventArgs) Handles btnkaydet.Click
         odemekaydet()
+        If lbluyari.Text <> "" Then Exit Sub
         Me.Close()
         frmlstkasaislemleri.kasaislemgoster()
         frmlstkasaislemleri.Show()
