@@ -93,6 +93,7 @@ Public Class frmlstbankahesap
 
 
         Catch ex As Exception
+            lbluyari.Text = ex.Message
 
         End Try
 
