@@ -18,6 +18,7 @@ Public Class frmlstdepofisliste
             dt = vtb.oku_tabloya(sql)
             dgv_tbl_stokfisliste.DataSource = dt
         Catch ex As Exception
+            lbluyari.Text = ex.Message
         End Try
 
     End Sub
@@ -67,14 +68,14 @@ Public Class frmlstdepofisliste
                 sil.CommandText = "delete from tbl_fis where fis_id=@fis_id"
                 sil.Parameters.Add("@fis_id", SqlDbType.Int).Value = dgv_tbl_stokfisliste.CurrentRow.Cells("fis_id").Value
                 sil.Connection.Open()
-                sil.ExecuteNonQuery()
-                sil.Connection.Close()
+                Try
+                    sil.ExecuteNonQuery()
+                Finally
+                    sil.Connection.Close()
+                End Try
             End If
         Catch hata As Exception
             lbluyari.Text = hata.Message
-            If lbluyari.Text <> "" Then
-                lbluyari.Text = ""
-            End If
         End Try
 
     End Sub
@@ -122,7 +123,7 @@ Public Class frmlstdepofisliste
             End If
 
         Catch hata As Exception
-
+            lbluyari.Text = hata.Message
         End Try
 
     End Sub
@@ -250,17 +251,19 @@ Public Class frmlstdepofisliste
     End Sub
 
     Private Sub btnrapor_Click(sender As Object, e As EventArgs) Handles btnrapor.Click
+        Try
+            Dim da As New SqlDataAdapter(sorgula, vtb.CreateConnection())
+            Dim ds As New DataSet
+            da.Fill(ds)
 
-        Dim da As New SqlDataAdapter(sorgula, vtb.CreateConnection())
-        Dim ds As New DataSet
-        da.Fill(ds)
-
-        Dim rapor As New FastReport.Report
-        rapor.RegisterData(ds)
-        rapor.Load("c:\data\raporlar\Stokdepotransferfisi.frx")
-        rapor.AutoFillDataSet = True
-        rapor.Show()
-
+            Dim rapor As New FastReport.Report
+            rapor.RegisterData(ds)
+            rapor.Load("c:\data\raporlar\Stokdepotransferfisi.frx")
+            rapor.AutoFillDataSet = True
+            rapor.Show()
+        Catch ex As Exception
+            lbluyari.Text = ex.Message
+        End Try
 
     End Sub
 
@@ -279,7 +282,7 @@ Public Class frmlstdepofisliste
             rapor.Design(True)
 
         Catch hata As Exception
-
+            lbluyari.Text = hata.Message
         End Try
 
 
