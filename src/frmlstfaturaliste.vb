@@ -92,8 +92,11 @@ Public Class frmlstfaturaliste
             cmd.CommandText = "delete from tbl_malzemehareketdetay where fatura_id=@fatura_id"
             cmd.Parameters.Add("@fatura_id", SqlDbType.Int).Value = dgv_tbl_faturaliste.CurrentRow.Cells("fatura_id").Value
             cmd.Connection.Open()
-            cmd.ExecuteNonQuery()
-            cmd.Connection.Close()
+            Try
+                cmd.ExecuteNonQuery()
+            Finally
+                cmd.Connection.Close()
+            End Try
             Exit Sub
         Catch ex As Exception
             lbluyari.Text = ex.Message
@@ -118,14 +121,14 @@ Public Class frmlstfaturaliste
             cmd.CommandText = "delete from tbl_fatura where fatura_id=@fatura_id"
             cmd.Parameters.Add("@fatura_id", SqlDbType.Int).Value = dgv_tbl_faturaliste.CurrentRow.Cells("fatura_id").Value
             cmd.Connection.Open()
-            cmd.ExecuteNonQuery()
-            cmd.Connection.Close()
+            Try
+                cmd.ExecuteNonQuery()
+            Finally
+                cmd.Connection.Close()
+            End Try
             Exit Sub
         Catch ex As Exception
             lbluyari.Text = ex.Message
-            If Not lbluyari.Text = "" Then
-                lbluyari.Text = ""
-            End If
         End Try
     End Sub
     Private Sub btnsil_Click(sender As Object, e As EventArgs) Handles btnsil.Click
@@ -260,8 +263,8 @@ Public Class frmlstfaturaliste
             sql = ""
             ' The combo's display text, not its value, is compared with the warehouse names in
             ' depocikis and depogiris.
-            If (ddl_int_depo_id.Text = "") = False Then sql = sql & " and depocikis='" & ddl_int_depo_id.Text.Replace("'", "''") & "'"
-            If (ddl_int_depo_id.Text = "") = False Then sql = sql & " or depogiris='" & ddl_int_depo_id.Text.Replace("'", "''") & "'"
+            If (ddl_int_depo_id.Text = "") = False Then sql = sql & " and (depocikis='" & ddl_int_depo_id.Text.Replace("'", "''") & "'"
+            If (ddl_int_depo_id.Text = "") = False Then sql = sql & " or depogiris='" & ddl_int_depo_id.Text.Replace("'", "''") & "')"
             sql = sql & " or  faturaislemturu_id=3 " & sql
             sql = sql & " or  faturaislemturu_id=4 " & sql
             sql = "set dateformat dmy select fatura_id,faturano,faturatarihi,faturasaati,vadetarihi,durumu,faturaislemturu,toplamaratoplam,toplamkdvtutari,geneltoplam,cariadi,aciklama,odeme,depogiris,depocikis,odeme_id,faturaislemturu_id from view_fatura where 1=1 and faturaislemturu_id=2" & sql & " order by faturatarihi desc,faturasaati desc"
@@ -332,7 +335,7 @@ Public Class frmlstfaturaliste
     End Sub
     ''' <summary>
     ''' Opens the FastReport designer with the selected invoice's rows from view_faturarapor
-    ''' registered as data. Any error is swallowed without a message.
+    ''' registered as data. Errors go to lbluyari.
     ''' </summary>
     Public Sub tasarla()
 
@@ -345,7 +348,7 @@ Public Class frmlstfaturaliste
             rpr.Design(True)
 
         Catch ex As Exception
-
+            lbluyari.Text = ex.Message
         End Try
     End Sub
     Private Sub dgv_tbl_faturaliste_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgv_tbl_faturaliste.CellDoubleClick
