@@ -72,6 +72,7 @@ Public Class frmlstsiparisliste
             faturanoolustur = sipariskayit
         Catch ex As Exception
             lbluyari.Text = ex.Message.ToString
+            MessageBox.Show(ex.Message)
         End Try
     End Function
 
@@ -86,13 +87,14 @@ Public Class frmlstsiparisliste
     Sub faturadetaylaricikar()
         Try
             lbluyari.Text = ""
-            Dim cmd As New SqlCommand
-            cmd.Connection = vtb.CreateConnection()
-            cmd.CommandText = "delete from tbl_siparisdetay where siparisbaslik_id=@siparis_id"
-            cmd.Parameters.Add("@siparis_id", SqlDbType.Int).Value = dgv_tbl_faturaliste.CurrentRow.Cells("siparisbaslik_id").Value
-            cmd.Connection.Open()
-            cmd.ExecuteNonQuery()
-            cmd.Connection.Close()
+            Using cmd As New SqlCommand, conn As SqlConnection = vtb.CreateConnection()
+                cmd.Connection = conn
+                cmd.CommandText = "delete from tbl_siparisdetay where siparisbaslik_id=@siparis_id"
+                cmd.Parameters.Add("@siparis_id", SqlDbType.Int).Value = dgv_tbl_faturaliste.CurrentRow.Cells("siparisbaslik_id").Value
+                cmd.Connection.Open()
+                cmd.ExecuteNonQuery()
+                cmd.Connection.Close()
+            End Using
         Catch ex As Exception
             lbluyari.Text = ex.Message
         End Try
@@ -114,20 +116,17 @@ Public Class frmlstsiparisliste
                 Return
             End If
             lbluyari.Text = ""
-            Dim cmd As New SqlCommand
-            cmd.Connection = vtb.CreateConnection()
-            cmd.CommandText = "delete from tbl_siparisbaslik where siparisbaslik_id=@siparis_id"
-            cmd.Parameters.Add("@siparis_id", SqlDbType.Int).Value = dgv_tbl_faturaliste.CurrentRow.Cells("siparisbaslik_id").Value
-            cmd.Connection.Open()
-            cmd.ExecuteNonQuery()
-            cmd.Connection.Close()
+            Using cmd As New SqlCommand, conn As SqlConnection = vtb.CreateConnection()
+                cmd.Connection = conn
+                cmd.CommandText = "delete from tbl_siparisbaslik where siparisbaslik_id=@siparis_id"
+                cmd.Parameters.Add("@siparis_id", SqlDbType.Int).Value = dgv_tbl_faturaliste.CurrentRow.Cells("siparisbaslik_id").Value
+                cmd.Connection.Open()
+                cmd.ExecuteNonQuery()
+                cmd.Connection.Close()
+            End Using
         Catch ex As Exception
-            ' Any exception ends with an empty warning label, because the message set here is
-            ' cleared by the next lines.
+            ' Any exception leaves its message in the warning label.
             lbluyari.Text = ex.Message
-            If lbluyari.Text <> "" Then
-                lbluyari.Text = ""
-            End If
         End Try
     End Sub
     ''' <summary>
@@ -595,7 +594,7 @@ Public Class frmlstsiparisliste
     ''' <summary>
     ''' Opens the FastReport designer with the selected order's report data registered. No .frx is
     ''' loaded, so the designer starts from an empty report. With no current row, sorgula yields no
-    ''' command text, Fill throws, and the empty Catch absorbs it.
+    ''' command text, Fill throws, and the Catch shows the message in lbluyari.
     ''' </summary>
     Sub tasarla()
         Try
@@ -607,6 +606,7 @@ Public Class frmlstsiparisliste
             rapor.RegisterData(ds)
             rapor.Design(True)
         Catch ex As Exception
+            lbluyari.Text = ex.Message
         End Try
     End Sub
 
