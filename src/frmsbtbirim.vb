@@ -85,8 +85,11 @@ Public Class frmsbtbirim
                 myCommand.Connection = vtb.CreateConnection()
                 myCommand.CommandText = "set dateformat dmy delete from sbt_birim  where birim_id=" & kyt.ToString & ""
                 myCommand.Connection.Open()
-                myCommand.ExecuteNonQuery()
-                myCommand.Connection.Close()
+                Try
+                    myCommand.ExecuteNonQuery()
+                Finally
+                    myCommand.Connection.Close()
+                End Try
                 lbluyari.Text = "Kayıt Silindi"
                 yeni()
                 lbluyari.Text = ""
@@ -101,9 +104,9 @@ Public Class frmsbtbirim
     Private Sub btnduzelt_Click(sender As System.Object, e As System.EventArgs) Handles btnduzelt.Click
         Try
             Dim duz As Integer
-            ' The row updated is the grid's current row; the boxes are filled only on a cell
-            ' click, so the two agree after a click.
-            duz = dgv_sbt_malzemegrubu.CurrentRow.Cells("birim_id").Value
+            ' The row updated is the one last clicked; the boxes are filled only on a cell
+            ' click, so the two always agree.
+            duz = id
             opr1.komut_calistir("guncelle", duz, "birim_id", "", "", pnl_sbt_birim)
             yeni()
             sorgula()
