@@ -75,8 +75,11 @@ Public Class frmtblcari
                 cmd.Parameters.Add("@adres", SqlDbType.NVarChar).Value = txt_nva_adres.Text
                 cmd.Parameters.Add("@ozelkod", SqlDbType.NVarChar).Value = txt_nva_ozelkod.Text
                 cmd.Connection.Open()
-                cmd.ExecuteNonQuery()
-                cmd.Connection.Close()
+                Try
+                    cmd.ExecuteNonQuery()
+                Finally
+                    cmd.Connection.Close()
+                End Try
                 sorgula()
                 ' Keeps the separate customer list form in step with the new record.
                 frmlstcariliste.caridoldur()
@@ -105,6 +108,7 @@ Public Class frmtblcari
             sorgula()
             ClearForm()
         Catch ex As Exception
+            lbluyari.Text = ex.Message
         End Try
     End Sub
 
@@ -169,8 +173,11 @@ Public Class frmtblcari
                 cmd.CommandText = "delete from tbl_carikart where cari_id=@cari_id"
                 cmd.Parameters.Add("@cari_id", SqlDbType.Int).Value = dgv_tbl_carikart.CurrentRow.Cells("cari_id").Value
                 cmd.Connection.Open()
-                cmd.ExecuteNonQuery()
-                cmd.Connection.Close()
+                Try
+                    cmd.ExecuteNonQuery()
+                Finally
+                    cmd.Connection.Close()
+                End Try
                 ' The card is emptied before the grid reloads, so no field still shows the deleted
                 ' record.
                 ClearForm()
@@ -180,9 +187,6 @@ Public Class frmtblcari
             End If
         Catch ex As Exception
             lbluyari.Text = ex.Message
-            If lbluyari.Text <> "" Then
-                lbluyari.Text = ""
-            End If
         End Try
     End Sub
 
@@ -212,17 +216,17 @@ Public Class frmtblcari
 
     End Sub
     ''' <summary>
-    ''' Targets the grid's current row, not the hidden txt_int_cari_id label, so choosing another
-    ''' row after loading a card changes which record gets overwritten.
+    ''' Targets the hidden txt_int_cari_id label, not the grid's current row, so choosing another
+    ''' row after loading a card does not change which record gets overwritten.
     ''' </summary>
     Private Sub btnguncelle_Click(sender As Object, e As EventArgs) Handles btnguncelle.Click
         Try
             lbluyari.Text = ""
             Dim cmd As New SqlCommand
             cmd.Connection = vtb.CreateConnection()
-            Dim cari_id As Integer = dgv_tbl_carikart.CurrentRow.Cells("cari_id").Value
+            Dim cari_id As Integer = CInt(txt_int_cari_id.Text)
             sql = ""
-            sql = "update tbl_carikart set carikodu=@carikodu,cariadi=@cariadi,yetkiliadisoyadi=@yetkiliadisoyadi,tcno=@tcno,vergidairesi=@vergidairesi,vergino=@vergino,telefon=@telefon,fax=@fax,email=@email,il_id=@il_id,adres=@adres,ozelkod=@ozelkod where cari_id=" & dgv_tbl_carikart.CurrentRow.Cells("cari_id").Value.ToString & ""
+            sql = "update tbl_carikart set carikodu=@carikodu,cariadi=@cariadi,yetkiliadisoyadi=@yetkiliadisoyadi,tcno=@tcno,vergidairesi=@vergidairesi,vergino=@vergino,telefon=@telefon,fax=@fax,email=@email,il_id=@il_id,adres=@adres,ozelkod=@ozelkod where cari_id=" & cari_id.ToString & ""
             cmd.CommandText = sql
             cmd.Parameters.Add("@carikodu", SqlDbType.NVarChar).Value = txt_nva_carikodu.Text
             cmd.Parameters.Add("@cariadi", SqlDbType.NVarChar).Value = txt_nva_cariadi.Text
@@ -237,8 +241,11 @@ Public Class frmtblcari
             cmd.Parameters.Add("@adres", SqlDbType.NVarChar).Value = txt_nva_adres.Text
             cmd.Parameters.Add("@ozelkod", SqlDbType.NVarChar).Value = txt_nva_ozelkod.Text
             cmd.Connection.Open()
-            cmd.ExecuteNonQuery()
-            cmd.Connection.Close()
+            Try
+                cmd.ExecuteNonQuery()
+            Finally
+                cmd.Connection.Close()
+            End Try
             sorgula()
             frmlstcariliste.caridoldur()
 
