@@ -398,7 +398,7 @@ Public Class operator1
                             If Val(control_adi) > 0 Then
                                 For Each item In ddl.Items
                                     sayac = sayac + 1
-                                    If Val(item.Value) = Val(control_adi) Then
+                                    If Val(If(TypeOf item Is DataRowView, DirectCast(item, DataRowView)(ddl.ValueMember), item.Value)) = Val(control_adi) Then
                                         ddl.SelectedIndex = sayac
                                     End If
                                 Next
@@ -686,18 +686,27 @@ Public Class operator1
                 Case "ekle"
                     'adet sonucu gönderilecek,
                     Cmd.Connection.Open()
-                    sonuc = Cmd.ExecuteNonQuery
-                    Cmd.Connection.Close()
+                    Try
+                        sonuc = Cmd.ExecuteNonQuery
+                    Finally
+                        Cmd.Connection.Close()
+                    End Try
                 Case "guncelle"
                     'adet sonucu gönderilecek
                     Cmd.Connection.Open()
-                    sonuc = Cmd.ExecuteNonQuery
-                    Cmd.Connection.Close()
+                    Try
+                        sonuc = Cmd.ExecuteNonQuery
+                    Finally
+                        Cmd.Connection.Close()
+                    End Try
                 Case "sil"
                     'adet sonucu gönderilecek
                     Cmd.Connection.Open()
-                    sonuc = Cmd.ExecuteNonQuery
-                    Cmd.Connection.Close()
+                    Try
+                        sonuc = Cmd.ExecuteNonQuery
+                    Finally
+                        Cmd.Connection.Close()
+                    End Try
             End Select
             ' Non-query results come back as one row in a "sonuc" column holding the affected row
             ' count. Callers tell success from failure by that column name versus "hata".
