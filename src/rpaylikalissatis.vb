@@ -60,6 +60,7 @@ Public Class rpaylikalissatis
         Try
             doldur()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -83,6 +84,7 @@ Public Class rpaylikalissatis
             rapor1.RegisterData(ds)
             rapor1.Design(True)
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Function SqlText(ByVal value As String) As String
@@ -193,9 +195,9 @@ Public Class rpaylikalissatis
         Dim ds As New DataSet
         da.Fill(ds)
         Dim rapor1 As New Report
-        rapor1.RegisterData(ds)
         ' AutoFillDataSet lets the report load its data sources itself when shown.
         rapor1.Load("c:\data\raporlar\aylikalissatisraporu.frx")
+        rapor1.RegisterData(ds)
         rapor1.AutoFillDataSet = True
 
         rapor1.Show()
