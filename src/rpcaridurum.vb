@@ -59,7 +59,7 @@ Public Class rpcaridurum
             rpr.Design(True)
 
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
     Function sorgula()
@@ -116,7 +116,7 @@ Public Class rpcaridurum
         ElseIf msk_dat_ilktarih.Text <> "  .  ." And msk_dat_sontarih.Text = "  .  ." Then
             sql = "makbuztarihi  from view_carifaturaiadekasabankahareket where 1=1 " & sql
         ElseIf msk_dat_ilktarih.Text = "  .  ." And msk_dat_sontarih.Text <> "  .  ." Then
-            sql = "makbuztarihi= '" & msk_dat_ilktarih.Text & " - " & msk_dat_sontarih.Text & "'  from view_carifaturaiadekasabankahareket where 1=1 " & sql
+            sql = "makbuztarihi= '01.01.1900 - " & msk_dat_sontarih.Text & "'  from view_carifaturaiadekasabankahareket where 1=1 " & sql
         ElseIf msk_dat_ilktarih.Text <> "  .  ." And msk_dat_sontarih.Text <> "  .  ." Then
             sql = "makbuztarihi='" & msk_dat_ilktarih.Text & " - " & msk_dat_sontarih.Text & "' from view_carifaturaiadekasabankahareket where 1=1 " & sql
         End If
@@ -134,6 +134,8 @@ Public Class rpcaridurum
     End Sub
     Private Sub txt_int_cari_id_TextChanged(sender As Object, e As EventArgs) Handles txt_int_cari_id.TextChanged
         Try
+            txt_nva_carikodu.Text = ""
+            txt_nva_cariadi.Text = ""
             Dim str As String = "set dateformat dmy select * from view_cari where cari_id=" & CLng(txt_int_cari_id.Text)
             dtcari = vtb.oku_tabloya(str)
             drcari = dtcari.Rows(0)
@@ -160,8 +162,8 @@ Public Class rpcaridurum
 
         da.Fill(ds)
         Dim rpr As New FastReport.Report
-        rpr.RegisterData(ds)
         rpr.Load("c:\data\raporlar\caridurumraporu.frx")
+        rpr.RegisterData(ds)
         rpr.AutoFillDataSet = True
         rpr.Show()
     End Sub
