@@ -47,6 +47,7 @@ Public Class rpcariextre
             rpr1.RegisterData(ds)
             rpr1.Design(True)
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -81,7 +82,7 @@ Public Class rpcariextre
     Function depotarihsql()
         sql = ""
         If txt_int_cari_id.Text <> "" Then
-            sql += " and cari_id = " & CType(txt_int_cari_id.Text, String)
+            sql += " and cari_id = " & CLng(txt_int_cari_id.Text)
         End If
         If (msk_dat_ilktarih.Text <> "  .  ." And msk_dat_sontarih.Text <> "  .  .") Then
             sql += " and view_carifaturaiadekasabankahareket.makbuztarihi  between '" & msk_dat_ilktarih.Text & "' and  '" & msk_dat_sontarih.Text & "'"
@@ -160,7 +161,7 @@ Public Class rpcariextre
     Private Sub txt_int_cari_id_TextChanged(sender As Object, e As EventArgs) Handles txt_int_cari_id.TextChanged
         Dim sql As String
         Try
-            sql = "set dateformat dmy select * from view_cari where cari_id=" & txt_int_cari_id.Text
+            sql = "set dateformat dmy select * from view_cari where cari_id=" & CLng(txt_int_cari_id.Text)
             dtcari = vtb.oku_tabloya(sql)
             drcari = dtcari.Rows(0)
             If Not drcari("cari_id") Is Nothing Then
