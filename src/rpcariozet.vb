@@ -62,6 +62,7 @@ Public Class rpcariozet
             rapor.RegisterData(ds)
             rapor.Design()
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
     Function sorgula()
@@ -133,7 +134,7 @@ Public Class rpcariozet
             sql = "makbuztarihi " &
                 " from view_carifaturaiadekasabankahareket where 1=1 " & sql
         ElseIf msk_dat_ilktarih.Text = "  .  ." And msk_dat_sontarih.Text <> "  .  ." Then
-            sql = "makbuztarihi= '" & msk_dat_ilktarih.Text & " - " & msk_dat_sontarih.Text & "' " &
+            sql = "makbuztarihi= '01.01.1900 - " & msk_dat_sontarih.Text & "' " &
                 " from view_carifaturaiadekasabankahareket where 1=1 " & sql
         ElseIf msk_dat_ilktarih.Text <> "  .  ." And msk_dat_sontarih.Text <> "  .  ." Then
             sql = "makbuztarihi='" & msk_dat_ilktarih.Text & " - " & msk_dat_sontarih.Text & "' " &
@@ -176,6 +177,8 @@ Public Class rpcariozet
         rapor.AutoFillDataSet = True
 
         rapor.Show()
+        da.SelectCommand.Connection.Dispose()
+        da.Dispose()
 
     End Sub
 
