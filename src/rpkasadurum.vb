@@ -110,6 +110,7 @@ Public Class rpkasadurum
             rapor1.RegisterData(dst)
             rapor1.Design()
         Catch ex As Exception
+            MsgBox(ex.Message)
 
         End Try
 
@@ -178,6 +179,7 @@ Public Class rpkasadurum
             rapor1.AutoFillDataSet = True
             rapor1.Show()
         Catch ex As Exception
+            MsgBox(ex.Message)
 
         End Try
     End Sub
