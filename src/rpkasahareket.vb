@@ -16,7 +16,7 @@ Public Class rpkasahareket
             opr1.combo_doldur(Me.ddl_int_kasa_id, operator1.combotip.CashAccount, 0, 0)
             Call kasaislemgoster()
         Catch ex As Exception
-
+            lbluyari.Text = ex.Message
         End Try
     End Sub
     Private Sub ddl_int_kasa_id_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ddl_int_kasa_id.SelectedIndexChanged
@@ -73,7 +73,7 @@ Public Class rpkasahareket
         If txt_nva_cariadi.Text <> "" Then
             sql = sql & " and cariadi like '" & txt_nva_cariadi.Text.Replace("'", "''") & Str & "'"
         End If
-        If ddl_int_kasa_id.SelectedText <> "" Then
+        If ddl_int_kasa_id.Text <> "" Then
             sql = sql & " and kasa_id= " & ddl_int_kasa_id.SelectedValue.ToString & ""
         End If
 
@@ -118,7 +118,7 @@ Public Class rpkasahareket
             sql = sql & " and view_carikasahareket.makbuztarihi between '01.01.1900' and  '" & msk_dat_sontarih.Text & "'"
         End If
         If txt_int_cari_id.Text <> "" Then
-            sql = sql & " and cari_id = " & txt_int_cari_id.Text.ToString & ""
+            sql = sql & " and cari_id = " & CLng(txt_int_cari_id.Text) & ""
         End If
         If msk_dat_ilktarih.Text = "  .  ." And msk_dat_sontarih.Text = "  .  ." Then
             sql = "makbuztarihi='TÜM TARİHLER' from view_carikasahareket where 1=1 " & sql
@@ -163,7 +163,7 @@ Public Class rpkasahareket
             rapor.RegisterData(ds)
             rapor.Design(True)
         Catch ex As Exception
-
+            lbluyari.Text = ex.Message
         End Try
 
     End Sub
@@ -186,7 +186,7 @@ Public Class rpkasahareket
     Private Sub txt_int_cari_id_TextChanged(sender As Object, e As EventArgs) Handles txt_int_cari_id.TextChanged
         Try
             Dim Str As String
-            Str = "set dateformat dmy select * from view_cari where cari_id=" & txt_int_cari_id.Text
+            Str = "set dateformat dmy select * from view_cari where cari_id=" & CLng(txt_int_cari_id.Text)
             dt = vtb.oku_tabloya(Str)
             dr = dt.Rows(0)
             If Not dr("cari_id") Is Nothing Then
@@ -200,7 +200,8 @@ Public Class rpkasahareket
             End If
 
         Catch ex As Exception
-
+            txt_nva_carikodu.Text = ""
+            txt_nva_cariadi.Text = ""
         End Try
     End Sub
     Sub kasaislemgoster()
