@@ -60,7 +60,7 @@ Public Class rpmaliyetlistesi
                 sql = sql & " And view_stok.stokgrubu_id = " & ddl_int_stokgrubu_id.SelectedValue.ToString
             End If
             If txt_int_stok_id.Text <> "" Then
-                sql = sql & " And view_stok.stok_id = " & txt_int_stok_id.Text.ToString
+                sql = sql & " And view_stok.stok_id = " & Long.Parse(txt_int_stok_id.Text).ToString
             End If
             If msk_dat_ilktarih.Text <> "  .  ." And msk_dat_sontarih.Text <> "  .  ." Then
                 sql = sql & " And view_fisfaturaiadeirsaliyestokhareket.makbuztarihi  between '" & msk_dat_ilktarih.Text & "' and  '" & msk_dat_sontarih.Text & "'"
@@ -74,13 +74,17 @@ Public Class rpmaliyetlistesi
             sql += " Group By view_stok.stok_id, view_stok.stokgrubu_id, view_stok.stokgrubu, view_stok.stokkodu, view_stok.stokadi, view_stok.alisfiyati, view_stok.satisfiyati"
             Return sql
         Catch ex As Exception
-
+            Throw
         End Try
     End Function
 
     Private Sub btnara_Click(sender As Object, e As EventArgs) Handles btnara.Click
-        dt = vtb.oku_tabloya(sorgula())
-        dgv_view_stokhareket.DataSource = dt
+        Try
+            dt = vtb.oku_tabloya(sorgula())
+            dgv_view_stokhareket.DataSource = dt
+        Catch ex As Exception
+            lbluyari.Text = ex.Message
+        End Try
     End Sub
 
     Function depotarihsql()
@@ -103,7 +107,7 @@ Public Class rpmaliyetlistesi
         ElseIf msk_dat_ilktarih.Text <> "  .  ." And msk_dat_sontarih.Text = "  .  ." Then
             sql = "makbuztarihi  from view_fisfaturaiadeirsaliyestokhareket where 1=1 " & sql
         ElseIf msk_dat_ilktarih.Text = "  .  ." And msk_dat_sontarih.Text <> "  .  ." Then
-            sql = "makbuztarihi= '" & msk_dat_ilktarih.Text & " - " & msk_dat_sontarih.Text & "'  from view_fisfaturaiadeirsaliyestokhareket where 1=1 " & sql
+            sql = "makbuztarihi= '01.01.1900 - " & msk_dat_sontarih.Text & "'  from view_fisfaturaiadeirsaliyestokhareket where 1=1 " & sql
         ElseIf msk_dat_ilktarih.Text <> "  .  ." And msk_dat_sontarih.Text <> "  .  ." Then
             sql = "makbuztarihi='" & msk_dat_ilktarih.Text & " - " & msk_dat_sontarih.Text & "' from view_fisfaturaiadeirsaliyestokhareket where 1=1 " & sql
         End If
@@ -128,7 +132,7 @@ Public Class rpmaliyetlistesi
             r.RegisterData(ds)
             r.Design(True)
         Catch ex As Exception
-
+            lbluyari.Text = ex.Message
         End Try
     End Sub
 
@@ -179,7 +183,7 @@ Public Class rpmaliyetlistesi
     Private Sub txt_int_stok_id_TextChanged(sender As Object, e As EventArgs) Handles txt_int_stok_id.TextChanged
         Dim sql As String
         Try
-            sql = "select * from view_stok where stok_id=" & txt_int_stok_id.Text
+            sql = "select * from view_stok where stok_id=" & Long.Parse(txt_int_stok_id.Text).ToString
             dt = vtb.oku_tabloya(sql)
 
             dr = dt.Rows(0)
@@ -193,7 +197,8 @@ Public Class rpmaliyetlistesi
 
 
         Catch ex As Exception
-
+            txt_nva_stokadi.Text = ""
+            txt_nva_stokkodu.Text = ""
         End Try
     End Sub
 End Class
