@@ -60,7 +60,7 @@ Public Class rpminumumstokseviye
             rapor.Design(True)
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -73,16 +73,16 @@ Public Class rpminumumstokseviye
 
             Dim rapor As New FastReport.Report
 
-            rapor.RegisterData(ds)
-
             rapor.Load("c:\data\raporlar\minumumstokraporu.frx")
+
+            rapor.RegisterData(ds)
 
             rapor.AutoFillDataSet = True
 
             rapor.Show()
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
