@@ -106,6 +106,7 @@ Public Class rpstokdurum
             rapor.RegisterData(ds)
             rapor.Design(True)
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -153,6 +154,7 @@ Public Class rpstokdurum
             rapor.AutoFillDataSet = True
             rapor.Show()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
