@@ -269,9 +269,9 @@ Public Class rpstokhareket
         ElseIf msk_dat_ilktarih.Text <> "  .  ." And msk_dat_sontarih.Text = "  .  ." Then
             sql = " Makbuztarihi  from view_fisfaturaiadeirsaliyestokhareket where 1=1 " + sql
         ElseIf msk_dat_ilktarih.Text = "  .  ." And msk_dat_sontarih.Text <> "  .  ." Then
-            ' The label is the typed text joined by " - ". For example, start "01.03.xxxx" and end
-            ' "31.03.xxxx" give "01.03.xxxx - 31.03.xxxx".
-            sql = " Makbuztarihi= '" + msk_dat_ilktarih.Text + " - " + msk_dat_sontarih.Text + "'  from view_fisfaturaiadeirsaliyestokhareket where 1=1 " + sql
+            ' With only an end date, the label starts at 01.01.1900, the same start the filter
+            ' uses. For example, end "31.03.xxxx" gives "01.01.1900 - 31.03.xxxx".
+            sql = " Makbuztarihi= '01.01.1900 - " + msk_dat_sontarih.Text + "'  from view_fisfaturaiadeirsaliyestokhareket where 1=1 " + sql
         ElseIf msk_dat_ilktarih.Text <> "  .  ." And msk_dat_sontarih.Text <> "  .  ." Then
             sql = " Makbuztarihi='" + msk_dat_ilktarih.Text + " - " + msk_dat_sontarih.Text + "' from view_fisfaturaiadeirsaliyestokhareket where 1=1 " + sql
 
@@ -282,7 +282,7 @@ Public Class rpstokhareket
             sql = "set dateformat dmy select depocikis='TÜM DEPOLAR', " + sql
 
         Else
-            sql = "set dateformat dmy select depocikis,depogiris " + sql
+            sql = "set dateformat dmy select depocikis,depogiris, " + sql
 
         End If
 
