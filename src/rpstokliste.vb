@@ -63,6 +63,7 @@ Public Class rpstokliste
             rp.RegisterData(dts)
             rp.Design(True)
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -82,6 +83,7 @@ Public Class rpstokliste
             rp.AutoFillDataSet = True
             rp.Show()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
