@@ -111,6 +111,7 @@ Public Class rpstoksayim
             report.Design(True)
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -145,7 +146,7 @@ Public Class rpstoksayim
             report.Show()
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
