@@ -13,30 +13,39 @@ Public Class veritabani
         Dim dt As New DataTable
         Dim con As SqlClient.SqlConnection = CreateConnection()
         Dim da As New SqlClient.SqlDataAdapter(komut, con)
-        con.Open()
-        da.Fill(dt)
-        con.Close()
+        Try
+            con.Open()
+            da.Fill(dt)
+        Finally
+            con.Close()
+        End Try
         Return dt
     End Function
     Function oku_tabloya1(komut As String) As DataTable
         Dim dt As New DataTable
         Dim con As SqlClient.SqlConnection = CreateSecondConnection()
         Dim da As New SqlClient.SqlDataAdapter(komut, con)
-        con.Open()
-        da.Fill(dt)
-        con.Close()
+        Try
+            con.Open()
+            da.Fill(dt)
+        Finally
+            con.Close()
+        End Try
         Return dt
     End Function
     Function islem(komut As String) As String
         Dim cmdislem As SqlClient.SqlCommand
         Dim con As SqlClient.SqlConnection = CreateConnection()
 
-        con.Open()
         cmdislem = New SqlClient.SqlCommand(komut, con)
-        cmdislem.ExecuteNonQuery()
-        con.Close()
-        con.Dispose()
-        cmdislem.Dispose()
+        Try
+            con.Open()
+            cmdislem.ExecuteNonQuery()
+        Finally
+            con.Close()
+            con.Dispose()
+            cmdislem.Dispose()
+        End Try
         ' Returns the command text itself, not the affected row count.
         Return komut
 
