@@ -25,7 +25,7 @@ Public Class frmhrkbankatediye
             dr = dt.Rows(0)
             For Each row As DataRow In dt.Rows
                 txt_int_hesap_id.Text = row("gonderenhesap_id").ToString
-                txt_nva_makbuzno.Text = row("makbuzno")
+                txt_nva_makbuzno.Text = row("makbuzno").ToString
                 msk_dat_makbuztarihi.Text = row("makbuztarihi")
                 msk_dat_makbuzsaati.Text = row("makbuzsaati").ToString
                 vtb.tarihduzelt(msk_dat_makbuztarihi)

@@ -19,7 +19,7 @@ Public Class frmhrkbankadanparacekme
             dr = dt.Rows(0)
             For Each dr As DataRow In dt.Rows
                 txt_int_hesap_id.Text = dr("gonderenhesap_id").ToString
-                txt_nva_makbuzno.Text = dr("makbuzno")
+                txt_nva_makbuzno.Text = dr("makbuzno").ToString
                 msk_dat_makbuztarihi.Text = dr("makbuztarihi")
                 msk_dat_makbuzsaati.Text = dr("makbuzsaati").ToString
                 vtb.tarihduzelt(msk_dat_makbuztarihi)
@@ -27,7 +27,7 @@ Public Class frmhrkbankadanparacekme
                 ddl_int_kasa_id.SelectedValue = dr("kasa_id")
                 ddl_int_hareket_id.SelectedValue = dr("hareket_id")
                 txt_mny_tutar.Text = dr("tutar")
-                txt_nva_aciklama.Text = dr("aciklama")
+                txt_nva_aciklama.Text = dr("aciklama").ToString
             Next
 
         Catch ex As Exception
@@ -101,10 +101,13 @@ Public Class frmhrkbankadanparacekme
                     cmd.Parameters.Add("@tutar", SqlDbType.Money).Value = txt_mny_tutar.Text
                     cmd.Parameters.Add("@aciklama", SqlDbType.NVarChar).Value = txt_nva_aciklama.Text
                     cmd.Connection.Open()
-                    cmd.ExecuteNonQuery()
-                    cmd.Connection.Close()
+                    Try
+                        cmd.ExecuteNonQuery()
+                    Finally
+                        cmd.Connection.Close()
+                    End Try
                     i = i + 1
-                Loop While i <= 3
+                Loop While i <= 2
             Else
                 bankatahsilatguncelle()
             End If
@@ -135,11 +138,17 @@ Public Class frmhrkbankadanparacekme
             cmd.Parameters.Add("@aciklama", SqlDbType.NVarChar).Value = txt_nva_aciklama.Text
             cmd.Parameters.Add("@bankahareket_id", SqlDbType.Int).Value = txt_int_bankahesaphareket_id.Text
             cmd.Connection.Open()
-            cmd.ExecuteNonQuery()
-            cmd.Connection.Close()
+            Try
+                cmd.ExecuteNonQuery()
+            Finally
+                cmd.Connection.Close()
+            End Try
             cmd.Connection.Open()
-            cmd.ExecuteNonQuery()
-            cmd.Connection.Close()
+            Try
+                cmd.ExecuteNonQuery()
+            Finally
+                cmd.Connection.Close()
+            End Try
 
         Catch ex As Exception
             lbluyari.Text = ex.Message
@@ -151,6 +160,7 @@ Public Class frmhrkbankadanparacekme
     ''' </summary>
     Private Sub btnkaydet_Click(sender As Object, e As EventArgs) Handles btnkaydet.Click
         bankatahsilatkaydet()
+        If lbluyari.Text <> "" Then Exit Sub
         Me.Close()
         frmlstbankahesapislemleri.bankaislemgoster()
         frmlstbankahesapislemleri.Show()

@@ -15,7 +15,7 @@ Public Class frmhrkkasayatahsilat
             If (txt_int_kasahareket_id.Text = "") Then
                 lbluyari.Text = ""
                 Dim komut1 As New SqlCommand
-                For i As Integer = 2 To 3
+                For i As Integer = 2 To 2
                     lbluyari.Text = ""
                     komut1.Connection = vtb.CreateConnection()
                     komut1.CommandText = "set dateformat dmy insert into tbl_kasahareket(makbuzno,makbuztarihi,makbuzsaati,kasaislemturu_id,kasagiris_id,kasa_id,hareket_id,cari_id,tutar,aciklama) values(@makbuzno,@makbuztarihi,@makbuzsaati,@kasaislemturu_id,@kasagiris_id,@kasa_id,@hareket_id,@cari_id,@tutar,@aciklama)"
@@ -32,8 +32,11 @@ Public Class frmhrkkasayatahsilat
                     komut1.Parameters.Add("@tutar", SqlDbType.Float).Value = txt_mny_tutar.Text
                     komut1.Parameters.Add("@aciklama", SqlDbType.NVarChar).Value = txt_nva_aciklama.Text
                     komut1.Connection.Open()
-                    komut1.ExecuteNonQuery()
-                    komut1.Connection.Close()
+                    Try
+                        komut1.ExecuteNonQuery()
+                    Finally
+                        komut1.Connection.Close()
+                    End Try
                 Next
             Else
                 tahsilatguncelle()
@@ -65,17 +68,21 @@ Public Class frmhrkkasayatahsilat
             goster.Parameters.Add("@aciklama", SqlDbType.NVarChar).Value = txt_nva_aciklama.Text
             goster.Parameters.Add("@kasahareket_id", SqlDbType.Int).Value = txt_int_kasahareket_id.Text
             goster.Connection.Open()
-            goster.ExecuteNonQuery()
-            goster.Connection.Close()
+            Try
+                goster.ExecuteNonQuery()
+            Finally
+                goster.Connection.Close()
+            End Try
         Catch ex As Exception
             lbluyari.Text = ex.Message
         End Try
     End Sub
     ''' <summary>
-    ''' Close runs whatever tahsilatkaydet did, then the list is reloaded and shown.
+    ''' Close runs only when tahsilatkaydet left lbluyari empty, then the list is reloaded and shown.
     ''' </summary>
     Private Sub btnkaydet_Click(sender As Object, e As EventArgs) Handles SaveButton.Click
         tahsilatkaydet()
+        If lbluyari.Text <> "" Then Exit Sub
         Me.Close()
         frmlstkasaislemleri.kasaislemgoster()
         frmlstkasaislemleri.Show()
@@ -200,7 +207,7 @@ Public Class frmhrkkasayatahsilat
             dr = dt.Rows(0)
             For Each row As DataRow In dt.Rows
                 txt_int_cari_id.Text = row("cari_id").ToString()
-                txt_nva_makbuzno.Text = row("makbuzno")
+                txt_nva_makbuzno.Text = row("makbuzno").ToString
                 msk_dat_makbuztarihi.Text = row("makbuztarihi")
                 msk_dat_makbuzsaati.Text = row("makbuzsaati").ToString()
                 vtb.tarihduzelt(msk_dat_makbuztarihi)
@@ -208,7 +215,7 @@ Public Class frmhrkkasayatahsilat
                 ddl_int_kasaislemturu_id.SelectedValue = row("kasaislemturu_id")
                 ddl_int_hareket_id.SelectedValue = row("hareket_id")
                 txt_mny_tutar.Text = row("tutar")
-                txt_nva_aciklama.Text = row("aciklama")
+                txt_nva_aciklama.Text = row("aciklama").ToString
             Next
         Catch ex As Exception
 

@@ -38,8 +38,11 @@ Public Class frmhrkkasaralasivirman
                 cmd.Parameters.Add("@tutar", SqlDbType.Float).Value = txt_flt_tutar.Text
                 cmd.Parameters.Add("@aciklama", SqlDbType.NVarChar).Value = txt_nva_aciklama.Text
                 cmd.Connection.Open()
-                cmd.ExecuteNonQuery()
-                cmd.Connection.Close()
+                Try
+                    cmd.ExecuteNonQuery()
+                Finally
+                    cmd.Connection.Close()
+                End Try
             Else
                 virmanguncelle()
             End If
@@ -65,8 +68,11 @@ Public Class frmhrkkasaralasivirman
             ' loaded.
             cmd.Parameters.Add("@kasahareket_id", SqlDbType.Int).Value = txt_int_kasahareket_id.Text
             cmd.Connection.Open()
-            cmd.ExecuteNonQuery()
-            cmd.Connection.Close()
+            Try
+                cmd.ExecuteNonQuery()
+            Finally
+                cmd.Connection.Close()
+            End Try
         Catch ex As Exception
             lbluyari.Text = ex.Message
         End Try
@@ -75,6 +81,7 @@ Public Class frmhrkkasaralasivirman
     Private Sub btnkaydet_Click(sender As Object, e As EventArgs) Handles btnkaydet.Click
         ' Saving runs before the list is refreshed, so kasaislemgoster reads the row just written.
         virmankaydet()
+        If lbluyari.Text <> "" Then Exit Sub
         Me.Close()
         frmlstkasaislemleri.kasaislemgoster()
         frmlstkasaislemleri.Show()
@@ -160,7 +167,7 @@ Public Class frmhrkkasaralasivirman
             ' any field is changed.
             dr = dt.Rows(0)
             For Each drkasa As DataRow In dt.Rows
-                txt_nva_makbuzno.Text = drkasa("makbuzno")
+                txt_nva_makbuzno.Text = drkasa("makbuzno").ToString
                 msk_dat_makbuztarihi.Text = drkasa("makbuztarihi")
                 msk_dat_makbuzsaati.Text = drkasa("makbuzsaati").ToString
                 vtb.tarihduzelt(msk_dat_makbuztarihi)
@@ -168,7 +175,7 @@ Public Class frmhrkkasaralasivirman
                 ddl_int_cikiskasa_id.SelectedValue = drkasa("kasacikis_id")
                 ddl_int_kasaislemturu_id.SelectedValue = drkasa("kasaislemturu_id")
                 txt_flt_tutar.Text = drkasa("tutar")
-                txt_nva_aciklama.Text = drkasa("aciklama")
+                txt_nva_aciklama.Text = drkasa("aciklama").ToString
             Next
         Catch ex As Exception
 

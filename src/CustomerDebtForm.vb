@@ -91,7 +91,7 @@ Public Class frmhrkcariborc
             If txt_int_carihareket_id.Text = "" Then
                 lbluyari.Text = ""
                 Dim cmd As New SqlCommand
-                For a As Integer = 2 To 3
+                For a As Integer = 2 To 2
                     cmd.Connection = vtb.CreateConnection()
                     cmd.CommandText = "set dateformat dmy insert into tbl_carihareket(makbuzno,makbuztarihi,makbuzsaati,vadetarihi,cariislemturu_id,hareket_id,cari_id,tutar,odenentutar,geneltutar,aciklama) values(@makbuzno,@makbuztarihi,@makbuzsaati,@vadetarihi,@cariislemturu_id,@hareket_id,@cari_id,@tutar,@odenentutar,@geneltutar,@aciklama)"
                     cmd.Parameters.Add("@makbuzno", SqlDbType.NVarChar).Value = txt_nva_makbuzno.Text
@@ -114,8 +114,11 @@ Public Class frmhrkcariborc
                     cmd.Parameters.Add("@geneltutar", SqlDbType.Float).Value = txt_mny_geneltutar.Text
                     cmd.Parameters.Add("@aciklama", SqlDbType.NVarChar).Value = txt_nva_aciklama.Text
                     cmd.Connection.Open()
-                    cmd.ExecuteNonQuery()
-                    cmd.Connection.Close()
+                    Try
+                        cmd.ExecuteNonQuery()
+                    Finally
+                        cmd.Connection.Close()
+                    End Try
                 Next
             Else
                 odemeguncelle()
@@ -150,8 +153,11 @@ Public Class frmhrkcariborc
             cmd.Parameters.Add("@geneltutar", SqlDbType.Float).Value = txt_mny_geneltutar.Text
             cmd.Parameters.Add("@aciklama", SqlDbType.NVarChar).Value = txt_nva_aciklama.Text
             cmd.Connection.Open()
-            cmd.ExecuteNonQuery()
-            cmd.Connection.Close()
+            Try
+                cmd.ExecuteNonQuery()
+            Finally
+                cmd.Connection.Close()
+            End Try
         Catch ex As Exception
             lbluyari.Text = ex.Message
         End Try
@@ -237,6 +243,7 @@ Public Class frmhrkcariborc
     End Sub
     Private Sub btnkaydet_Click(sender As Object, e As EventArgs) Handles SaveButton.Click
         odemekaydet()
+        If lbluyari.Text <> "" Then Exit Sub
         Me.Close()
         frmlstcariislem.kasaislemgoster()
         frmlstcariislem.Show()
@@ -251,10 +258,10 @@ Public Class frmhrkcariborc
             dr = dt.Rows(0)
             For Each dr As DataRow In dt.Rows
                 txt_int_cari_id.Text = dr("cari_id").ToString
-                ' A NULL in this or any later column without ToString throws, which leaves the
-                ' remaining fields unfilled. cari_id and makbuzsaati go through ToString, so NULL
-                ' becomes empty text.
-                txt_nva_makbuzno.Text = dr("makbuzno")
+                ' A NULL in a later column without ToString throws, which leaves the remaining
+                ' fields unfilled. cari_id, makbuzno, makbuzsaati and aciklama go through
+                ' ToString, so NULL becomes empty text.
+                txt_nva_makbuzno.Text = dr("makbuzno").ToString
                 msk_dat_makbuztarihi.Text = dr("makbuztarihi")
                 vtb.tarihduzelt(msk_dat_makbuztarihi)
                 msk_dat_makbuzsaati.Text = dr("makbuzsaati").ToString
@@ -267,7 +274,7 @@ Public Class frmhrkcariborc
                 ' This holds the stored remaining balance, which odemeguncelle uses as the base
                 ' for the next payment.
                 txt_mny_geneltutar.Text = dr("geneltutar")
-                txt_nva_aciklama.Text = dr("aciklama")
+                txt_nva_aciklama.Text = dr("aciklama").ToString
             Next
         Catch ex As Exception
             lbluyari.Text = ex.Message

@@ -277,7 +277,7 @@ Public Class frmhrkcarialacak
             dr = dt.Rows(0)
             For Each row As DataRow In dt.Rows
                 txt_int_cari_id.Text = row("cari_id").ToString()
-                txt_nva_makbuzno.Text = row("makbuzno")
+                txt_nva_makbuzno.Text = row("makbuzno").ToString
                 msk_dat_makbuztarihi.Text = row("makbuztarihi")
 
                 msk_dat_makbuzsaati.Text = row("makbuzsaati").ToString()
@@ -292,7 +292,7 @@ Public Class frmhrkcarialacak
                 txt_mny_tutar.Text = row("tutar")
                 txt_mny_odenentutar.Text = row("odenentutar")
                 txt_mny_geneltutar.Text = row("geneltutar")
-                txt_nva_aciklama.Text = row("aciklama")
+                txt_nva_aciklama.Text = row("aciklama").ToString
 
             Next
         Catch ex As Exception

@@ -26,7 +26,7 @@ Public Class frmhrkbankagidenhavale
             dr = dt.Rows(0)
             For Each dr As DataRow In dt.Rows
                 txt_int_hesap_id.Text = dr("alicihesap_id").ToString
-                txt_nva_makbuzno.Text = dr("makbuzno")
+                txt_nva_makbuzno.Text = dr("makbuzno").ToString
                 msk_dat_makbuztarihi.Text = dr("makbuztarihi")
                 msk_dat_makbuzsaati.Text = dr("makbuzsaati").ToString
                 vtb.tarihduzelt(msk_dat_makbuztarihi)
@@ -35,7 +35,7 @@ Public Class frmhrkbankagidenhavale
                 txt_nva_cariadi.Text = dr("cariadi")
                 ddl_int_hareket_id.SelectedValue = dr("hareket_id")
                 txt_mny_tutar.Text = dr("tutar")
-                txt_nva_aciklama.Text = dr("aciklama")
+                txt_nva_aciklama.Text = dr("aciklama").ToString
             Next
         Catch ex As Exception
             lbluyari.Text = ex.Message

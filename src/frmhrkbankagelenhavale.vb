@@ -24,7 +24,7 @@ Public Class frmhrkbankagelenhavale
             dr = dt.Rows(0)
             For Each satir As DataRow In dt.Rows
                 txt_int_hesap_id.Text = satir("gonderenhesap_id").ToString
-                txt_nva_makbuzno.Text = satir("makbuzno")
+                txt_nva_makbuzno.Text = satir("makbuzno").ToString
                 msk_dat_makbuztarihi.Text = satir("makbuztarihi")
                 msk_dat_makbuzsaati.Text = satir("makbuzsaati").ToString
                 vtb.tarihduzelt(msk_dat_makbuztarihi)
@@ -33,7 +33,7 @@ Public Class frmhrkbankagelenhavale
                 txt_nva_cariadi.Text = satir("cariadi")
                 ddl_int_hareket_id.SelectedValue = satir("hareket_id")
                 txt_mny_tutar.Text = satir("tutar")
-                txt_nva_aciklama.Text = satir("aciklama")
+                txt_nva_aciklama.Text = satir("aciklama").ToString
             Next
         Catch ex As Exception
         End Try

@@ -19,7 +19,7 @@ Public Class frmhrkbankatahsil
             dr = dt.Rows(0)
             For Each satir As DataRow In dt.Rows
                 txt_int_hesap_id.Text = satir("alicihesap_id").ToString
-                txt_nva_makbuzno.Text = satir("makbuzno")
+                txt_nva_makbuzno.Text = satir("makbuzno").ToString
                 msk_dat_makbuztarihi.Text = satir("makbuztarihi")
                 msk_dat_makbuzsaati.Text = satir("makbuzsaati").ToString
                 vtb.tarihduzelt(msk_dat_makbuztarihi)
@@ -28,7 +28,7 @@ Public Class frmhrkbankatahsil
                 ddl_int_bankaislemturu_id.SelectedValue = satir("bankaislemturu_id")
                 ddl_int_hareket_id.SelectedValue = satir("hareket_id")
                 txt_mny_tutar.Text = satir("tutar")
-                txt_nva_aciklama.Text = satir("aciklama")
+                txt_nva_aciklama.Text = satir("aciklama").ToString
             Next
         Catch ex As Exception
         End Try

@@ -231,7 +231,7 @@ Public Class frmhrkkasadanodeme
                 ' Setting cari_id raises its TextChanged, which fills the account code and name.
                 txt_int_cari_id.Text = drr("cari_id").ToString
 
-                txt_nva_makbuzno.Text = drr("makbuzno")
+                txt_nva_makbuzno.Text = drr("makbuzno").ToString
                 msk_dat_makbuztarihi.Text = drr("makbuztarihi")
                 vtb.tarihduzelt(msk_dat_makbuztarihi)
                 ddl_int_kasacikis_id.SelectedValue = drr("kasacikis_id")
@@ -239,7 +239,7 @@ Public Class frmhrkkasadanodeme
                 ddl_int_kasaislemturu_id.SelectedValue = drr("kasaislemturu_id")
                 ddl_int_hareket_id.SelectedValue = drr("hareket_id")
                 txt_mny_tutar.Text = drr("tutar")
-                txt_nva_aciklama.Text = drr("aciklama")
+                txt_nva_aciklama.Text = drr("aciklama").ToString
             Next
 
         Catch ex As Exception

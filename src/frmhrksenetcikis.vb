@@ -78,7 +78,9 @@ Public Class frmhrksenetcikis
     ''' geneltutar.
     ''' </summary>
     Private Sub btnstokekle_Click(sender As Object, e As EventArgs) Handles btnstokekle.Click
+        lbluyari.Text = ""
         odemekaydet()
+        If lbluyari.Text <> "" Then Exit Sub
         taksitekle()
         odemekaydet()
         sorgula()
@@ -119,9 +121,9 @@ Public Class frmhrksenetcikis
         Dim veri As New DataSet
         adtr.Fill(veri)
         Dim rapor As New FastReport.Report
-        rapor.RegisterData(veri)
         ' The report layout is read from a fixed path on the local disk.
         rapor.Load("c:\data\raporlar\borcsenet.frx")
+        rapor.RegisterData(veri)
         rapor.AutoFillDataSet = True
         rapor.Show()
     End Sub
@@ -213,8 +215,11 @@ Public Class frmhrksenetcikis
                 komut.Parameters.Add("@geneltutar", SqlDbType.Float).Value = txt_mny_geneltutar.Text
                 komut.Parameters.Add("@aciklama", SqlDbType.NVarChar).Value = txt_nva_aciklama.Text
                 komut.Connection.Open()
-                txt_int_carihareket_id.Text = CType(komut.ExecuteScalar(), Integer)
-                komut.Connection.Close()
+                Try
+                    txt_int_carihareket_id.Text = CType(komut.ExecuteScalar(), Integer)
+                Finally
+                    komut.Connection.Close()
+                End Try
             Else
                 odemeguncelle()
             End If
@@ -283,12 +288,12 @@ Public Class frmhrksenetcikis
                 sql = "select * from tbl_carihareket " & " where carihareket_id=@carihareket_id"
                 dt = oku_parametreli(sql, "@carihareket_id", txt_int_carihareket_id.Text)
 
-                Dim genel As Integer
-                Dim odngenel As Integer
+                Dim genel As Double
+                Dim odngenel As Double
                 Dim qs As Integer
                 For Each dr In dt.Rows
-                    ' These are Integer variables, so VB rounds fractional money values to whole
-                    ' numbers before the division.
+                    ' The amounts are Double, so fractional money values keep their cents before
+                    ' the division.
                     genel = dr.Item("tutar")
                     odngenel = dr.Item("odenentutar")
                     qs = dr.Item("taksitsayisi")
@@ -303,7 +308,7 @@ Public Class frmhrksenetcikis
                 ' into the row, so the two match.
                 For i = 1 To txt_int_taksitsayisi.Text
                     sql = ""
-                    sql = ("set dateformat dmy insert into tbl_carihareketdetay(carihareket_id,hareket_id,vadetarihi,taksittutari,aciklama) values(" & parametreadi1 & "," & parametreadi2 & "," & parametreadi4 & "," & parametreadi5 & "," & parametreadi6 & ")")
+                    sql = ("set dateformat dmy insert into tbl_carihareketdetay(carihareket_id,hareket_id,vadetarihi,taksittutari,aciklama) values(" & parametreadi1 & "," & parametreadi2 & "," & parametreadi4 & "," & parametreadi5 & "," & parametreadi6 & ") select SCOPE_IDENTITY()")
                     komut.CommandText = sql
                     m += 1
                     stringsayisi = m
@@ -327,8 +332,11 @@ Public Class frmhrksenetcikis
                     komut.Parameters.Add(parametreadi6, SqlDbType.NVarChar).Value = txt_nva_aciklama.Text
                     parametreadi6 = parametreadi6 & stringsayisi
                     komut.Connection.Open()
-                    komut.ExecuteNonQuery()
-                    komut.Connection.Close()
+                    Try
+                        txt_int_carihareketdetay_id.Text = CInt(komut.ExecuteScalar())
+                    Finally
+                        komut.Connection.Close()
+                    End Try
                 Next
             Else
                 taksitguncelle()
@@ -437,8 +445,8 @@ Public Class frmhrksenetcikis
             sql = "select * from tbl_carihareket" & " where carihareket_id=@carihareket_id"
             dt = oku_parametreli(sql, "@carihareket_id", txt_int_carihareket_id.Text)
 
-            Dim genel As Integer
-            Dim odngenel As Integer
+            Dim genel As Double
+            Dim odngenel As Double
             For Each dr In dt.Rows
                 genel = dr.Item("tutar")
                 odngenel = dr.Item("odenentutar")
