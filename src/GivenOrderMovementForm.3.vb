@@ -219,8 +219,11 @@ Partial Public Class frmhrksiparisverilen
                 komut.Parameters.Add("@toplamkdvtutari", SqlDbType.Money).Value = txt_mny_toplamkdvtutari.Text
                 komut.Parameters.Add("@geneltoplam", SqlDbType.Money).Value = txt_mny_geneltoplam.Text
                 komut.Connection.Open()
-                txt_int_irsaliye_id.Text = CInt(komut.ExecuteScalar)
-                komut.Connection.Close()
+                Try
+                    txt_int_irsaliye_id.Text = CInt(komut.ExecuteScalar)
+                Finally
+                    komut.Connection.Close()
+                End Try
 
                 '******************************************************************************************************************************************
             Catch ex As Exception

@@ -105,7 +105,7 @@ Partial Public Class frmhrksiparisverilen
         _row = _mainTable.Rows(0)
         Dim toplammiktar As Decimal
         If IsDBNull(_row("ToplamMiktar")) Then
-            toplammiktar = txt_int_toplammiktar.Text
+            toplammiktar = 0
         Else
             For Each _row In _mainTable.Rows
                 toplammiktar = _row("ToplamMiktar")
@@ -119,7 +119,7 @@ Partial Public Class frmhrksiparisverilen
         _row = _mainTable.Rows(0)
         Dim toplamindirim As Decimal
         If IsDBNull(_row("Toplamİndirim")) Then
-            toplamindirim = txt_mny_toplamiskonto.Text
+            toplamindirim = 0
         Else
             For Each _row In _mainTable.Rows
                 toplamindirim = _row("Toplamİndirim")
@@ -133,7 +133,7 @@ Partial Public Class frmhrksiparisverilen
         _row = _mainTable.Rows(0)
         Dim toplamkdv As Decimal
         If IsDBNull(_row("ToplamKdv")) Then
-            toplamkdv = txt_mny_toplamkdvtutari.Text
+            toplamkdv = 0
         Else
             For Each _row In _mainTable.Rows
                 toplamkdv = _row("ToplamKdv")
@@ -229,7 +229,7 @@ Partial Public Class frmhrksiparisverilen
         _row = _mainTable.Rows(0)
         Dim toplamgeneltutar As Decimal
         If IsDBNull(_row("ToplamGeneltutar")) Then
-            toplamgeneltutar = txt_mny_geneltoplam.Text
+            toplamgeneltutar = 0
         Else
             For Each _row In _mainTable.Rows
                 toplamgeneltutar = _row("ToplamGeneltutar")
@@ -351,6 +351,7 @@ Partial Public Class frmhrksiparisverilen
             ' than update.
             If verikontrol() = True Then
                 faturakaydet()
+                If txt_int_siparis_id.Text = -1 Then Exit Sub
                 stokhareketekle()
                 txt_int_stokhareket_id.Text = -1
                 faturakaydet()
@@ -406,8 +407,11 @@ Partial Public Class frmhrksiparisverilen
                 .Parameters.Add("@siparisbaslik_id", SqlDbType.Int).Value = txt_int_siparis_id.Text
                 .Parameters.Add("@fatura_id", SqlDbType.Int).Value = txt_int_fatura_id.Text
                 .Connection.Open()
-                .ExecuteNonQuery()
-                .Connection.Close()
+                Try
+                    .ExecuteNonQuery()
+                Finally
+                    .Connection.Close()
+                End Try
                 faturaaltbasliklariguncelle()
             End With
         Catch ex As Exception

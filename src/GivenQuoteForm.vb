@@ -324,8 +324,12 @@ Public Class frmhrkverilenteklif
 
 
                 komut3.Connection.Open()
-                txt_int_siparis_id.Text = CInt(komut3.ExecuteScalar())
-                komut3.Connection.Close()
+                Try
+                    txt_int_siparis_id.Text = CInt(komut3.ExecuteScalar())
+                Finally
+                    komut3.Connection.Close()
+                    komut3.Connection.Dispose()
+                End Try
 
             Catch ex As Exception
                 lbluyari.Text = ex.Message
@@ -913,8 +917,12 @@ Public Class frmhrkverilenteklif
                 komut3.Parameters.Add("@geneltoplam", SqlDbType.Money).Value = txt_mny_geneltoplam.Text
 
                 komut3.Connection.Open()
-                komut3.ExecuteNonQuery()
-                komut3.Connection.Close()
+                Try
+                    komut3.ExecuteNonQuery()
+                Finally
+                    komut3.Connection.Close()
+                    komut3.Connection.Dispose()
+                End Try
 
 
             End If
@@ -1113,8 +1121,12 @@ Public Class frmhrkverilenteklif
             komut3.Parameters.Add("@toplamkdvtutari", SqlDbType.Money).Value = txt_mny_toplamkdvtutari.Text
             komut3.Parameters.Add("@geneltoplam", SqlDbType.Money).Value = txt_mny_geneltoplam.Text
             komut3.Connection.Open()
-            komut3.ExecuteNonQuery()
-            komut3.Connection.Close()
+            Try
+                komut3.ExecuteNonQuery()
+            Finally
+                komut3.Connection.Close()
+                komut3.Connection.Dispose()
+            End Try
 
         Catch ex As Exception
             lbluyari.Text = ex.Message
@@ -1127,6 +1139,7 @@ Public Class frmhrkverilenteklif
         ' For a new quote, faturakaydet inserts the header first, so faturaguncelle then updates
         ' that same row.
         faturakaydet()
+        If lbluyari.Text <> "" Then Exit Sub
 
         faturaguncelle()
         frmlstteklif.baslikgoster()

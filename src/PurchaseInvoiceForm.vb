@@ -588,8 +588,11 @@ Partial Public Class frmhrkfaturaalis
                 End If
 
                 cmd.Connection.Open()
-                cmd.ExecuteNonQuery()
-                cmd.Connection.Close()
+                Try
+                    cmd.ExecuteNonQuery()
+                Finally
+                    cmd.Connection.Close()
+                End Try
 
                 faturaaltbasliklariguncelle()
 
@@ -632,8 +635,11 @@ Partial Public Class frmhrkfaturaalis
 
 
                 cmd.Connection.Open()
-                cmd.ExecuteNonQuery()
-                cmd.Connection.Close()
+                Try
+                    cmd.ExecuteNonQuery()
+                Finally
+                    cmd.Connection.Close()
+                End Try
                 faturaaltbasliklariguncelle()
             End If
         Catch ex As Exception
@@ -693,8 +699,11 @@ Partial Public Class frmhrkfaturaalis
             cmd.CommandText = ("set dateformat dmy update tbl_stokhareket set fatura_id=@fatura_id where fis_id=" & txt_int_fis_id.Text & "")
             cmd.Parameters.Add("@fatura_id", SqlDbType.Int).Value = txt_int_fatura_id.Text
             cmd.Connection.Open()
-            cmd.ExecuteNonQuery()
-            cmd.Connection.Close()
+            Try
+                cmd.ExecuteNonQuery()
+            Finally
+                cmd.Connection.Close()
+            End Try
             faturaaltbasliklariguncelle()
         Catch ex As Exception
 
@@ -711,8 +720,11 @@ Partial Public Class frmhrkfaturaalis
             cmd.CommandText = ("set dateformat dmy update tbl_stokhareket set fatura_id=@fatura_id where irsaliye_id=" & txt_int_irsaliye_id.Text & "")
             cmd.Parameters.Add("@fatura_id", SqlDbType.Int).Value = txt_int_fatura_id.Text
             cmd.Connection.Open()
-            cmd.ExecuteNonQuery()
-            cmd.Connection.Close()
+            Try
+                cmd.ExecuteNonQuery()
+            Finally
+                cmd.Connection.Close()
+            End Try
             faturaaltbasliklariguncelle()
         Catch ex As Exception
 
@@ -754,9 +766,11 @@ Partial Public Class frmhrkfaturaalis
 
                 cmd.Connection.Open()
 
-                txt_int_fatura_id.Text = CInt(cmd.ExecuteScalar)
-
-                cmd.Connection.Close()
+                Try
+                    txt_int_fatura_id.Text = CInt(cmd.ExecuteScalar)
+                Finally
+                    cmd.Connection.Close()
+                End Try
 
             Else
                 lbluyari.Text = ""
@@ -786,8 +800,11 @@ Partial Public Class frmhrkfaturaalis
                 cmd.Parameters.Add("@geneltoplam", SqlDbType.Money).Value = txt_mny_geneltoplam.Text
 
                 cmd.Connection.Open()
-                cmd.ExecuteNonQuery()
-                cmd.Connection.Close()
+                Try
+                    cmd.ExecuteNonQuery()
+                Finally
+                    cmd.Connection.Close()
+                End Try
             End If
         Catch ex As Exception
             lbluyari.Text = ex.Message
@@ -964,8 +981,11 @@ Partial Public Class frmhrkfaturaalis
             cmd.Parameters.Add("@odemeturu_id", SqlDbType.Int).Value = ddl_int_odemeturu.SelectedValue
 
             cmd.Connection.Open()
-            cmd.ExecuteNonQuery()
-            cmd.Connection.Close()
+            Try
+                cmd.ExecuteNonQuery()
+            Finally
+                cmd.Connection.Close()
+            End Try
 
         Catch ex As Exception
 
@@ -975,6 +995,7 @@ Partial Public Class frmhrkfaturaalis
     End Sub
     Private Sub btnfaturaguncelle_Click(sender As Object, e As EventArgs) Handles btnfaturaguncelle.Click
         faturakaydet()
+        If lbluyari.Text <> "" Then Exit Sub
         faturaguncelle()
         If txt_int_irsaliye_id.Text <> -1 Then
             stokhareketirsaliyeguncelle()

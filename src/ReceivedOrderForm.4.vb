@@ -47,11 +47,15 @@ Partial Public Class frmhrksiparisalinan
                 cmdf.Connection.Open()
                 ' SCOPE_IDENTITY returns the id from this insert batch as a decimal; CInt
                 ' turns it into the id that the movement step binds. If the insert throws, the
-                ' box keeps -1 and the next block still runs with that value.
-                txt_int_fatura_id.Text = CInt(cmdf.ExecuteScalar)
-                cmdf.Connection.Close()
+                ' box keeps -1, the message stays in lbluyari and the method ends.
+                Try
+                    txt_int_fatura_id.Text = CInt(cmdf.ExecuteScalar)
+                Finally
+                    cmdf.Connection.Close()
+                End Try
             Catch ex As Exception
                 lbluyari.Text = ex.Message
+                Exit Sub
             End Try
 
             Try
@@ -270,12 +274,16 @@ Partial Public Class frmhrksiparisalinan
                 cmdf.Parameters.Add("@toplamkdvtutari", SqlDbType.Money).Value = txt_mny_toplamkdvtutari.Text
                 cmdf.Parameters.Add("@geneltoplam", SqlDbType.Money).Value = txt_mny_geneltoplam.Text
                 cmdf.Connection.Open()
-                ' If this insert throws, -1 stays in the box and is bound as irsaliye_id in
-                ' the next block.
-                txt_int_irsaliye_id.Text = CInt(cmdf.ExecuteScalar)
-                cmdf.Connection.Close()
+                ' If this insert throws, -1 stays in the box, the message stays in lbluyari
+                ' and the method ends.
+                Try
+                    txt_int_irsaliye_id.Text = CInt(cmdf.ExecuteScalar)
+                Finally
+                    cmdf.Connection.Close()
+                End Try
             Catch ex As Exception
                 lbluyari.Text = ex.Message
+                Exit Sub
             End Try
             Try
                 sql = "select * from tbl_siparisdetay where siparisbaslik_id=" + CInt(txt_int_siparis_id.Text).ToString()

@@ -85,6 +85,8 @@ Public Class frmhrkteklifalinan
     Sub temizle()
         txt_int_teklifdetay_id.Text = -1
         txt_int_teklifbaslik_id.Text = -1
+        txt_nva_durumu.Text = ""
+        txt_int_siparis_id.Text = -1
         ' A fresh number is generated for every cleared quote.
         txt_nva_faturano.Text = faturanoolustur()
         msk_dat_faturatarihi.Text = Now.ToShortDateString
@@ -270,10 +272,14 @@ Public Class frmhrkteklifalinan
                 sqlkaydetm6.Connection.Open()
                 ' The new order id comes from SCOPE_IDENTITY in the same batch. Every later step
                 ' reads it from txt_int_siparis_id.
-                txt_int_siparis_id.Text = CInt(sqlkaydetm6.ExecuteScalar)
-                sqlkaydetm6.Connection.Close()
+                Try
+                    txt_int_siparis_id.Text = CInt(sqlkaydetm6.ExecuteScalar)
+                Finally
+                    sqlkaydetm6.Connection.Close()
+                End Try
             Catch ex As Exception
                 lbluyari.Text = ex.Message
+                Exit Sub
             End Try
             Try
                 Dim sqlguncellem4, sqlkaydetm As String
@@ -439,10 +445,9 @@ Public Class frmhrkteklifalinan
             + " WHERE teklifbaslik_id=@teklifbaslik_id"
         dt = tabloyaoku(sql, New SqlParameter("@teklifbaslik_id", SqlDbType.Int) With {.Value = txt_int_teklifbaslik_id.Text})
         dr = dt.Rows(0)
-        ' When the quote has no lines, SUM returns one row holding NULL, and the current textbox
-        ' value is kept instead of zero.
+        ' When the quote has no lines, SUM returns one row holding NULL, and the total is 0.
         If IsDBNull(dr("ToplamTutar")) Then
-            toplamtutar = txt_mny_toplamtutar.Text
+            toplamtutar = 0
         Else
             ' The aggregate always yields one row, so this loop runs once.
             For Each dr As DataRow In dt.Rows
@@ -459,7 +464,7 @@ Public Class frmhrkteklifalinan
         dt = tabloyaoku(sql, New SqlParameter("@teklifbaslik_id", SqlDbType.Int) With {.Value = txt_int_teklifbaslik_id.Text})
         dr = dt.Rows(0)
         If IsDBNull(dr("ToplamMiktar")) Then
-            toplammiktar = txt_int_toplammiktar.Text
+            toplammiktar = 0
         Else
             For Each dr As DataRow In dt.Rows
                 toplammiktar = dr("ToplamMiktar")
@@ -475,7 +480,7 @@ Public Class frmhrkteklifalinan
         dt = tabloyaoku(sql, New SqlParameter("@teklifbaslik_id", SqlDbType.Int) With {.Value = txt_int_teklifbaslik_id.Text})
         dr = dt.Rows(0)
         If IsDBNull(dr("ToplamGeneltutar")) Then
-            toplamgeneltutar = txt_mny_geneltoplam.Text
+            toplamgeneltutar = 0
         Else
             For Each dr As DataRow In dt.Rows
                 toplamgeneltutar = dr("ToplamGeneltutar")
@@ -491,7 +496,7 @@ Public Class frmhrkteklifalinan
         dt = tabloyaoku(sql, New SqlParameter("@teklifbaslik_id", SqlDbType.Int) With {.Value = txt_int_teklifbaslik_id.Text})
         dr = dt.Rows(0)
         If IsDBNull(dr("Toplamİndirim")) Then
-            toplamindirim = txt_mny_toplamiskonto.Text
+            toplamindirim = 0
         Else
             For Each dr As DataRow In dt.Rows
                 toplamindirim = dr("Toplamİndirim")
@@ -507,7 +512,7 @@ Public Class frmhrkteklifalinan
         dt = tabloyaoku(sql, New SqlParameter("@teklifbaslik_id", SqlDbType.Int) With {.Value = txt_int_teklifbaslik_id.Text})
         dr = dt.Rows(0)
         If IsDBNull(dr("ToplamKdv")) Then
-            toplamkdv = txt_mny_toplamkdvtutari.Text
+            toplamkdv = 0
         Else
             For Each dr As DataRow In dt.Rows
                 toplamkdv = dr("ToplamKdv")
@@ -632,8 +637,11 @@ Public Class frmhrkteklifalinan
                     sqlkaydet.Parameters.Add("@geneltutar", SqlDbType.Float).Value = tutarihesapla() - indirimhesapla()
                 End If
                 sqlkaydet.Connection.Open()
-                sqlkaydet.ExecuteNonQuery()
-                sqlkaydet.Connection.Close()
+                Try
+                    sqlkaydet.ExecuteNonQuery()
+                Finally
+                    sqlkaydet.Connection.Close()
+                End Try
                 faturaaltbasliklariguncelle()
             Else
                 lbluyari.Text = ""
@@ -666,8 +674,11 @@ Public Class frmhrkteklifalinan
                 End If
                 sqlguncelle.Parameters.Add("@teklifdetay_id", SqlDbType.Int).Value = txt_int_teklifdetay_id.Text
                 sqlguncelle.Connection.Open()
-                sqlguncelle.ExecuteNonQuery()
-                sqlguncelle.Connection.Close()
+                Try
+                    sqlguncelle.ExecuteNonQuery()
+                Finally
+                    sqlguncelle.Connection.Close()
+                End Try
                 faturaaltbasliklariguncelle()
             End If
         Catch ex As Exception
@@ -681,6 +692,7 @@ Public Class frmhrkteklifalinan
 
             If verikontrol() = True Then
                 faturakaydet()
+                If txt_int_teklifbaslik_id.Text = -1 Then Exit Sub
                 ' Order matters here. faturakaydet runs first so that a new quote gets its header
                 ' row and txt_int_teklifbaslik_id holds the new id before the line is inserted
                 ' under it. stokhareketekle then recomputes the totals, and the second
@@ -717,8 +729,7 @@ Public Class frmhrkteklifalinan
     Private Sub btnstokcikar_Click(sender As Object, e As EventArgs) Handles btnstokcikar.Click
         stokhareketcikar()
         ' Totals are recomputed from the remaining saved lines, then faturakaydet writes them to
-        ' the header. When the last line is removed the SUMs are NULL, so the previous totals
-        ' stay.
+        ' the header. When the last line is removed the SUMs are NULL, so the totals become 0.
         faturaaltbasliklariguncelle()
         ' Reset so the next add inserts a new line.
         txt_int_teklifdetay_id.Text = -1
@@ -757,8 +768,11 @@ Public Class frmhrkteklifalinan
                 ' ExecuteScalar returns the SCOPE_IDENTITY selected after the INSERT in the same
                 ' batch. Storing it here fires the TextChanged of txt_int_teklifbaslik_id, which
                 ' reloads the grid for this quote.
-                txt_int_teklifbaslik_id.Text = CInt(sqlkaydetm6.ExecuteScalar)
-                sqlkaydetm6.Connection.Close()
+                Try
+                    txt_int_teklifbaslik_id.Text = CInt(sqlkaydetm6.ExecuteScalar)
+                Finally
+                    sqlkaydetm6.Connection.Close()
+                End Try
             Else
                 lbluyari.Text = ""
                 Dim sqlguncelle6 As New SqlCommand
@@ -784,8 +798,11 @@ Public Class frmhrkteklifalinan
                 sqlguncelle6.Parameters.Add("@geneltoplam", SqlDbType.Money).Value = txt_mny_geneltoplam.Text
                 sqlguncelle6.Parameters.Add("@teklifbaslik_id", SqlDbType.Int).Value = txt_int_teklifbaslik_id.Text
                 sqlguncelle6.Connection.Open()
-                sqlguncelle6.ExecuteNonQuery()
-                sqlguncelle6.Connection.Close()
+                Try
+                    sqlguncelle6.ExecuteNonQuery()
+                Finally
+                    sqlguncelle6.Connection.Close()
+                End Try
             End If
 
         Catch ex As Exception
@@ -971,8 +988,11 @@ Public Class frmhrkteklifalinan
             sqlguncelle6.Parameters.Add("@geneltoplam", SqlDbType.Money).Value = txt_mny_geneltoplam.Text
             sqlguncelle6.Parameters.Add("@teklifbaslik_id", SqlDbType.Int).Value = txt_int_teklifbaslik_id.Text
             sqlguncelle6.Connection.Open()
-            sqlguncelle6.ExecuteNonQuery()
-            sqlguncelle6.Connection.Close()
+            Try
+                sqlguncelle6.ExecuteNonQuery()
+            Finally
+                sqlguncelle6.Connection.Close()
+            End Try
 
         Catch ex As Exception
             lbluyari.Text = ex.Message
@@ -982,6 +1002,7 @@ Public Class frmhrkteklifalinan
         ' faturakaydet makes sure a header row exists, inserting one for a new quote.
         ' faturaguncelle then writes the same header fields by id, with @durumu typed as Char.
         faturakaydet()
+        If lbluyari.Text <> "" Then Exit Sub
         faturaguncelle()
         frmlstteklif.baslikgoster()
         frmlstteklif.Show()

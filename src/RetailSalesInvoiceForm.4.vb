@@ -121,9 +121,9 @@ Partial Public Class frmhrkfaturaperakendesatis
             ' siparisbaslik_id.
             _dataRow = _dataTable.Rows(0)
             For Each dr As DataRow In _dataTable.Rows
-                ' The order detail id is placed in the stock movement id box, so both sources
-                ' share the same line fields.
-                txt_int_stokhareket_id.Text = dr.Item("siparisdetay_id").ToString
+                ' An order line is not a stock movement, so the movement id box gets -1 and a
+                ' save inserts a new movement.
+                txt_int_stokhareket_id.Text = "-1"
                 txt_int_siparis_id.Text = dr.Item("siparisbaslik_id")
                 txt_int_stok_id.Text = dr.Item("stok_id").ToString
                 txt_nva_stokkodu.Text = dr.Item("stokkodu")

@@ -149,7 +149,7 @@ Partial Public Class frmhrkfaturasatis
             _dataTable = _database.oku_tabloya(ListeSor)
             _dataRow = _dataTable.Rows(0)
             For Each drw As DataRow In _dataTable.Rows
-                txt_int_stokhareket_id.Text = drw.Item("siparisdetay_id").ToString()
+                txt_int_stokhareket_id.Text = "-1"
                 txt_int_siparis_id.Text = drw("siparisbaslik_id")
                 ' Must stay before the detail fields, for the same reason as in
                 ' listebilgileriniaktar: the stock lookup it triggers would otherwise overwrite
@@ -381,13 +381,14 @@ Partial Public Class frmhrkfaturasatis
     ''' </summary>
     Private Sub btnfaturaguncelle_Click(sender As Object, e As EventArgs) Handles btnfaturaguncelle.Click
         faturakaydet()
+        If lbluyari.Text <> "" Then Exit Sub
         faturaguncelle()
         ' An irsaliye id of -1 means no delivery note is linked.
         If txt_int_irsaliye_id.Text <> -1 Then
             stokhareketirsaliyeguncelle()
         End If
-        ' Each step catches its own errors, so the sequence continues and the form closes even if
-        ' an earlier step failed.
+        ' A failed faturakaydet leaves its message in lbluyari and keeps the form open. The
+        ' later steps catch their own errors, so the form closes even if one of them failed.
         stokhareketguncelle()
         frmlstfaturaliste.baslikgoster()
         frmlstfaturaliste.Show()

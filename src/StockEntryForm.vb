@@ -358,7 +358,7 @@ Public Class frmhrkstokgiris
         dr = dt.Rows(0)
         Dim toplam As Decimal
         If IsDBNull(dr("ToplamTutar")) Then
-            toplam = txt_mny_toplamtutar.Text
+            toplam = 0
             Return toplam
         Else
             For Each dr In dt.Rows
@@ -374,7 +374,7 @@ Public Class frmhrkstokgiris
         dr = dt.Rows(0)
         Dim toplam As Integer
         If IsDBNull(dr("ToplamMiktar")) Then
-            toplam = txt_int_toplammiktar.Text
+            toplam = 0
             Return toplam
         Else
             For Each dr In dt.Rows
@@ -390,7 +390,7 @@ Public Class frmhrkstokgiris
         dr = dt.Rows(0)
         Dim toplamindirimtutari As Decimal
         If IsDBNull(dr("Toplamİndirim")) Then
-            toplamindirimtutari = txt_mny_toplamiskonto.Text
+            toplamindirimtutari = 0
             Return toplamindirimtutari
         Else
             For Each dr In dt.Rows
@@ -406,7 +406,7 @@ Public Class frmhrkstokgiris
         dr = dt.Rows(0)
         Dim toplamkdvtutari As Decimal
         If IsDBNull(dr("ToplamKdv")) Then
-            toplamkdvtutari = txt_mny_toplamkdvtutari.Text
+            toplamkdvtutari = 0
             Return toplamkdvtutari
         Else
             For Each dr In dt.Rows
@@ -475,6 +475,7 @@ Public Class frmhrkstokgiris
         veri = verikontrol()
         If veri = True Then
             stokfiskaydet()
+            If txt_int_fis_id.Text = -1 Then Exit Sub
             stokfisdetayekle()
             txt_int_stokhareket_id.Text = -1
             stokfiskaydet()
@@ -679,6 +680,7 @@ Public Class frmhrkstokgiris
     End Sub
     Private Sub btnfisguncelle_Click(sender As Object, e As EventArgs) Handles btnfisguncelle.Click
         stokfisguncelle()
+        If lbluyari.Text <> "" Then Exit Sub
         frmlststokfisleri.baslikgoster()
         frmlststokfisleri.Show()
         Me.Close()

@@ -140,8 +140,11 @@ Public Class frmhrkstokcikis
                 kmt.Parameters.Add("@geneltoplam", SqlDbType.Money).Value = txt_mny_geneltoplam.Text
                 kmt.Parameters.Add("@fis_id", SqlDbType.Int).Value = txt_int_fis_id.Text
                 kmt.Connection.Open()
-                kmt.ExecuteNonQuery()
-                kmt.Connection.Close()
+                Try
+                    kmt.ExecuteNonQuery()
+                Finally
+                    kmt.Connection.Close()
+                End Try
             End If
 
 
@@ -262,8 +265,11 @@ Public Class frmhrkstokcikis
                 End If
                 kmt.Parameters.Add("@stokhareket_id", SqlDbType.Int).Value = txt_int_stokhareket_id.Text
                 kmt.Connection.Open()
-                kmt.ExecuteNonQuery()
-                kmt.Connection.Close()
+                Try
+                    kmt.ExecuteNonQuery()
+                Finally
+                    kmt.Connection.Close()
+                End Try
                 fisaltbasliklariguncelle()
             End If
 
@@ -561,6 +567,7 @@ Public Class frmhrkstokcikis
             ' before the line insert. The line insert then refreshes the footer. -1 makes the next
             ' add insert a new line. The second save writes the refreshed totals into tbl_fis.
             stokfiskaydet()
+            If txt_int_fis_id.Text = -1 Then Exit Sub
             stokfisdetayekle()
             txt_int_stokhareket_id.Text = -1
             stokfiskaydet()
@@ -708,8 +715,11 @@ Public Class frmhrkstokcikis
             kmt.Parameters.Add("@faturalanmadurumu", SqlDbType.NVarChar).Value = txt_nva_durumu.Text
             kmt.Parameters.Add("@fis_id", SqlDbType.Int).Value = txt_int_fis_id.Text
             kmt.Connection.Open()
-            kmt.ExecuteNonQuery()
-            kmt.Connection.Close()
+            Try
+                kmt.ExecuteNonQuery()
+            Finally
+                kmt.Connection.Close()
+            End Try
             frmhrkfaturasatis.txt_nva_durumu.Text = "S"
             Me.Close()
 
@@ -754,8 +764,11 @@ Public Class frmhrkstokcikis
             kmt.Parameters.Add("@odemeturu_id", SqlDbType.Int).Value = ddl_int_odemeturu.SelectedValue
             kmt.Parameters.Add("@fis_id", SqlDbType.Int).Value = txt_int_fis_id.Text
             kmt.Connection.Open()
-            kmt.ExecuteNonQuery()
-            kmt.Connection.Close()
+            Try
+                kmt.ExecuteNonQuery()
+            Finally
+                kmt.Connection.Close()
+            End Try
             fisaltbasliklariguncelle()
 
         Catch ex As Exception
@@ -763,10 +776,12 @@ Public Class frmhrkstokcikis
         End Try
     End Sub
     ''' <summary>
-    ''' Saves, then hands back to the slip list and closes this form.
+    ''' Saves, then hands back to the slip list and closes this form. A failed save leaves its
+    ''' message in lbluyari and the form open.
     ''' </summary>
     Private Sub btnfisguncelle_Click(sender As Object, e As EventArgs) Handles btnfisguncelle.Click
         stokfisguncelle()
+        If lbluyari.Text <> "" Then Exit Sub
         frmlststokfisleri.baslikgoster()
         frmlststokfisleri.Show()
         Me.Close()

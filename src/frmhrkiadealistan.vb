@@ -477,8 +477,11 @@ Public Class frmhrkiadealistan
                     kmtguncelle.Parameters.Add("@geneltutar", SqlDbType.Float).Value = (tutarihesapla() - indirimhesapla())
                 End If
                 kmtguncelle.Connection.Open()
-                kmtguncelle.ExecuteNonQuery()
-                kmtguncelle.Connection.Close()
+                Try
+                    kmtguncelle.ExecuteNonQuery()
+                Finally
+                    kmtguncelle.Connection.Close()
+                End Try
                 faturaaltbasliklariguncelle()
             End If
             Exit Sub
@@ -546,8 +549,11 @@ Public Class frmhrkiadealistan
             kmtguncelle.CommandText = "set dateformat dmy update tbl_stokhareket set iade_id=@iade_id where iade_id=@iade_id"
             kmtguncelle.Parameters.Add("@iade_id", SqlDbType.Int).Value = txt_int_iade_id.Text
             kmtguncelle.Connection.Open()
-            kmtguncelle.ExecuteNonQuery()
-            kmtguncelle.Connection.Close()
+            Try
+                kmtguncelle.ExecuteNonQuery()
+            Finally
+                kmtguncelle.Connection.Close()
+            End Try
             faturaaltbasliklariguncelle()
             Exit Sub
         Catch ex As Exception
@@ -611,8 +617,11 @@ Public Class frmhrkiadealistan
                 frtguncelle.Parameters.Add("@odeme_id", SqlDbType.Int).Value = ddl_int_odeme.SelectedValue
                 frtguncelle.Parameters.Add("@odemeturu_id", SqlDbType.Int).Value = ddl_int_odemeturu.SelectedValue
                 frtguncelle.Connection.Open()
-                frtguncelle.ExecuteNonQuery()
-                frtguncelle.Connection.Close()
+                Try
+                    frtguncelle.ExecuteNonQuery()
+                Finally
+                    frtguncelle.Connection.Close()
+                End Try
 
             End If
             Exit Sub
@@ -800,8 +809,11 @@ Public Class frmhrkiadealistan
             frtguncelle.Parameters.Add("@odeme_id", SqlDbType.Int).Value = ddl_int_odeme.SelectedValue
             frtguncelle.Parameters.Add("@odemeturu_id", SqlDbType.Int).Value = ddl_int_odemeturu.SelectedValue
             frtguncelle.Connection.Open()
-            frtguncelle.ExecuteNonQuery()
-            frtguncelle.Connection.Close()
+            Try
+                frtguncelle.ExecuteNonQuery()
+            Finally
+                frtguncelle.Connection.Close()
+            End Try
             Exit Sub
         Catch ex As Exception
             lbluyari.Text = ex.Message
@@ -812,7 +824,9 @@ Public Class frmhrkiadealistan
     Private Sub btnfaturaguncelle_Click(sender As Object, e As EventArgs) Handles btnfaturaguncelle.Click
 
 
+        lbluyari.Text = ""
         faturakaydet()
+        If lbluyari.Text <> "" Then Exit Sub
 
         faturaguncelle()
         stokhareketguncelle()

@@ -254,7 +254,7 @@ Public Class frmhrkiadesatistan
         dr = dt.Rows(0)
         Dim toplammiktar As Decimal
         If IsDBNull(dr("ToplamMiktar")) Then
-            toplammiktar = txt_int_toplammiktar.Text
+            toplammiktar = 0
         Else
             For Each dr In dt.Rows
                 toplammiktar = dr("ToplamMiktar")
@@ -268,7 +268,7 @@ Public Class frmhrkiadesatistan
         dr = dt.Rows(0)
         Dim toplamindirim As Decimal
         If IsDBNull(dr("Toplamİndirim")) Then
-            toplamindirim = txt_mny_toplamiskonto.Text
+            toplamindirim = 0
         Else
             For Each dr In dt.Rows
                 toplamindirim = dr("Toplamİndirim")
@@ -282,7 +282,7 @@ Public Class frmhrkiadesatistan
         dr = dt.Rows(0)
         Dim toplamkdv As Decimal
         If IsDBNull(dr("ToplamKdv")) Then
-            toplamkdv = txt_mny_toplamkdvtutari.Text
+            toplamkdv = 0
         Else
             For Each dr In dt.Rows
                 toplamkdv = dr("ToplamKdv")
@@ -366,7 +366,7 @@ Public Class frmhrkiadesatistan
         dr = dt.Rows(0)
         Dim toplamgeneltutar As Decimal
         If IsDBNull(dr("ToplamGeneltutar")) Then
-            toplamgeneltutar = txt_mny_geneltoplam.Text
+            toplamgeneltutar = 0
         Else
             For Each dr In dt.Rows
                 toplamgeneltutar = dr("ToplamGeneltutar")
@@ -455,8 +455,11 @@ Public Class frmhrkiadesatistan
                 End If
                 kmt.Parameters.Add("@stokhareket_id", SqlDbType.Int).Value = txt_int_stokhareket_id.Text
                 kmt.Connection.Open()
-                kmt.ExecuteNonQuery()
-                kmt.Connection.Close()
+                Try
+                    kmt.ExecuteNonQuery()
+                Finally
+                    kmt.Connection.Close()
+                End Try
                 faturaaltbasliklariguncelle()
             End If
         Catch ex As Exception
@@ -514,8 +517,11 @@ Public Class frmhrkiadesatistan
 
             kmt.Parameters.Add("@iade_id", SqlDbType.Int).Value = txt_int_iade_id.Text
             kmt.Connection.Open()
-            kmt.ExecuteNonQuery()
-            kmt.Connection.Close()
+            Try
+                kmt.ExecuteNonQuery()
+            Finally
+                kmt.Connection.Close()
+            End Try
             faturaaltbasliklariguncelle()
         Catch ex As Exception
             lbluyari.Text = ex.Message
@@ -578,8 +584,11 @@ Public Class frmhrkiadesatistan
                 kmt.Parameters.Add("@odemeturu_id", SqlDbType.Int).Value = ddl_int_odemeturu.SelectedValue
                 kmt.Parameters.Add("@iade_id", SqlDbType.Int).Value = txt_int_iade_id.Text
                 kmt.Connection.Open()
-                kmt.ExecuteNonQuery()
-                kmt.Connection.Close()
+                Try
+                    kmt.ExecuteNonQuery()
+                Finally
+                    kmt.Connection.Close()
+                End Try
             End If
         Catch ex As Exception
             lbluyari.Text = ex.Message
@@ -746,15 +755,20 @@ Public Class frmhrkiadesatistan
             kmt.Parameters.Add("@odemeturu_id", SqlDbType.Int).Value = ddl_int_odemeturu.SelectedValue
             kmt.Parameters.Add("@iade_id", SqlDbType.Int).Value = txt_int_iade_id.Text
             kmt.Connection.Open()
-            kmt.ExecuteNonQuery()
-            kmt.Connection.Close()
+            Try
+                kmt.ExecuteNonQuery()
+            Finally
+                kmt.Connection.Close()
+            End Try
 
         Catch ex As Exception
             lbluyari.Text = ex.Message
         End Try
     End Sub
     Private Sub btnfaturaguncelle_Click(sender As Object, e As EventArgs) Handles btnfaturaguncelle.Click
+        lbluyari.Text = ""
         faturakaydet()
+        If lbluyari.Text <> "" Then Exit Sub
         faturaguncelle()
         stokhareketguncelle()
         frmlstiade.baslikgoster()

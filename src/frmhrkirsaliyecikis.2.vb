@@ -84,8 +84,11 @@ Partial Public Class frmhrkirsaliyecikis
                 ' SCOPE_IDENTITY returns the id as a decimal, so CInt converts it. Writing it back
                 ' to the field makes the next save on this form update the same row rather than
                 ' insert a second one.
-                txt_int_irsaliye_id.Text = CInt(Komut.ExecuteScalar)
-                Komut.Connection.Close()
+                Try
+                    txt_int_irsaliye_id.Text = CInt(Komut.ExecuteScalar)
+                Finally
+                    Komut.Connection.Close()
+                End Try
             Else
                 lbluyari.Text = ""
                 Dim Komut As New SqlCommand
@@ -109,8 +112,11 @@ Partial Public Class frmhrkirsaliyecikis
                 Komut.Parameters.Add("@toplamkdvtutari", SqlDbType.Money).Value = txt_mny_toplamkdvtutari.Text
                 Komut.Parameters.Add("@geneltoplam", SqlDbType.Money).Value = txt_mny_geneltoplam.Text
                 Komut.Connection.Open()
-                Komut.ExecuteNonQuery()
-                Komut.Connection.Close()
+                Try
+                    Komut.ExecuteNonQuery()
+                Finally
+                    Komut.Connection.Close()
+                End Try
             End If
         Catch ex As Exception
             ' Errors are only shown on the label and are not rethrown. Callers cannot tell whether
@@ -127,10 +133,9 @@ Partial Public Class frmhrkirsaliyecikis
         ' SUM with no WHERE matches still returns one row holding NULL, so Rows(0) always exists.
         dr = dt.Rows(0)
         Dim ToplamKalem As Decimal
-        ' This branch is taken when the note has no rows in tbl_stokhareket. It returns the
-        ' grand total already shown on screen.
+        ' This branch is taken when the note has no rows in tbl_stokhareket. It returns 0.
         If IsDBNull(dr("ToplamGeneltutar")) Then
-            ToplamKalem = txt_mny_geneltoplam.Text
+            ToplamKalem = 0
         Else
             ' The aggregate gives exactly one row, so this loop runs once and leaves the sum in
             ' ToplamKalem.

@@ -298,13 +298,13 @@ Partial Public Class frmhrkirsaliyecikis
     End Function
     Public Function toplamtutarhesapla()
         Dim toplamtutari As Decimal
-        ' SUM always returns one row, holding NULL when the waybill has no lines. In that case the
-        ' value already in the total box is kept.
+        ' SUM always returns one row, holding NULL when the waybill has no lines. In that case 0
+        ' is returned.
         sql = "SELECT SUM(tutar) AS ToplamTutar  FROM tbl_stokhareket WHERE irsaliye_id=" & Integer.Parse(txt_int_irsaliye_id.Text)
         dt = _database.oku_tabloya(sql)
         dr = dt.Rows(0)
         If IsDBNull(dr("ToplamTutar")) = True Then
-            toplamtutari = txt_mny_toplamtutar.Text
+            toplamtutari = 0
         Else
             For Each dr In dt.Rows
                 toplamtutari = dr("ToplamTutar")
@@ -323,7 +323,7 @@ Partial Public Class frmhrkirsaliyecikis
         dr = dt.Rows(0)
 
         If IsDBNull(dr("ToplamMiktar")) = True Then
-            toplammiktari = txt_int_toplammiktar.Text
+            toplammiktari = 0
 
         Else
             For Each dr In dt.Rows
@@ -345,7 +345,7 @@ Partial Public Class frmhrkirsaliyecikis
         dr = dt.Rows(0)
 
         If IsDBNull(dr("Toplamİndirim")) = True Then
-            toplamindirimi = txt_mny_toplamiskonto.Text
+            toplamindirimi = 0
         Else
             For Each dr In dt.Rows
                 toplamindirimi = dr("Toplamİndirim")
@@ -362,7 +362,7 @@ Partial Public Class frmhrkirsaliyecikis
         dr = dt.Rows(0)
 
         If IsDBNull(dr("ToplamKdv")) = True Then
-            toplamkdvsi = txt_mny_toplamkdvtutari.Text
+            toplamkdvsi = 0
         Else
             For Each dr In dt.Rows
                 toplamkdvsi = dr("ToplamKdv")

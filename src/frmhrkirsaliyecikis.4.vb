@@ -8,6 +8,7 @@ Partial Public Class frmhrkirsaliyecikis
             ' The header is saved before the line is added. It is saved again after the line
             ' editor is reset to -1, the new-line state also set by the new-stock button.
             stokfiskaydet()
+            If txt_int_irsaliye_id.Text = -1 Then Exit Sub
             stokfisdetayekle()
             txt_int_stokhareket_id.Text = -1
             stokfiskaydet()
@@ -178,7 +179,12 @@ Partial Public Class frmhrkirsaliyecikis
             txt_nva_durumu.Text = "F"
             cmd.Parameters.Add("@durumu", SqlDbType.NVarChar).Value = Me.txt_nva_durumu.Text
             cmd.Parameters.Add("@irsaliye_id", SqlDbType.Int).Value = Me.txt_int_irsaliye_id.Text
-            cmd.Connection.Open() : cmd.ExecuteNonQuery() : cmd.Connection.Close()
+            cmd.Connection.Open()
+            Try
+                cmd.ExecuteNonQuery()
+            Finally
+                cmd.Connection.Close()
+            End Try
             Dim siparis_id As Integer
             ' Only the first stock line's siparis_id is used. If there are no lines or the order
             ' id is null, no order is touched.
@@ -193,7 +199,12 @@ Partial Public Class frmhrkirsaliyecikis
                     cmd.Connection = _database.CreateConnection() : cmd.CommandText = "set dateformat dmy update tbl_siparisbaslik set durumu=@durumu1 where siparisbaslik_id=" & siparis_id
                     txt_nva_durumu.Text = "F"
                     cmd.Parameters.Add("@durumu1", SqlDbType.NVarChar).Value = Me.txt_nva_durumu.Text
-                    cmd.Connection.Open() : cmd.ExecuteNonQuery() : cmd.Connection.Close()
+                    cmd.Connection.Open()
+                    Try
+                        cmd.ExecuteNonQuery()
+                    Finally
+                        cmd.Connection.Close()
+                    End Try
                 End If
             End If
 
@@ -234,7 +245,12 @@ Partial Public Class frmhrkirsaliyecikis
             cmd.Parameters.Add("@irsaliye_id", SqlDbType.Int).Value = Me.txt_int_irsaliye_id.Text
             ' A waybill has no payment choice; odeme_id stays NULL, as the insert leaves it.
             cmd.Parameters.Add("@odeme_id", SqlDbType.Int).Value = System.DBNull.Value
-            cmd.Connection.Open() : cmd.ExecuteNonQuery() : cmd.Connection.Close()
+            cmd.Connection.Open()
+            Try
+                cmd.ExecuteNonQuery()
+            Finally
+                cmd.Connection.Close()
+            End Try
             ' This runs only when the update did not throw.
             fisaltbasliklariguncelle()
         Catch ex As Exception

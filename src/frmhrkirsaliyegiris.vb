@@ -121,8 +121,11 @@ Public Class frmhrkirsaliyegiris
                 cmd.Parameters.Add("@durumu", SqlDbType.NVarChar).Value = txt_nva_durumu.Text
                 cmd.Parameters.Add("@irsaliye_id", SqlDbType.Int).Value = txt_int_irsaliye_id.Text
                 cmd.Connection.Open()
-                cmd.ExecuteNonQuery()
-                cmd.Connection.Close()
+                Try
+                    cmd.ExecuteNonQuery()
+                Finally
+                    cmd.Connection.Close()
+                End Try
             End If
         Catch ex As Exception
             lbluyari.Text = ex.Message
@@ -136,10 +139,10 @@ Public Class frmhrkirsaliyegiris
         sql = "SELECT SUM(geneltutar) AS ToplamGeneltutar  FROM tbl_stokhareket WHERE irsaliye_id=" & CInt(txt_int_irsaliye_id.Text)
         dt = vtb.oku_tabloya(sql)
         dr = dt.Rows(0)
-        ' SUM always yields one row. With no lines for this waybill it is NULL, and the total
-        ' already shown is returned unchanged. The loop below only reads that single row.
+        ' SUM always yields one row. With no lines for this waybill it is NULL, and 0 is
+        ' returned. The loop below only reads that single row.
         If IsDBNull(dr("ToplamGeneltutar")) Then
-            toplamgeneltutar = txt_mny_geneltoplam.Text
+            toplamgeneltutar = 0
         Else
             For Each dr In dt.Rows
                 toplamgeneltutar = dr("ToplamGeneltutar")
@@ -149,7 +152,7 @@ Public Class frmhrkirsaliyegiris
     End Function
 
     ''' <summary>
-    ''' Each total falls back to its own text box when the waybill has no lines. The subtotal is
+    ''' Each total is 0 when the waybill has no lines. The subtotal is
     ''' gross minus discount, for example 1000.00 − 100.00 = 900.00. txt_mny_tutar is the amount of
     ''' the line being entered, not a waybill total.
     ''' </summary>
@@ -242,8 +245,11 @@ Public Class frmhrkirsaliyegiris
                 End If
                 cmd5.Parameters.Add("@stokhareket_id", SqlDbType.Int).Value = txt_int_stokhareket_id.Text
                 cmd5.Connection.Open()
-                cmd5.ExecuteNonQuery()
-                cmd5.Connection.Close()
+                Try
+                    cmd5.ExecuteNonQuery()
+                Finally
+                    cmd5.Connection.Close()
+                End Try
                 fisaltbasliklariguncelle()
             End If
         Catch ex As Exception
@@ -394,7 +400,7 @@ Public Class frmhrkirsaliyegiris
         dr = dt.Rows(0)
 
         If IsDBNull(dr("ToplamTutar")) Then
-            toplamtutar = txt_mny_toplamtutar.Text
+            toplamtutar = 0
         Else
             For Each dr In dt.Rows
                 toplamtutar = dr("ToplamTutar")
@@ -411,7 +417,7 @@ Public Class frmhrkirsaliyegiris
         dr = dt.Rows(0)
 
         If IsDBNull(dr("ToplamMiktar")) Then
-            toplammiktar = txt_int_toplammiktar.Text
+            toplammiktar = 0
         Else
             For Each dr In dt.Rows
                 toplammiktar = dr("ToplamMiktar")
@@ -428,7 +434,7 @@ Public Class frmhrkirsaliyegiris
         dr = dt.Rows(0)
 
         If IsDBNull(dr("Toplamİndirim")) Then
-            toplamiskonto = txt_mny_toplamiskonto.Text
+            toplamiskonto = 0
         Else
             For Each dr In dt.Rows
                 toplamiskonto = dr("Toplamİndirim")
@@ -447,7 +453,7 @@ Public Class frmhrkirsaliyegiris
 
 
         If IsDBNull(dr("ToplamKdv")) Then
-            toplamkdv = txt_mny_toplamkdvtutari.Text
+            toplamkdv = 0
         Else
             For Each dr In dt.Rows
                 toplamkdv = dr("ToplamKdv")
@@ -533,6 +539,7 @@ Public Class frmhrkirsaliyegiris
         ' header is then saved again to store the totals the line insert just recalculated.
         If verikontrol() = True Then
             stokfiskaydet()
+            If txt_int_irsaliye_id.Text = -1 Then Exit Sub
             stokfisdetayekle()
             txt_int_stokhareket_id.Text = -1
             stokfiskaydet()
@@ -687,8 +694,11 @@ Public Class frmhrkirsaliyegiris
             cmd.Parameters.Add("@durumu", SqlDbType.NVarChar).Value = txt_nva_durumu.Text
             cmd.Parameters.Add("@irsaliye_id", SqlDbType.Int).Value = txt_int_irsaliye_id.Text
             cmd.Connection.Open()
-            cmd.ExecuteNonQuery()
-            cmd.Connection.Close()
+            Try
+                cmd.ExecuteNonQuery()
+            Finally
+                cmd.Connection.Close()
+            End Try
             ' Only the first line's siparis_id is read, and that order header is also marked "F".
             sql = "set dateformat dmy select siparis_id from tbl_stokhareket  where irsaliye_id=" & CInt(txt_int_irsaliye_id.Text)
             dt = vtb.oku_tabloya(sql)
@@ -702,8 +712,11 @@ Public Class frmhrkirsaliyegiris
                     cmd.Parameters.Add("@durumu1", SqlDbType.NVarChar).Value = txt_nva_durumu.Text
                     cmd.Parameters.Add("@siparisbaslik_id", SqlDbType.Int).Value = id
                     cmd.Connection.Open()
-                    cmd.ExecuteNonQuery()
-                    cmd.Connection.Close()
+                    Try
+                        cmd.ExecuteNonQuery()
+                    Finally
+                        cmd.Connection.Close()
+                    End Try
                 End If
             End If
             ' Reached only when every step succeeded; on an error the form stays open with the
@@ -747,8 +760,11 @@ Public Class frmhrkirsaliyegiris
             cmd.Parameters.Add("@geneltoplam", SqlDbType.Money).Value = txt_mny_geneltoplam.Text
             cmd.Parameters.Add("@irsaliye_id", SqlDbType.Int).Value = txt_int_irsaliye_id.Text
             cmd.Connection.Open()
-            cmd.ExecuteNonQuery()
-            cmd.Connection.Close()
+            Try
+                cmd.ExecuteNonQuery()
+            Finally
+                cmd.Connection.Close()
+            End Try
             fisaltbasliklariguncelle()
         Catch ex As Exception
             lbluyari.Text = ex.Message
@@ -761,6 +777,7 @@ Public Class frmhrkirsaliyegiris
     ''' </summary>
     Private Sub btnfisguncelle_Click(sender As Object, e As EventArgs) Handles btnfisguncelle.Click
         stokfisguncelle()
+        If lbluyari.Text <> "" Then Exit Sub
         frmlstirsaliye.baslikgoster()
         frmlstirsaliye.Show()
         Me.Close()
@@ -876,8 +893,7 @@ Public Class frmhrkirsaliyegiris
 
     ''' <summary>
     ''' Totals are recalculated before the header is saved, so the stored header reflects the
-    ''' deletion. If the deleted line was the last one, the sums are NULL and the totals keep their
-    ''' previous values.
+    ''' deletion. If the deleted line was the last one, the sums are NULL and the totals become 0.
     ''' </summary>
     Private Sub btnstokcikar_Click(sender As Object, e As EventArgs) Handles btnstokcikar.Click
         Try

@@ -146,11 +146,11 @@ Public Class WaybillReturnTests
         f.btnstokcikar.PerformClick()
         Assert.Equal(24D, CDec(Scalar("select geneltoplam from tbl_irsaliye where irsaliye_id=" & id)))
         Assert.Equal(1, g.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
-        ' Removing the last line leaves the totals as shown (sums of no lines are NULL): the grand
-        ' total stays 24 like the amount, not the quantity 3.
+        ' Removing the last line sets the totals to 0, on screen and in the header.
         ClickCell(g, 0, "stokadi")
         f.btnstokcikar.PerformClick()
-        Assert.Equal({24D, 24D}, {CDec(f.txt_mny_toplamtutar.Text), CDec(f.txt_mny_geneltoplam.Text)})
+        Assert.Equal({0D, 0D}, {CDec(f.txt_mny_toplamtutar.Text), CDec(f.txt_mny_geneltoplam.Text)})
+        Assert.Equal(0D, CDec(Scalar("select geneltoplam from tbl_irsaliye where irsaliye_id=" & id)))
 
         f.btnyeni.PerformClick()
         Assert.Equal(CStr(no + 1), f.txt_nva_fisno.Text)
