@@ -110,8 +110,11 @@ Public Class frmlstbankahesapislemleri
             cmd.CommandText = "delete from tbl_bankahesaphareket where bankahareket_id=@bankahareket_id"
             cmd.Parameters.Add("@bankahareket_id", SqlDbType.Int).Value = dgv_tbl_bankaislem.CurrentRow.Cells("bankahareket_id").Value
             cmd.Connection.Open()
-            cmd.ExecuteNonQuery()
-            cmd.Connection.Close()
+            Try
+                cmd.ExecuteNonQuery()
+            Finally
+                cmd.Connection.Close()
+            End Try
         Catch ex As Exception
             lbluyari.Text = ex.Message
             Exit Sub
@@ -163,6 +166,7 @@ Public Class frmlstbankahesapislemleri
             dt = vtb.oku_tabloya(sql)
             dgv_tbl_bankaislem.DataSource = dt
         Catch ex As Exception
+            lbluyari.Text = ex.Message
         End Try
     End Sub
 
@@ -272,6 +276,7 @@ Public Class frmlstbankahesapislemleri
             dt = vtb.oku_tabloya(sql)
             dgv_tbl_bankaislem.DataSource = dt
         Catch ex As Exception
+            lbluyari.Text = ex.Message
         End Try
     End Sub
 
@@ -299,6 +304,7 @@ Public Class frmlstbankahesapislemleri
             dt = vtb.oku_tabloya(sql)
             dgv_tbl_bankaislem.DataSource = dt
         Catch ex As Exception
+            lbluyari.Text = ex.Message
         End Try
     End Sub
 
@@ -342,6 +348,7 @@ Public Class frmlstbankahesapislemleri
             dt = vtb.oku_tabloya(sql)
             dgv_tbl_bankaislem.DataSource = dt
         Catch ex As Exception
+            lbluyari.Text = ex.Message
         End Try
 
     End Sub
@@ -414,12 +421,14 @@ Public Class frmlstbankahesapislemleri
         Me.Close()
     End Sub
     Private Sub btnrapor_Click(sender As Object, e As EventArgs) Handles btnrapor.Click
-        Dim da As New SqlDataAdapter(sorgula(), vtb.CreateConnection())
+        Dim sorgu = sorgula()
+        If sorgu Is Nothing Then Return
+        Dim da As New SqlDataAdapter(sorgu, vtb.CreateConnection())
         Dim dset As New DataSet
         da.Fill(dset)
         Dim rapor As New FastReport.Report
-        rapor.RegisterData(dset)
         rapor.Load("c:\data\raporlar\bankaislem.frx")
+        rapor.RegisterData(dset)
         rapor.AutoFillDataSet = True
         rapor.Show()
     End Sub

@@ -9,6 +9,7 @@ Public Class frmsbtkasa
     Dim uyari As String
     Dim sql As String
     Dim sr As String
+    Dim ksa_id As Integer
     Sub ClearInput()
         opr1.komut_calistir("temizle", 0, "kasa_id", "", "", pnl_sbt_kasa)
         txt_nva_kasakodu.Focus()
@@ -104,9 +105,8 @@ Public Class frmsbtkasa
     End Sub
     Private Sub btnduzelt_Click(sender As Object, e As EventArgs) Handles btnduzelt.Click
         Try
-            ' The panel values are written to the row selected in the grid, not to a row chosen by
-            ' the typed code.
-            Dim ksa_id As Integer = dgv_sbt_kasa.CurrentRow.Cells.Item("kasa_id").Value
+            ' The panel values are written to the row last clicked in the grid, not to a row chosen
+            ' by the typed code.
             opr1.komut_calistir("guncelle", ksa_id, "kasa_id", "", "", pnl_sbt_kasa)
             ClearInput()
             sorgula()
@@ -162,7 +162,7 @@ Public Class frmsbtkasa
 
     Private Sub dgv_sbt_kasa_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgv_sbt_kasa.CellClick
         Try
-            Dim ksa_id As Integer = dgv_sbt_kasa.CurrentRow.Cells.Item("kasa_id").Value
+            ksa_id = dgv_sbt_kasa.CurrentRow.Cells.Item("kasa_id").Value
             Dim sql As String = "select * from sbt_kasa where kasa_id=" & ksa_id
             dt = vtb.oku_tabloya(sql)
             For Each dr As DataRow In dt.Rows

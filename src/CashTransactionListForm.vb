@@ -471,9 +471,9 @@ Public Class frmlstkasaislemleri
         Dim ds As New DataSet
         adapter.Fill(ds)
         Dim rapor As New Report
-        rapor.RegisterData(ds)
         ' The template is read from this fixed local path.
         rapor.Load("c:\data\raporlar\kasaislem.frx")
+        rapor.RegisterData(ds)
         rapor.AutoFillDataSet = True
         rapor.Show()
     End Sub
@@ -483,14 +483,14 @@ Public Class frmlstkasaislemleri
             Dim adapter As New SqlDataAdapter(sorgula, vtb.CreateConnection())
             Dim ds As New DataSet
             adapter.Fill(ds)
-            ' Opens the designer with the data registered but no template loaded. Errors are
-            ' ignored.
+            ' Opens the designer with the data registered but no template loaded. Errors go to
+            ' lbluyari.
             Dim rapor As New Report
             rapor.RegisterData(ds)
             rapor.Design(True)
 
         Catch ex As Exception
-
+            lbluyari.Text = ex.Message
         End Try
     End Sub
     Private Sub btntasarla_Click(sender As Object, e As EventArgs) Handles btntasarla.Click

@@ -163,13 +163,11 @@ Public Class frmtbldepo
     End Sub
 
     ''' <summary>
-    ''' The record to update is the selected grid row. With no current row the lookup throws, and
-    ''' the message is shown in lbluyari.
+    ''' The record to update is the one last clicked in the grid, so the boxes and the record
+    ''' always agree. An error is shown in lbluyari.
     ''' </summary>
     Private Sub btnduzelt_Click(sender As Object, e As EventArgs) Handles btnduzelt.Click
         Try
-            Dim id As Integer
-            id = CInt(dgv_sbt_depo.CurrentRow.Cells("depo_id").Value)
             opr1.komut_calistir("guncelle", id, "depo_id", "", "", pnl_sbt_depo)
             yeni()
             sorgula()
@@ -209,7 +207,7 @@ Public Class frmtbldepo
             da.Fill(dt)
             dgv_sbt_depo.DataSource = dt
         Catch ex As Exception
-
+            lbluyari.Text = ex.Message
         End Try
     End Sub
     ''' <summary>

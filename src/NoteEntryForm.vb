@@ -109,7 +109,7 @@ Public Class frmhrksenetgirisi
             rep.Design()
 
         Catch ex As Exception
-
+            lbluyari.Text = ex.Message
         End Try
     End Sub
     Private Sub btnrapor_Click(sender As Object, e As EventArgs) Handles btnrapor.Click
@@ -118,8 +118,8 @@ Public Class frmhrksenetgirisi
         da.Fill(ds)
 
         Dim rep As New FastReport.Report
-        rep.RegisterData(ds)
         rep.Load("c:\data\raporlar\borcsenet.frx")
+        rep.RegisterData(ds)
         rep.AutoFillDataSet = True
         rep.Show()
     End Sub

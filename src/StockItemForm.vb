@@ -231,8 +231,11 @@ Public Class frmtblmalzemekayit
                 komut1.CommandText = "delete from tbl_stok where stok_id=@stok_id"
                 komut1.Parameters.Add("@stok_id", SqlDbType.Int).Value = dgv_tbl_malzeme.CurrentRow.Cells("stok_id").Value
                 komut1.Connection.Open()
-                komut1.ExecuteNonQuery()
-                komut1.Connection.Close()
+                Try
+                    komut1.ExecuteNonQuery()
+                Finally
+                    komut1.Connection.Close()
+                End Try
 
                 ClearForm()
                 sorgula()
@@ -240,9 +243,6 @@ Public Class frmtblmalzemekayit
             End If
         Catch ex As Exception
             lbluyari.Text = ex.Message
-            If lbluyari.Text <> "" Then
-                lbluyari.Text = ""
-            End If
         End Try
     End Sub
 
@@ -387,7 +387,7 @@ Public Class frmtblmalzemekayit
             adapter.Fill(dt)
             dgv_tbl_malzeme.DataSource = dt
         Catch ex As Exception
-
+            lbluyari.Text = ex.Message
         End Try
     End Sub
 
@@ -444,7 +444,7 @@ Public Class frmtblmalzemekayit
                 'Sorgu Satırı
                 sql = ""
 
-                sql = "update tbl_stok set barkod=@barkod,stokkodu=@stokkodu,stokadi=@stokadi,birim_id=@birim_id,ozelkod=@ozelkod,stokgrubu_id=@stokgrubu_id,stokaltgrubu_id=@stokaltgrubu_id,raf=@raf,goz=@goz,depo_id=@depo_id,minumumseviye=@minumumseviye,alisfiyati=@alisfiyati,satisfiyati=@satisfiyati,kdv=@kdv,ozellikler=@ozellikler where stok_id=" & dgv_tbl_malzeme.CurrentRow.Cells("stok_id").Value.ToString & ""
+                sql = "update tbl_stok set barkod=@barkod,stokkodu=@stokkodu,stokadi=@stokadi,birim_id=@birim_id,ozelkod=@ozelkod,stokgrubu_id=@stokgrubu_id,stokaltgrubu_id=@stokaltgrubu_id,raf=@raf,goz=@goz,depo_id=@depo_id,minumumseviye=@minumumseviye,alisfiyati=@alisfiyati,satisfiyati=@satisfiyati,kdv=@kdv,ozellikler=@ozellikler where stok_id=" & CInt(txt_stok_id.Text).ToString & ""
                 komut.CommandText = sql
                 komut.Parameters.Add("@barkod", SqlDbType.NVarChar).Value = txt_nva_barkod.Text
                 komut.Parameters.Add("@stokkodu", SqlDbType.NVarChar).Value = txt_nva_stokkodu.Text
@@ -541,7 +541,7 @@ Public Class frmtblmalzemekayit
             report1.RegisterData(dataSet)
             report1.Design(True)
         Catch ex As Exception
-
+            lbluyari.Text = ex.Message
         End Try
 
     End Sub
@@ -554,18 +554,20 @@ Public Class frmtblmalzemekayit
     Private Sub btnrapor_Click(sender As Object, e As EventArgs) Handles btnrapor.Click
 
 
-        Dim dataAdapter As New SqlDataAdapter(sorgula1(), vtb.CreateConnection())
+        Dim sorgu = sorgula1()
+        If sorgu Is Nothing Then Return
+        Dim dataAdapter As New SqlDataAdapter(sorgu, vtb.CreateConnection())
         Dim dataSet As DataSet = New DataSet()
         dataAdapter.Fill(dataSet)
 
         Dim report1 As New Report()
-        report1.RegisterData(dataSet)
 
         ' The label report is loaded from this fixed path, so the file must exist there on each
         ' machine.
         Dim filePath1 As String = "c:\data\raporlar\barkodlazer.frx"
 
         report1.Load(filePath1)
+        report1.RegisterData(dataSet)
         report1.AutoFillDataSet = True
         report1.Show()
     End Sub

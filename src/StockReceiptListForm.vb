@@ -592,7 +592,6 @@ Public Class frmlststokfisleri
         Dim ds As New DataSet
         dap.Fill(ds)
         Dim rprt As New FastReport.Report
-        rprt.RegisterData(ds)
         ' Only exit receipts (type 3) use the exit template. Entry and opening receipts both print
         ' with the entry template.
         If dgv_tbl_stokfisliste.CurrentRow.Cells("fisislemturu_id").Value = 3 Then
@@ -601,6 +600,7 @@ Public Class frmlststokfisleri
         Else
             rprt.Load("c:\data\raporlar\stokgirisfisi.frx")
         End If
+        rprt.RegisterData(ds)
 
         rprt.AutoFillDataSet = True
         rprt.Show()
@@ -620,7 +620,7 @@ Public Class frmlststokfisleri
 
 
         Catch ex As Exception
-
+            lbluyari.Text = ex.Message
         End Try
     End Sub
     Private Sub btntasarla_Click(sender As Object, e As EventArgs) Handles btntasarla.Click

@@ -123,9 +123,8 @@ Public Class frmsbtstokaltgrubu
 
     Private Sub btnduzelt_Click(sender As Object, e As EventArgs) Handles btnduzelt.Click
         Try
-            ' The row to update is taken from the grid's current row, and the new values come from
+            ' The row to update is the one last clicked in the grid, and the new values come from
             ' the input boxes.
-            Dim id As Integer = dgv_sbt_stokgrubu.CurrentRow.Cells("stokgrubu_id").Value
             sql = ""
             Dim komut As New SqlCommand
             komut.Connection = vtb.CreateConnection
@@ -135,8 +134,11 @@ Public Class frmsbtstokaltgrubu
             komut.Parameters.Add("@stokgrubu", SqlDbType.NVarChar).Value = txt_nva_stokgrubu.Text
             komut.Parameters.Add("@aciklama", SqlDbType.NVarChar).Value = txt_nva_aciklama.Text
             komut.Connection.Open()
-            komut.ExecuteNonQuery()
-            komut.Connection.Close()
+            Try
+                komut.ExecuteNonQuery()
+            Finally
+                komut.Connection.Close()
+            End Try
             lbluyari.Text = ""
             ClearInputs()
             sorgula()
@@ -170,7 +172,7 @@ Public Class frmsbtstokaltgrubu
             dgv_sbt_stokgrubu.DataSource = dt
 
         Catch ex As Exception
-
+            lbluyari.Text = ex.Message
         End Try
     End Sub
 

@@ -22,6 +22,7 @@ Public Class frmlstbankahesap
     End Sub
 
     Private Sub dgv_tbl_bankahesapliste_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgv_tbl_bankahesapliste.CellClick
+        If e.RowIndex < 0 Then Exit Sub
         Try
 
             ' The hidden secim label picks which screen receives the chosen account; "menu" and
@@ -135,10 +136,10 @@ Public Class frmlstbankahesap
 
             dt = vtb.oku_tabloya(sql)
 
-            ' Errors are ignored here, so the grid keeps the previous result.
+            ' On an error the grid keeps the previous result and the message shows in lbluyari.
             dgv_tbl_bankahesapliste.DataSource = dt
         Catch ex As Exception
-
+            lbluyari.Text = ex.Message
         End Try
     End Sub
 

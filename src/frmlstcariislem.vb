@@ -15,7 +15,7 @@ Public Class frmlstcariislem
         Try
             ' Set dateformat dmy makes SQL Server read the day-first date text from the masked
             ' boxes. The list keeps only types 2 and 3 and puts the newest first, by date and then
-            ' time. Exceptions are swallowed, so a failed read leaves the grid as it was.
+            ' time. A failed read leaves the grid as it was and shows the error in lbluyari.
             sql = "set dateformat dmy " &
                          "select carihareket_id,cariadi,makbuztarihi,makbuzsaati,vadetarihi," &
                                 "makbuzno,cariislemturu,cariislemturu_id,cari_id,tutar,odenentutar," &
@@ -27,6 +27,7 @@ Public Class frmlstcariislem
             dt = vtb.oku_tabloya(sql)
             dgv_tbl_cariislem.DataSource = dt
         Catch ex As Exception
+            lbluyari.Text = ex.Message
         End Try
     End Sub
     Private Sub frmstokfisleri_Load(sender As Object, e As EventArgs) Handles MyBase.Load
@@ -159,15 +160,14 @@ Public Class frmlstcariislem
                 sil.CommandText = "delete from tbl_carihareket where carihareket_id=@carihareket_id"
                 sil.Parameters.Add("@carihareket_id", SqlDbType.Int).Value = dgv_tbl_cariislem.CurrentRow.Cells("carihareket_id").Value
                 sil.Connection.Open()
-                sil.ExecuteNonQuery()
-                sil.Connection.Close()
+                Try
+                    sil.ExecuteNonQuery()
+                Finally
+                    sil.Connection.Close()
+                End Try
             End If
         Catch ex As Exception
             lbluyari.Text = ex.Message
-            If lbluyari.Text = "" Then
-            Else
-                lbluyari.Text = ""
-            End If
         End Try
     End Sub
 
@@ -222,6 +222,7 @@ Public Class frmlstcariislem
             dt = vtb.oku_tabloya(sql)
             dgv_tbl_cariislem.DataSource = dt
         Catch ex As Exception
+            lbluyari.Text = ex.Message
         End Try
     End Sub
 
@@ -323,6 +324,7 @@ Public Class frmlstcariislem
             dt = vtb.oku_tabloya(sql)
             dgv_tbl_cariislem.DataSource = dt
         Catch ex As Exception
+            lbluyari.Text = ex.Message
         End Try
     End Sub
 
@@ -376,6 +378,7 @@ Public Class frmlstcariislem
             dt = vtb.oku_tabloya(sql)
             dgv_tbl_cariislem.DataSource = dt
         Catch ex As Exception
+            lbluyari.Text = ex.Message
         End Try
     End Sub
 
@@ -498,7 +501,7 @@ Public Class frmlstcariislem
             dt = vtb.oku_tabloya(sql)
             dgv_tbl_cariislem.DataSource = dt
         Catch ex As Exception
-
+            lbluyari.Text = ex.Message
         End Try
     End Sub
 
@@ -530,16 +533,18 @@ Public Class frmlstcariislem
     End Sub
 
     ''' <summary>
-    ''' Fill opens and closes the connection itself. The data is registered before the report file
-    ''' is loaded from the fixed path.
+    ''' Fill opens and closes the connection itself. The report file is loaded from the fixed path
+    ''' before the data is registered.
     ''' </summary>
     Private Sub btnrapor_Click(sender As Object, e As EventArgs) Handles btnrapor.Click
-        Dim da As SqlDataAdapter = New SqlDataAdapter(CStr(sorgula()), vtb.CreateConnection())
+        Dim sorgu = sorgula()
+        If sorgu Is Nothing Then Return
+        Dim da As SqlDataAdapter = New SqlDataAdapter(CStr(sorgu), vtb.CreateConnection())
         Dim dts As DataSet = New DataSet
         da.Fill(dts)
         Dim report As New FastReport.Report
-        report.RegisterData(dts)
         report.Load("c:\data\raporlar\cariislem.frx")
+        report.RegisterData(dts)
         report.AutoFillDataSet = True
         report.Show()
     End Sub
@@ -556,7 +561,7 @@ Public Class frmlstcariislem
             report.RegisterData(dts)
             report.Design(True)
         Catch ex As Exception
-
+            lbluyari.Text = ex.Message
         End Try
     End Sub
 

@@ -127,14 +127,14 @@ Public Class frmlstcariislemtaksit
                 cmd.CommandText = "delete from tbl_carihareket where carihareket_id=@carihareket_id"
                 cmd.Parameters.Add("@carihareket_id", SqlDbType.Int).Value = dgv_tbl_cariislem.CurrentRow.Cells("carihareket_id").Value
                 cmd.Connection.Open()
-                cmd.ExecuteNonQuery()
-                cmd.Connection.Close()
+                Try
+                    cmd.ExecuteNonQuery()
+                Finally
+                    cmd.Connection.Close()
+                End Try
             End If
         Catch ex As Exception
             lbluyari.Text = ex.Message
-            If lbluyari.Text <> "" Then
-                lbluyari.Text = ""
-            End If
         End Try
     End Sub
     ''' <summary>
@@ -176,6 +176,7 @@ Public Class frmlstcariislemtaksit
             dt = vtb.oku_tabloya(sql)
             dgv_tbl_cariislem.DataSource = dt
         Catch ex As Exception
+            lbluyari.Text = ex.Message
         End Try
     End Sub
 
@@ -240,7 +241,7 @@ Public Class frmlstcariislemtaksit
             dt = vtb.oku_tabloya(sql)
             dgv_tbl_cariislem.DataSource = dt
         Catch ex As Exception
-
+            lbluyari.Text = ex.Message
         End Try
     End Sub
 
@@ -286,6 +287,7 @@ Public Class frmlstcariislemtaksit
             dt = vtb.oku_tabloya(sql)
             dgv_tbl_cariislem.DataSource = dt
         Catch ex As Exception
+            lbluyari.Text = ex.Message
         End Try
     End Sub
 
@@ -361,6 +363,7 @@ Public Class frmlstcariislemtaksit
             dt = vtb.oku_tabloya(sql)
             dgv_tbl_cariislem.DataSource = dt
         Catch ex As Exception
+            lbluyari.Text = ex.Message
         End Try
     End Sub
 
@@ -394,6 +397,7 @@ Public Class frmlstcariislemtaksit
             dt = vtb.oku_tabloya(sql)
             dgv_tbl_cariislem.DataSource = dt
         Catch ex As Exception
+            lbluyari.Text = ex.Message
         End Try
     End Sub
 
@@ -431,13 +435,15 @@ Public Class frmlstcariislemtaksit
     ''' built by sorgula.
     ''' </summary>
     Private Sub btnrapor_Click(sender As Object, e As EventArgs) Handles btnrapor.Click
-        Dim cmd = New SqlDataAdapter(CStr(sorgula()), vtb.CreateConnection())
+        Dim sorgu = sorgula()
+        If sorgu Is Nothing Then Return
+        Dim cmd = New SqlDataAdapter(CStr(sorgu), vtb.CreateConnection())
         Dim ds As New DataSet
         cmd.Fill(ds)
         Dim rpr As New FastReport.Report
 
-        rpr.RegisterData(ds)
         rpr.Load("c:\data\raporlar\cariislem.frx")
+        rpr.RegisterData(ds)
         rpr.AutoFillDataSet = True
         rpr.Show()
 
@@ -456,7 +462,7 @@ Public Class frmlstcariislemtaksit
             rpr.Design(True)
 
         Catch ex As Exception
-
+            lbluyari.Text = ex.Message
         End Try
     End Sub
     Private Sub btntasarla_Click(sender As Object, e As EventArgs) Handles btntasarla.Click

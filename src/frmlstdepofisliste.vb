@@ -95,7 +95,7 @@ Public Class frmlstdepofisliste
             dt = vtb.oku_tabloya(sql)
             dgv_tbl_stokfisliste.DataSource = dt
         Catch Hata As Exception
-
+            lbluyari.Text = Hata.Message
         End Try
     End Sub
 
@@ -166,7 +166,7 @@ Public Class frmlstdepofisliste
             dt = vtb.oku_tabloya(sql)
             dgv_tbl_stokfisliste.DataSource = dt
         Catch Hata As Exception
-
+            lbluyari.Text = Hata.Message
         End Try
 
     End Sub
@@ -182,7 +182,7 @@ Public Class frmlstdepofisliste
             dt = vtb.oku_tabloya(sql)
             dgv_tbl_stokfisliste.DataSource = dt
         Catch Hata As Exception
-
+            lbluyari.Text = Hata.Message
         End Try
     End Sub
 
@@ -196,7 +196,7 @@ Public Class frmlstdepofisliste
             dt = vtb.oku_tabloya(sql)
             dgv_tbl_stokfisliste.DataSource = dt
         Catch Hata As Exception
-
+            lbluyari.Text = Hata.Message
         End Try
     End Sub
 
@@ -246,7 +246,7 @@ Public Class frmlstdepofisliste
             dt = vtb.oku_tabloya(sql)
             dgv_tbl_stokfisliste.DataSource = dt
         Catch Hata As Exception
-
+            lbluyari.Text = Hata.Message
         End Try
     End Sub
 
@@ -257,8 +257,8 @@ Public Class frmlstdepofisliste
             da.Fill(ds)
 
             Dim rapor As New FastReport.Report
-            rapor.RegisterData(ds)
             rapor.Load("c:\data\raporlar\Stokdepotransferfisi.frx")
+            rapor.RegisterData(ds)
             rapor.AutoFillDataSet = True
             rapor.Show()
         Catch ex As Exception

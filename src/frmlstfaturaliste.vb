@@ -557,8 +557,8 @@ Public Class frmlstfaturaliste
             Dim ds As New System.Data.DataSet
             da.Fill(ds)
             Dim rpr As New Report
-            rpr.RegisterData(ds)
             rpr.Load("c:\data\raporlar\fatura.frx")
+            rpr.RegisterData(ds)
             rpr.AutoFillDataSet = True
             rpr.Show()
 

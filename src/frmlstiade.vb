@@ -102,14 +102,14 @@ Public Class frmlstiade
                 cmdfaturabaslik.CommandText = "delete from tbl_iade where iade_id=@iade_id"
                 cmdfaturabaslik.Parameters.Add("@iade_id", SqlDbType.Int).Value = dgv_tbl_faturaliste.CurrentRow.Cells.Item("iade_id").Value
                 cmdfaturabaslik.Connection.Open()
-                cmdfaturabaslik.ExecuteNonQuery()
-                cmdfaturabaslik.Connection.Close()
+                Try
+                    cmdfaturabaslik.ExecuteNonQuery()
+                Finally
+                    cmdfaturabaslik.Connection.Close()
+                End Try
             End If
         Catch ex As Exception
             lbluyari.Text = ex.Message
-            If lbluyari.Text <> "" Then
-                lbluyari.Text = ""
-            End If
         End Try
     End Sub
 
@@ -227,13 +227,13 @@ Public Class frmlstiade
         Try
             sql = ""
             If ddl_int_depo_id.Text <> "" Then
-                sql = sql + " and depocikis='" & ddl_int_depo_id.Text.Replace("'", "''") & "'"
+                sql = sql + " and (depocikis='" & ddl_int_depo_id.Text.Replace("'", "''") & "'"
             End If
             If ddl_int_depo_id.Text <> "" Then
-                sql = sql + " or depogiris='" & ddl_int_depo_id.Text.Replace("'", "''") & "'"
+                sql = sql + " or depogiris='" & ddl_int_depo_id.Text.Replace("'", "''") & "')"
             End If
-            ' AND binds tighter than OR, so the depogiris comparison stands alone on each side. A
-            ' row whose depogiris matches is listed whatever its type or depocikis.
+            ' The two warehouse comparisons are in parentheses, so on each side of the OR a row is
+            ' listed only when its type matches and its depocikis or depogiris is the warehouse.
             sql = sql + " or  iadeislemturu_id=3 " + sql
             sql = "set dateformat dmy select iade_id,iadeno,iadetarihi,iadesaati,vadetarihi,iadeislemturu,depogiris,depocikis,cariadi,toplamaratoplam,toplamkdvtutari,geneltoplam,aciklama,odeme,odeme_id,iadeislemturu_id from view_iade where 1=1 and iadeislemturu_id=2" & sql & " order by iadetarihi desc,iadesaati desc"
             dt = vtb.oku_tabloya(sql)
@@ -305,7 +305,7 @@ Public Class frmlstiade
 
     ''' <summary>
     ''' Opens the FastReport designer with the selected return's report data registered, so fields
-    ''' can be laid out against real columns. Errors are swallowed.
+    ''' can be laid out against real columns. Errors go to lbluyari.
     ''' </summary>
     Sub tasarla()
         Try
@@ -316,6 +316,7 @@ Public Class frmlstiade
             rapor.RegisterData(ds)
             rapor.Design(True)
         Catch ex As Exception
+            lbluyari.Text = ex.Message
         End Try
     End Sub
 
@@ -462,10 +463,10 @@ Public Class frmlstiade
             Dim ds As New DataSet()
             da.Fill(ds)
             Dim rapor As New FastReport.Report()
-            rapor.RegisterData(ds)
-            ' The report layout is loaded from this fixed path. Data is registered before Load,
+            ' The report layout is loaded from this fixed path. Data is registered after Load,
             ' and AutoFillDataSet fills it when the report is shown.
             rapor.Load("c:\data\raporlar\iade.frx")
+            rapor.RegisterData(ds)
             rapor.AutoFillDataSet = True
             rapor.Show()
         Catch ex As Exception

@@ -99,16 +99,16 @@ Public Class frmlstirsaliye
                 komut.CommandText = "delete from tbl_irsaliye where irsaliye_id=@irsaliye_id"
                 komut.Parameters.Add("@irsaliye_id", SqlDbType.Int).Value = dgv_tbl_stokfisliste.CurrentRow.Cells("irsaliye_id").Value
                 komut.Connection.Open()
-                komut.ExecuteNonQuery()
-                komut.Connection.Close()
+                Try
+                    komut.ExecuteNonQuery()
+                Finally
+                    komut.Connection.Close()
+                End Try
             End If
 
 
         Catch ex As Exception
             lbluyari.Text = ex.Message
-            If lbluyari.Text <> "" Then
-                lbluyari.Text = ""
-            End If
         End Try
     End Sub
     Private Sub btnfissil_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnfissil.Click
@@ -124,10 +124,10 @@ Public Class frmlstirsaliye
         Try
             sql = ""
             If ddl_int_depocikis_id.Text <> "" Then
-                sql = sql & " and depocikis='" & ddl_int_depocikis_id.Text.Replace("'", "''") & "'"
+                sql = sql & " and (depocikis='" & ddl_int_depocikis_id.Text.Replace("'", "''") & "'"
             End If
             If ddl_int_depocikis_id.Text <> "" Then
-                sql = sql & " or depogiris='" & ddl_int_depocikis_id.Text.Replace("'", "''") & "'"
+                sql = sql & " or depogiris='" & ddl_int_depocikis_id.Text.Replace("'", "''") & "')"
             End If
             sql = sql & " or  irsaliyeislemturu_id=3 " & sql
             sql = "set dateformat dmy" & _
@@ -656,12 +656,14 @@ Public Class frmlstirsaliye
     Private Sub btnrapor_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnrapor.Click
 
 
-        Dim da As New SqlClient.SqlDataAdapter(sorgula, vtb.CreateConnection())
+        Dim sorgu = sorgula()
+        If sorgu Is Nothing Then Return
+        Dim da As New SqlClient.SqlDataAdapter(sorgu, vtb.CreateConnection())
         Dim ds As New DataSet
         da.Fill(ds)
         Dim r = New FastReport.Report()
-        r.RegisterData(ds)
         r.Load("c:\data\raporlar\irsaliye.frx")
+        r.RegisterData(ds)
         r.AutoFillDataSet = True
 
         r.Show()
@@ -677,7 +679,7 @@ Public Class frmlstirsaliye
             r.Design(TopMost)
 
         Catch ex As Exception
-
+            lbluyari.Text = ex.Message
         End Try
     End Sub
     Private Sub btntasarla_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btntasarla.Click

@@ -520,10 +520,10 @@ Public Class frmlstsiparisliste
             If ddl_int_depo_id.Text <> "" Then
                 ' The combo's display text is compared with the depot name columns, not with an
                 ' id.
-                sql = sql & " and depocikis='" & ddl_int_depo_id.Text.Replace("'", "''") & "'"
+                sql = sql & " and (depocikis='" & ddl_int_depo_id.Text.Replace("'", "''") & "'"
             End If
             If ddl_int_depo_id.Text <> "" Then
-                sql = sql & " or depogiris='" & ddl_int_depo_id.Text.Replace("'", "''") & "'"
+                sql = sql & " or depogiris='" & ddl_int_depo_id.Text.Replace("'", "''") & "')"
             End If
             sql = sql & " or  siparisislemturu_id=3 " & sql
             sql = sql & " or  siparisislemturu_id=4 " & sql
@@ -780,8 +780,8 @@ Public Class frmlstsiparisliste
             Dim ds As New DataSet()
             da.Fill(ds)
             Dim rapor As New FastReport.Report
-            rapor.RegisterData(ds)
             rapor.Load("c:\data\raporlar\siparis.frx")
+            rapor.RegisterData(ds)
             rapor.AutoFillDataSet = True
             rapor.Show()
         Catch ex As Exception

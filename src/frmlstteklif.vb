@@ -106,14 +106,14 @@ Public Class frmlstteklif
                 sqlsrg.CommandText = "delete from tbl_teklifbaslik where teklifbaslik_id=@teklif_id"
                 sqlsrg.Parameters.Add("@teklif_id", SqlDbType.Int).Value = dgv_tbl_faturaliste.CurrentRow.Cells("teklifbaslik_id").Value
                 sqlsrg.Connection.Open()
-                sqlsrg.ExecuteNonQuery()
-                sqlsrg.Connection.Close()
+                Try
+                    sqlsrg.ExecuteNonQuery()
+                Finally
+                    sqlsrg.Connection.Close()
+                End Try
             End If
         Catch ex As Exception
             lbluyari.Text = ex.Message
-            If lbluyari.Text <> "" Then
-                lbluyari.Text = ""
-            End If
         End Try
     End Sub
     ''' <summary>
@@ -378,10 +378,10 @@ Public Class frmlstteklif
             If ddl_int_depo_id.Text <> "" Then
                 ' The warehouse is matched by its display text, against both the outgoing and the
                 ' incoming warehouse columns.
-                sql = sql & " and depocikis='" & Replace(ddl_int_depo_id.Text, "'", "''") & "'"
+                sql = sql & " and (depocikis='" & Replace(ddl_int_depo_id.Text, "'", "''") & "'"
             End If
             If ddl_int_depo_id.Text <> "" Then
-                sql = sql & " or depogiris='" & Replace(ddl_int_depo_id.Text, "'", "''") & "'"
+                sql = sql & " or depogiris='" & Replace(ddl_int_depo_id.Text, "'", "''") & "')"
             End If
             sql = sql & " or  teklifislemturu_id=3 " & sql
             sql = "set dateformat dmy select teklifbaslik_id,teklifno,tekliftarihi,teklifsaati,teslimtarihi,durumu,teklifislemturu,depogiris,depocikis,cariadi,toplamaratoplam,toplamkdvtutari,geneltoplam,aciklama,teklifislemturu_id from view_teklifbaslik where 1=1 and teklifislemturu_id=2" & sql & " order by tekliftarihi desc,teklifsaati desc"
@@ -412,7 +412,7 @@ Public Class frmlstteklif
 
     ''' <summary>
     ''' Opens the FastReport designer with the selected quote's data registered, so fields from
-    ''' view_teklifrapor can be placed. Errors are swallowed.
+    ''' view_teklifrapor can be placed. Errors go to lbluyari.
     ''' </summary>
     Public Sub tasarla()
         Try
@@ -423,7 +423,7 @@ Public Class frmlstteklif
             FR.RegisterData(ds)
             FR.Design(True)
         Catch ex As Exception
-
+            lbluyari.Text = ex.Message
         End Try
     End Sub
     Private Sub dgv_tbl_faturaliste_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgv_tbl_faturaliste.CellDoubleClick
@@ -613,10 +613,10 @@ Public Class frmlstteklif
             Dim ds As New DataSet
             sqlsrg.Fill(ds)
             Dim FR As New FastReport.Report
-            FR.RegisterData(ds)
             ' The report template is read from this fixed path. A missing file throws, and the
             ' message shows in lbluyari.
             FR.Load("c:\data\raporlar\teklif.frx")
+            FR.RegisterData(ds)
             ' AutoFillDataSet lets FastReport fill the registered data itself before the report is
             ' prepared.
             FR.AutoFillDataSet = True

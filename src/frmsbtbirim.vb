@@ -92,7 +92,6 @@ Public Class frmsbtbirim
                 End Try
                 lbluyari.Text = "Kayıt Silindi"
                 yeni()
-                lbluyari.Text = ""
                 sorgula()
                 fisleredoldur()
             End If
@@ -137,6 +136,7 @@ Public Class frmsbtbirim
             dt = vtb.oku_tabloya(sql)
             dgv_sbt_malzemegrubu.DataSource = dt
         Catch ex As Exception
+            lbluyari.Text = ex.Message
         End Try
     End Sub
     Private Sub txtkodu_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txt_nva_birimkodu.KeyPress

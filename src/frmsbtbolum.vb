@@ -72,13 +72,16 @@ Public Class frmsbtbolum
                 cmd2.Connection = vtb.CreateConnection()
                 cmd2.CommandText = "set dateformat dmy delete from sbt_bolum  where bolum_id=" & id.ToString & ""
                 cmd2.Connection.Open()
-                cmd2.ExecuteNonQuery()
-                cmd2.Connection.Close()
+                Try
+                    cmd2.ExecuteNonQuery()
+                Finally
+                    cmd2.Connection.Close()
+                End Try
                 lbluyari.Text = "Kayıt Silindi"
                 yeni()
                 sorgula()
                 fisleredoldur()
-                lbluyari.Text = ""
+                lbluyari.Text = "Kayıt Silindi"
             End If
 
         Catch ex As Exception
@@ -88,9 +91,7 @@ Public Class frmsbtbolum
     End Sub
     Private Sub btnduzelt_Click(sender As Object, e As EventArgs) Handles btnduzelt.Click
         Try
-            Dim id As Integer
-            id = CInt(dgv_sbt_bolum.CurrentRow.Cells("bolum_id").Value)
-            ' The selected grid row, not the name box, decides which record is updated.
+            ' The row last clicked, not the name box, decides which record is updated.
             opr1.komut_calistir("guncelle", id, "bolum_id", "", "", pnl_sbt_bolum)
             ' The panel is cleared only after the update, because the update uses the values still
             ' in it.
@@ -120,6 +121,7 @@ Public Class frmsbtbolum
             dt = vtb.oku_tabloya(sql)
             dgv_sbt_bolum.DataSource = dt
         Catch ex As Exception
+            lbluyari.Text = ex.Message
         End Try
     End Sub
     Private Sub frmbolum_Load(sender As Object, e As EventArgs) Handles Me.Load

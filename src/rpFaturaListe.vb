@@ -89,6 +89,7 @@ Public Class rpfaturaliste
             rapor.RegisterData(dt)
             rapor.Design()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
@@ -151,7 +152,7 @@ Public Class rpfaturaliste
         ElseIf Not msk_dat_ilktarih.Text = "  .  ." And msk_dat_sontarih.Text = "  .  ." Then
             sql = "faturatarihi  from view_fatura where 1=1 " & sql
         ElseIf msk_dat_ilktarih.Text = "  .  ." And Not msk_dat_sontarih.Text = "  .  ." Then
-            sql = "faturatarihi= '" & msk_dat_ilktarih.Text & " - " & msk_dat_sontarih.Text & "'  from view_fatura where 1=1 " & sql
+            sql = "faturatarihi= '01.01.1900 - " & msk_dat_sontarih.Text & "'  from view_fatura where 1=1 " & sql
         ElseIf Not msk_dat_ilktarih.Text = "  .  ." And Not msk_dat_sontarih.Text = "  .  ." Then
             sql = "faturatarihi='" & msk_dat_ilktarih.Text & " - " & msk_dat_sontarih.Text & "' from view_fatura where 1=1 " & sql
         End If
@@ -233,7 +234,8 @@ Public Class rpfaturaliste
                 Next
             End If
         Catch ex As Exception
-
+            txt_nva_carikodu.Text = ""
+            txt_nva_cariadi.Text = ""
         End Try
     End Sub
 
@@ -247,8 +249,8 @@ Public Class rpfaturaliste
             Dim ds As New DataSet
             da.Fill(ds)
             Dim rapor As New FastReport.Report
-            rapor.RegisterData(ds)
             rapor.Load("c:\data\raporlar\faturalistesi.frx")
+            rapor.RegisterData(ds)
             rapor.AutoFillDataSet = True
             rapor.Show()
         Catch ex As Exception

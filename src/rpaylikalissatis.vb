@@ -173,8 +173,8 @@ Public Class rpaylikalissatis
             sql = "set dateformat dmy select * from view_cari " &
             "where cari_id=" & CInt(txt_int_cari_id.Text)
             dtcari = vtb.oku_tabloya(sql)
-            ' Rows(0) throws when no customer matches, and CInt throws on an empty box. Both are
-            ' swallowed, leaving the code and name boxes as they were.
+            ' Rows(0) throws when no customer matches, and CInt throws on an empty box. Both
+            ' clear the code and name boxes.
             drcari = dtcari.Rows(0)
             If drcari("cari_id") IsNot Nothing Then
                 ' With several rows, the last row's values remain.
@@ -184,6 +184,8 @@ Public Class rpaylikalissatis
                 Next
             End If
         Catch ex As Exception
+            txt_nva_carikodu.Text = ""
+            txt_nva_cariadi.Text = ""
         End Try
     End Sub
     Private Sub btntasarla_Click(sender As Object, e As EventArgs) Handles btntasarla.Click
@@ -239,6 +241,8 @@ Public Class rpaylikalissatis
                 Next
             End If
         Catch ex As Exception
+            txt_nva_stokkodu.Text = ""
+            txt_nva_stokadi.Text = ""
         End Try
     End Sub
 End Class

@@ -98,7 +98,7 @@ Public Class rpcariextre
         ElseIf (msk_dat_ilktarih.Text <> "  .  ." And msk_dat_sontarih.Text = "  .  .") Then
             sql = "makbuztarihi " & " from view_carifaturaiadekasabankahareket where 1=1 " & sql
         ElseIf (msk_dat_ilktarih.Text = "  .  ." And msk_dat_sontarih.Text <> "  .  .") Then
-            sql = "makbuztarihi" & "= '" & msk_dat_ilktarih.Text & " - " & msk_dat_sontarih.Text & "' " & " from view_carifaturaiadekasabankahareket where 1=1 " & sql
+            sql = "makbuztarihi" & "= '01.01.1900 - " & msk_dat_sontarih.Text & "' " & " from view_carifaturaiadekasabankahareket where 1=1 " & sql
         ElseIf (msk_dat_ilktarih.Text <> "  .  ." And msk_dat_sontarih.Text <> "  .  .") Then
             sql = "makbuztarihi" & "='" & msk_dat_ilktarih.Text & " - " & msk_dat_sontarih.Text & "'" & " from view_carifaturaiadekasabankahareket where 1=1 " & sql
         End If
@@ -177,6 +177,8 @@ Public Class rpcariextre
             End If
 
         Catch ex As Exception
+            txt_nva_carikodu.Text = ""
+            txt_nva_cariadi.Text = ""
         End Try
     End Sub
 
@@ -193,8 +195,8 @@ Public Class rpcariextre
         da.Fill(ds)
 
         Dim rpr1 As New Report()
-        rpr1.RegisterData(ds)
         rpr1.Load("c:\data\raporlar\CariHesapEkstresi.frx")
+        rpr1.RegisterData(ds)
         rpr1.AutoFillDataSet = True
         rpr1.Show()
 

@@ -172,8 +172,8 @@ Public Class rpcariozet
         ds.Tables.Add(dt)
         da.Fill(ds)
         Dim rapor As New FastReport.Report
-        rapor.RegisterData(ds)
         rapor.Load("c:\data\raporlar\cariozetraporu.frx")
+        rapor.RegisterData(ds)
         rapor.AutoFillDataSet = True
 
         rapor.Show()

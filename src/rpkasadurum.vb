@@ -154,7 +154,7 @@ Public Class rpkasadurum
         ElseIf msk_dat_ilktarih.Text <> "  .  ." And msk_dat_sontarih.Text = "  .  ." Then
             sql = "makbuztarihi " & " from view_kasabakiye where 1=1 " & sql
         ElseIf msk_dat_ilktarih.Text = "  .  ." And msk_dat_sontarih.Text <> "  .  ." Then
-            sql = "makbuztarihi= '" & msk_dat_ilktarih.Text & " - " & msk_dat_sontarih.Text & "' " & " from view_kasabakiye where 1=1 " & sql
+            sql = "makbuztarihi= '01.01.1900 - " & msk_dat_sontarih.Text & "' " & " from view_kasabakiye where 1=1 " & sql
         ElseIf msk_dat_ilktarih.Text <> "  .  ." And msk_dat_sontarih.Text <> "  .  ." Then
             sql = "makbuztarihi='" & msk_dat_ilktarih.Text & " - " & msk_dat_sontarih.Text & "'" & " from view_kasabakiye where 1=1 " & sql
         End If
@@ -174,8 +174,8 @@ Public Class rpkasadurum
             da.Fill(dst)
 
             Dim rapor1 As New FastReport.Report
-            rapor1.RegisterData(dst)
             rapor1.Load("c:\data\raporlar\kasadurumraporu.frx")
+            rapor1.RegisterData(dst)
             rapor1.AutoFillDataSet = True
             rapor1.Show()
         Catch ex As Exception

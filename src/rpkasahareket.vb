@@ -125,7 +125,7 @@ Public Class rpkasahareket
         ElseIf msk_dat_ilktarih.Text <> "  .  ." And msk_dat_sontarih.Text = "  .  ." Then
             sql = "makbuztarihi  from view_carikasahareket where 1=1 " & sql
         ElseIf msk_dat_ilktarih.Text = "  .  ." And msk_dat_sontarih.Text <> "  .  ." Then
-            sql = "makbuztarihi= '" & msk_dat_ilktarih.Text & " - " & msk_dat_sontarih.Text & "'  from view_carikasahareket where 1=1 " & sql
+            sql = "makbuztarihi= '01.01.1900 - " & msk_dat_sontarih.Text & "'  from view_carikasahareket where 1=1 " & sql
         ElseIf msk_dat_ilktarih.Text <> "  .  ." And msk_dat_sontarih.Text <> "  .  ." Then
             sql = "makbuztarihi='" & msk_dat_ilktarih.Text & " - " & msk_dat_sontarih.Text & "' from view_carikasahareket where 1=1 " & sql
         End If
@@ -144,8 +144,8 @@ Public Class rpkasahareket
             ds.Tables.Add(dt)
             da.Fill(ds)
             Dim rapor As New FastReport.Report
-            rapor.RegisterData(ds)
             rapor.Load("c:\data\raporlar\kasahareketraporu.frx")
+            rapor.RegisterData(ds)
             rapor.AutoFillDataSet = True
             rapor.Show()
         Catch ex As Exception
@@ -210,7 +210,7 @@ Public Class rpkasahareket
             dt = vtb.oku_tabloya(sql)
             dgv_tbl_kasaislem.DataSource = dt
         Catch ex As Exception
-
+            lbluyari.Text = ex.Message
         End Try
     End Sub
 End Class

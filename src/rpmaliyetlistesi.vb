@@ -159,8 +159,8 @@ Public Class rpmaliyetlistesi
             ds.Tables.Add(dt)
             adtr.Fill(ds)
             Dim r As New FastReport.Report
-            r.RegisterData(ds)
             r.Load("c:\data\raporlar\stokmaliyetraporu.frx")
+            r.RegisterData(ds)
             r.AutoFillDataSet = True
 
             r.Show()

@@ -86,7 +86,7 @@ Public Class rpstokdurum
         ' end" text.
         If msk_dat_ilktarih.Text = "  .  ." And msk_dat_sontarih.Text = "  .  ." Then sql = "makbuztarihi='TÜM TARİHLER' from view_fisfaturaiadeirsaliyestokhareket where 1=1 " + sql
         If msk_dat_ilktarih.Text <> "  .  ." And msk_dat_sontarih.Text = "  .  ." Then sql = "makbuztarihi " + " from view_fisfaturaiadeirsaliyestokhareket where 1=1 " + sql
-        If msk_dat_ilktarih.Text = "  .  ." And msk_dat_sontarih.Text <> "  .  ." Then sql = "makbuztarihi= '" & msk_dat_ilktarih.Text & " - " & msk_dat_sontarih.Text & "'  from view_fisfaturaiadeirsaliyestokhareket where 1=1 " + sql
+        If msk_dat_ilktarih.Text = "  .  ." And msk_dat_sontarih.Text <> "  .  ." Then sql = "makbuztarihi= '01.01.1900 - " & msk_dat_sontarih.Text & "'  from view_fisfaturaiadeirsaliyestokhareket where 1=1 " + sql
         If msk_dat_ilktarih.Text <> "  .  ." And msk_dat_sontarih.Text <> "  .  ." Then sql = "makbuztarihi='" & msk_dat_ilktarih.Text & " - " & msk_dat_sontarih.Text & "' from view_fisfaturaiadeirsaliyestokhareket where 1=1 " + sql
         sql = "set dateformat dmy select  " + sql
         Return sql
@@ -149,8 +149,8 @@ Public Class rpstokdurum
             ds.Tables.Add(dt)
             da.Fill(ds)
             Dim rapor As New FastReport.Report
-            rapor.RegisterData(ds)
             rapor.Load("c:\data\raporlar\stokdurumraporu.frx")
+            rapor.RegisterData(ds)
             rapor.AutoFillDataSet = True
             rapor.Show()
         Catch ex As Exception

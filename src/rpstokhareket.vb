@@ -70,8 +70,7 @@ Public Class rpstokhareket
 
     ''' <summary>
     ''' Fills the item code and name from the chosen stock id. Text that is not a number is ignored.
-    ''' If no row exists, Rows(0) throws, the error is swallowed, and the fields keep their old
-    ''' values.
+    ''' If no row exists, Rows(0) throws and the code and name boxes are cleared.
     ''' </summary>
     Private Sub txt_int_malzeme_id_TextChanged(sender As Object, e As EventArgs) Handles txt_int_stok_id.TextChanged
         Dim sqlmalzeme As String
@@ -90,7 +89,8 @@ Public Class rpstokhareket
             End If
             Exit Sub
         Catch ex As Exception
-
+            txt_nva_stokkodu.Text = ""
+            txt_nva_stokadi.Text = ""
         End Try
     End Sub
 
@@ -117,7 +117,7 @@ Public Class rpstokhareket
     End Sub
     ''' <summary>
     ''' Opens the FastReport designer with the current query result registered as data. Errors are
-    ''' swallowed, so a failed query shows nothing.
+    ''' shown in a message box.
     ''' </summary>
     Sub tasarla()
         Try
@@ -130,7 +130,7 @@ Public Class rpstokhareket
             report.Design(True)
             Exit Sub
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     ''' <summary>
@@ -319,24 +319,29 @@ Public Class rpstokhareket
             End If
             Exit Sub
         Catch ex As Exception
-
+            txt_nva_carikodu.Text = ""
+            txt_nva_cariadi.Text = ""
         End Try
     End Sub
 
 
     ''' <summary>
-    ''' Loads a fixed .frx path with the current query result. There is no error handling here, so a
-    ''' missing file or a failed query throws.
+    ''' Loads a fixed .frx path with the current query result. A missing file or a failed query
+    ''' shows its message in a message box.
     ''' </summary>
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
-        Dim da As New SqlClient.SqlDataAdapter(sorgula, vtb.CreateConnection())
-        Dim ds As New DataSet
-        da.Fill(ds)
-        Dim report As New FastReport.Report
-        report.RegisterData(ds)
-        report.Load("c:\data\raporlar\stokhareket.frx")
-        report.AutoFillDataSet = True
-        report.Show()
+        Try
+            Dim da As New SqlClient.SqlDataAdapter(sorgula, vtb.CreateConnection())
+            Dim ds As New DataSet
+            da.Fill(ds)
+            Dim report As New FastReport.Report
+            report.Load("c:\data\raporlar\stokhareket.frx")
+            report.RegisterData(ds)
+            report.AutoFillDataSet = True
+            report.Show()
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
+        End Try
     End Sub
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click

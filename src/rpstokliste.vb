@@ -78,8 +78,8 @@ Public Class rpstokliste
             dts = New DataSet
             da.Fill(dts)
             Dim rp As New FastReport.Report
-            rp.RegisterData(dts)
             rp.Load("c:\data\raporlar\stoklistesi.frx")
+            rp.RegisterData(dts)
             rp.AutoFillDataSet = True
             rp.Show()
         Catch ex As Exception

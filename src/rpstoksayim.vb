@@ -137,10 +137,10 @@ Public Class rpstoksayim
 
             Dim report As FastReport.Report = New FastReport.Report()
 
-            report.RegisterData(ds)
             ' The template is read from this fixed path, so the file must exist on each machine
             ' that prints.
             report.Load("c:\data\raporlar\stoksayimraporu.frx")
+            report.RegisterData(ds)
 
             report.AutoFillDataSet = True
             report.Show()
