@@ -285,7 +285,7 @@ Public Class CariSenetTests
                 PickDate(CType(c("btnmakbuztarihsec"), Button), New Date(2023, 3, 1))
                 PickDate(CType(c("btnodemetarsec"), Button), New Date(2023, 4, 1))
                 PickCari(CType(c("btncarikartac"), Button), cari)
-                c("txt_mny_tutar").Text = "600"
+                c("txt_mny_tutar").Text = If(cari = a, "600", "600,50")
                 c("txt_int_taksitsayisi").Text = "2"
                 Assert.Empty(Modal(Sub() CType(c("btnstokekle"), Button).PerformClick()))
                 ids.Add(CInt(c("txt_int_carihareket_id").Text))
@@ -293,6 +293,8 @@ Public Class CariSenetTests
             Assert.NotEqual(ids(0), ids(1))
             Assert.Equal({a, b}, ids.Select(Function(i) CInt(Scalar("select cari_id from tbl_carihareket where carihareket_id=" & i))))
             Assert.Equal({2, 2}, ids.Select(Function(i) CInt(Scalar("select count(*) from tbl_carihareketdetay where carihareket_id=" & i))))
+            ' The installments keep the amount's kuruş.
+            Assert.Equal({600D, 600.5D}, ids.Select(Function(i) CDec(Scalar("select sum(taksittutari) from tbl_carihareketdetay where carihareket_id=" & i))))
             CloseAll()
         Next
     End Sub

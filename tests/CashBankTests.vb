@@ -142,6 +142,10 @@ Public Class CashBankTests
         f.btnyeni.PerformClick()
         PickCari(f.btncarikartac, "CB-O1")
         f.ddl_int_kasacikis_id.SelectedValue = kasaId
+        ' Without an amount nothing is written and the window stays open with the message.
+        f.btnkaydet.PerformClick()
+        Assert.True(f.Visible)
+        Assert.NotEqual("", f.lbluyari.Text)
         f.txt_mny_tutar.Text = "20"
         f.txt_nva_aciklama.Text = "odeme O2"
         f.btnkaydet.PerformClick()
@@ -210,6 +214,10 @@ Public Class CashBankTests
         Dim g = l.dgv_tbl_kasaislem
         Dim shown = Function() String.Join(",", g.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow AndAlso r.Cells("aciklama").Value.ToString().StartsWith("liste ")).Select(Function(r) CStr(r.Cells("aciklama").Value).Substring(6)).OrderBy(Function(x) x))
         Assert.Equal("A,B,C", shown())
+        l.txt_nva_makbuzno.Text = "7999"
+        ' Rapor with no row listed does nothing.
+        l.btnrapor.PerformClick()
+        Assert.Equal(0, Count(g))
         l.txt_nva_makbuzno.Text = "7002"
         Assert.Equal("B", shown())
         l.txt_nva_makbuzno.Text = ""

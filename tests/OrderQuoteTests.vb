@@ -193,6 +193,12 @@ Public Class OrderQuoteTests
         ' 4 x 5 + 1 x 20 = 40, VAT 18% = 7.2
         Assert.Equal(40D, CDec(f.txt_mny_toplamtutar.Text))
         Assert.Equal(47.2D, CDec(f.txt_mny_geneltoplam.Text))
+        ' A line changed to KDV Dahil stores VAT 0 and its net amount, as an added one does.
+        ClickCell(f.dgv_tbl_stokhareket, RowOf(f.dgv_tbl_stokhareket, "stok_id", s1), "stokadi")
+        f.ddl_int_kdvdahilharic_id.SelectedValue = 3
+        f.btnstokekle.PerformClick()
+        Dim d = Query("select kdvtutari, geneltutar from tbl_siparisdetay where stok_id=" & s1).Rows(0)
+        Assert.Equal({0D, 20D}, {CDec(d(0)), CDec(d(1))})
         ClickCell(f.dgv_tbl_stokhareket, RowOf(f.dgv_tbl_stokhareket, "stok_id", s2), "stokadi")
         Assert.Equal(s2.ToString(), f.txt_int_stok_id.Text)
         f.btnstokcikar.PerformClick()
