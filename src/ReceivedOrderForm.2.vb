@@ -1,4 +1,0 @@
-Partial Class frmhrksiparisalinan
-    Inherits System.Windows.Forms.Form
-
-End Class
