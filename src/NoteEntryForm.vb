@@ -255,17 +255,17 @@ Public Class frmhrksenetgirisi
                 Dim tarihim As Date = msk_dat_vadetarihi.Text
                 Dim komut As New SqlClient.SqlCommand
                 Dim taksitsayisi As Integer
-                Dim organim1, organim2, organim3, organim4, organim5, tercume As String
+                Dim parametre1, parametre2, parametre3, parametre4, parametre5, sonek As String
                 ' The amounts are Double, so the values read from the database keep their cents.
                 ' For example, tutar 1000.60 and odenentutar 200 give 800.60, and 800.60 / 4 =
                 ' 200.15 per installment.
                 Dim artar, sayac, taksitsayisi2 As Integer
                 Dim toplamtutar, tutar As Double
-                organim1 = "@carihareket_id"
-                organim2 = "@hareket_id"
-                organim3 = "@vadetarihi"
-                organim4 = "@taksittutari"
-                organim5 = "@aciklama"
+                parametre1 = "@carihareket_id"
+                parametre2 = "@hareket_id"
+                parametre3 = "@vadetarihi"
+                parametre4 = "@taksittutari"
+                parametre5 = "@aciklama"
 
                 sql = ""
                 sql = "select * from tbl_carihareket where carihareket_id=" & CInt(txt_int_carihareket_id.Text) & ""
@@ -286,30 +286,30 @@ Public Class frmhrksenetgirisi
                 ' textbox just before.
                 For artar = 1 To taksitsayisi
                     sql = ""
-                    sql = "set dateformat dmy insert into tbl_carihareketdetay(carihareket_id,hareket_id,vadetarihi,taksittutari,aciklama) values(" & organim1 & "," & organim2 & "," & organim3 & "," & organim4 & "," & organim5 & ") select SCOPE_IDENTITY()"
+                    sql = "set dateformat dmy insert into tbl_carihareketdetay(carihareket_id,hareket_id,vadetarihi,taksittutari,aciklama) values(" & parametre1 & "," & parametre2 & "," & parametre3 & "," & parametre4 & "," & parametre5 & ") select SCOPE_IDENTITY()"
                     komut.CommandText = sql
                     sayac = sayac + 1
-                    tercume = sayac
-                    komut.Parameters.Add(organim1, SqlDbType.Int).Value = txt_int_carihareket_id.Text
+                    sonek = sayac
+                    komut.Parameters.Add(parametre1, SqlDbType.Int).Value = txt_int_carihareket_id.Text
                     ' Parameters pile up on the one reused command, so each name gets the loop
                     ' counter appended to stay unique. Pass 1 binds @carihareket_id, pass 2 binds
                     ' @carihareket_id1, and pass 3 binds @carihareket_id12. The SQL text is built
                     ' before the rename, so each insert names only the parameters added in its own
                     ' pass.
-                    organim1 = organim1 & tercume
-                    komut.Parameters.Add(organim2, SqlDbType.Int).Value = ddl_int_hareket_id.SelectedValue
-                    organim2 = organim2 & tercume
-                    komut.Parameters.Add(organim3, SqlDbType.Date).Value = tarihim.ToShortDateString
-                    organim3 = organim3 & tercume
+                    parametre1 = parametre1 & sonek
+                    komut.Parameters.Add(parametre2, SqlDbType.Int).Value = ddl_int_hareket_id.SelectedValue
+                    parametre2 = parametre2 & sonek
+                    komut.Parameters.Add(parametre3, SqlDbType.Date).Value = tarihim.ToShortDateString
+                    parametre3 = parametre3 & sonek
                     ' Each due date is one month after the previous one. AddMonths clamps to the
                     ' month end, so 31/01 becomes 28/02 (or 29/02), and the following dates stay
                     ' on the 28th. The date also passes through ToShortDateString, so it depends
                     ' on the current culture's date format.
                     tarihim = tarihim.AddMonths(1).ToShortDateString
-                    komut.Parameters.Add(organim4, SqlDbType.Float).Value = (toplamtutar - tutar) / taksitsayisi2
-                    organim4 = organim4 & tercume
-                    komut.Parameters.Add(organim5, SqlDbType.NVarChar).Value = txt_nva_aciklama.Text
-                    organim5 = organim5 & tercume
+                    komut.Parameters.Add(parametre4, SqlDbType.Float).Value = (toplamtutar - tutar) / taksitsayisi2
+                    parametre4 = parametre4 & sonek
+                    komut.Parameters.Add(parametre5, SqlDbType.NVarChar).Value = txt_nva_aciklama.Text
+                    parametre5 = parametre5 & sonek
                     komut.Connection.Open()
                     Try
                         txt_int_carihareketdetay_id.Text = CInt(komut.ExecuteScalar())
@@ -330,11 +330,11 @@ Public Class frmhrksenetgirisi
             Dim tarihim As Date = msk_dat_vadetarihi.Text
             Dim artar As Integer
             Dim komut As New SqlClient.SqlCommand
-            Dim tercume, organim1, organim2, organim3, tablo, detaysorgu As String
+            Dim sonek, parametre1, parametre2, parametre3, tablo, detaysorgu As String
 
-            organim1 = txt_int_carihareketdetay_id.Text
-            organim2 = "@vadetarihi"
-            organim3 = "@taksittutari"
+            parametre1 = txt_int_carihareketdetay_id.Text
+            parametre2 = "@vadetarihi"
+            parametre3 = "@taksittutari"
             tablo = "@aciklama"
             komut.Connection = vtb.CreateConnection()
             detaysorgu = "set dateformat dmy select carihareketdetay_id,carihareket_id from tbl_carihareketdetay where carihareket_id=" & CInt(txt_int_carihareket_id.Text) & ""
@@ -348,18 +348,18 @@ Public Class frmhrksenetgirisi
             dt = vtb.oku_tabloya(detaysorgu)
             For Each dr In dt.Rows
                 sql = ""
-                sql = "set dateformat dmy update tbl_carihareketdetay set  taksittutari=" & organim3 & ",vadetarihi=" & organim2 & "  where carihareketdetay_id=" & dr!carihareketdetay_id.ToString() & ""
+                sql = "set dateformat dmy update tbl_carihareketdetay set  taksittutari=" & parametre3 & ",vadetarihi=" & parametre2 & "  where carihareketdetay_id=" & dr!carihareketdetay_id.ToString() & ""
                 komut.CommandText = sql
                 artar = artar + 1
-                tercume = artar
-                komut.Parameters.Add(organim2, SqlDbType.Date).Value = tarihim.ToShortDateString
-                organim2 = organim2 & tercume
+                sonek = artar
+                komut.Parameters.Add(parametre2, SqlDbType.Date).Value = tarihim.ToShortDateString
+                parametre2 = parametre2 & sonek
                 tarihim = tarihim.AddMonths(1).ToShortDateString
 
                 ' Here the installment amount comes from the textboxes, not from the saved header:
                 ' (tutar - odenentutar) / taksitsayisi.
-                komut.Parameters.Add(organim3, SqlDbType.Float).Value = (txt_mny_tutar.Text - txt_mny_odenentutar.Text) / txt_int_taksitsayisi.Text
-                organim3 = organim3 & tercume
+                komut.Parameters.Add(parametre3, SqlDbType.Float).Value = (txt_mny_tutar.Text - txt_mny_odenentutar.Text) / txt_int_taksitsayisi.Text
+                parametre3 = parametre3 & sonek
                 komut.Connection.Open()
                 komut.ExecuteNonQuery()
                 komut.Connection.Close()
@@ -396,14 +396,14 @@ Public Class frmhrksenetgirisi
             Dim tarihim As Date = msk_dat_vadetarihi.Text
             Dim komut As New SqlClient.SqlCommand
             Dim taksitsayisi As Integer
-            Dim organim1, organim2, organim3, organim4, organim5, tercume As String
+            Dim parametre1, parametre2, parametre3, parametre4, parametre5, sonek As String
             Dim artar, sayac, taksitsayisi2 As Integer
             Dim toplamtutar, tutar As Double
-            organim1 = "@carihareket_id"
-            organim2 = "@hareket_id"
-            organim3 = "@vadetarihi"
-            organim4 = "@taksittutari"
-            organim5 = "@aciklama"
+            parametre1 = "@carihareket_id"
+            parametre2 = "@hareket_id"
+            parametre3 = "@vadetarihi"
+            parametre4 = "@taksittutari"
+            parametre5 = "@aciklama"
 
             sql = ""
             sql = "select * from tbl_carihareket where carihareket_id=" & CInt(txt_int_carihareket_id.Text) & ""
@@ -419,24 +419,24 @@ Public Class frmhrksenetgirisi
             taksitsayisi = txt_int_taksitsayisi.Text
             For artar = 1 To taksitsayisi
                 sql = ""
-                sql = "set dateformat dmy insert into tbl_carihareketdetay(carihareket_id,hareket_id,vadetarihi,taksittutari,aciklama) values(" & organim1 & "," & organim2 & "," & organim3 & "," & organim4 & "," & organim5 & ")"
+                sql = "set dateformat dmy insert into tbl_carihareketdetay(carihareket_id,hareket_id,vadetarihi,taksittutari,aciklama) values(" & parametre1 & "," & parametre2 & "," & parametre3 & "," & parametre4 & "," & parametre5 & ")"
                 komut.CommandText = sql
                 sayac = sayac + 1
-                tercume = sayac
-                komut.Parameters.Add(organim1, SqlDbType.Int).Value = txt_int_carihareket_id.Text
+                sonek = sayac
+                komut.Parameters.Add(parametre1, SqlDbType.Int).Value = txt_int_carihareket_id.Text
                 ' The suffix keeps parameter names unique on the reused command, giving
                 ' @carihareket_id, then @carihareket_id1, then @carihareket_id12. The insert SQL
                 ' is built before the rename, so it always names the current pass's parameters.
-                organim1 = organim1 & tercume
-                komut.Parameters.Add(organim2, SqlDbType.Int).Value = ddl_int_hareket_id.SelectedValue
-                organim2 = organim2 & tercume
-                komut.Parameters.Add(organim3, SqlDbType.Date).Value = tarihim.ToShortDateString
-                organim3 = organim3 & tercume
+                parametre1 = parametre1 & sonek
+                komut.Parameters.Add(parametre2, SqlDbType.Int).Value = ddl_int_hareket_id.SelectedValue
+                parametre2 = parametre2 & sonek
+                komut.Parameters.Add(parametre3, SqlDbType.Date).Value = tarihim.ToShortDateString
+                parametre3 = parametre3 & sonek
                 tarihim = tarihim.AddMonths(1).ToShortDateString
-                komut.Parameters.Add(organim4, SqlDbType.Float).Value = (toplamtutar - tutar) / taksitsayisi2
-                organim4 = organim4 & tercume
-                komut.Parameters.Add(organim5, SqlDbType.NVarChar).Value = txt_nva_aciklama.Text
-                organim5 = organim5 & tercume
+                komut.Parameters.Add(parametre4, SqlDbType.Float).Value = (toplamtutar - tutar) / taksitsayisi2
+                parametre4 = parametre4 & sonek
+                komut.Parameters.Add(parametre5, SqlDbType.NVarChar).Value = txt_nva_aciklama.Text
+                parametre5 = parametre5 & sonek
                 komut.Connection.Open()
                 komut.ExecuteNonQuery()
                 komut.Connection.Close()
