@@ -74,7 +74,6 @@ Public Class frmhrksenetgirisi
     ''' odemeguncelle.
     ''' </summary>
     Private Sub btnstokekle_Click(sender As Object, e As EventArgs) Handles btnstokekle.Click
-        lbluyari.Text = ""
         odemekaydet()
         If lbluyari.Text <> "" Then Exit Sub
         taksitekle()

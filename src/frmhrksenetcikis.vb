@@ -78,7 +78,6 @@ Public Class frmhrksenetcikis
     ''' geneltutar.
     ''' </summary>
     Private Sub btnstokekle_Click(sender As Object, e As EventArgs) Handles btnstokekle.Click
-        lbluyari.Text = ""
         odemekaydet()
         If lbluyari.Text <> "" Then Exit Sub
         taksitekle()
