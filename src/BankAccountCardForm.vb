@@ -43,6 +43,7 @@ Public Class frmtblhesapkarti
     End Sub
 
     Private Sub btnguncelle_Click(sender As Object, e As EventArgs) Handles btnguncelle.Click
+        If dgv_tbl_bankakarti.CurrentRow Is Nothing Then Exit Sub
         Dim hesap_id As Integer = dgv_tbl_bankakarti.CurrentRow.Cells("hesap_id").Value
         opr1.komut_calistir("guncelle", hesap_id, "hesap_id", "", "", pnl_tbl_bankahesap)
         ClearInputs()

@@ -243,10 +243,10 @@ Public Class frmlstbankahesapislemleri
         Try
             sql = ""
             If ddl_int_banka_id.Text <> "" Then
-                sql = " and banka='" & Replace(ddl_int_banka_id.Text, "'", "''") & "'"
+                sql = " and (banka='" & Replace(ddl_int_banka_id.Text, "'", "''") & "'"
             End If
             If ddl_int_banka_id.Text <> "" Then
-                sql = sql & " or alicibanka='" & Replace(ddl_int_banka_id.Text, "'", "''") & "'"
+                sql = sql & " or alicibanka='" & Replace(ddl_int_banka_id.Text, "'", "''") & "')"
             End If
             sql = sql & " or  bankaislemturu_id=4 " & sql
             sql = sql & " or  bankaislemturu_id=3 " & sql

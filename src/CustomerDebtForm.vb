@@ -142,14 +142,9 @@ Public Class frmhrkcariborc
             cmd.Parameters.Add("@cari_id", SqlDbType.Int).Value = txt_int_cari_id.Text
             cmd.Parameters.Add("@tutar", SqlDbType.Money).Value = txt_mny_tutar.Text
             cmd.Parameters.Add("@odenentutar", SqlDbType.Float).Value = txt_mny_odenentutar.Text
-            ' Zero means no balance is on record yet, so the full amount is the base. Otherwise
-            ' the loaded remaining balance is reduced, e.g. geneltutar 300 with odenentutar 100
-            ' saves 200.
-            If txt_mny_geneltutar.Text = 0 Then
-                txt_mny_geneltutar.Text = txt_mny_tutar.Text - txt_mny_odenentutar.Text
-            Else
-                txt_mny_geneltutar.Text = txt_mny_geneltutar.Text - txt_mny_odenentutar.Text
-            End If
+            ' odenentutar is the whole amount paid so far, so the balance is worked out as on
+            ' insert: tutar 500 with odenentutar 200 saves 300, however often it is saved.
+            txt_mny_geneltutar.Text = txt_mny_tutar.Text - txt_mny_odenentutar.Text
             cmd.Parameters.Add("@geneltutar", SqlDbType.Float).Value = txt_mny_geneltutar.Text
             cmd.Parameters.Add("@aciklama", SqlDbType.NVarChar).Value = txt_nva_aciklama.Text
             cmd.Connection.Open()

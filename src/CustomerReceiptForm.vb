@@ -180,13 +180,9 @@ Public Class frmhrkcarialacak
             komut.Parameters.Add("@cari_id", SqlDbType.Int).Value = txt_int_cari_id.Text
             komut.Parameters.Add("@tutar", SqlDbType.Money).Value = txt_mny_tutar.Text
             komut.Parameters.Add("@odenentutar", SqlDbType.Float).Value = txt_mny_odenentutar.Text
-            ' A zero balance is taken as "not yet computed", so it is derived from the full
-            ' amount. Otherwise the new payment is taken off the stored balance: 300 - 100 = 200.
-            If txt_mny_geneltutar.Text = 0 Then
-                txt_mny_geneltutar.Text = txt_mny_tutar.Text - txt_mny_odenentutar.Text
-            Else
-                txt_mny_geneltutar.Text = txt_mny_geneltutar.Text - txt_mny_odenentutar.Text
-            End If
+            ' odenentutar is the whole amount paid so far, so the balance is worked out as on
+            ' insert: tutar 500 with odenentutar 200 saves 300, however often it is saved.
+            txt_mny_geneltutar.Text = txt_mny_tutar.Text - txt_mny_odenentutar.Text
             komut.Parameters.Add("@geneltutar", SqlDbType.Float).Value = txt_mny_geneltutar.Text
             komut.Parameters.Add("@aciklama", SqlDbType.NVarChar).Value = txt_nva_aciklama.Text
             komut.Connection.Open()

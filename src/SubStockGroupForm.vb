@@ -40,7 +40,7 @@ Public Class frmsbtstokaltgrubu
             End If
             If txt_nva_stokgrubu.Text <> "" Then
 
-                sql += " and stokgrubu like '" & (txt_nva_stokgrubu.Text.Replace("'", "''")) & "" + perce + "'"
+                sql += " and stokaltgrubu like '" & (txt_nva_stokgrubu.Text.Replace("'", "''")) & "" + perce + "'"
 
             End If
 

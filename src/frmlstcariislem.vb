@@ -87,10 +87,10 @@ Public Class frmlstcariislem
     End Function
     ''' <summary>
     ''' The form to open depends on two things: whether the entry has rows in tbl_carihareketdetay,
-    ''' and its cariislemturu_id. The id is read from CurrentRow before any Try, so a row must be
-    ''' selected.
+    ''' and its cariislemturu_id. With no row selected it does nothing.
     ''' </summary>
     Private Sub btnduzelt_Click(sender As Object, e As EventArgs) Handles btnduzelt.Click
+        If dgv_tbl_cariislem.CurrentRow Is Nothing Then Exit Sub
         Dim id As Integer
         id = dgv_tbl_cariislem.CurrentRow.Cells("carihareket_id").Value
         sql = "select * from tbl_carihareketdetay where carihareket_id=" & id.ToString & ""

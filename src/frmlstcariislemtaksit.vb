@@ -90,10 +90,10 @@ Public Class frmlstcariislemtaksit
     ''' closed. Rows whose type is neither 4 nor 5 do nothing.
     ''' </summary>
     Private Sub btnduzelt_Click(sender As Object, e As EventArgs) Handles btnduzelt.Click
-        Dim id = CInt(dgv_tbl_cariislem.CurrentRow.Cells("carihareket_id").Value)
-        sql = "select * from tbl_carihareketdetay where carihareket_id=" & id.ToString() & ""
-        dt = vtb.oku_tabloya(sql)
         Try
+            Dim id = CInt(dgv_tbl_cariislem.CurrentRow.Cells("carihareket_id").Value)
+            sql = "select * from tbl_carihareketdetay where carihareket_id=" & id.ToString() & ""
+            dt = vtb.oku_tabloya(sql)
             Dim cariislemturu_id = CInt(dgv_tbl_cariislem.CurrentRow.Cells("cariislemturu_id").Value)
             If cariislemturu_id = 4 Then
                 frmhrksenetgirisi.txt_int_carihareket_id.Text = id

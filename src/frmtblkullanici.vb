@@ -93,6 +93,7 @@ Public Class frmtblkullanici
     End Sub
 
     Private Sub btnsil_Click(sender As Object, e As EventArgs) Handles btnsil.Click
+        If dgv_tbl_carikart.CurrentRow Is Nothing Then Exit Sub
         Dim cmd As New SqlCommand
         cmd.Connection = vtb.CreateConnection()
         cmd.CommandText = "delete from tbl_kullanici where kullanici_id=@kullanici_id"
@@ -120,7 +121,7 @@ Public Class frmtblkullanici
             cmd.Parameters.Add("@telefon", SqlDbType.NVarChar).Value = txt_nva_telefon.Text
             cmd.Parameters.Add("@email", SqlDbType.NVarChar).Value = txt_nva_email.Text
             cmd.Parameters.Add("@adres", SqlDbType.NVarChar).Value = txt_nva_adres.Text
-            cmd.Parameters.Add("@kullanici_id", SqlDbType.Int).Value = dgv_tbl_carikart.CurrentRow.Cells.Item("kullanici_id").Value
+            cmd.Parameters.Add("@kullanici_id", SqlDbType.Int).Value = txt_int_kullanici_id.Text
             cmd.Connection.Open()
             cmd.ExecuteNonQuery()
             cmd.Connection.Close()

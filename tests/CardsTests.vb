@@ -219,6 +219,7 @@ Public Class CardsTests
         Assert.True(Has(f.dgv_sbt_stokgrubu, "stokgrubu_id", a))
 
         f.ddl_int_stokgrubu_id.SelectedValue = g
+        f.txt_nva_stokgrubu.Text = "AG1 V"
         f.btnara.PerformClick()
         Assert.Equal("", f.lbluyari.Text)
         Assert.Equal(1, Count(f.dgv_sbt_stokgrubu))
@@ -456,6 +457,9 @@ Public Class CardsTests
         f.txt_nva_hesapno.Text = "456"
         f.btnguncelle.PerformClick()
         Assert.Equal("456", Scalar("select hesapno from tbl_bankahesap where hesap_id=" & free))
+        f.txtara.Text = "HS1 Yok"
+        f.btnguncelle.PerformClick()
+        f.txtara.Text = "HS1 Bank"
         f.txt_nva_hesapsahibi.Text = "HS1 V"
         f.btnara.PerformClick()
         Assert.Equal(1, Count(f.dgv_tbl_bankakarti))

@@ -62,6 +62,11 @@ Public Class CariSenetTests
         f.SaveButton.PerformClick()
         Assert.Equal(300D, CDec(Scalar("select geneltutar from tbl_carihareket where cari_id=" & cari)))
         Assert.Equal(1, Query("select * from tbl_carihareket where cari_id=" & cari).Rows.Count)
+        ' Saved again unchanged, the balance stays.
+        ClickRow(Forms.frmlstcariislem.dgv_tbl_cariislem, RowOf(Forms.frmlstcariislem.dgv_tbl_cariislem, "carihareket_id", r("carihareket_id")), True)
+        ClickRow(Forms.frmhrkcariborc.dgv_tbl_kasaislem, RowOf(Forms.frmhrkcariborc.dgv_tbl_kasaislem, "carihareket_id", r("carihareket_id")))
+        Forms.frmhrkcariborc.SaveButton.PerformClick()
+        Assert.Equal(300D, CDec(Scalar("select geneltutar from tbl_carihareket where cari_id=" & cari)))
 
         ' Opened again, Yeni starts a new receipt: Kaydet adds it and leaves the opened one as it was.
         ClickRow(Forms.frmlstcariislem.dgv_tbl_cariislem, RowOf(Forms.frmlstcariislem.dgv_tbl_cariislem, "carihareket_id", r("carihareket_id")), True)
@@ -99,6 +104,10 @@ Public Class CariSenetTests
         f = Forms.frmhrkcarialacak
         ClickRow(f.dgv_tbl_kasaislem, RowOf(f.dgv_tbl_kasaislem, "carihareket_id", r("carihareket_id")))
         Assert.Equal("Alacaklı AŞ 08.07.2024 700,0000", f.txt_nva_cariadi.Text & " " & f.msk_dat_vadetarihi.Text & " " & f.txt_mny_geneltutar.Text)
+        f.btnkaydet.PerformClick()
+        Assert.Equal(700D, CDec(Scalar("select geneltutar from tbl_carihareket where cari_id=" & cari)))
+        ClickRow(Forms.frmlstcariislem.dgv_tbl_cariislem, RowOf(Forms.frmlstcariislem.dgv_tbl_cariislem, "carihareket_id", r("carihareket_id")), True)
+        f = Forms.frmhrkcarialacak
         f.btnyeni.PerformClick()
         Assert.Equal("", f.txt_nva_makbuzno.Text & f.txt_nva_cariadi.Text)
         ' Kaydet adds the new receipt and leaves the opened one as it was.
@@ -137,6 +146,10 @@ Public Class CariSenetTests
         l.btntemizle.PerformClick()
         Assert.Equal({alacak, borc2, borc}, Ids(g, "carihareket_id").Intersect({borc, alacak, borc2}))
         Assert.Equal("  .  .", l.msk_dat_vadetarihi1.Text)
+        ' Değiştir on an empty list does nothing.
+        l.txt_nva_cariadi.Text = "Süzgeç Yok"
+        l.btnduzelt.PerformClick()
+        Assert.True(l.Visible)
     End Sub
 
     <Fact>
@@ -242,6 +255,10 @@ Public Class CariSenetTests
         f.btnkaydet.PerformClick()
         Assert.Equal("ilk senet", Scalar("select aciklama from tbl_carihareket where carihareket_id=" & id))
         Assert.Contains(id, Ids(Forms.frmlstcariislemtaksit.dgv_tbl_cariislem, "carihareket_id"))
+        ' Değiştir on an empty list does nothing.
+        Forms.frmlstcariislemtaksit.txt_nva_cariadi.Text = "Senet Yok"
+        Forms.frmlstcariislemtaksit.btnduzelt.PerformClick()
+        Assert.True(Forms.frmlstcariislemtaksit.Visible)
     End Sub
 
     <Fact>

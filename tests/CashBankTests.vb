@@ -450,6 +450,9 @@ Public Class CashBankTests
         l.ddl_int_banka_id.SelectedValue = CInt(Scalar("select banka_id from sbt_banka where banka='Banka LST'"))
         Assert.Contains("8001", shown())
         Assert.DoesNotContain("8003", shown())
+        ' A bank keeps the list to its transfers in and out: the deposit 8003 into Banka LST2 stays out.
+        l.ddl_int_banka_id.SelectedValue = CInt(Scalar("select banka_id from sbt_banka where banka='Banka LST2'"))
+        Assert.Equal("8004,8005", shown())
 
         l.btntemizle.PerformClick()
         Assert.Equal("8001,8002,8003,8004,8005,8006,8007", shown())

@@ -37,9 +37,12 @@ Public Class LoginTests
         ClickCell(f.dgv_tbl_carikart, 0, "kod")
         Assert.Equal("Yılmaz", f.txt_nva_soyad.Text)
         Assert.Equal(2, f.ddl_int_yetki_id.SelectedValue)
+        ' A search after the click does not move the update to another user.
+        f.txtara.Text = ""
         f.txt_nva_soyad.Text = "Demir"
         f.btnguncelle.PerformClick()
         Assert.Equal("Demir", Scalar("select soyad from tbl_kullanici where kod='ayse'"))
+        Assert.Equal(1, Query("select * from tbl_kullanici where kod='ayse'").Rows.Count)
 
         CloseAll()
         Forms.frmtblgiris.Show()
@@ -56,5 +59,8 @@ Public Class LoginTests
         f.dgv_tbl_carikart.CurrentCell = f.dgv_tbl_carikart.Rows(0).Cells("kod")
         f.btnsil.PerformClick()
         Assert.Equal(0, Query("select * from tbl_kullanici where kod='ayse'").Rows.Count)
+        ' Sil on an empty list does nothing.
+        f.txtara.Text = "kimse"
+        f.btnsil.PerformClick()
     End Sub
 End Class
