@@ -353,6 +353,7 @@ Partial Public Class frmhrksiparisverilen
                 faturakaydet()
                 If txt_int_siparis_id.Text = -1 Then Exit Sub
                 stokhareketekle()
+                If lbluyari.Text <> "" Then Exit Sub
                 txt_int_stokhareket_id.Text = -1
                 faturakaydet()
                 stokhareketgösterkdv()

@@ -80,9 +80,9 @@ Partial Public Class frmhrksiparisverilen
                     _secondRow = _secondaryTable.Rows(0)
                     If IsDBNull(_secondRow("fatura_id")) Then
                         ' Only fatura_id really changes, since siparis_id is set to the value it
-                        ' is filtered by. Every movement row of the order is linked, not just the
-                        ' first.
-                        stok_id_hareketekle = "set dateformat dmy update  tbl_stokhareket set siparis_id=@siparis_id,fatura_id=@fatura_id  where siparis_id=@siparis_id "
+                        ' is filtered by. Every movement row of the order without an invoice is
+                        ' linked, not just the first.
+                        stok_id_hareketekle = "set dateformat dmy update  tbl_stokhareket set siparis_id=@siparis_id,fatura_id=@fatura_id  where siparis_id=@siparis_id and fatura_id is null "
                         komut2.CommandText = stok_id_hareketekle
                     Else
                         Dim komut1 As New SqlClient.SqlCommand
@@ -250,7 +250,7 @@ Partial Public Class frmhrksiparisverilen
                     ' Same branching as the invoice path, keyed on irsaliye_id instead of
                     ' fatura_id.
                     If IsDBNull(_secondRow("irsaliye_id")) Then
-                        stok_id_hareketekle = "set dateformat dmy update  tbl_stokhareket set siparis_id=@siparis_id,irsaliye_id=@irsaliye_id  where siparis_id=@siparis_id "
+                        stok_id_hareketekle = "set dateformat dmy update  tbl_stokhareket set siparis_id=@siparis_id,irsaliye_id=@irsaliye_id  where siparis_id=@siparis_id and irsaliye_id is null "
                         komut2.CommandText = stok_id_hareketekle
                     Else
                         Dim komut1 As New SqlClient.SqlCommand
@@ -298,9 +298,9 @@ Partial Public Class frmhrksiparisverilen
         End If
         Try
 
-            ' The delivery note to show is found through the order's first movement row, not
-            ' through txt_int_irsaliye_id.
-            sql = "select * from tbl_stokhareket where siparis_id=" & CInt(txt_int_siparis_id.Text)
+            ' The delivery note to show is found through the order's movement row with the
+            ' highest irsaliye_id, not through txt_int_irsaliye_id.
+            sql = "select * from tbl_stokhareket where siparis_id=" & CInt(txt_int_siparis_id.Text) & " order by irsaliye_id desc"
             _mainTable = _database.oku_tabloya(sql)
             _row = _mainTable.Rows(0)
             frmhrkirsaliyegiris.txt_int_irsaliye_id.Text = _row.Item("irsaliye_id").ToString

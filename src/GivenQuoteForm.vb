@@ -800,6 +800,7 @@ Public Class frmhrkverilenteklif
                 ' The header is saved first so that a new quote gets its teklifbaslik_id before
                 ' the line insert refers to it.
                 stokhareketekle()
+                If lbluyari.Text <> "" Then Exit Sub
                 ' Resetting to -1 makes the next add insert a new line instead of updating the one
                 ' just saved.
                 txt_int_teklifdetay_id.Text = -1

@@ -234,8 +234,14 @@ Public Class frmhrksenetgirisi
             Else
                 txt_mny_geneltutar.Text = txt_mny_geneltutar.Text - txt_mny_odenentutar.Text
             End If
-            ' The stored geneltutar is tutar minus odenentutar, for example 1000 - 200 = 800.
+            ' The stored geneltutar is tutar minus odenentutar, for example 1000 - 200 = 800, less
+            ' the share of each installment that btntaksitsil took out: with 3 of 4 left, 600.
             txt_mny_geneltutar.Text = (txt_mny_tutar.Text - txt_mny_odenentutar.Text)
+            Dim oku As New SqlClient.SqlDataAdapter("select taksitsayisi,(select count(*) from tbl_carihareketdetay where carihareket_id=@carihareket_id) as kalan from tbl_carihareket where carihareket_id=@carihareket_id", vtb.CreateConnection())
+            oku.SelectCommand.Parameters.Add("@carihareket_id", SqlDbType.Int).Value = txt_int_carihareket_id.Text
+            Dim taksitler As New DataTable
+            oku.Fill(taksitler)
+            If taksitler.Rows(0)("kalan") < taksitler.Rows(0)("taksitsayisi") Then txt_mny_geneltutar.Text = txt_mny_geneltutar.Text * taksitler.Rows(0)("kalan") / taksitler.Rows(0)("taksitsayisi")
             komut.Parameters.Add("@geneltutar", SqlDbType.Float).Value = txt_mny_geneltutar.Text
             komut.Parameters.Add("@aciklama", SqlDbType.NVarChar).Value = txt_nva_aciklama.Text
             komut.Connection.Open()

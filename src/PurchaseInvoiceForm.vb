@@ -656,6 +656,7 @@ Partial Public Class frmhrkfaturaalis
 
                 faturakaydet()
                 stokhareketekle()
+                If lbluyari.Text <> "" Then Exit Sub
                 txt_int_stokhareket_id.Text = -1
                 faturakaydet()
                 stokhareketgösterkdv()

@@ -408,6 +408,7 @@ Partial Public Class frmhrksiparisalinan
             If verikontrol() = True Then
                 faturakaydet()
                 stokhareketekle()
+                If lbluyari.Text <> "" Then Exit Sub
                 ' Resetting the id to -1 makes the next add insert a new line rather than update
                 ' this one.
                 txt_int_stokhareket_id.Text = -1

@@ -78,11 +78,11 @@ Partial Public Class frmhrksiparisalinan
                 If _stockMovementTable.Rows.Count > 0 Then
                     _stockMovementRow = _stockMovementTable.Rows(0)
                     ' Only the first movement row is checked. When its invoice id is empty,
-                    ' the update sets this invoice on every movement of the order, including
-                    ' rows that already carry another invoice id. Setting siparis_id to itself
-                    ' leaves it unchanged.
+                    ' the update sets this invoice on every movement of the order that has no
+                    ' invoice yet; rows of another invoice keep theirs. Setting siparis_id to
+                    ' itself leaves it unchanged.
                     If IsDBNull(_stockMovementRow("fatura_id")) Then
-                        SqlString = "set dateformat dmy update  tbl_stokhareket set siparis_id=@siparis_id,fatura_id=@fatura_id  where siparis_id=@siparis_id "
+                        SqlString = "set dateformat dmy update  tbl_stokhareket set siparis_id=@siparis_id,fatura_id=@fatura_id  where siparis_id=@siparis_id and fatura_id is null "
                         cmdst.CommandText = SqlString
                     Else
                         Dim cmd As SqlClient.SqlCommand
@@ -135,10 +135,9 @@ Partial Public Class frmhrksiparisalinan
         ' This block runs for new and existing invoices alike, so the form always shows the
         ' stored record and not this form's text boxes.
         Try
-            ' Without ORDER BY, Rows(0) is whichever movement the server returns first. When
-            ' the order's movements belong to several invoices, that row decides which invoice
-            ' opens.
-            sql = "select * from tbl_stokhareket where siparis_id=" + CInt(txt_int_siparis_id.Text).ToString()
+            ' The movements come highest invoice id first, so when they belong to several
+            ' invoices, the newest one opens.
+            sql = "select * from tbl_stokhareket where siparis_id=" + CInt(txt_int_siparis_id.Text).ToString() + " order by fatura_id desc"
             _orderDetailTable = _database.oku_tabloya(sql)
             _orderDetailRow = _orderDetailTable.Rows(0)
             ' A movement without an invoice gives an empty id, which makes the next query fail
@@ -302,7 +301,7 @@ Partial Public Class frmhrksiparisalinan
                     ' already linked to an invoice but not to a delivery note are therefore
                     ' updated in place rather than copied again.
                     If IsDBNull(_stockMovementRow("irsaliye_id")) Then
-                        SqlString = "set dateformat dmy update  tbl_stokhareket set siparis_id=@siparis_id,irsaliye_id=@irsaliye_id  where siparis_id=@siparis_id "
+                        SqlString = "set dateformat dmy update  tbl_stokhareket set siparis_id=@siparis_id,irsaliye_id=@irsaliye_id  where siparis_id=@siparis_id and irsaliye_id is null "
                         cmdst.CommandText = SqlString
                     Else
                         Dim cmd As SqlClient.SqlCommand
@@ -345,9 +344,9 @@ Partial Public Class frmhrksiparisalinan
             End Try
         End If
         Try
-            ' The first movement of the order decides which delivery note opens, with no ORDER
-            ' BY to fix the choice.
-            sql = "select * from tbl_stokhareket where siparis_id=" + CInt(txt_int_siparis_id.Text).ToString()
+            ' The movements come highest delivery note id first, so the newest delivery note
+            ' of the order opens.
+            sql = "select * from tbl_stokhareket where siparis_id=" + CInt(txt_int_siparis_id.Text).ToString() + " order by irsaliye_id desc"
             _orderDetailTable = _database.oku_tabloya(sql)
             _orderDetailRow = _orderDetailTable.Rows(0)
             frmhrkirsaliyecikis.txt_int_irsaliye_id.Text = _orderDetailRow("irsaliye_id").ToString

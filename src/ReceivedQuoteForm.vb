@@ -698,6 +698,7 @@ Public Class frmhrkteklifalinan
                 ' under it. stokhareketekle then recomputes the totals, and the second
                 ' faturakaydet writes those totals to the header.
                 stokhareketekle()
+                If lbluyari.Text <> "" Then Exit Sub
                 ' Reset to -1 so the next add inserts a new line instead of updating the one just
                 ' saved or clicked.
                 txt_int_teklifdetay_id.Text = -1

@@ -137,6 +137,7 @@ Partial Public Class frmhrkfaturaperakendesatis
                 If verikontrol() = True Then
                     faturakaydet()
                     stokhareketekle()
+                    If lbluyari.Text <> "" Then Exit Sub
                     ' stokhareketekle inserts only while this box holds -1 and otherwise updates
                     ' that row. Resetting it makes the next entry a new line instead of
                     ' overwriting this one.
@@ -379,6 +380,7 @@ Partial Public Class frmhrkfaturaperakendesatis
             If verikontrol() = True Then
                 faturakaydet()
                 stokhareketekle()
+                If lbluyari.Text <> "" Then Exit Sub
                 txt_int_stokhareket_id.Text = -1
                 faturakaydet()
                 stokhareketgösterkdv()

@@ -422,6 +422,7 @@ Partial Public Class frmhrkfaturasatis
             If verikontrol() = True Then
                 faturakaydet()
                 stokhareketekle()
+                If lbluyari.Text <> "" Then Exit Sub
                 ' Resetting to -1 makes the next add insert a new line instead of updating the
                 ' one just saved.
                 txt_int_stokhareket_id.Text = -1

@@ -569,6 +569,7 @@ Public Class frmhrkstokcikis
             stokfiskaydet()
             If txt_int_fis_id.Text = -1 Then Exit Sub
             stokfisdetayekle()
+            If lbluyari.Text <> "" Then Exit Sub
             txt_int_stokhareket_id.Text = -1
             stokfiskaydet()
             stokfisdetaygöster()

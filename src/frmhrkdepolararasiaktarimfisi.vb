@@ -163,15 +163,14 @@ Public Class frmhrkdepolararasiaktarimfisi
 
                 Dim komut1 As New SqlCommand
                 If hareket_id = 3 Then
-                    ' The partner row is found by id arithmetic, not by a query. A hareket_id 3
-                    ' row is taken to have its hareket_id 2 partner at stokhareket_id + 1, because
-                    ' stokfisdetayekle inserts the pair back to back. Example: a selected row 57
-                    ' with hareket 3 pairs with 58, and a selected row 58 with hareket 2 pairs
-                    ' with 57.
-                    stokhareket_id = stokhareket_id + 1
+                    ' stokfisdetayekle inserts the hareket 3 row and then its hareket 2 partner,
+                    ' so the partner is the slip's next hareket 2 row, or for a hareket 2 row the
+                    ' slip's previous hareket 3 row. Example: a selected row 57 with hareket 3
+                    ' pairs with 58, or with 59 when another user wrote 58 in between.
+                    stokhareket_id = eshareket("select min(stokhareket_id) from tbl_stokhareket where hareket_id=2 and fis_id=@fis_id and stokhareket_id>@stokhareket_id", stokhareket_id)
                 End If
                 If hareket_id = 2 Then
-                    stokhareket_id = stokhareket_id - 1
+                    stokhareket_id = eshareket("select max(stokhareket_id) from tbl_stokhareket where hareket_id=3 and fis_id=@fis_id and stokhareket_id<@stokhareket_id", stokhareket_id)
                 End If
 
                 komut1.Connection = vtb.CreateConnection()
@@ -232,12 +231,12 @@ Public Class frmhrkdepolararasiaktarimfisi
                 komut4.Connection.Close()
             End Using
             If hareket_id = 3 Then
-                ' Same pairing rule as the update path: the second delete removes the partner row
-                ' at id + 1 for hareket 3, or id - 1 for hareket 2.
-                stokhareket_id = stokhareket_id + 1
+                ' Same pairing rule as the update path: the second delete removes the slip's
+                ' next hareket 2 row for hareket 3, or its previous hareket 3 row for hareket 2.
+                stokhareket_id = eshareket("select min(stokhareket_id) from tbl_stokhareket where hareket_id=2 and fis_id=@fis_id and stokhareket_id>@stokhareket_id", stokhareket_id)
             End If
             If hareket_id = 2 Then
-                stokhareket_id = stokhareket_id - 1
+                stokhareket_id = eshareket("select max(stokhareket_id) from tbl_stokhareket where hareket_id=3 and fis_id=@fis_id and stokhareket_id<@stokhareket_id", stokhareket_id)
             End If
             Dim komut5 As New SqlCommand
             komut5.Connection = vtb.CreateConnection()
@@ -254,6 +253,20 @@ Public Class frmhrkdepolararasiaktarimfisi
 
         End Try
     End Sub
+    ''' <summary>
+    ''' Runs one of the partner queries above for this slip and returns the partner's stokhareket_id.
+    ''' </summary>
+    Function eshareket(sql As String, stokhareket_id As Integer) As Integer
+        Dim komut As New SqlCommand
+        komut.Connection = vtb.CreateConnection()
+        komut.CommandText = sql
+        komut.Parameters.Add("@fis_id", SqlDbType.Int).Value = txt_int_fis_id.Text
+        komut.Parameters.Add("@stokhareket_id", SqlDbType.Int).Value = stokhareket_id
+        Using komut.Connection
+            komut.Connection.Open()
+            Return CInt(komut.ExecuteScalar)
+        End Using
+    End Function
     Sub stokfisdetaygöster()
         Try
             lbluyari.Text = ""
@@ -415,6 +428,7 @@ Public Class frmhrkdepolararasiaktarimfisi
             Call stokfiskaydet()
             If txt_int_fis_id.Text = -1 Then Exit Sub
             Call stokfisdetayekle()
+            If lbluyari.Text <> "" Then Exit Sub
             ' Resetting to -1 makes the next Stok Ekle insert a new pair instead of updating the
             ' row last picked from the grid.
             txt_int_stokhareket_id.Text = -1

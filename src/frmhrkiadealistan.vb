@@ -498,6 +498,7 @@ Public Class frmhrkiadealistan
                 faturakaydet()
                 If txt_int_iade_id.Text = -1 Then Exit Sub
                 stokhareketekle()
+                If lbluyari.Text <> "" Then Exit Sub
                 txt_int_stokhareket_id.Text = -1
                 faturakaydet()
                 stokhareketgösterkdv()

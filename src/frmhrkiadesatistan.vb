@@ -472,6 +472,7 @@ Public Class frmhrkiadesatistan
                 faturakaydet()
                 If txt_int_iade_id.Text = -1 Then Exit Sub
                 stokhareketekle()
+                If lbluyari.Text <> "" Then Exit Sub
                 txt_int_stokhareket_id.Text = -1
                 faturakaydet()
                 stokhareketgösterkdv()

@@ -10,6 +10,7 @@ Partial Public Class frmhrkirsaliyecikis
             stokfiskaydet()
             If txt_int_irsaliye_id.Text = -1 Then Exit Sub
             stokfisdetayekle()
+            If lbluyari.Text <> "" Then Exit Sub
             txt_int_stokhareket_id.Text = -1
             stokfiskaydet()
             stokfisdetaygöster()

@@ -254,9 +254,11 @@ Public Class frmhrksenetcikis
             Else
                 txt_mny_geneltutar.Text = CType(txt_mny_geneltutar.Text, Double) - CType(txt_mny_odenentutar.Text, Double)
             End If
-            ' Whatever the branch above produced, the value stored is always tutar minus
-            ' odenentutar.
+            ' Whatever the branch above produced, the value stored is tutar minus odenentutar,
+            ' less the share of each instalment that btntaksitsil took out: with 1 of 2 left, half.
             txt_mny_geneltutar.Text = CType(txt_mny_tutar.Text, Double) - CType(txt_mny_odenentutar.Text, Double)
+            Dim taksitler As DataTable = oku_parametreli("select taksitsayisi,(select count(*) from tbl_carihareketdetay where carihareket_id=@carihareket_id) as kalan from tbl_carihareket where carihareket_id=@carihareket_id", "@carihareket_id", txt_int_carihareket_id.Text)
+            If taksitler.Rows(0)("kalan") < taksitler.Rows(0)("taksitsayisi") Then txt_mny_geneltutar.Text = CType(txt_mny_geneltutar.Text, Double) * taksitler.Rows(0)("kalan") / taksitler.Rows(0)("taksitsayisi")
             komut.Parameters.Add("@geneltutar", SqlDbType.Float).Value = txt_mny_geneltutar.Text
             komut.Parameters.Add("@aciklama", SqlDbType.NVarChar).Value = txt_nva_aciklama.Text
             komut.Connection.Open()

@@ -94,16 +94,23 @@ Public Class frmtblkullanici
 
     Private Sub btnsil_Click(sender As Object, e As EventArgs) Handles btnsil.Click
         If dgv_tbl_carikart.CurrentRow Is Nothing Then Exit Sub
-        Dim cmd As New SqlCommand
-        cmd.Connection = vtb.CreateConnection()
-        cmd.CommandText = "delete from tbl_kullanici where kullanici_id=@kullanici_id"
-        cmd.Parameters.Add("@kullanici_id", SqlDbType.Int).Value = dgv_tbl_carikart.CurrentRow.Cells.Item("kullanici_id").Value
-        cmd.Connection.Open()
-        cmd.ExecuteNonQuery()
-        cmd.Connection.Close()
-        Call yeni()
-        Call sorgula()
-        frmlstcariliste.caridoldur()
+        Try
+            Dim cmd As New SqlCommand
+            cmd.Connection = vtb.CreateConnection()
+            cmd.CommandText = "delete from tbl_kullanici where kullanici_id=@kullanici_id"
+            cmd.Parameters.Add("@kullanici_id", SqlDbType.Int).Value = dgv_tbl_carikart.CurrentRow.Cells.Item("kullanici_id").Value
+            cmd.Connection.Open()
+            Try
+                cmd.ExecuteNonQuery()
+            Finally
+                cmd.Connection.Close()
+            End Try
+            Call yeni()
+            Call sorgula()
+            frmlstcariliste.caridoldur()
+        Catch ex As Exception
+            lbluyari.Text = ex.Message
+        End Try
     End Sub
 
     Private Sub btnguncelle_Click(sender As Object, e As EventArgs) Handles btnguncelle.Click

@@ -253,7 +253,7 @@ Public Class CariSenetTests
 
         f.txt_nva_aciklama.Text = "ilk senet"
         f.btnkaydet.PerformClick()
-        Assert.Equal("ilk senet", Scalar("select aciklama from tbl_carihareket where carihareket_id=" & id))
+        Assert.Equal("ilk senet 600", Fields(Query("select * from tbl_carihareket where carihareket_id=" & id).Rows(0), "aciklama geneltutar"))
         Assert.Contains(id, Ids(Forms.frmlstcariislemtaksit.dgv_tbl_cariislem, "carihareket_id"))
         ' Değiştir on an empty list does nothing.
         Forms.frmlstcariislemtaksit.txt_nva_cariadi.Text = "Senet Yok"
@@ -285,7 +285,7 @@ Public Class CariSenetTests
         f.btnrapor.PerformClick()
         Assert.True(IsOpen("FastReportPreview"))
         f.btnkaydet.PerformClick()
-        Assert.Equal(no & " 02.05.2022 5 2 1000", Fields(Query("select * from tbl_carihareket where carihareket_id=" & id).Rows(0), "makbuzno makbuztarihi cariislemturu_id hareket_id tutar"))
+        Assert.Equal(no & " 02.05.2022 5 2 1000 400", Fields(Query("select * from tbl_carihareket where carihareket_id=" & id).Rows(0), "makbuzno makbuztarihi cariislemturu_id hareket_id tutar geneltutar"))
         Assert.Contains(id, Ids(Forms.frmlstcariislemtaksit.dgv_tbl_cariislem, "carihareket_id"))
     End Sub
 

@@ -196,6 +196,15 @@ Public Class InvoiceTests
         ClickCell(g, RowOf(g, "stokkodu", "FS-1"), "stokkodu")
         Assert.Equal("2", f.txt_int_miktar.Text)
         Assert.Equal(2, f.ddl_int_kdvdahilharic_id.SelectedValue)
+        ' A change that fails to save keeps its message and its line, so the next Stok Ekle updates that line.
+        f.ddl_int_kdvdahilharic_id.SelectedValue = 1
+        f.txt_int_miktar.Text = "4"
+        Assert.Empty(Modal(Sub() f.btnstokekle.PerformClick()))
+        Assert.NotEqual("", f.lbluyari.Text)
+        f.ddl_int_kdvdahilharic_id.SelectedValue = 2
+        Assert.Empty(Modal(Sub() f.btnstokekle.PerformClick()))
+        Assert.Equal({4, 1}, Query("select miktar from tbl_stokhareket where fatura_id=" & id & " order by stok_id").Rows.Cast(Of DataRow)().Select(Function(r) CInt(r(0))))
+        ClickCell(g, RowOf(g, "stokkodu", "FS-1"), "stokkodu")
         f.btnstokcikar.PerformClick()
         Assert.Equal(1, Query("select * from tbl_stokhareket where fatura_id=" & id).Rows.Count)
         Assert.Equal(15D, CDec(Scalar("select geneltoplam from tbl_fatura where fatura_id=" & id)))

@@ -163,6 +163,33 @@ Public Class OrderQuoteTests
     End Sub
 
     <Fact>
+    Public Sub AnOrderInvoicedOrDeliveredAgainOpensTheNewDocumentAndLeavesTheEarlierOnesLines()
+        Dim cari = NewCari("ROX-CARI")
+        Dim stock = NewStock("ROX-S", "8200009", 5, 10)
+        For Each given In {False, True}
+            For Each doc In {"fatura", "irsaliye"}
+                For Each earlierFirst In {True, False}
+                    Dim order = SavedOrder(given, cari, stock, 2)
+                    OpenOrder(order)
+                    Dim f As Form = If(given, CType(Forms.frmhrksiparisverilen, Form), Forms.frmhrksiparisalinan)
+                    ' Meanwhile another user made a document of the order; its line comes first, or after one with no document.
+                    Exec("insert into tbl_" & doc & "(" & doc & "no,cari_id) values('ESKI'," & cari & ")")
+                    Dim earlier = Id("select max(" & doc & "_id) from tbl_" & doc)
+                    Dim movement = "insert into tbl_stokhareket(stok_id,depocikis_id,hareket_id,miktar,siparis_id," & doc & "_id) values(" & stock & ",2,3,2," & order & ","
+                    If Not earlierFirst Then Exec(movement & "null)")
+                    Exec(movement & earlier & ")")
+                    Dim earlierLine = Id("select max(stokhareket_id) from tbl_stokhareket")
+                    CType(f.Controls.Find(If(doc = "fatura", "btnfaturalandir", "btnirsaliye"), True)(0), Button).PerformClick()
+                    Dim opened As Form = If(doc = "fatura", If(given, CType(Forms.frmhrkfaturaalis, Form), Forms.frmhrkfaturasatis), If(given, CType(Forms.frmhrkirsaliyegiris, Form), Forms.frmhrkirsaliyecikis))
+                    Assert.Equal(Scalar("select max(" & doc & "_id) from tbl_" & doc).ToString(), opened.Controls.Find("txt_int_" & doc & "_id", True)(0).Text)
+                    Assert.Equal(earlier, Id("select " & doc & "_id from tbl_stokhareket where stokhareket_id=" & earlierLine))
+                    CloseAll()
+                Next
+            Next
+        Next
+    End Sub
+
+    <Fact>
     Public Sub AGivenOrderIsWrittenWithItsValidityDateLinesAndTotalsAndSaved()
         Dim cari = NewCari("GO-CARI")
         Dim s1 = NewStock("GO-S1", "8300001", 5, 10)

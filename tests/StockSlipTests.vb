@@ -355,6 +355,22 @@ Public Class StockSlipTests
         Assert.Equal({stok, stok}, Query("select stok_id from tbl_stokhareket where fis_id=" & fis).Rows.Cast(Of DataRow).Select(Function(r) CInt(r(0))))
         Assert.Equal(18, CInt(Scalar("select toplammiktar from tbl_fis where fis_id=" & fis)))
 
+        ' Another user's row written between the two rows of a line: Stok Ekle and Stok Çıkar still reach that line's own rows.
+        Dim movement = "insert into tbl_stokhareket(stok_id,depocikis_id,miktar,hareket_id,fis_id) values(" & stok2 & ","
+        Exec(movement & out & ",3,3," & fis & ")")
+        Exec(movement & out & ",5,3,null)")
+        Dim other = Id("select max(stokhareket_id) from tbl_stokhareket")
+        Exec(movement & into & ",3,2," & fis & ")")
+        f.stokfisdetaygöster()
+        ClickCell(g, RowOf(g, "stokkodu", "SSDEP2"), "stokkodu")
+        f.txt_int_miktar.Text = "4"
+        Modal(Sub() f.btnstokekle.PerformClick())
+        Assert.Equal({4, 4}, Query("select miktar from tbl_stokhareket where fis_id=" & fis & " and stok_id=" & stok2).Rows.Cast(Of DataRow).Select(Function(r) CInt(r(0))))
+        ClickCell(g, RowOf(g, "stokkodu", "SSDEP2"), "stokkodu")
+        f.btnstokcikar.PerformClick()
+        Assert.Equal({stok, stok}, Query("select stok_id from tbl_stokhareket where fis_id=" & fis).Rows.Cast(Of DataRow).Select(Function(r) CInt(r(0))))
+        Assert.Equal(5, Id("select miktar from tbl_stokhareket where stokhareket_id=" & other))
+
         ' The list shows it; a depot filter finds it; a double-click opens it; Sil refuses it.
         f.btnfisliste.PerformClick()
         Dim l = Forms.frmlstdepofisliste, lg = l.dgv_tbl_stokfisliste
