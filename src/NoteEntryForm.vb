@@ -514,10 +514,11 @@ Public Class frmhrksenetgirisi
 
     ''' <summary>
     ''' Saves only the header. Installments are written only by btnstokekle. The form then closes
-    ''' and the list form is refreshed.
+    ''' and the list form is refreshed; a failed save keeps the form open with its message.
     ''' </summary>
     Private Sub btnkaydet_Click(sender As Object, e As EventArgs) Handles btnkaydet.Click
         odemekaydet()
+        If lbluyari.Text <> "" Then Exit Sub
         sorgula()
         Me.Close()
         frmlstcariislemtaksit.kasaislemgoster()

@@ -557,9 +557,11 @@ Public Class frmhrksenetcikis
 
     ''' <summary>
     ''' The header is saved and the form closes. The list form is then refreshed and shown again.
+    ''' A failed save keeps the form open with its message.
     ''' </summary>
     Private Sub btnkaydet_Click(sender As Object, e As EventArgs) Handles btnkaydet.Click
         odemekaydet()
+        If lbluyari.Text <> "" Then Exit Sub
         sorgula()
         Me.Close()
         frmlstcariislemtaksit.kasaislemgoster()

@@ -252,6 +252,12 @@ Public Class CariSenetTests
         Assert.Equal({"FastReportDesigner"}, Modal(Sub() f.btntasarla.PerformClick()))
 
         f.txt_nva_aciklama.Text = "ilk senet"
+        ' A save that fails, here with the receipt date cleared, keeps the note open with its message.
+        f.msk_dat_makbuztarihi.Text = ""
+        f.btnkaydet.PerformClick()
+        Assert.True(f.Visible)
+        Assert.NotEqual("", f.lbluyari.Text)
+        PickDate(f.btnmakbuztarihsec, New Date(2022, 1, 10))
         f.btnkaydet.PerformClick()
         Assert.Equal("ilk senet 600", Fields(Query("select * from tbl_carihareket where carihareket_id=" & id).Rows(0), "aciklama geneltutar"))
         Assert.Contains(id, Ids(Forms.frmlstcariislemtaksit.dgv_tbl_cariislem, "carihareket_id"))
