@@ -162,16 +162,7 @@ Public Class frmhrkdepolararasiaktarimfisi
                 txt_int_toplammiktar.Text = toplammiktarhesapla()
 
                 Dim komut1 As New SqlCommand
-                If hareket_id = 3 Then
-                    ' stokfisdetayekle inserts the hareket 3 row and then its hareket 2 partner,
-                    ' so the partner is the slip's next hareket 2 row, or for a hareket 2 row the
-                    ' slip's previous hareket 3 row. Example: a selected row 57 with hareket 3
-                    ' pairs with 58, or with 59 when another user wrote 58 in between.
-                    stokhareket_id = eshareket("select min(stokhareket_id) from tbl_stokhareket where hareket_id=2 and fis_id=@fis_id and stokhareket_id>@stokhareket_id", stokhareket_id)
-                End If
-                If hareket_id = 2 Then
-                    stokhareket_id = eshareket("select max(stokhareket_id) from tbl_stokhareket where hareket_id=3 and fis_id=@fis_id and stokhareket_id<@stokhareket_id", stokhareket_id)
-                End If
+                stokhareket_id = eshareket(stokhareket_id, hareket_id)
 
                 komut1.Connection = vtb.CreateConnection()
                 komut1.CommandText = "set dateformat dmy update tbl_stokhareket set stok_id=@stok_id,miktar=@miktar where stokhareket_id=" + stokhareket_id.ToString
@@ -230,14 +221,8 @@ Public Class frmhrkdepolararasiaktarimfisi
                 komut4.ExecuteNonQuery()
                 komut4.Connection.Close()
             End Using
-            If hareket_id = 3 Then
-                ' Same pairing rule as the update path: the second delete removes the slip's
-                ' next hareket 2 row for hareket 3, or its previous hareket 3 row for hareket 2.
-                stokhareket_id = eshareket("select min(stokhareket_id) from tbl_stokhareket where hareket_id=2 and fis_id=@fis_id and stokhareket_id>@stokhareket_id", stokhareket_id)
-            End If
-            If hareket_id = 2 Then
-                stokhareket_id = eshareket("select max(stokhareket_id) from tbl_stokhareket where hareket_id=3 and fis_id=@fis_id and stokhareket_id<@stokhareket_id", stokhareket_id)
-            End If
+            ' The second delete removes the line's partner row.
+            stokhareket_id = eshareket(stokhareket_id, hareket_id)
             Dim komut5 As New SqlCommand
             komut5.Connection = vtb.CreateConnection()
             komut5.CommandText = "delete from tbl_stokhareket where stokhareket_id=@stokhareket_id"
@@ -254,12 +239,21 @@ Public Class frmhrkdepolararasiaktarimfisi
         End Try
     End Sub
     ''' <summary>
-    ''' Runs one of the partner queries above for this slip and returns the partner's stokhareket_id.
+    ''' The partner row of a line on this slip. stokfisdetayekle inserts the hareket 3 row and then
+    ''' its hareket 2 partner, so the partner is the slip's next hareket 2 row, or for a hareket 2
+    ''' row the slip's previous hareket 3 row. Example: a row 57 with hareket 3 pairs with 58, or
+    ''' with 59 when another user wrote 58 in between. Any other hareket keeps its own id.
     ''' </summary>
-    Function eshareket(sql As String, stokhareket_id As Integer) As Integer
+    Function eshareket(stokhareket_id As Integer, hareket_id As Integer) As Integer
         Dim komut As New SqlCommand
         komut.Connection = vtb.CreateConnection()
-        komut.CommandText = sql
+        If hareket_id = 3 Then
+            komut.CommandText = "select min(stokhareket_id) from tbl_stokhareket where hareket_id=2 and fis_id=@fis_id and stokhareket_id>@stokhareket_id"
+        ElseIf hareket_id = 2 Then
+            komut.CommandText = "select max(stokhareket_id) from tbl_stokhareket where hareket_id=3 and fis_id=@fis_id and stokhareket_id<@stokhareket_id"
+        Else
+            Return stokhareket_id
+        End If
         komut.Parameters.Add("@fis_id", SqlDbType.Int).Value = txt_int_fis_id.Text
         komut.Parameters.Add("@stokhareket_id", SqlDbType.Int).Value = stokhareket_id
         Using komut.Connection
